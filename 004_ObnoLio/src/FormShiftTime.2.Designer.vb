@@ -1,0 +1,53 @@
+Partial Class FormShiftTime
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripCalendar As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_CalTime As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TreeViewEmployee As System.Windows.Forms.TreeView
+    Friend WithEvents TabControlShift As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridViewShift As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DataGridViewShiftDaily As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewShiftSum As System.Windows.Forms.DataGridView
+    Friend WithEvents CMS_LV_Expand As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TSMI_ViewMain As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_ExpandDep As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_ExpandAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_CollapseAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_CheckedMain As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_CheckedAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_UnCheckedAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMS_DGV_TimeShift As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CMS_DGV_DayShift As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CMS_DGV_AllShift As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TSMI_TimeShiftPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_TimeShiftExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_HeaderTimeShift As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_DayShiftPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_DayShiftExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_HeaderDayShift As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_AllShiftPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_AllShiftExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_HeaderAllShift As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PgCaption As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ButtonHide3View As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSMI_Timetablefilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BgWCalculate As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BgWFilterShift As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblProgress As System.Windows.Forms.Label
+    Friend WithEvents ButtonCancelSync As System.Windows.Forms.Button
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents PanelWait As System.Windows.Forms.Panel
+    Friend WithEvents lblWait As System.Windows.Forms.TextBox
+    Friend WithEvents CancelCalculate As System.Windows.Forms.Button
+    Friend WithEvents TSMI_DayFilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbl_Firstdate As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsbl_Lastdate As System.Windows.Forms.ToolStripLabel
+End Class
