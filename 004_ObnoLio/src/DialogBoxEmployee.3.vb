@@ -3,7 +3,6 @@ Imports System.Data.Odbc
 Imports System.IO.File
 Imports System.Management
 Imports System.Drawing.Imaging
-Imports Interop.zkemkeeper
 Imports System.Security.Cryptography
 
 

@@ -10,14 +10,14 @@ Namespace SytaToDatabase
     ''' function checks ClsAllConnection first and returns False or 0 without running any SQL when
     ''' it is not set.
     ''' </summary>
-    Module QueryAllDepartment
+    Partial Public Class QueryAllDepartment
 
         ' #############################################################################
         ' ## Department
         ' #############################################################################
 #Region "Department Info"
         ' Delete Department Info
-        Public Function DeleteDepartment(ByVal ID As Integer) As Boolean
+        Public Shared Function DeleteDepartment(ByVal ID As Integer) As Boolean
             ' Returns True only when the delete reports at least one removed row. An ID with no
             ' row and a missing connection both give False.
             Dim Affect As Integer = 0
@@ -40,7 +40,7 @@ Namespace SytaToDatabase
         End Function
 
         ' Save Department
-        Public Function SaveAllDepartment(ByVal Company_ID As Integer, ByVal DepartmentName As String, ByVal Parent As Integer) As Integer
+        Public Shared Function SaveAllDepartment(ByVal Company_ID As Integer, ByVal DepartmentName As String, ByVal Parent As Integer) As Integer
             Dim Affect As Integer
 
             ' Check Connection
@@ -76,7 +76,7 @@ Namespace SytaToDatabase
         End Function
 
         ' Update Department Detail
-        Public Function UpdateDepartment(ByVal DepartmentName As String, ByVal Comp_ID As Integer, ByVal DepartParent As Integer, ByVal DepartId As Integer) As Boolean
+        Public Shared Function UpdateDepartment(ByVal DepartmentName As String, ByVal Comp_ID As Integer, ByVal DepartParent As Integer, ByVal DepartId As Integer) As Boolean
             ' Name, company and parent are overwritten together, so a caller that only moves a
             ' department must still pass its current name. A parent of 0 puts the department
             ' directly under the given company, as a tree drop on a company node does.
@@ -123,7 +123,7 @@ Namespace SytaToDatabase
         ' #############################################################################
 #Region "Group Info"
         ' Delete Group Info
-        Public Function DeleteGroups(ByVal ID As Integer) As Boolean
+        Public Shared Function DeleteGroups(ByVal ID As Integer) As Boolean
             Dim Affect As Integer = 0
 
             ' Check Connection
@@ -144,7 +144,7 @@ Namespace SytaToDatabase
         End Function
 
         ' Save Group
-        Public Function SaveAllGroups(ByVal DepartmentID As Integer, ByVal GroupName As String, ByVal Day1_1 As String, ByVal Day1_2 As String, ByVal Day1_3 As String, ByVal Day2_1 As String, ByVal Day2_2 As String, ByVal Day2_3 As String, ByVal Day3_1 As String, ByVal Day3_2 As String, ByVal Day3_3 As String, ByVal Day4_1 As String, ByVal Day4_2 As String, ByVal Day4_3 As String, ByVal Day5_1 As String, ByVal Day5_2 As String, ByVal Day5_3 As String, ByVal Day6_1 As String, ByVal Day6_2 As String, ByVal Day6_3 As String, ByVal Day7_1 As String, ByVal Day7_2 As String, ByVal Day7_3 As String, ByVal Holiday1 As String, ByVal Holiday2 As String, ByVal Holiday3 As String, ByVal Holiday4 As String, ByVal Holiday5 As String, ByVal Holiday6 As String, ByVal Holiday7 As String, ByVal Holiday1_2 As String, ByVal Holiday2_2 As String, ByVal Holiday3_2 As String, ByVal Holiday4_2 As String, ByVal Holiday5_2 As String, ByVal Holiday6_2 As String, ByVal Holiday7_2 As String) As Integer
+        Public Shared Function SaveAllGroups(ByVal DepartmentID As Integer, ByVal GroupName As String, ByVal Day1_1 As String, ByVal Day1_2 As String, ByVal Day1_3 As String, ByVal Day2_1 As String, ByVal Day2_2 As String, ByVal Day2_3 As String, ByVal Day3_1 As String, ByVal Day3_2 As String, ByVal Day3_3 As String, ByVal Day4_1 As String, ByVal Day4_2 As String, ByVal Day4_3 As String, ByVal Day5_1 As String, ByVal Day5_2 As String, ByVal Day5_3 As String, ByVal Day6_1 As String, ByVal Day6_2 As String, ByVal Day6_3 As String, ByVal Day7_1 As String, ByVal Day7_2 As String, ByVal Day7_3 As String, ByVal Holiday1 As String, ByVal Holiday2 As String, ByVal Holiday3 As String, ByVal Holiday4 As String, ByVal Holiday5 As String, ByVal Holiday6 As String, ByVal Holiday7 As String, ByVal Holiday1_2 As String, ByVal Holiday2_2 As String, ByVal Holiday3_2 As String, ByVal Holiday4_2 As String, ByVal Holiday5_2 As String, ByVal Holiday6_2 As String, ByVal Holiday7_2 As String) As Integer
 
             ' There are 37 values: the name, the department, three slots for each of days 1 to 7
             ' (21), then two sets of seven holiday values (14). Every slot except Depart_ID is
@@ -291,7 +291,7 @@ Namespace SytaToDatabase
         End Function
 
         ' Update Group
-        Public Function UpdateGroups(ByVal GroupsID As Integer, ByVal DepartmentID As Integer, ByVal GroupsName As String, ByVal Day1_1 As String, ByVal Day1_2 As String, ByVal Day1_3 As String, ByVal Day2_1 As String, ByVal Day2_2 As String, ByVal Day2_3 As String, ByVal Day3_1 As String, ByVal Day3_2 As String, ByVal Day3_3 As String, ByVal Day4_1 As String, ByVal Day4_2 As String, ByVal Day4_3 As String, ByVal Day5_1 As String, ByVal Day5_2 As String, ByVal Day5_3 As String, ByVal Day6_1 As String, ByVal Day6_2 As String, ByVal Day6_3 As String, ByVal Day7_1 As String, ByVal Day7_2 As String, ByVal Day7_3 As String, ByVal Holiday1 As String, ByVal Holiday2 As String, ByVal Holiday3 As String, ByVal Holiday4 As String, ByVal Holiday5 As String, ByVal Holiday6 As String, ByVal Holiday7 As String, ByVal Holiday1_2 As String, ByVal Holiday2_2 As String, ByVal Holiday3_2 As String, ByVal Holiday4_2 As String, ByVal Holiday5_2 As String, ByVal Holiday6_2 As String, ByVal Holiday7_2 As String) As Boolean
+        Public Shared Function UpdateGroups(ByVal GroupsID As Integer, ByVal DepartmentID As Integer, ByVal GroupsName As String, ByVal Day1_1 As String, ByVal Day1_2 As String, ByVal Day1_3 As String, ByVal Day2_1 As String, ByVal Day2_2 As String, ByVal Day2_3 As String, ByVal Day3_1 As String, ByVal Day3_2 As String, ByVal Day3_3 As String, ByVal Day4_1 As String, ByVal Day4_2 As String, ByVal Day4_3 As String, ByVal Day5_1 As String, ByVal Day5_2 As String, ByVal Day5_3 As String, ByVal Day6_1 As String, ByVal Day6_2 As String, ByVal Day6_3 As String, ByVal Day7_1 As String, ByVal Day7_2 As String, ByVal Day7_3 As String, ByVal Holiday1 As String, ByVal Holiday2 As String, ByVal Holiday3 As String, ByVal Holiday4 As String, ByVal Holiday5 As String, ByVal Holiday6 As String, ByVal Holiday7 As String, ByVal Holiday1_2 As String, ByVal Holiday2_2 As String, ByVal Holiday3_2 As String, ByVal Holiday4_2 As String, ByVal Holiday5_2 As String, ByVal Holiday6_2 As String, ByVal Holiday7_2 As String) As Boolean
             ' Rewrites every column of the group, including Depart_ID. Callers must supply all
             ' current values even for a single change.
             Dim Affect As Integer = 0
@@ -403,5 +403,5 @@ Namespace SytaToDatabase
         End Function
 #End Region
 
-    End Module
+    End Class
 End Namespace

@@ -5,7 +5,7 @@ Namespace SytaToDatabase
 ''' Shared, stateless helpers for ALL_Department. Each opens its own connection per call and reports
 ''' only success or failure.
 ''' </summary>
-Public Class QueryAllDepartment
+Partial Public Class QueryAllDepartment
     '======Add a new department=========================================
     Public Shared Function AddNewDepartment(ByVal DepartName As String, ByVal CompanyID As Integer, ByVal DepartParent As Integer) As Boolean
         Try
@@ -29,49 +29,20 @@ Public Class QueryAllDepartment
             Return False
         End Try
     End Function
-    '======Update an existing department=========================================
-    Public Shared Function UpdateDepartment(ByVal DepartName As String, ByVal CompanyID As Integer, ByVal DepartParent As Integer, ByVal DepartID As Integer) As Boolean
-        Try
-            Dim strSQL As String = "UPDATE ALL_Department SET Depart_Name = @Depart_Name,"
-            strSQL &= "Company_ID = @Company_ID,"
-            strSQL &= "Depart_parent = @Depart_parent"
-            strSQL &= " WHERE Depart_ID = @Depart_ID"
-
-            Dim Conn As New OleDbConnection(App_strConnection)
-            Dim cmdUpdate As New OleDbCommand(strSQL, Conn)
-
-            cmdUpdate.Parameters.Add("@Depart_Name", OleDbType.Char).Value = DepartName
-            cmdUpdate.Parameters.Add("@Company_ID", OleDbType.Integer).Value = CompanyID
-            cmdUpdate.Parameters.Add("@Depart_parent", OleDbType.Integer).Value = DepartParent
-            ' Depart_ID comes last in the SQL, so it must be added last to bind to the WHERE
-            ' clause.
-            cmdUpdate.Parameters.Add("@Depart_ID", OleDbType.Integer).Value = DepartID
-
-            cmdUpdate.Connection.Open()
-            ' The affected-row count is ignored, so an ID that matches no row still returns True.
-            cmdUpdate.ExecuteNonQuery()
-            cmdUpdate.Connection.Close()
-
-            Return True
-        Catch EX As Exception
-            Return False
-        End Try
-    End Function
-    '======Delete an existing department=========================================
-    Public Shared Function DeleteDepartment(ByVal DepartID As Integer) As Boolean
-        Try
-            Dim strSQL As String = "DELETE FROM ALL_Department Where Depart_ID = @Depart_ID"
-            Dim Conn As New OleDbConnection(App_strConnection)
-            Dim cmdDelete As New OleDbCommand(strSQL, Conn)
-            cmdDelete.Parameters.Add("@Depart_ID", OleDbType.Integer).Value = DepartID
-            cmdDelete.Connection.Open()
-            cmdDelete.ExecuteNonQuery()
-            cmdDelete.Connection.Close()
-            Return True
-        Catch EX As Exception
-            Return False
-        End Try
-    End Function
-
+    '======The shared connection that the department and group functions run on; it follows App_strConnection.
+    Private Shared AllConnection As OleDbConnection
+    Private Shared ReadOnly Property ClsAllConnection() As Boolean
+        Get
+            Try
+                If AllConnection Is Nothing OrElse AllConnection.ConnectionString <> App_strConnection Then
+                    AllConnection = New OleDbConnection(App_strConnection)
+                End If
+                If AllConnection.State <> ConnectionState.Open Then AllConnection.Open()
+                Return True
+            Catch EX As Exception
+                Return False
+            End Try
+        End Get
+    End Property
 End Class
 End Namespace

@@ -1,0 +1,28 @@
+Imports System.IO
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Shared set-up for the tests: a fresh copy of the program's database for each test that asks.
+''' </summary>
+Public Module TestSupport
+
+    ''' <summary>
+    ''' Makes a new database file from SytaToDB.sql (the schema and first rows that ship with the
+    ''' program) and points the program's connection string at it, as the splash screen does.
+    ''' </summary>
+    Public Function FreshDatabase() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "obnolio-tests")
+        Directory.CreateDirectory(dir)
+        Dim file As String = Path.Combine(dir, Guid.NewGuid().ToString("N") & ".mdb")
+        Dim sql As String = System.IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SytaToDB.sql"))
+        Using cn As New SqliteConnection("Data Source=" & file)
+            cn.Open()
+            Using cmd As New SqliteCommand(sql, cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        ObnoLio.App_strConnection = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file & ";Jet OLEDB:Database Password=;"
+        Return file
+    End Function
+
+End Module
