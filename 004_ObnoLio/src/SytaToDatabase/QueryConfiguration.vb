@@ -7,7 +7,7 @@ Public Class QueryConfiguration
     ''' Inserts one App_SoftSetting row keyed by Cf_Name with five text values. Any exception
     ''' returns False, so a failed open or insert never reaches the caller.
     ''' </summary>
-    Public Shared Function Add(ByVal Con_Name As String, ByVal Con_Value1 As String, ByVal Con_Value2 As String, ByVal Con_Value3 As String, ByVal Con_Value4 As String, ByVal Con_Value5 As String) As Boolean
+    Public Shared Function Add(ByVal Con_Name As String, ByVal Con_Value1 As String, Optional ByVal Con_Value2 As String = "", Optional ByVal Con_Value3 As String = "", Optional ByVal Con_Value4 As String = "", Optional ByVal Con_Value5 As String = "") As Boolean
 
         Try
             Dim strSQL As New StringBuilder
@@ -40,7 +40,7 @@ Public Class QueryConfiguration
     ''' Returns True whenever no exception occurs, even if no row has this Cf_Name and nothing
     ''' changes.
     ''' </summary>
-    Public Shared Function Update(ByVal Con_Name As String, ByVal Con_Value1 As String, ByVal Con_Value2 As String, ByVal Con_Value3 As String, ByVal Con_Value4 As String, ByVal Con_Value5 As String) As Boolean
+    Public Shared Function Update(ByVal Con_Name As String, ByVal Con_Value1 As String, Optional ByVal Con_Value2 As String = "", Optional ByVal Con_Value3 As String = "", Optional ByVal Con_Value4 As String = "", Optional ByVal Con_Value5 As String = "") As Boolean
 
         Try
             Dim strSQL As New StringBuilder
