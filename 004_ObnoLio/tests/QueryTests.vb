@@ -1,0 +1,142 @@
+Imports Mono.Data.Sqlite
+Imports ObnoLio
+Imports ObnoLio.SytaToDatabase
+
+''' <summary>
+''' The query classes written from their callers, run on a fresh copy of the program's database.
+''' Assumes the seed rows hold the administrator admin/admin and no registration code.
+''' </summary>
+Public Class QueryTests
+
+    Private Shared Function Rows(ByVal Table As String, ByVal Condition As String) As DataTable
+        Dim dt As DataTable = Nothing
+        Assert.True(QuerySelectCommand.GetTable("*", Table, Condition, dt, False))
+        Return dt
+    End Function
+
+    ' Time log: a punch saved from a device is read back; deleting an edited clock-in removes
+    ' only that employee's clock-in of that minute (FormShiftTime), not the clock-out beside it.
+    <Fact>
+    Public Sub AttendanceLogIsSavedAndEditedClockInDeleted()
+        FreshDatabase()
+        Dim t As New Date(2024, 3, 1, 8, 15, 42)
+        Assert.True(QueryATTInOut.AddNew("E1", t, 1, 0, 2, "Cable"))
+        Assert.True(QueryATTInOut.AddNew("E1", t.AddSeconds(5), 99, 1, 0, "User"))
+        Assert.True(QueryATTInOut.AddNew("E2", t, 1, 0, 2, "Cable"))
+        Dim dt As DataTable = Rows("ATT_INOUT", "WHERE Emp_ID = 'E1' ORDER BY Emp_InOut ASC")
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(t, CDate(dt.Rows(0)("Emp_InOut")))
+        Assert.Equal(2, CInt(dt.Rows(0)("Emp_Device")))
+        Assert.Equal(0, CInt(dt.Rows(0)("Emp_dwInOutMode")))
+
+        Assert.True(QueryATTInOut.Delete("E1", New Date(2024, 3, 1, 8, 15, 0), New Date(2024, 3, 1, 8, 15, 59), 0))
+        dt = Rows("ATT_INOUT", "ORDER BY Emp_InOut ASC")
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(1, dt.Select("Emp_ID = 'E1' AND Emp_dwInOutMode = 1").Length)
+        Assert.Equal(1, dt.Select("Emp_ID = 'E2'").Length)
+    End Sub
+
+    ' Device list: editing a model keeps its door, bell and screen settings; delete removes it.
+    <Fact>
+    Public Sub DeviceModelIsAddedEditedAndDeleted()
+        FreshDatabase()
+        Assert.True(QueryDeviceSeries.AddNew("TestModel", "CZ", New Byte() {1, 2}, True, False, "TFT"))
+        Dim id As Integer = CInt(Rows("Device_Series", "WHERE Device_Name = 'TestModel'").Rows(0)("Device_ID"))
+        Assert.True(QueryDeviceSeries.Update(id, "TestModel2", "FK", Nothing))
+        Dim r As DataRow = Rows("Device_Series", "WHERE Device_ID = " & id).Rows(0)
+        Assert.Equal("TestModel2", r("Device_Name"))
+        Assert.Equal("FK", r("Device_Series"))
+        Assert.True(IsDBNull(r("Device_Picture")))
+        Assert.True(CBool(r("Device_TZ")))
+        Assert.False(CBool(r("Device_Bell")))
+        Assert.Equal("TFT", r("Device_Ver"))
+        Assert.True(QueryDeviceSeries.Delete(id))
+        Assert.Equal(0, Rows("Device_Series", "WHERE Device_ID = " & id).Rows.Count)
+    End Sub
+
+    ' Schedule: a day override is added, changed and deleted for that employee and date only.
+    <Fact>
+    Public Sub ScheduleDayOverrideIsAddedChangedAndDeleted()
+        FreshDatabase()
+        Dim d As New Date(2024, 3, 5)
+        Assert.True(QueryEmpScheduleVar.AddNew(7, d, "W3"))
+        Assert.True(QueryEmpScheduleVar.AddNew(7, d.AddDays(1), "W3"))
+        Assert.True(QueryEmpScheduleVar.Update(7, d, "H2"))
+        Assert.True(QueryEmpScheduleVar.Delete(7, d.AddDays(1)))
+        Dim dt As DataTable = Rows("ALL_EmployeeWorkTableVar", "WHERE EmpWork_EmpID = 7")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(d, CDate(dt.Rows(0)("EmpWork_Date")))
+        Assert.Equal("H2", dt.Rows(0)("EmpWork_DayIDstr"))
+    End Sub
+
+    ' Group time zones: the three time zone IDs are stored as "a:b:c", as the device upload reads them.
+    <Fact>
+    Public Sub GroupTimeZoneIsSaved()
+        Using cn As New SqliteConnection("Data Source=" & FreshDatabase())
+            cn.Open()
+            Call New SqliteCommand("INSERT INTO Device_GroupTimeZone(Gz_ID,Gz_Name,Gz_TzStr) VALUES (99,'G','0:0:0')", cn).ExecuteNonQuery()
+        End Using
+        Assert.True(QueryGroupTimeZone.Update(99, "Day", New Integer() {3, 0, 7}))
+        Dim r As DataRow = Rows("Device_GroupTimeZone", "WHERE Gz_ID = 99").Rows(0)
+        Assert.Equal("Day", r("Gz_Name"))
+        Assert.Equal("3:0:7", r("Gz_TzStr"))
+        Assert.False(QueryGroupTimeZone.Update(99, "Day", New Integer() {3}))
+    End Sub
+
+    ' Database upgrade (Module_VerifyDB) adds and updates settings with fewer than five values.
+    <Fact>
+    Public Sub SettingWithFewerValuesIsSaved()
+        FreshDatabase()
+        Assert.True(QueryConfiguration.Add("Test_Setting", "No", "0"))
+        Assert.True(QueryConfiguration.Update("Test_Setting", "Yes"))
+        Dim r As DataRow = Rows("App_SoftSetting", "WHERE Cf_Name = 'Test_Setting'").Rows(0)
+        Assert.Equal("Yes", r("Cf_Value1"))
+        Assert.Equal("", r("Cf_Value2"))
+    End Sub
+
+    ' Login: the seeded administrator gets in and becomes the logged-in one; a wrong password or
+    ' a name in other case does not.
+    <Fact>
+    Public Sub LoginAcceptsOnlyTheExactAdministrator()
+        FreshDatabase()
+        Dim name As String = ""
+        Dim priv() As Boolean = Nothing
+        Assert.False(QuerySelectCompare.CheckUser("admin", "wrong", name, priv))
+        Assert.False(QuerySelectCompare.CheckUser("ADMIN", "admin", name, priv))
+        Assert.Null(priv)
+        Assert.True(QuerySelectCompare.CheckUser("admin", "admin", name, priv))
+        Assert.Equal("admin", name)
+        Assert.NotNull(priv)
+        Assert.Same(priv, Var_Grobal.Var_AppPrivilege)
+        Assert.Equal("admin", Var_Grobal.Var_Admin_Name)
+        Assert.NotNull(Var_Grobal.Var_AppAdminViewer)
+    End Sub
+
+    ' Licence: with no registration code stored, this machine's code and an empty one are refused
+    ' and the program stays "Unregister".
+    <Fact>
+    Public Sub RegisterCheckRefusesWithoutRegistration()
+        FreshDatabase()
+        Dim regName As String = "Unregister"
+        Dim code As String = CalculateMD5("1A2B" & "SALT_PART_A" & "1C3D" & "SALT_PART_B", New System.Text.ASCIIEncoding)
+        Assert.False(QuerySelectCompare.CheckRegister(regName, code))
+        Assert.False(QuerySelectCompare.CheckRegister(regName, ""))
+        Assert.Equal("Unregister", regName)
+    End Sub
+
+    ' Combo boxes: fixed lists get IDs 0, 1, 2...; lists from a table keep their own IDs, and a
+    ' table passed in already filled is replaced.
+    <Fact>
+    Public Sub ComboTablesCarryIdAndText()
+        Dim dt As New DataTable
+        Module_ComboBox.GenDataComboBox(3, {"", "Round", "Condition"}, dt)
+        Assert.Equal(3, dt.Rows.Count)
+        Assert.Equal(2, dt.Rows(2)("Combo_ID"))
+        Assert.Equal("Condition", dt.Rows(2)("Combo_Text"))
+        Module_ComboBox.GenDataComboBoxFromDB(2, {0, 14}, {"", "Model"}, dt)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(14, dt.Rows(1)("Combo_ID"))
+        Assert.Equal("Model", dt.Rows(1)("Combo_Text"))
+    End Sub
+
+End Class
