@@ -97,7 +97,7 @@ Public Class FormReadAttLog
         ' In read-all mode the range fields are not reassigned here, so they still hold the last
         ' dated read's values, or Date's default if none ran. The widened bounds run from midnight
         ' on the first day to 23:59:59 on the last.
-        ReadAttLog.UnachronouNoDueling(Var_ReadAttLogDGV, _
+        ReadAttLog.SyncAtt_To_Database(Var_ReadAttLogDGV, _
                                             EmpTable, _
                                             InOutTable, _
                                             CDate(Fc_dateBegin.ToString("yyyy/MM/dd") & " 00:00:00"), _
