@@ -2,7 +2,6 @@
 ' program sends into SQLite SQL, binds OleDb parameters by position, and loads results into typed
 ' DataTable columns the way Jet returns them.
 Imports System.Globalization
-Imports System.Text
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
@@ -41,14 +40,14 @@ Namespace Global.System.Data.OleDb
         Friend Shared Function Prepare(ByVal cmd As OleDbCommand) As List(Of SqliteCommand)
             If cmd.Connection Is Nothing OrElse cmd.Connection.Sqlite Is Nothing Then Throw New InvalidOperationException("The command requires an open and available Connection.")
             Dim result As New List(Of SqliteCommand)
-            Dim next1 As Integer = 0
+            Dim nextParam As Integer = 0
             For Each statement As String In Translate(cmd.CommandText)
                 Dim sc As New SqliteCommand(statement, cmd.Connection.Sqlite)
                 For Each ch As Char In Regex.Replace(statement, "'[^']*'", "")
                     If ch <> "?"c Then Continue For
-                    If next1 >= cmd.Parameters.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
-                    sc.Parameters.Add(New SqliteParameter() With {.Value = ToSqlite(cmd.Parameters(next1))})
-                    next1 += 1
+                    If nextParam >= cmd.Parameters.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
+                    sc.Parameters.Add(New SqliteParameter() With {.Value = ToSqlite(cmd.Parameters(nextParam))})
+                    nextParam += 1
                 Next
                 result.Add(sc)
             Next
@@ -56,37 +55,9 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Friend Shared Function Translate(ByVal sql As String) As List(Of String)
-            Dim sb As New StringBuilder
-            Dim i As Integer = 0
-            While i < sql.Length
-                Dim c As Char = sql(i)
-                If c = "'"c OrElse c = """"c Then
-                    ' Jet takes "..." as a string literal too; SQLite would read it as a name.
-                    Dim j As Integer = i + 1
-                    Dim text As New StringBuilder
-                    While j < sql.Length
-                        If sql(j) = c Then
-                            If j + 1 < sql.Length AndAlso sql(j + 1) = c Then
-                                text.Append(c) : j += 2 : Continue While
-                            End If
-                            Exit While
-                        End If
-                        text.Append(sql(j)) : j += 1
-                    End While
-                    sb.Append("'"c).Append(text.ToString().Replace("'", "''")).Append("'"c)
-                    i = j + 1
-                ElseIf c = "@"c Then
-                    sb.Append("?"c)
-                    i += 1
-                    While i < sql.Length AndAlso (Char.IsLetterOrDigit(sql(i)) OrElse sql(i) = "_"c)
-                        i += 1
-                    End While
-                Else
-                    sb.Append(c)
-                    i += 1
-                End If
-            End While
-            Dim s As String = Regex.Replace(sb.ToString(), "\bint\s+identity\b", "INTEGER", RegexOptions.IgnoreCase)
+            ' @name markers become ?; text inside '...' literals stays as it is.
+            Dim s As String = Regex.Replace(sql, "'[^']*'|@\w+", Function(t) If(t.Value.StartsWith("'"), t.Value, "?"))
+            s = Regex.Replace(s, "\bint\s+identity\b", "INTEGER", RegexOptions.IgnoreCase)
             Dim result As New List(Of String)
             Dim m As Match = Regex.Match(s, "^\s*ALTER\s+TABLE\s+(\S+)\s+(ADD|DROP)\s+(?:COLUMN\s+)?(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If m.Success Then
