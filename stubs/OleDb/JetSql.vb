@@ -180,7 +180,7 @@ Namespace Global.System.Data.OleDb
         Inherits SqliteFunction
 
         Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim m As Match = Regex.Match(Convert.ToString(args(0)).Trim(), "^(\d+)[/-](\d+)[/-](\d+)(?:\s+(\d+):(\d+)(?::(\d+))?)?$")
+            Dim m As Match = Regex.Match(Convert.ToString(args(0)).Trim(), "^(\d+)[/.-](\d+)[/.-](\d+)(?:\s+(\d+):(\d+)(?::(\d+))?)?$")
             If Not m.Success Then Throw New InvalidCastException("Data type mismatch in criteria expression.")
             Dim g As Func(Of Integer, Integer) = Function(n) If(m.Groups(n).Success, CInt(m.Groups(n).Value), 0)
             Dim d As DateTime

@@ -26,7 +26,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
         Implements IDisposable
 
-        Public Property ConnectionString As String
+        Public ReadOnly Property ConnectionString As String
         Friend Sqlite As SqliteConnection
         Friend DbfFolder As String
 
@@ -69,7 +69,7 @@ Namespace Global.System.Data.OleDb
             Close()
         End Sub
 
-        ''' <summary>Tables only: restrictions are catalog, schema, table name and table type.</summary>
+        ''' <summary>Tables only (all are of type TABLE); restrictions(2) is the table name.</summary>
         Public Function GetOleDbSchemaTable(ByVal schema As Guid, ByVal restrictions As Object()) As DataTable
             Dim dt As New DataTable("Tables")
             For Each c As String In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "TABLE_TYPE"}
@@ -78,10 +78,8 @@ Namespace Global.System.Data.OleDb
             Using cmd As New SqliteCommand("SELECT name FROM sqlite_master WHERE type='table' AND name NOT LIKE 'sqlite%'", Sqlite)
                 Using r = cmd.ExecuteReader()
                     While r.Read()
-                        Dim name As String = r.GetString(0)
-                        If restrictions Is Nothing OrElse ((restrictions(2) Is Nothing OrElse String.Equals(restrictions(2), name, StringComparison.OrdinalIgnoreCase)) AndAlso
-                                                           (restrictions(3) Is Nothing OrElse String.Equals(restrictions(3), "TABLE", StringComparison.OrdinalIgnoreCase))) Then
-                            dt.Rows.Add(Nothing, Nothing, name, "TABLE")
+                        If restrictions(2) Is Nothing OrElse String.Equals(restrictions(2), r.GetString(0), StringComparison.OrdinalIgnoreCase) Then
+                            dt.Rows.Add(Nothing, Nothing, r.GetString(0), "TABLE")
                         End If
                     End While
                 End Using
@@ -147,10 +145,10 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>Like the real adapter, this opens a closed connection and closes it again.</summary>
-        Public Function Fill(ByVal dataTable As DataTable) As Integer
+        Private Function Fill(ByVal dataTable As DataTable) As Integer
             Dim cn As OleDbConnection = SelectCommand.Connection
-            Dim opened As Boolean = cn.State = ConnectionState.Closed
-            If opened Then cn.Open()
+            Dim wasClosed As Boolean = cn.State = ConnectionState.Closed
+            If wasClosed Then cn.Open()
             Try
                 If cn.DbfFolder IsNot Nothing Then Return JetDbf.Fill(cn.DbfFolder, SelectCommand.CommandText, dataTable)
                 Using cmd As SqliteCommand = JetSql.Prepare(SelectCommand)(0)
@@ -159,7 +157,7 @@ Namespace Global.System.Data.OleDb
                     End Using
                 End Using
             Finally
-                If opened Then cn.Close()
+                If wasClosed Then cn.Close()
             End Try
         End Function
     End Class
