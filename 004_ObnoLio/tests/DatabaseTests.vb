@@ -1,5 +1,3 @@
-Imports ObnoLio.SytaToDatabase
-
 ''' <summary>
 ''' The Access database as the Query classes use it (through the OleDb stand-in on SQLite): a row's
 ''' whole life, the column names of a join, and the Jet rules the jobs rest on.
@@ -8,7 +6,7 @@ Public Class DatabaseTests
 
     Private Shared Function Table(ByVal columns As String, ByVal from As String, ByVal condition As String) As DataTable
         Dim result As DataTable = Nothing, empty As Boolean
-        Assert.True(QuerySelectCommand.GetTable(columns, from, condition, result, empty))
+        Assert.True(SytaToDatabase.QuerySelectCommand.GetTable(columns, from, condition, result, empty))
         Return result
     End Function
 
@@ -16,26 +14,26 @@ Public Class DatabaseTests
     Public Sub CompanyIsAddedReadUpdatedAndDeleted()
         FreshDatabase()
         Dim data As String() = Enumerable.Range(1, 13).Select(Function(i) "v" & i).ToArray()
-        Assert.True(QueryAllCompany.AddNewCompany(data, New Byte() {1, 2, 3}))
+        Assert.True(SytaToDatabase.QueryAllCompany.AddNewCompany(data, New Byte() {1, 2, 3}))
         Dim row As DataRow = Table("*", "ALL_Company", "").Rows(0)
         Assert.Equal("v1", row("Company_Name"))
         Assert.Equal(New Byte() {1, 2, 3}, row("Company_Logo"))
 
         data(0) = "renamed"
-        Assert.True(QueryAllCompany.UpdateCompany(data, Nothing, row("Company_ID")))
+        Assert.True(SytaToDatabase.QueryAllCompany.UpdateCompany(data, Nothing, row("Company_ID")))
         row = Table("*", "ALL_Company", "").Rows(0)
         Assert.Equal("renamed", row("Company_Name"))
         Assert.Equal("v13", row("Company_Bank_Acc_No"))
         Assert.True(IsDBNull(row("Company_Logo")))
 
-        Assert.True(QueryAllCompany.DeleteCompany(row("Company_ID")))
+        Assert.True(SytaToDatabase.QueryAllCompany.DeleteCompany(row("Company_ID")))
         Assert.Equal(0, Table("*", "ALL_Company", "").Rows.Count)
     End Sub
 
     <Fact>
     Public Sub JoinedDeviceTablesNameTheirSharedColumnsByTable()
         FreshDatabase()
-        Assert.True(QueryDeviceConnection.AddNew("1", "Front door", 2, "127.0.0.1", "4370", "9600", "0", "TCP/IP"))
+        Assert.True(SytaToDatabase.QueryDeviceConnection.AddNew("1", "Front door", 2, "127.0.0.1", "4370", "9600", "0", "TCP/IP"))
         Dim rows As DataRowCollection = Table("*", "Device_Connection inner join Device_Series on Device_Connection.Device_Series=Device_Series.Device_id",
                                               "WHERE Device_Series.Device_TZ=True ORDER By Device_Connection.Device_SN ASC").Rows
         Assert.Equal(1, rows.Count)
@@ -49,16 +47,16 @@ Public Class DatabaseTests
     <Fact>
     Public Sub ParametersAreTakenInTheOrderTheyWereAdded()
         FreshDatabase()
-        QueryDeviceConnection.AddNew("1", "A", 1, "", "", "", "", "")
-        QueryDeviceConnection.AddNew("2", "B", 1, "", "", "", "", "")
+        SytaToDatabase.QueryDeviceConnection.AddNew("1", "A", 1, "", "", "", "", "")
+        SytaToDatabase.QueryDeviceConnection.AddNew("2", "B", 1, "", "", "", "", "")
         ' @Device_ID is added last, for the marker at the end of the statement.
-        Assert.True(QueryDeviceConnection.Update("2", "7", "Moved", 3, "10.0.0.9", "5005", "9600", "1", "USB"))
+        Assert.True(SytaToDatabase.QueryDeviceConnection.Update("2", "7", "Moved", 3, "10.0.0.9", "5005", "9600", "1", "USB"))
         Dim rows As DataRowCollection = Table("*", "Device_Connection", "ORDER BY Device_ID ASC").Rows
         Assert.Equal("A", rows(0)("Device_Name"))
         Assert.Equal({"7", "Moved", "3", "10.0.0.9", "USB"}, {rows(1)("Device_SN"), rows(1)("Device_Name"), rows(1)("Device_Series").ToString, rows(1)("Device_IP"), rows(1)("Device_ConnectType")})
 
         ' Four parameters for three markers: the one left over is not used.
-        Assert.True(QueryAllLogData.AddNewSoftlog("admin", 3, "detail"))
+        Assert.True(SytaToDatabase.QueryAllLogData.AddNewSoftlog("admin", 3, "detail"))
         Dim log As DataRow = Table("*", "ALL_LogData", "").Rows(0)
         Assert.Equal({"admin", "3"}, {log("Log_User"), log("Log_Action").ToString})
     End Sub
@@ -66,7 +64,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub DatesAndYesNoValuesComeBackTyped()
         FreshDatabase()
-        Assert.True(QueryAllHoliday.AddNewHoliday("New year", #1/5/2011#, #1/6/2011#))
+        Assert.True(SytaToDatabase.QueryAllHoliday.AddNewHoliday("New year", #1/5/2011#, #1/6/2011#))
         Dim day As Date = #1/5/2011#
         ' The schedule forms write the CDate text as year first or day first.
         For Each form As String In {"yyyy/MM/dd", "dd/MM/yyyy"}
@@ -76,12 +74,12 @@ Public Class DatabaseTests
         Next
         Assert.Equal(0, Table("*", "ALL_Holiday", "WHERE Holiday_DateBegin BETWEEN Cdate('2011/01/06') And Cdate('2011/01/07')").Rows.Count)
 
-        QueryEmpLeaveName.AddNew("Sick", True)
-        QueryEmpLeaveName.AddNew("Own", False)
+        SytaToDatabase.QueryEmpLeaveName.AddNew("Sick", True)
+        SytaToDatabase.QueryEmpLeaveName.AddNew("Own", False)
         Assert.Equal(New Object() {True, False}, Table("*", "ALL_LeaveName", "ORDER BY Leave_ID ASC").Rows.Cast(Of DataRow).Select(Function(r) r("Leave_IncDec")).ToArray())
 
         ' An expression has no declared type; the login reads Max(...) as a Date.
-        QueryAllLogData.AddNewSoftlog("admin", 1, "")
+        SytaToDatabase.QueryAllLogData.AddNewSoftlog("admin", 1, "")
         Assert.IsType(Of Date)(Table("Max(Log_Date)as MaxDate", "ALL_LogData", "").Rows(0)("MaxDate"))
     End Sub
 
