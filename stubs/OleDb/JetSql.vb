@@ -96,29 +96,16 @@ Namespace Global.System.Data.OleDb
             Return GetType(String)
         End Function
 
-        ''' <summary>For an expression (no declared type): numbers, dates in the stored form, or text.</summary>
+        ''' <summary>For an expression (no declared type): numbers, dates in the stored form, binary or text.</summary>
         Private Shared Function ValueType(ByVal rows As List(Of Object()), ByVal col As Integer) As Type
-            Dim t As Type = GetType(Integer)
-            Dim any As Boolean = False
-            For Each row As Object() In rows
-                Dim v As Object = row(col)
-                If TypeOf v Is DBNull Then Continue For
-                If TypeOf v Is Byte() Then Return GetType(Byte())
-                If TypeOf v Is String Then
-                    If any AndAlso t IsNot GetType(DateTime) Then Return GetType(String)
-                    Dim d As DateTime
-                    If Not DateTime.TryParseExact(v, DateFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return GetType(String)
-                    t = GetType(DateTime)
-                ElseIf t Is GetType(DateTime) Then
-                    Return GetType(String)
-                ElseIf TypeOf v Is Double Then
-                    t = GetType(Double)
-                ElseIf t Is GetType(Integer) AndAlso (CLng(v) > Integer.MaxValue OrElse CLng(v) < Integer.MinValue) Then
-                    t = GetType(Long)
-                End If
-                any = True
-            Next
-            Return If(any, t, GetType(String))
+            Dim values As List(Of Object) = rows.Select(Function(row) row(col)).Where(Function(v) Not TypeOf v Is DBNull).ToList()
+            Dim d As DateTime
+            If values.Count = 0 Then Return GetType(String)
+            If values.All(Function(v) TypeOf v Is Long) Then Return If(values.All(Function(v) CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue), GetType(Integer), GetType(Long))
+            If values.All(Function(v) TypeOf v Is Long OrElse TypeOf v Is Double) Then Return GetType(Double)
+            If values.All(Function(v) TypeOf v Is String AndAlso DateTime.TryParseExact(v, DateFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d)) Then Return GetType(DateTime)
+            If values.All(Function(v) TypeOf v Is Byte()) Then Return GetType(Byte())
+            Return GetType(String)
         End Function
 
         ''' <summary>
