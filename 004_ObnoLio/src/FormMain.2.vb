@@ -273,7 +273,7 @@ Partial Public Class FormMain
     Private Sub TSMI_WorkTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu4_WorkTable.Click, BtnSideBar18.Click
         ' This opens the default form instance as a modal dialog, and the main window waits until
         ' it closes. The same applies to the other ShowDialog handlers.
-        FormMonthSchedule.ShowDialog()
+        FormWorkTable.ShowDialog()
     End Sub
 
     Private Sub TSMI_Schedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu4_Schedule.Click, BtnSideBar19.Click

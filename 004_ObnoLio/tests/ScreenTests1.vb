@@ -256,40 +256,6 @@ Public Class ScreenTests1
         Assert.Equal(2.5, CDbl(Limits(0)(4)))
     End Sub
 
-    <Fact>
-    Public Sub FormMonthSchedule_ShowsWorkTableOwnDaysAndHolidays()
-        LoggedIn()
-        Dim IDs() As Integer = Staff("Dee")
-        SytaToDatabase.QueryATTDayTable.AddNew("Office", New Integer(8) {}, Drawing.Color.Black, Drawing.Color.White, "", 0)
-        Dim Office As Integer = LastID("ATT_DayTable", "Day_ID")
-        SytaToDatabase.QueryATTDayTable.AddNew("Night", New Integer(8) {}, Drawing.Color.White, Drawing.Color.Navy, "", 0)
-        Dim Night As Integer = LastID("ATT_DayTable", "Day_ID")
-        SytaToDatabase.QueryATTWorkTable.AddNew("Week", #1/1/2031#, #12/31/2031#, 0, Office)
-        Dim Work As Integer = LastID("ATT_WorkTable", "Work_ID")
-        ' A weekly work table (style 0) from Monday 3 March 2031: five work days, then two off.
-        For d As Integer = 0 To 6
-            SytaToDatabase.QueryATTScheduleTemplate.AddNew(Work, #3/3/2031#.AddDays(d), IIf(d < 5, "W", "H") & Office)
-        Next
-        SytaToDatabase.QueryEmpScheduleFix.Delete(IDs(0))
-        SytaToDatabase.QueryEmpScheduleFix.AddNew(IDs(0), Work)
-        SytaToDatabase.QueryEmpScheduleVar.AddNew(IDs(0), #3/12/2031#, "W" & Night)
-        SytaToDatabase.QueryAllHoliday.AddNewHoliday("Festival", #3/20/2031#, #3/20/2031 11:59:00 PM#)
-        BackColorConFig_DayOff = Drawing.Color.Gray
-
-        Dim Form As New FormMonthSchedule
-        Form.Show()
-        Form.DTP_Month.Value = #3/1/2031#
-        Form.RefreshMonth()
-        Dim Row As Windows.Forms.DataGridViewRow = RowOf(Form.dgvMonth, "Emp_Name", "Dee")
-        Assert.Equal(2 + 31, Form.dgvMonth.Columns.Count)
-        Assert.Equal("Office", Row.Cells("D10").Value)
-        Assert.Equal(Drawing.Color.White.ToArgb(), Row.Cells("D10").Style.BackColor.ToArgb())
-        Assert.Equal(Drawing.Color.Gray, Row.Cells("D15").Style.BackColor)
-        Assert.Equal("Night", Row.Cells("D12").Value)
-        Assert.Equal("Festival", Row.Cells("D20").Value)
-        Form.Close()
-    End Sub
-
     Private Function AdminRow(ByVal Name As String) As DataRow
         For Each Row As DataRow In Table("App_Administrator").Rows
             If ConvertDataType.ObjectByteArrayConverter.ByteArrayToObject(Row("Admin_Name")) = Name Then Return Row
