@@ -1,6 +1,9 @@
 Imports System.IO
 Imports Mono.Data.Sqlite
 
+' The program keeps its state in globals (connection string, logged-in administrator): one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Shared set-up for the tests: a fresh copy of the program's database for each test that asks.
 ''' </summary>
