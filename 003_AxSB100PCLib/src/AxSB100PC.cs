@@ -200,11 +200,15 @@ namespace AxSB100PCLib
         }
         
         /// <summary>
-        /// A control object that takes no COM connection point (the stand-in under Mono) simply
-        /// raises no events.
+        /// Only a COM object has connection points; a managed control object (the stand-in under
+        /// Mono, where even an unused cookie fails when finalized) raises no events.
         /// </summary>
         protected override void CreateSink()
         {
+            if (!System.Runtime.InteropServices.Marshal.IsComObject(this.ocx))
+            {
+                return;
+            }
             try
             {
                 this.eventMulticaster = new AxSB100PCEventMulticaster(this);
