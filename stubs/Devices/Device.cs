@@ -87,7 +87,10 @@ namespace DeviceStandIns
                             UserOf(F(1), true).Fingers[N(2)] = F(3);
                             break;
                         case "att":
-                            Records.Add(new Record { Id = F(1), Time = DateTime.Parse(F(2), CultureInfo.InvariantCulture), Verify = N(3), InOut = N(4), WorkCode = N(5) });
+                            // A line still being written has no time yet; it is read on the next look.
+                            DateTime t;
+                            if (DateTime.TryParse(F(2), CultureInfo.InvariantCulture, DateTimeStyles.None, out t))
+                                Records.Add(new Record { Id = F(1), Time = t, Verify = N(3), InOut = N(4), WorkCode = N(5) });
                             break;
                         default:
                             Settings[string.Join("\t", f.Take(Math.Max(1, f.Length - 1)))] = f.Length > 1 ? f[f.Length - 1] : "";

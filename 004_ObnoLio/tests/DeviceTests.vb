@@ -1,0 +1,113 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports ObnoLio.SytaToDatabase
+Imports ObnoLio.SytaToFpDevice
+
+''' <summary>
+''' The clock families through the program's own device code (Connection, ReadAttLog, DeviceUser),
+''' against the stand-in clocks: one text file per clock in the folder OBNOLIO_DEVICES names.
+''' </summary>
+Public Class DeviceTests
+
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        TestSupport.FreshDatabase()
+        Directory.CreateDirectory(Folder)
+        Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
+    End Sub
+
+    ''' <summary>
+    ''' Files the clock at IP:port, adds it as FormDeviceManage does, maps the slots and connects as
+    ''' FormDeviceConnection does, and returns that form's grid with the clock's row connected.
+    ''' </summary>
+    Private Function ConnectedClock(ByVal Series As String, ByVal IP As String, ByVal Port As String, ByVal FileText As String) As DataGridView
+        File.WriteAllText(Path.Combine(Folder, IP & "_" & Port & ".txt"), FileText)
+        Dim DT_Series As DataTable = Nothing, DT_Conn As DataTable = Nothing
+        QuerySelectCommand.ReadTable("*", "Device_Series", "", DT_Series)
+        Dim SeriesID As Integer = DT_Series.Select("Device_Series = '" & Series & "'")(0)("Device_ID")
+        Assert.True(QueryDeviceConnection.AddNew("1", Series & " clock", SeriesID, IP, Port, "115200", "0", "TCP/IP"))
+        QuerySelectCommand.ReadTable("*", "Device_Connection", " ORDER BY Device_id ASC", DT_Conn)
+        Var_Device.SetArrayDevice(DT_Series, DT_Conn)
+
+        Dim ID As Integer = DT_Conn.Rows(DT_Conn.Rows.Count - 1)("Device_ID")
+        Dim Status As Boolean
+        Assert.True(Connection.Connection(Series, ID, 1, IP, Port, 115200, 0, "TCP/IP", Status))
+        Dim Grid As New DataGridView With {.AllowUserToAddRows = False}
+        For Each Column As String In {"DeviceID", "DeviceSN", "DeviceName", "DeviceFpType", "DeviceType", "DeviceIP", "DeviceStatus"}
+            Grid.Columns.Add(Column, Column)
+        Next
+        Grid.Rows.Add(ID, 1, Series & " clock", Series, "TCP/IP", IP, LangText("Connected"))
+        Grid.Rows(0).Selected = True
+        Return Grid
+    End Function
+
+    ''' <summary>Downloads the clock's records as FormReadAttLog does and waits for ATT_InOut.</summary>
+    Private Function DownloadedRecords(ByVal Grid As DataGridView) As DataTable
+        Dim Emp As DataTable = Nothing, InOut As DataTable = Nothing
+        QuerySelectCommand.ReadTable("*", "ALL_Employee", "ORDER BY Emp_SN", Emp)
+        QuerySelectCommand.ReadTable("*", "ATT_InOut", "ORDER BY Emp_InOut ASC", InOut)
+        ReadAttLog.SyncAtt_To_Database(Grid, Emp, InOut, Date.Today, Date.Today, True)
+        Dim Deadline As Date = Now.AddSeconds(30)
+        Do
+            Application.DoEvents()
+            QuerySelectCommand.ReadTable("*", "ATT_InOut", "", InOut)
+        Loop Until InOut.Rows.Count > 0 Or Now > Deadline
+        Return InOut
+    End Function
+
+    <Fact>
+    Public Sub CzRecordsInTheClockGoIntoAttInOut()
+        QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "1:0:0", 0, True)
+        Dim Saved As DataTable = DownloadedRecords(ConnectedClock("CZ", "127.0.0.1", "4370",
+            "att" & vbTab & "7" & vbTab & "2024-05-01 08:01:30" & vbTab & "1" & vbTab & "0" & vbTab & "0" & vbLf))
+
+        Assert.Equal(1, Saved.Rows.Count)
+        Assert.Equal("E007", Saved.Rows(0)("Emp_ID").ToString)
+        Assert.Equal(#5/1/2024 8:01:00 AM#, CDate(Saved.Rows(0)("Emp_InOut")))
+    End Sub
+
+    <Fact>
+    Public Sub FkRecordsInTheClockGoIntoAttInOut()
+        QueryAllEmployee.AddNewEmployee(9, "E009", "Bo", 1, "1", "Bo", "", 0, 0, 1, "1:0:0", 0, True)
+        ' The FK clock reports verify modes offset by 32: 33 is a finger.
+        Dim Saved As DataTable = DownloadedRecords(ConnectedClock("FK", "127.0.0.2", "5005",
+            "att" & vbTab & "9" & vbTab & "2024-05-02 17:30:00" & vbTab & "33" & vbTab & "1" & vbTab & "0" & vbLf))
+
+        Assert.Equal(1, Saved.Rows.Count)
+        Assert.Equal("E009", Saved.Rows(0)("Emp_ID").ToString)
+        Assert.Equal(#5/2/2024 5:30:00 PM#, CDate(Saved.Rows(0)("Emp_InOut")))
+    End Sub
+
+    <Fact>
+    Public Sub CbEmployeeSentToTheClockIsStoredThere()
+        QueryAllEmployee.AddNewEmployee(21, "E021", "Cy", 1, "1", "Cy", "", 0, 0, 1, "1:0:0", 0, True)
+        Dim Clock As DataGridView = ConnectedClock("CB", "127.0.0.3", "5005", "")
+        ' The ticks of FormUserPc2Mc: the device and the employee to send.
+        Dim Devices As New DataGridView With {.AllowUserToAddRows = False}
+        Dim Users As New DataGridView With {.AllowUserToAddRows = False}
+        Devices.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Tick"})
+        Devices.Columns.Add("Deviceid", "Deviceid")
+        Devices.Rows.Add(True, Clock.Rows(0).Cells("DeviceID").Value)
+        Users.Columns.Add("PcUserTick", "PcUserTick")
+        Users.Columns.Add("PcUserMcSN", "PcUserMcSN")
+        Users.Rows.Add(True, "21")
+
+        DeviceUser.SetUserInfo(Clock, Devices, Users, False)
+
+        Dim ClockFile As String = Path.Combine(Folder, "127.0.0.3_5005.txt")
+        Dim Deadline As Date = Now.AddSeconds(30)
+        Do
+            Application.DoEvents()
+        Loop Until File.ReadAllText(ClockFile).Contains("user" & vbTab & "21" & vbTab & "Cy" & vbTab) Or Now > Deadline
+        Assert.Contains("user" & vbTab & "21" & vbTab & "Cy" & vbTab, File.ReadAllText(ClockFile))
+    End Sub
+
+    <Fact>
+    Public Sub ClockWithoutFileDoesNotConnect()
+        Dim Status As Boolean = True
+        Assert.False(Connection.Connection("CZ", 1, 1, "127.0.0.9", "4370", 115200, 0, "TCP/IP", Status))
+        Assert.False(Status)
+    End Sub
+
+End Class
