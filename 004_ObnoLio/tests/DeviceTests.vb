@@ -42,41 +42,30 @@ Public Class DeviceTests
         Return Grid
     End Function
 
-    ''' <summary>Downloads the clock's records as FormReadAttLog does and waits for ATT_InOut.</summary>
-    Private Function DownloadedRecords(ByVal Grid As DataGridView) As DataTable
+    ''' <summary>
+    ''' Each family's branch of ReadAttLog, run as FormReadAttLog runs it; the program keeps the time
+    ''' to the minute. The FK clock reports verify modes offset by 32: 33 is a finger.
+    ''' </summary>
+    <Theory>
+    <InlineData("CZ", "127.0.0.1", "4370", "1")>
+    <InlineData("FK", "127.0.0.2", "5005", "33")>
+    Public Sub RecordsInTheClockGoIntoAttInOut(ByVal Series As String, ByVal IP As String, ByVal Port As String, ByVal Verify As String)
+        QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "1:0:0", 0, True)
+        Dim Grid As DataGridView = ConnectedClock(Series, IP, Port, String.Join(vbTab, "att", "7", "2024-05-01 08:01:30", Verify, "0", "0") & vbLf)
         Dim Emp As DataTable = Nothing, InOut As DataTable = Nothing
         QuerySelectCommand.ReadTable("*", "ALL_Employee", "ORDER BY Emp_SN", Emp)
         QuerySelectCommand.ReadTable("*", "ATT_InOut", "ORDER BY Emp_InOut ASC", InOut)
+
         ReadAttLog.SyncAtt_To_Database(Grid, Emp, InOut, Date.Today, Date.Today, True)
+
         Dim Deadline As Date = Now.AddSeconds(30)
         Do
             Application.DoEvents()
             QuerySelectCommand.ReadTable("*", "ATT_InOut", "", InOut)
         Loop Until InOut.Rows.Count > 0 Or Now > Deadline
-        Return InOut
-    End Function
-
-    <Fact>
-    Public Sub CzRecordsInTheClockGoIntoAttInOut()
-        QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "1:0:0", 0, True)
-        Dim Saved As DataTable = DownloadedRecords(ConnectedClock("CZ", "127.0.0.1", "4370",
-            "att" & vbTab & "7" & vbTab & "2024-05-01 08:01:30" & vbTab & "1" & vbTab & "0" & vbTab & "0" & vbLf))
-
-        Assert.Equal(1, Saved.Rows.Count)
-        Assert.Equal("E007", Saved.Rows(0)("Emp_ID").ToString)
-        Assert.Equal(#5/1/2024 8:01:00 AM#, CDate(Saved.Rows(0)("Emp_InOut")))
-    End Sub
-
-    <Fact>
-    Public Sub FkRecordsInTheClockGoIntoAttInOut()
-        QueryAllEmployee.AddNewEmployee(9, "E009", "Bo", 1, "1", "Bo", "", 0, 0, 1, "1:0:0", 0, True)
-        ' The FK clock reports verify modes offset by 32: 33 is a finger.
-        Dim Saved As DataTable = DownloadedRecords(ConnectedClock("FK", "127.0.0.2", "5005",
-            "att" & vbTab & "9" & vbTab & "2024-05-02 17:30:00" & vbTab & "33" & vbTab & "1" & vbTab & "0" & vbLf))
-
-        Assert.Equal(1, Saved.Rows.Count)
-        Assert.Equal("E009", Saved.Rows(0)("Emp_ID").ToString)
-        Assert.Equal(#5/2/2024 5:30:00 PM#, CDate(Saved.Rows(0)("Emp_InOut")))
+        Assert.Equal(1, InOut.Rows.Count)
+        Assert.Equal("E007", InOut.Rows(0)("Emp_ID").ToString)
+        Assert.Equal(#5/1/2024 8:01:00 AM#, CDate(InOut.Rows(0)("Emp_InOut")))
     End Sub
 
     <Fact>
