@@ -186,7 +186,7 @@ Partial Class FormATTLogView
         'IO_Device
         '
         Me.IO_Device.DataPropertyName = "IO_Device"
-        Me.IO_Device.HeaderText = "Device ID"
+        Me.IO_Device.HeaderText = "Device name"
         Me.IO_Device.Name = "IO_Device"
         '
         'IO_Admin

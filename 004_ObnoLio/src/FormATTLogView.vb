@@ -27,7 +27,7 @@ Public Class FormATTLogView
         IO_Log.HeaderText = LangText("Date and time")
         IO_Verify.HeaderText = LangText("Verify")
         IO_Type.HeaderText = LangText("Type")
-        IO_Device.HeaderText = LangText("Device ID")
+        IO_Device.HeaderText = LangText("Device name")
         IO_Admin.HeaderText = LangText("Administrator")
         IO_AdminEvent.HeaderText = LangText("Event")
         lbltext.Text = LangText("Status :")
@@ -73,15 +73,15 @@ Public Class FormATTLogView
                         Exit For
                     End If
                 Next
-                Dim DeviceSN As String = ""
+                Dim DeviceName As String = ""
                 For Each rDevice As DataRow In DT_Device.Rows
                     If rDevice("Device_ID") = r("Emp_Device") Then
-                        DeviceSN = rDevice("Device_SN").ToString
+                        DeviceName = rDevice("Device_Name").ToString
                         Exit For
                     End If
                 Next
                 DT_IO.Rows.Add(r("AttID"), EmpName, r("Emp_ID"), EmpLog, VerifyText(CInt(r("Emp_dwVerifyMode"))), TypeText(CInt(r("Emp_dwInOutMode"))), _
-                               DeviceSN, r("Emp_Admin").ToString, r("Emp_AdminEvent").ToString)
+                               DeviceName, r("Emp_Admin").ToString, r("Emp_AdminEvent").ToString)
             End If
         Next
         Call RowFiltering(True, "")
