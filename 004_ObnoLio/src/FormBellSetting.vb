@@ -47,14 +47,15 @@ Public Class FormBellSetting
         Dim UsedState() As Boolean = Nothing
         Dim BellHour() As String = Nothing
         Dim BellMinute() As String = Nothing
-        ' A device that keeps no bells answers True without filling the arrays; the grid then stays as it is.
+        ' A device that keeps no bells answers True without filling the arrays; the grid then stays as
+        ' it is. One with no bell table yet gives no hours and minutes, shown as 0.
         If SytaToFpDevice.DeviceBellSetting.GetBellTime(row.Cells("DeviceID").Value, row.Cells("DeviceSN").Value, row.Cells("DeviceFpType").Value, _
                                                          BellCount, UsedState, BellHour, BellMinute) And UsedState IsNot Nothing Then
             nudBellCount.Value = BellCount
             For i As Integer = 0 To 23
                 dgvBell.Rows(i).Cells("BellUse").Value = UsedState(i)
-                dgvBell.Rows(i).Cells("BellHour").Value = BellHour(i)
-                dgvBell.Rows(i).Cells("BellMinute").Value = BellMinute(i)
+                dgvBell.Rows(i).Cells("BellHour").Value = If(BellHour(i), "0")
+                dgvBell.Rows(i).Cells("BellMinute").Value = If(BellMinute(i), "0")
             Next
             lblprefix.Text = LangText("Download successfully")
         End If

@@ -1,11 +1,10 @@
 ''' <summary>
 ''' Shows the one device selected and connected in FormDeviceConnection (Var_ReadAttLogDGV): its
-''' connection details and the counts the device reports through GetDeviceStatus (status 1 to 6:
-''' managers, users, fingerprint templates, passwords, management records, attendance records).
+''' connection details and the counts it reports through GetDeviceStatus, with the status numbers
+''' the device code reads them by (user and fingerprint counts as DeviceUser, records as ReadAttLog).
 ''' </summary>
 Public Class FormDeviceDataInfo
-    Dim CountText() As String = {"Manage number", "User number", "Finger template number", _
-                                 "Password number", "Manage run number", "Attdance number"}
+    Dim CountText() As String = {"User number", "Finger template number", "Attdance number"}
 
     Private Sub FormDeviceDataInfo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The connection form hid itself when it opened this one.
@@ -39,20 +38,28 @@ Public Class FormDeviceDataInfo
                 dgvInfo.Rows.Add(LangText("Machine number"), DeviceSN)
                 dgvInfo.Rows.Add(LangText("IP Address"), row.Cells("DeviceIP").Value)
                 dgvInfo.Rows.Add(LangText("Type"), row.Cells("DeviceType").Value)
+                Dim Status() As Integer = {}
+                If FpType = "CZ" Then
+                    Status = {1, 2, 6}
+                ElseIf FpType = "FK" Then
+                    Status = {1, 2, 8}
+                ElseIf FpType = "CB" Then
+                    Status = {3, 4}
+                End If
                 ' A count the device does not answer is left blank.
                 Try
-                    For i As Integer = 1 To 6
+                    For i As Integer = 0 To Status.Length - 1
                         Dim Value As Integer = 0
                         Dim Ok As Boolean = False
                         If FpType = "CZ" Then
-                            Ok = GetFpControl_CZ(DeviceID).GetDeviceStatus(DeviceSN, i, Value)
+                            Ok = GetFpControl_CZ(DeviceID).GetDeviceStatus(DeviceSN, Status(i), Value)
                         ElseIf FpType = "CB" Then
-                            Ok = GetFpControl_CB(DeviceID).GetDeviceStatus(DeviceSN, i, Value)
-                        ElseIf FpType = "FK" Then
+                            Ok = GetFpControl_CB(DeviceID).GetDeviceStatus(DeviceSN, Status(i), Value)
+                        Else
                             ' This SDK reports success as a positive return value.
-                            Ok = GetFpControl_FK(DeviceID).GetDeviceStatus(i, Value) > 0
+                            Ok = GetFpControl_FK(DeviceID).GetDeviceStatus(Status(i), Value) > 0
                         End If
-                        dgvInfo.Rows.Add(LangText(CountText(i - 1)), IIf(Ok, Value, ""))
+                        dgvInfo.Rows.Add(LangText(CountText(i)), IIf(Ok, Value, ""))
                     Next
                 Catch ex As Exception
                 End Try
