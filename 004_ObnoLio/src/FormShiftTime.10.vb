@@ -60,6 +60,9 @@ Partial Public Class FormShiftTime
         'Start Calculate All Emp Use Shift Type.
         '********************************************************'
         'Start Search Working Time'
+        ' The day loops turn dates into dd/MM/yyyy text and back, so the worker reads dates as the
+        ' form's thread does.
+        Threading.Thread.CurrentThread.CurrentCulture = CalCulture
         CalculateAttendance.GenNewShiftTable(DT_ShiftTable)
         CalculateAttendance.GenNewShiftTableDaily(DT_ShiftDaily)
         CalculateAttendance.GenNewShiftTableSum(DT_ShiftSum)
@@ -967,6 +970,165 @@ Partial Public Class FormShiftTime
         End If
         Threading.Thread.Sleep(50)
 
+    End Sub
+
+    ''' <summary>
+    ''' The culture of the thread that started the calculation (TSB_CalTime_Click).
+    ''' </summary>
+    Private CalCulture As Globalization.CultureInfo
+
+    Private Sub FormShiftTime_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.Text = LangText("Calculate time")
+        tsbl_Firstdate.Text = LangText("From date")
+        tsbl_Lastdate.Text = LangText("To date")
+        TSB_CalTime.Text = LangText("Calculate time")
+        ToolStripStatusLabel1.Text = LangText("Status :")
+        PgCaption.Text = LangText("Ready")
+        TabPage1.Text = LangText("Time view")
+        TabPage2.Text = LangText("Daily view")
+        TabPage3.Text = LangText("Sum view")
+        lblWait.Text = LangText("Please wait")
+        CancelCalculate.Text = LangText("Cancel")
+        TSMI_ViewMain.Text = LangText("View")
+        TSMI_ExpandDep.Text = LangText("Expand group")
+        TSMI_ExpandAll.Text = LangText("Expand all")
+        TSMI_CollapseAll.Text = LangText("Collapse all")
+        TSMI_CheckedMain.Text = LangText("Selection")
+        TSMI_CheckedAll.Text = LangText("Select all")
+        TSMI_UnCheckedAll.Text = LangText("Unselect all")
+        TSMI_SearchEmployee.Text = LangText("Search")
+        For Each Item As ToolStripMenuItem In {TSMI_TimeShiftPrint, TSMI_DayShiftPrint, TSMI_AllShiftPrint}
+            Item.Text = LangText("Print")
+            Item.Enabled = GetPrivilege(108)
+        Next
+        For Each Item As ToolStripMenuItem In {TSMI_TimeShiftExport, TSMI_DayShiftExport, TSMI_AllShiftExport}
+            Item.Text = LangText("Export")
+            Item.Enabled = GetPrivilege(109)
+        Next
+        For Each Item As ToolStripMenuItem In {TSMI_HeaderTimeShift, TSMI_HeaderDayShift, TSMI_HeaderAllShift}
+            Item.Text = LangText("Display settings")
+            Item.Enabled = GetPrivilege(107)
+        Next
+        For Each Item As ToolStripMenuItem In {TSMI_Timetablefilter, TSMI_DayFilter}
+            Item.Text = LangText("Filter")
+            Item.Enabled = GetPrivilege(106)
+        Next
+        TSB_CalTime.Enabled = GetPrivilege(104)
+
+        ' The period starts as the current month, as in FormScheduleTemplate.
+        For Each Picker As thDateTimePicker In {DTP_FindStart, DTP_FindStop}
+            Picker.LanguageType = Var_Grobal.Var_Language
+            Picker.CalendarFormat = Var_Grobal.Var_ShortDate
+            Picker.YearShow = Var_Grobal.Var_Year
+        Next
+        DTP_FindStart.Value = CStr(DateSerial(Now.Year, Now.Month, 1))
+        DTP_FindStop.Value = CStr(DateSerial(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month)))
+
+        ' Employee nodes carry Tag 2 and Emp_Name as text, which the calculation looks up in
+        ' DT_EmpTable.
+        TreeViewEmployee.Nodes.Clear()
+        CreateTreeViewWithEmployee(TreeViewEmployee, DT_EmpComTable, DT_EmpDeptTable, DT_EmpTable)
+        TreeViewEmployee.ExpandAll()
+    End Sub
+
+    Private Sub FormShiftTime_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If BgWCalculate.IsBusy Then BgWCalculate.CancelAsync()
+    End Sub
+
+    Private Sub FormShiftTime_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' The wait panel stays in the middle, and the tree's hide button halfway down its edge.
+        PanelWait.Left = (ClientSize.Width - PanelWait.Width) \ 2
+        PanelWait.Top = (ClientSize.Height - PanelWait.Height) \ 2
+        ButtonHide3View.Top = (ClientSize.Height - ButtonHide3View.Height) \ 2
+    End Sub
+
+    ''' <summary>
+    ''' Calculates the checked employees over the chosen period (at most 62 days, the size of
+    ''' ArrDate) in BgWCalculate. The tables the day loops read are loaded fresh first.
+    ''' </summary>
+    Private Sub TSB_CalTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_CalTime.Click
+        If BgWCalculate.IsBusy Then Exit Sub
+        If Not IsDate(DTP_FindStart.Value) Or Not IsDate(DTP_FindStop.Value) Then
+            MessageBox.Show(LangText("Please enter complete information"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        DtpDate1 = CDate(DTP_FindStart.Value)
+        DtpDate2 = CDate(DTP_FindStop.Value)
+        If DtpDate1 > DtpDate2 Then
+            MessageBox.Show(LangText("Start date must be less than end date, please try again."), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If DateDiff(DateInterval.Day, DtpDate1, DtpDate2) > 61 Then
+            MessageBox.Show(LangText("Number of days selected. Must be less than 62 days or 2 months."), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        ReDim ArrDate(DateDiff(DateInterval.Day, DtpDate1, DtpDate2))
+        For i As Integer = 0 To ArrDate.Length - 1
+            ArrDate(i) = DtpDate1.AddDays(i)
+        Next
+        ' The summary's Day01, Day02, ... columns and the export's day captions follow this.
+        Var_ExportDate = ArrDate
+
+        QuerySelectCommand.GetTable("*", "ATT_DayTable", "", DT_Day, DT_DayFlag)
+        QuerySelectCommand.GetTable("*", "ATT_TimeTable", "", DT_TimeTable, DT_TimeTableFlag)
+        QuerySelectCommand.GetTable("*", "ATT_WorkTable", "", DT_Work, DT_WorkFlag)
+        QuerySelectCommand.GetTable("*", "ALL_EmployeeWorkTableFix", "", DT_EmpWorkFix, DT_EmpWorkFixFlag)
+        QuerySelectCommand.GetTable("*", "ATT_Header_LeaveLimit", "", DT_LeaveName, DT_LeaveNameFlag)
+
+        CalCulture = Threading.Thread.CurrentThread.CurrentCulture
+        TSB_CalTime.Enabled = False
+        lblWait.Text = LangText("Calculating")
+        PgCaption.Text = LangText("Calculating")
+        ProgressWait.Value = 0
+        PanelWait.Visible = True
+        PanelWait.BringToFront()
+        BgWCalculate.RunWorkerAsync(TreeViewEmployee.Nodes)
+    End Sub
+
+    Private Sub CancelCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelCalculate.Click
+        ' The worker stops when it next starts an employee.
+        BgWCalculate.CancelAsync()
+    End Sub
+
+    Private Sub BgWCalculate_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BgWCalculate.ProgressChanged
+        ' DoWork counts 6, 2 and 1 steps per employee in its three phases.
+        ProgressWait.Maximum = Math.Max(1, BgwCal_EmpCount * 9)
+        ProgressWait.Value = Math.Min(e.ProgressPercentage, ProgressWait.Maximum)
+    End Sub
+
+    Private Sub BgWCalculate_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BgWCalculate.RunWorkerCompleted
+        PanelWait.Visible = False
+        TSB_CalTime.Enabled = True
+        If e.Error IsNot Nothing Then
+            PgCaption.Text = LangText("Failed")
+            MessageBox.Show(e.Error.Message, LangText("Error"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        ' DoWork brings Rp_Count to nine steps per employee only when it runs to the end; a
+        ' cancelled run leaves no results.
+        If Rp_Count < BgwCal_EmpCount * 9 Then
+            DT_ShiftTable.Rows.Clear()
+            DT_ShiftDaily.Rows.Clear()
+            DT_ShiftSum.Rows.Clear()
+            PgCaption.Text = LangText("Cancel")
+        Else
+            PgCaption.Text = LangText("Calculate completed")
+        End If
+        ShowShiftTables()
+    End Sub
+
+    ''' <summary>
+    ''' Builds the three views' columns from their header tables and fills them from the last
+    ''' calculation; before the first calculation there is nothing to show.
+    ''' </summary>
+    Private Sub ShowShiftTables()
+        If DT_ShiftSum Is Nothing Then Exit Sub
+        CreateHeaderDataGridViewShift(DataGridViewShift)
+        CreateCellStypeShift(DT_ShiftTable)
+        CreateHeaderDataGridViewShiftDaily(DataGridViewShiftDaily)
+        CreateCellStypeShiftDaily(DT_ShiftDaily)
+        CreateHeaderDataGridViewShiftSum(DataGridViewShiftSum)
+        CreateCellStypeShiftSum(DT_ShiftSum)
     End Sub
 
 #End Region

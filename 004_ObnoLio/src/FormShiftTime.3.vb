@@ -13,6 +13,94 @@ Partial Public Class FormShiftTime
     Private Sub TreeViewEmployee_AfterCheck(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewEmployee.AfterCheck
         CheckNode(e.Node, Nothing)
     End Sub
+
+    ''' <summary>
+    ''' Keeps the tree's check boxes in step, as in FormSchedule: checking a node checks its
+    ''' children, a parent is checked once all its children are, and unchecking a node unchecks its
+    ''' parent. The children follow an uncheck only after a mouse click (bOnClick). Each Checked
+    ''' set here raises AfterCheck again, so the change travels through the tree.
+    ''' </summary>
+    Private Sub CheckNode(ByVal sender As Object, ByVal stgData As Object)
+        Dim TNd As TreeNode = sender
+        If TNd.Checked Then
+            For Each Child As TreeNode In TNd.Nodes
+                If Not Child.Checked Then Child.Checked = True
+            Next
+            If TNd.Parent IsNot Nothing AndAlso Not TNd.Parent.Checked Then
+                For Each Sibling As TreeNode In TNd.Parent.Nodes
+                    If Not Sibling.Checked Then Exit Sub
+                Next
+                TNd.Parent.Checked = True
+            End If
+        Else
+            If bOnClick Then
+                bOnClick = False
+                For Each Child As TreeNode In TNd.Nodes
+                    If Child.Checked Then
+                        bOnClick = True
+                        Child.Checked = False
+                    End If
+                Next
+            End If
+            If TNd.Parent IsNot Nothing AndAlso TNd.Parent.Checked Then TNd.Parent.Checked = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Runs on the calculation's worker: lists the checked employee nodes (Tag 2, whose text is
+    ''' Emp_Name, as CreateTreeViewWithEmployee builds them) in BgwCal_EmpName from index 1 on, and
+    ''' counts them in BgwCal_EmpCount.
+    ''' </summary>
+    Private Sub FindTreeViewCheckedNodes(ByVal Nodes As TreeNodeCollection)
+        For Each Node As TreeNode In Nodes
+            If Node.Checked And CStr(Node.Tag) = "2" Then
+                BgwCal_EmpCount += 1
+                ReDim Preserve BgwCal_EmpName(BgwCal_EmpCount)
+                BgwCal_EmpName(BgwCal_EmpCount) = Node.Text
+            End If
+            FindTreeViewCheckedNodes(Node.Nodes)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The short day name of a Weekday number counted from Sunday (1 gives "Su", 7 "Sa").
+    ''' </summary>
+    Private Function RetWeekDay(ByVal DayNumber As Integer) As String
+        Return LangText({"Su", "Mo", "Tu", "We", "Th", "Fr", "Sa"}(DayNumber - 1))
+    End Function
+
+    Private Sub TreeViewEmployee_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeViewEmployee.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Right Then
+            CMS_LV_Expand.Show(TreeViewEmployee, e.X, e.Y)
+        End If
+    End Sub
+
+    Private Sub TSMI_ExpandDep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_ExpandDep.Click
+        ' Shows the departments under each company and nothing deeper.
+        TreeViewEmployee.CollapseAll()
+        For Each Node As TreeNode In TreeViewEmployee.Nodes
+            Node.Expand()
+        Next
+    End Sub
+
+    Private Sub TSMI_ExpandAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_ExpandAll.Click
+        TreeViewEmployee.ExpandAll()
+    End Sub
+
+    Private Sub TSMI_CollapseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_CollapseAll.Click
+        TreeViewEmployee.CollapseAll()
+    End Sub
+
+    Private Sub TSMI_CheckedAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_CheckedAll.Click, TSMI_UnCheckedAll.Click
+        SetNodesChecked(TreeViewEmployee.Nodes, sender Is TSMI_CheckedAll)
+    End Sub
+
+    Private Sub SetNodesChecked(ByVal Nodes As TreeNodeCollection, ByVal CheckedValue As Boolean)
+        For Each Node As TreeNode In Nodes
+            Node.Checked = CheckedValue
+            SetNodesChecked(Node.Nodes, CheckedValue)
+        Next
+    End Sub
     ''' <summary>
     ''' Rebuilds the shift-table grid columns from ATT_Header_ShiftTable. Clearing the columns first
     ''' means calling this again replaces the columns instead of adding more.
