@@ -60,9 +60,6 @@ Partial Public Class FormShiftTime
         'Start Calculate All Emp Use Shift Type.
         '********************************************************'
         'Start Search Working Time'
-        ' The day loops turn dates into dd/MM/yyyy text and back, so the worker reads dates as the
-        ' form's thread does.
-        Threading.Thread.CurrentThread.CurrentCulture = CalCulture
         CalculateAttendance.GenNewShiftTable(DT_ShiftTable)
         CalculateAttendance.GenNewShiftTableDaily(DT_ShiftDaily)
         CalculateAttendance.GenNewShiftTableSum(DT_ShiftSum)
@@ -972,11 +969,6 @@ Partial Public Class FormShiftTime
 
     End Sub
 
-    ''' <summary>
-    ''' The culture of the thread that started the calculation (TSB_CalTime_Click).
-    ''' </summary>
-    Private CalCulture As Globalization.CultureInfo
-
     Private Sub FormShiftTime_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Text = LangText("Calculate time")
         tsbl_Firstdate.Text = LangText("From date")
@@ -1075,7 +1067,6 @@ Partial Public Class FormShiftTime
         QuerySelectCommand.GetTable("*", "ALL_EmployeeWorkTableFix", "", DT_EmpWorkFix, DT_EmpWorkFixFlag)
         QuerySelectCommand.GetTable("*", "ATT_Header_LeaveLimit", "", DT_LeaveName, DT_LeaveNameFlag)
 
-        CalCulture = Threading.Thread.CurrentThread.CurrentCulture
         TSB_CalTime.Enabled = False
         lblWait.Text = LangText("Calculating")
         PgCaption.Text = LangText("Calculating")

@@ -15,20 +15,25 @@ Public Module Module_Calculate
     '''   TA2_ON to TA2_OFF after it (an ON later than its time opens the day before, an OFF
     '''   earlier than it closes the day after). With TA12_UseIO only in-punches (mode 0) count as
     '''   check-in and out-punches (mode 1) as check-out.
-    ''' - The slot is worked ("Y") when it has a punch and every required one (TA12_CIN,
-    '''   TA12_COUT); a missing punch that is not required stands at the slot's own time.
+    ''' - The slot is worked ("Y") when it has a punch and every required one; a check-in is
+    '''   required when both the time table (TA12_CIN) and the employee (Emp_Cin) ask for it, a
+    '''   check-out likewise (TA12_COUT, Emp_Cout). A missing punch that is not required stands at
+    '''   the slot's own time.
     ''' - Late is the minutes after the due start, early the minutes before the due end; each
     '''   counts only above its grace (TA12_Late, TA12_Early), and then whole. Flexible lunch (2)
     '''   adds the lunch taken beyond TA12_Break (first to last punch inside the slot) to late.
-    '''   Flexible in-out (3) has no late: what is short of TA12_COUNT is early.
+    '''   Flexible in-out (3) has no late: what is short of TA12_COUNT is early. An employee
+    '''   without Emp_Cal_Late (Emp_Cal_Early) has no late (early) counted.
     ''' - Worked (Shift_Real) is TA12_COUNT less late, early and leave minutes; worked days
-    '''   (Shift_RealDay) are TA12_COUNT_Day when the slot is worked.
+    '''   (Shift_RealDay) are TA12_COUNT_Day when the slot is worked. An employee without
+    '''   Emp_Cal_OT gets no worked minutes in a slot whose type is overtime (2 to 7).
     ''' - The day is, in this order: day off (DF, type TA12_TARGET_DF), holiday (HD, type
     '''   TA12_TARGET_H, reason Holiday_ID), leave (-LV when its leave type deducts, else +LV,
-    '''   reason the leave type), normal (NR, type TA12_TARGET). Day off and holiday owe no time:
-    '''   their Normal, NormalDay, Late and Early are 0. Day leave covers the slot; hour leave
-    '''   (type 2) covers its own hours, which are then not late, early or owed; a slot that leave
-    '''   covers whole is not worked, whatever its punches.
+    '''   reason the leave type), normal (NR, type TA12_TARGET). Holidays apply only to an employee
+    '''   with Emp_Cal_Holiday. Day off and holiday owe no time: their Normal, NormalDay, Late and
+    '''   Early are 0. Day leave covers the slot; hour leave (type 2) covers its own hours, which
+    '''   are then not late, early or owed; a slot that leave covers whole is not worked, whatever
+    '''   its punches.
     ''' - Shift_Status is worked/day/late-early: Y or N, then NR, DF, HD, +LV or -LV, then NN, NL
     '''   (late), NE (early) or LE (both), e.g. "Y/NR/NL".
     ''' DT_NewTT, DT_NewTTLV and DT_NewTTSP are the callers' working tables; nothing reads them
@@ -57,7 +62,7 @@ Public Module Module_Calculate
         If FlagDayoff Then
             DayKind = "DF"
             ShiftType = CInt(TT("TA12_TARGET_DF"))
-        ElseIf DrHoliday IsNot Nothing Then
+        ElseIf DrHoliday IsNot Nothing AndAlso EmpFlag(DrEmp, "Emp_Cal_Holiday") Then
             DayKind = "HD"
             ShiftType = CInt(TT("TA12_TARGET_H"))
             Reasons = CInt(DrHoliday("Holiday_ID"))
@@ -93,8 +98,8 @@ Public Module Module_Calculate
         If ScanIn <> Nothing And ScanIn >= OutFrom Then OutFrom = ScanIn.AddSeconds(1)
         Dim ScanOut As Date = FindPunch(DT_InOut, OutFrom, ClockAt(TimeOut, TT("TA2_OFF"), False), IIf(UseIO, 1, -1), True)
         Dim Attend As Boolean = (ScanIn <> Nothing Or ScanOut <> Nothing) _
-                                And (ScanIn <> Nothing Or Not CBool(TT("TA12_CIN"))) _
-                                And (ScanOut <> Nothing Or Not CBool(TT("TA12_COUT"))) _
+                                And (ScanIn <> Nothing Or Not (CBool(TT("TA12_CIN")) And EmpFlag(DrEmp, "Emp_Cin"))) _
+                                And (ScanOut <> Nothing Or Not (CBool(TT("TA12_COUT")) And EmpFlag(DrEmp, "Emp_Cout"))) _
                                 And DueIn < DueOut
 
         Dim LateMinute As Double = 0
@@ -116,7 +121,10 @@ Public Module Module_Calculate
             If CInt(TT("TA12_SPECIAL")) = 2 Then
                 LateMinute += LunchOver(DT_InOut, WorkIn, WorkOut, CDbl(TT("TA12_Break")))
             End If
+            If Not EmpFlag(DrEmp, "Emp_Cal_Late") Then LateMinute = 0
+            If Not EmpFlag(DrEmp, "Emp_Cal_Early") Then EarlyMinute = 0
             RealMinute = Math.Max(0, Owed - LateMinute - EarlyMinute)
+            If ShiftType >= 2 And Not EmpFlag(DrEmp, "Emp_Cal_OT") Then RealMinute = 0
         End If
         Dim NoTimeOwed As Boolean = (DayKind = "DF" Or DayKind = "HD")
         If NoTimeOwed Then
@@ -193,6 +201,13 @@ Public Module Module_Calculate
             End If
         End If
         Return TimeValue
+    End Function
+
+    ''' <summary>
+    ''' A True/False column of the employee row; an empty one counts as False.
+    ''' </summary>
+    Private Function EmpFlag(ByVal DrEmp As DataRow, ByVal ColumnName As String) As Boolean
+        Return Not IsDBNull(DrEmp(ColumnName)) AndAlso CBool(DrEmp(ColumnName))
     End Function
 
     ''' <summary>

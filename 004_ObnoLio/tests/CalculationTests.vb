@@ -1,0 +1,229 @@
+Imports System.Drawing
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Mono.Data.Sqlite
+Imports ObnoLio
+Imports ObnoLio.SytaToCalculate
+Imports ObnoLio.SytaToDatabase
+
+''' <summary>
+''' Worked-time calculation: one time table slot of a day (CALATTENDANCE, as FormShiftTime's day
+''' loop calls it), the time rules (CalcTimeRule) and the Calculate time job of FormShiftTime.
+''' </summary>
+Public Class CalculationTests
+
+    Private Shared ReadOnly Day As Date = #3/5/2024#
+
+    ''' <summary>
+    ''' One slot of Day for an employee with every calculation switch on, with the time table
+    ''' 08:00-17:00 (check-in 07:00-10:00, check-out 16:00-19:00, both required, 480 minutes after
+    ''' a 60-minute break, 5 minutes' grace each way; normal day type 1, day off 3, holiday 4) and
+    ''' the punches given as "HH:mm HH:mm ...".
+    ''' </summary>
+    Private Shared Function Slot(ByVal Punches As String, Optional ByVal DayOff As Boolean = False, _
+                                 Optional ByVal Holiday As DataRow = Nothing, Optional ByVal Leave As DataRow = Nothing) As DataRow
+        Dim TimeTable As New DataTable
+        For Each Name As String In Split("TA_Name TA1 TA2 TA1_ON TA1_OFF TA2_ON TA2_OFF TA12_CIN TA12_COUT TA12_COUNT TA12_COUNT_Day " & _
+                                         "TA12_TARGET TA12_TARGET_DF TA12_TARGET_H TA12_SPECIAL TA12_Break TA12_Late TA12_Early TA12_UseIO TA12_AddDay")
+            TimeTable.Columns.Add(Name)
+        Next
+        TimeTable.Rows.Add("Day", "08:00", "17:00", "07:00", "10:00", "16:00", "19:00", True, True, 480, 1, 1, 3, 4, 1, 60, 5, 5, False, 0)
+        Dim Employee As New DataTable
+        For Each Name As String In Split("Emp_SN Emp_Name Emp_Cin Emp_Cout Emp_Cal_Late Emp_Cal_Early Emp_Cal_OT Emp_Cal_Holiday")
+            Employee.Columns.Add(Name)
+        Next
+        Employee.Rows.Add("001", "Ann", True, True, True, True, True, True)
+        Dim InOut As New DataTable
+        InOut.Columns.Add("Emp_InOut", GetType(Date))
+        InOut.Columns.Add("Emp_dwInOutMode", GetType(Integer))
+        For Each Clock As String In Punches.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+            InOut.Rows.Add(Day.Add(TimeSpan.Parse(Clock)), 0)
+        Next
+        Dim Shift As DataTable = Nothing
+        CalculateAttendance.GenNewShiftTable(Shift)
+        CALATTENDANCE(1, Day, DayOff, Holiday, Leave, Employee.Rows(0), TimeTable.Rows(0), InOut, Shift, Nothing, Nothing, Nothing)
+        Return Shift.Rows(0)
+    End Function
+
+    <Theory>
+    <InlineData("07:55 17:05", "Y/NR/NN", 0.0, 0.0, 480.0)>
+    <InlineData("08:04 17:00", "Y/NR/NN", 0.0, 0.0, 480.0)>
+    <InlineData("08:20 17:00", "Y/NR/NL", 20.0, 0.0, 460.0)>
+    <InlineData("07:50 16:30", "Y/NR/NE", 0.0, 30.0, 450.0)>
+    <InlineData("07:58", "N/NR/NN", 0.0, 0.0, 0.0)>
+    <InlineData("", "N/NR/NN", 0.0, 0.0, 0.0)>
+    Public Sub WorkingDay_OnTimeGraceLateEarlyMissingOutAbsent(ByVal Punches As String, ByVal Status As String, _
+                                                              ByVal Late As Double, ByVal Early As Double, ByVal Worked As Double)
+        Dim Row As DataRow = Slot(Punches)
+        Assert.Equal(Status, Row("Shift_Status"))
+        Assert.Equal(Late, Row("Shift_Late"))
+        Assert.Equal(Early, Row("Shift_Early"))
+        Assert.Equal(Worked, Row("Shift_Real"))
+        Assert.Equal(480.0, Row("Shift_Normal"))
+    End Sub
+
+    <Fact>
+    Public Sub DayOffAndHoliday_OweNoTimeAndTakeTheirOwnType()
+        Dim DayOff As DataRow = Slot("08:00 17:00", DayOff:=True)
+        Assert.Equal("Y/DF/NN", DayOff("Shift_Status"))
+        Assert.Equal(3, DayOff("Shift_Type"))
+        Assert.Equal(0.0, DayOff("Shift_NormalDay"))
+        Assert.Equal(480.0, DayOff("Shift_Real"))
+        Dim Holidays As New DataTable
+        Holidays.Columns.Add("Holiday_ID")
+        Dim Holiday As DataRow = Slot("", Holiday:=Holidays.Rows.Add(9))
+        Assert.Equal("N/HD/NN", Holiday("Shift_Status"))
+        Assert.Equal(9, Holiday("Shift_Reasons"))
+        Assert.Equal(0.0, Holiday("Shift_Normal"))
+    End Sub
+
+    ''' <summary>
+    ''' Leave rows as FormShiftTime spreads ALL_EmployeeLeave over the days; the leave type's
+    ''' deduct flag comes from ATT_Header_LeaveLimit (assumes the seed has leave type ID 3).
+    ''' </summary>
+    <Fact>
+    Public Sub Leave_DayLeaveIsNotWorkedAndHourLeaveExcusesLateness()
+        FreshDatabase()
+        Assert.True(QueryHeaderColumn.UpdateHeaderLeaveShift("ATT_Header_LeaveLimit", 3, "Sick leave", True, True, 60, "16"))
+        Dim Leaves As New DataTable
+        Leaves.Columns.Add("DateStart", GetType(Date))
+        Leaves.Columns.Add("DateStop", GetType(Date))
+        Leaves.Columns.Add("TypeLV", GetType(Integer))
+        Leaves.Columns.Add("NameIDLV", GetType(Integer))
+        Dim WholeDay As DataRow = Slot("", Leave:=Leaves.Rows.Add(Day, Day, 1, 3))
+        Assert.Equal("N/-LV/NN", WholeDay("Shift_Status"))
+        Assert.Equal(3, WholeDay("Shift_Reasons"))
+        Dim Morning As DataRow = Slot("12:03 17:00", Leave:=Leaves.Rows.Add(Day.AddHours(8), Day.AddHours(12), 2, 3))
+        Assert.Equal("Y/-LV/NN", Morning("Shift_Status"))
+        Assert.Equal(240.0, Morning("Shift_Real"))
+    End Sub
+
+    <Fact>
+    Public Sub TimeRules_RoundToTheDivideValueOrTakeTheStep()
+        FreshDatabase()
+        ' As FormShiftTime fills it from ATT_TimeRule: ID, name, rule, up/down, divide value, split.
+        Dim Rules(7, 5) As Object
+        Rules(0, 3) = 1 : Rules(0, 4) = 15 : Rules(0, 5) = 0.3
+        Assert.Equal(30.0, CalcTimeRule(1, 0, 16, Rules))
+        Rules(0, 3) = 2
+        Assert.Equal(15.0, CalcTimeRule(1, 0, 29, Rules))
+        Rules(0, 3) = 3
+        Assert.Equal(15.0, CalcTimeRule(1, 0, 19, Rules))
+        Assert.Equal(30.0, CalcTimeRule(1, 0, 20, Rules))
+        Assert.True(QueryTimeRuleStep.AddNew(7, 1, 15, 0))
+        Assert.True(QueryTimeRuleStep.AddNew(7, 16, 30, 30))
+        Rules(1, 0) = 7
+        Assert.Equal(0.0, CalcTimeRule(2, 1, 10, Rules))
+        Assert.Equal(30.0, CalcTimeRule(2, 1, 20, Rules))
+        Assert.Equal(45.0, CalcTimeRule(2, 1, 45, Rules))
+    End Sub
+
+    ''' <summary>
+    ''' Calculate time as FormMain opens it, behind the login: two employees on a Monday-to-Friday
+    ''' work table (weekend days off), Thursday 7 to Saturday 9 March 2024, then the same run
+    ''' cancelled. Assumes the schema and seed rows (a work table, the header tables), the query
+    ''' classes (QueryATTInOut.AddNew as FormShiftTime's cell edit calls it) and GetPrivilege
+    ''' reading Var_AppPrivilege.
+    ''' </summary>
+    <Fact>
+    Public Sub CalculateTime_TwoEmployeesDailyAndSummaryFigures_AndCancel()
+        Dim File As String = FreshDatabase()
+        Dim SavedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Dim Culture As New CultureInfo("en-US")
+        Culture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        Thread.CurrentThread.CurrentCulture = Culture
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Try
+            Dim Stack() As String = Enumerable.Repeat("", 13).ToArray()
+            Stack(0) = "Test company"
+            Assert.True(QueryAllCompany.AddNewCompany(Stack, Nothing))
+            Dim ComID As Integer = LastID("ALL_Company", "Company_ID")
+            Assert.True(QueryAllDepartment.AddNewDepartment("Shop", ComID, 0))
+            Dim DeptID As Integer = LastID("ALL_Department", "Depart_ID")
+            Assert.True(QueryATTTimeTable.AddNew("Day", "08:00", "17:00", "07:00", "10:00", "16:00", "19:00", True, True, 480, 1, 1, 3, 4, 1, 60, 5, 5, False, 0, ""))
+            Assert.True(QueryATTDayTable.AddNew("Work", {LastID("ATT_TimeTable", "TA_ID"), 0, 0, 0, 0, 0, 0, 0, 0}, Color.Black, Color.White, "", 0))
+            Dim DayID As Integer = LastID("ATT_DayTable", "Day_ID")
+            Assert.True(QueryATTWorkTable.AddNew("Week", #3/4/2024#, #3/10/2024#, 0, DayID))
+            Dim WorkID As Integer = LastID("ATT_WorkTable", "Work_ID")
+            For i As Integer = 0 To 6
+                Assert.True(QueryATTScheduleTemplate.AddNew(WorkID, #3/4/2024#.AddDays(i), IIf(i < 5, "W", "H") & DayID))
+            Next
+            For Each Emp As String In {"001 Ann", "002 Ben"}
+                Assert.True(QueryAllEmployee.AddNewEmployee(CInt(Split(Emp)(0)), Split(Emp)(0), Split(Emp)(1), DeptID, CStr(ComID), Split(Emp)(1), "", 0, 0, 1, "", 0, False))
+                Assert.True(QueryEmpScheduleFix.Update(LastID("ALL_Employee", "Emp_ID"), WorkID))
+            Next
+            Using Cn As New SqliteConnection("Data Source=" & File)
+                Cn.Open()
+                Using Cmd As New SqliteCommand("UPDATE ALL_Employee SET Emp_Cal_OT = 1", Cn)
+                    Cmd.ExecuteNonQuery()
+                End Using
+            End Using
+            ' Ann: on time, early by 30, works the Saturday. Ben: absent, late by 20, Saturday off.
+            For Each Punch As String In {"001 7 07:55", "001 7 17:05", "001 8 07:58", "001 8 16:30", "001 9 08:00", "001 9 17:00", _
+                                         "002 8 08:20", "002 8 17:02"}
+                Dim Part() As String = Split(Punch)
+                QueryATTInOut.AddNew(Part(0), New Date(2024, 3, CInt(Part(1))).Add(TimeSpan.Parse(Part(2))), 99, 0, 0, "User")
+            Next
+
+            ' The administrator as the login leaves him, with rights to every job and the new department.
+            Var_NowAdmin = "admin"
+            Var_AppPrivilege = Enumerable.Repeat(True, 200).ToArray()
+            Var_CompanyRight = {"Comp" & ComID}
+            Var_AppAdminViewer = {"TDept" & DeptID}
+            Using Form As New FormShiftTime
+                Form.Show()
+                Form.DTP_FindStart.Value = "07/03/2024"
+                Form.DTP_FindStop.Value = "09/03/2024"
+                Form.TSMI_CheckedAll.PerformClick()
+                Form.TSB_CalTime.PerformClick()
+                WaitFor(Form)
+                Dim Daily As DataTable = Table(Form, "DT_ShiftDaily")
+                Assert.Equal(6, Form.DataGridViewShiftDaily.Rows.Count)
+                Dim Expect As New Dictionary(Of String, Double()) From {
+                    {"001 07", {480, 480, 0, 0, 0, 0}}, {"001 08", {480, 450, 0, 30, 0, 0}}, {"001 09", {0, 0, 0, 0, 0, 480}},
+                    {"002 07", {480, 0, 0, 0, 1, 0}}, {"002 08", {480, 460, 20, 0, 0, 0}}, {"002 09", {0, 0, 0, 0, 0, 0}}}
+                For Each Row As DataRow In Daily.Rows
+                    Dim Figures() As Double = Expect(Row("Emp_No") & " " & CDate(Row("WDATE")).ToString("dd"))
+                    Assert.Equal(Figures, {"Normal", "Actual", "Late", "Early", "Absent", "OT15"}.Select(Function(c) CDbl(Row(c))).ToArray())
+                Next
+                Dim Sum As DataTable = Table(Form, "DT_ShiftSum")
+                Assert.Equal(2, Sum.Rows.Count)
+                Assert.Equal(930.0, Sum.Select("Emp_No = '001'")(0)("Actual"))
+                Assert.Equal(480.0, Sum.Select("Emp_No = '001'")(0)("OT15"))
+                Assert.Equal(1.0, Sum.Select("Emp_No = '002'")(0)("Absent"))
+
+                Form.TSB_CalTime.PerformClick()
+                Form.CancelCalculate.PerformClick()
+                WaitFor(Form)
+                Assert.Equal("Cancel", Form.PgCaption.Text)
+                Assert.Equal(0, Form.DataGridViewShift.Rows.Count)
+            End Using
+        Finally
+            Thread.CurrentThread.CurrentCulture = SavedCulture
+        End Try
+    End Sub
+
+    Private Shared Function LastID(ByVal TableName As String, ByVal IDColumn As String) As Integer
+        Dim Result As DataTable = Nothing
+        QuerySelectCommand.GetTable("*", TableName, "ORDER BY " & IDColumn & " DESC", Result, False)
+        Return CInt(Result.Rows(0)(IDColumn))
+    End Function
+
+    Private Shared Sub WaitFor(ByVal Form As FormShiftTime)
+        Dim Limit As Date = Now.AddSeconds(60)
+        While Form.BgWCalculate.IsBusy And Now < Limit
+            Application.DoEvents()
+        End While
+        Assert.False(Form.BgWCalculate.IsBusy)
+    End Sub
+
+    ''' <summary>
+    ''' A result table of the form (what its views show and its exports write).
+    ''' </summary>
+    Private Shared Function Table(ByVal Form As FormShiftTime, ByVal Name As String) As DataTable
+        Return CType(GetType(FormShiftTime).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form), DataTable)
+    End Function
+
+End Class
