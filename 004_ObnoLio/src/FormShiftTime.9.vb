@@ -122,8 +122,7 @@ Partial Public Class FormShiftTime
     ''' The visible cells of row RowIndex of PrintGrid (-1: the column headers), in display order.
     ''' </summary>
     Private Sub PrintGridRow(ByVal g As Graphics, ByVal RowIndex As Integer, ByVal X As Single, ByVal Y As Single, ByVal Scale As Single, ByVal RowHeight As Single, ByVal PrintFont As Font)
-        Dim Col As DataGridViewColumn = PrintGrid.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-        While Col IsNot Nothing
+        For Each Col As DataGridViewColumn In PrintGrid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex)
             Dim CellArea As New RectangleF(X, Y, Col.Width * Scale, RowHeight)
             Dim CellText As String = Col.HeaderText.Replace(vbLf, " ")
             If RowIndex >= 0 Then
@@ -138,8 +137,7 @@ Partial Public Class FormShiftTime
             g.DrawRectangle(Pens.Gray, CellArea.X, CellArea.Y, CellArea.Width, CellArea.Height)
             g.DrawString(CellText, PrintFont, Brushes.Black, CellArea)
             X += CellArea.Width
-            Col = PrintGrid.Columns.GetNextColumn(Col, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
-        End While
+        Next
     End Sub
 
     ''' <summary>
