@@ -1072,7 +1072,6 @@ Partial Public Class FormShiftTime
         PgCaption.Text = LangText("Calculating")
         ProgressWait.Value = 0
         PanelWait.Visible = True
-        PanelWait.BringToFront()
         BgWCalculate.RunWorkerAsync(TreeViewEmployee.Nodes)
     End Sub
 
