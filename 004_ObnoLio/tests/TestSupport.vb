@@ -28,4 +28,17 @@ Public Module TestSupport
         Return file
     End Function
 
+    ''' <summary>
+    ''' A fresh database and the seeded administrator logged in by the login form's own success
+    ''' path (CheckUser, VerifyDatabaseVersion, Var_NowAdmin), behind the licence check.
+    ''' </summary>
+    Public Sub LogIn(Optional ByVal Name As String = "admin", Optional ByVal Password As String = "admin")
+        FreshDatabase()
+        ObnoLio.LoadLanguage()
+        Dim Login As String = "", Privilege() As Boolean = Nothing
+        Assert.True(ObnoLio.SytaToDatabase.QuerySelectCompare.CheckUser(Name, Password, Login, Privilege))
+        ObnoLio.VerifyDatabaseVersion()
+        ObnoLio.Var_NowAdmin = Login
+    End Sub
+
 End Module
