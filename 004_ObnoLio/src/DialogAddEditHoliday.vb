@@ -82,7 +82,7 @@ Public Class DialogAddEditHoliday
             Case "Add"
                 TextHolidayName.Text = ""
                 ' New holidays default to the whole day, 00:00 to 23:59.
-                DateTimePickerDate.Value = CStr(Date.Now)
+                DateTimePickerDate.Value = CStr(Date.Today)
                 HTime1.Text = "00:00"
                 HTime2.Text = "23:59"
                 Me.Text = LangText("Add holiday")

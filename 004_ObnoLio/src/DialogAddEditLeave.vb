@@ -212,8 +212,8 @@ Public Class DialogAddEditLeave
 
         If Var_EmpLeaveFlag = "AddNew" Then
             If Var_EmpLeaveUserCount = 1 Then
-                DTP1.Value = Now
-                DTP2.Value = Now
+                DTP1.Value = Today
+                DTP2.Value = Today
                 Time1.Text = "00:00"
                 Time2.Text = "00:00"
                 TextBoxDayCount.Text = 0
@@ -221,8 +221,8 @@ Public Class DialogAddEditLeave
                 ComboBoxType.SelectedValue = 0
                 ComboBoxLeaveName.SelectedValue = 0
             Else
-                DTP1.Value = Now
-                DTP2.Value = Now
+                DTP1.Value = Today
+                DTP2.Value = Today
                 Time1.Text = "00:00"
                 Time2.Text = "00:00"
                 TextBoxDayCount.Text = 0
@@ -249,8 +249,8 @@ Public Class DialogAddEditLeave
                 ComboBoxType.SelectedValue = CInt(data_eachColumn("Leave_Type"))
                 ComboBoxLeaveName.SelectedValue = CInt(data_eachColumn("Leave_NameID"))
             Catch ex As Exception
-                DTP1.Value = Now
-                DTP2.Value = Now
+                DTP1.Value = Today
+                DTP2.Value = Today
                 Time1.Text = "00:00"
                 Time2.Text = "00:00"
                 TextBoxDayCount.Text = 0
