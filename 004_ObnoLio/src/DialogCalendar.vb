@@ -10,10 +10,10 @@ Public Class DialogCalendar
     End Sub
 
     ''' <summary>
-    ''' Any date change closes the dialog at once with Cancel; the chosen date stays in
+    ''' A date picked by the user closes the dialog at once with Cancel; the chosen date stays in
     ''' MonthCalendar1 for the caller.
     ''' </summary>
-    Private Sub MonthCalendar1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MonthCalendar1.DateChanged
+    Private Sub MonthCalendar1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MonthCalendar1.DateSelected
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
