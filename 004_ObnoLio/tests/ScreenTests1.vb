@@ -120,7 +120,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormDayTable_EditsDayTablesAndHandsThePickToItsCaller()
-        LoggedIn()
+        TestSupport.LogIn()
         Var_DayDialogFlag = False
         Dim Form As New FormDayTable
         Form.Show()
@@ -172,7 +172,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormHoliDay_ListsTheYearsHolidaysForTheDialogToEditAndDeletes()
-        LoggedIn()
+        TestSupport.LogIn()
         ' Saved as DialogAddEditHoliday saves them.
         SytaToDatabase.QueryAllHoliday.AddNewHoliday("New Year", #1/1/2031#, #1/1/2031 11:59:00 PM#)
         SytaToDatabase.QueryAllHoliday.AddNewHoliday("Labour Day", #5/1/2031#, #5/1/2031 11:59:00 PM#)
@@ -198,7 +198,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormLeave_HandsCheckedEmployeesAndSelectedLeaveToTheDialog()
-        LoggedIn()
+        TestSupport.LogIn()
         Dim IDs() As Integer = Staff("Ann", "Bob")
         Dim Form As New FormLeave
         Form.Show()
