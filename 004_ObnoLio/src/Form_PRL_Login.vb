@@ -31,7 +31,8 @@ Public Class Form_PRL_Login
     Dim NowUserPrivilege() As Boolean
 
     Private Sub Form_PRL_Login_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        ' Application.Exit closes this form again; Mono has no guard against that re-entry.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub Form_PRL_Login_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
