@@ -22,6 +22,8 @@ Public Class Form_SET_Database
         End If
     End Sub
     Private Sub Form_SET_Database_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The splash opens this form before the login has loaded the texts that Save logs with.
+        LoadLanguage()
         StrPathDatabaseAll = System.Configuration.ConfigurationManager.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString").ConnectionString
         StrLength = StrPathDatabaseAll.Length
         ' Takes the last "Database Password=" in the stored string; if it is absent this is -1 and

@@ -75,6 +75,9 @@ Public NotInheritable Class Form_SplashScreen
             If ReadConfig() = False Then
                 VarUnKnowDB = True
                 Form_SET_Database.ShowDialog()
+                ' Closing the dialog restarts or ends the program, but under Mono the quit that
+                ' Application.Exit posts from the dialog never reaches this loop.
+                End
             End If
         ElseIf ProgressBar1.Value <= 40 Then
             Loading.Text = "Loading Algorithm....."
