@@ -480,8 +480,10 @@ Partial Public Class FormMain
 
     Private Sub BtnMain_LogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMain_LogOut.Click
         Try
-            ' Close raises FormClosing, where the logoff check can cancel it. Any exception from
-            ' Close is swallowed here.
+            ' Once the log-off is confirmed, LogOffButton lets FormClosing close the window even
+            ' when the backup it offers is skipped. Any exception from Close is swallowed here.
+            If DialogLogOffApplication.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            LogOffButton = BtnMain_LogOut.Name
             Me.Close()
         Catch ex As Exception
         End Try
