@@ -25,21 +25,6 @@ Public Class ResourceTests
         form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs action, closing each message box it brings up.
-    ''' </summary>
-    Private Shared Sub Answering(ByVal action As Action)
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If f.Modal Then f.Close()
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub EveryFormIsMadeWithItsResources()
         LoggedIn()
