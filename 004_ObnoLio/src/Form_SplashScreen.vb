@@ -17,9 +17,13 @@ Public NotInheritable Class Form_SplashScreen
     Private Sub Form_SplashScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ProcessChk As Process
         For Each ProcessChk In Process.GetProcesses()
-            If ProcessChk.ProcessName.ToLower = "SytaTo Software.exe" Then
-                Application.Exit()
-            End If
+            ' A process that ends while the list is read has no name any more.
+            Try
+                If ProcessChk.ProcessName.ToLower = "SytaTo Software.exe" Then
+                    Application.Exit()
+                End If
+            Catch ex As InvalidOperationException
+            End Try
         Next
 
         Label3.Text = "CopyRight@ " & LangText(ObnoLio_Name)
