@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Mono.Data.Sqlite
 
 ' The program keeps its state in globals (connection string, logged-in administrator): one test at a time.
@@ -39,6 +41,41 @@ Public Module TestSupport
         Assert.True(ObnoLio.SytaToDatabase.QuerySelectCompare.CheckUser(Name, Password, Login, Privilege))
         ObnoLio.VerifyDatabaseVersion()
         ObnoLio.Var_NowAdmin = Login
+    End Sub
+
+    ''' <summary>
+    ''' Runs Action as a click does; each modal window it opens, also from inside another one, is
+    ''' handed once to Answer, which works it as the user would and closes it. What Answer throws
+    ''' closes its window and is thrown here.
+    ''' </summary>
+    Public Sub Answering(ByVal Action As Action, ByVal Answer As Action(Of Form))
+        Dim Seen As New HashSet(Of Form)
+        Dim Failure As Exception = Nothing
+        Using Clock As New Timer With {.Interval = 50}
+            AddHandler Clock.Tick, Sub()
+                                       For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Seen.Add(f)).ToArray()
+                                           ' Answered from the dialog's own loop, where the clock goes on ticking.
+                                           Dialog.BeginInvoke(Sub()
+                                                                  Try
+                                                                      Answer(Dialog)
+                                                                  Catch ex As Exception
+                                                                      Failure = If(Failure, ex)
+                                                                      Dialog.Close()
+                                                                  End Try
+                                                              End Sub)
+                                       Next
+                                   End Sub
+            Clock.Start()
+            Action()
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception("Answering a dialog failed", Failure)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the form's own handler, as its button does.
+    ''' </summary>
+    Public Sub Press(ByVal Form As Form, ByVal Handler As String)
+        Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, New Object() {Form, EventArgs.Empty})
     End Sub
 
 End Module
