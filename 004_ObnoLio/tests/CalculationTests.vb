@@ -121,20 +121,21 @@ Public Class CalculationTests
     End Sub
 
     ''' <summary>
-    ''' Calculate time as FormMain opens it, behind the login: two employees on a Monday-to-Friday
-    ''' work table (weekend days off), Thursday 7 to Saturday 9 March 2024, then the same run
-    ''' cancelled. Assumes the schema and seed rows (a work table, the header tables), the query
-    ''' classes (QueryATTInOut.AddNew as FormShiftTime's cell edit calls it) and GetPrivilege
-    ''' reading Var_AppPrivilege.
+    ''' Calculate time as FormMain opens it (its default instance, in FormMain's culture), behind
+    ''' the login: two employees on a Monday-to-Friday work table (weekend days off), Thursday 7 to
+    ''' Saturday 9 March 2024. Ann: on time, early by 30, works the Saturday (overtime counted for
+    ''' both). Ben: absent, late by 20, Saturday off. Assumes the schema and seed rows (the
+    ''' administrator, the header tables), the query classes (QueryATTInOut.AddNew as
+    ''' FormShiftTime's cell edit calls it) and GetPrivilege reading Var_AppPrivilege.
     ''' </summary>
-    <Fact>
-    Public Sub CalculateTime_TwoEmployeesDailyAndSummaryFigures_AndCancel()
-        Dim File As String = FreshDatabase()
+    Friend Shared Sub WithTwoEmployeesCalculated(ByVal Check As Action(Of FormShiftTime))
+        LogIn()
         Dim SavedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
         Dim Culture As New CultureInfo("en-US")
         Culture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
         Thread.CurrentThread.CurrentCulture = Culture
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim Form As FormShiftTime = Nothing
         Try
             Dim Stack() As String = Enumerable.Repeat("", 13).ToArray()
             Stack(0) = "Test company"
@@ -154,31 +155,40 @@ Public Class CalculationTests
                 Assert.True(QueryAllEmployee.AddNewEmployee(CInt(Split(Emp)(0)), Split(Emp)(0), Split(Emp)(1), DeptID, CStr(ComID), Split(Emp)(1), "", 0, 0, 1, "", 0, False))
                 Assert.True(QueryEmpScheduleFix.Update(LastID("ALL_Employee", "Emp_ID"), WorkID))
             Next
-            Using Cn As New SqliteConnection("Data Source=" & File)
+            Using Cn As New SqliteConnection("Data Source=" & App_strConnection.Split(";"c)(1).Split("="c)(1))
                 Cn.Open()
                 Using Cmd As New SqliteCommand("UPDATE ALL_Employee SET Emp_Cal_OT = 1", Cn)
                     Cmd.ExecuteNonQuery()
                 End Using
             End Using
-            ' Ann: on time, early by 30, works the Saturday. Ben: absent, late by 20, Saturday off.
             For Each Punch As String In {"001 7 07:55", "001 7 17:05", "001 8 07:58", "001 8 16:30", "001 9 08:00", "001 9 17:00", _
                                          "002 8 08:20", "002 8 17:02"}
                 Dim Part() As String = Split(Punch)
                 QueryATTInOut.AddNew(Part(0), New Date(2024, 3, CInt(Part(1))).Add(TimeSpan.Parse(Part(2))), 99, 0, 0, "User")
             Next
+            ' The administrator gets the new department (as FormAdminManage saves it) and logs in
+            ' again.
+            Assert.True(QueryAllAdministrator.UpdateAdminViewer(1, {"Comp0/Comp" & ComID, "TDept" & DeptID}))
+            Assert.True(QuerySelectCompare.CheckUser("admin", "admin", "", Nothing))
 
-            ' The administrator as the login leaves him, with rights to every job and the new department.
-            Var_NowAdmin = "admin"
-            Var_AppPrivilege = Enumerable.Repeat(True, 200).ToArray()
-            Var_CompanyRight = {"Comp" & ComID}
-            Var_AppAdminViewer = {"TDept" & DeptID}
-            Using Form As New FormShiftTime
-                Form.Show()
-                Form.DTP_FindStart.Value = "07/03/2024"
-                Form.DTP_FindStop.Value = "09/03/2024"
-                Form.TSMI_CheckedAll.PerformClick()
-                Form.TSB_CalTime.PerformClick()
-                WaitFor(Form)
+            Form = ObnoLio.My.MyProject.Forms.FormShiftTime
+            Form.Show()
+            Form.DTP_FindStart.Value = "07/03/2024"
+            Form.DTP_FindStop.Value = "09/03/2024"
+            Form.TSMI_CheckedAll.PerformClick()
+            Form.TSB_CalTime.PerformClick()
+            WaitFor(Form)
+            Check(Form)
+        Finally
+            If Form IsNot Nothing Then Form.Close()
+            Thread.CurrentThread.CurrentCulture = SavedCulture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CalculateTime_TwoEmployeesFiguresInEachView_AndCancel()
+        WithTwoEmployeesCalculated(
+            Sub(Form)
                 Dim Daily As DataTable = Table(Form, "DT_ShiftDaily")
                 Assert.Equal(6, Form.DataGridViewShiftDaily.Rows.Count)
                 Dim Expect As New Dictionary(Of String, Double()) From {
@@ -193,17 +203,65 @@ Public Class CalculationTests
                 Assert.Equal(930.0, Sum.Select("Emp_No = '001'")(0)("Actual"))
                 Assert.Equal(480.0, Sum.Select("Emp_No = '001'")(0)("OT15"))
                 Assert.Equal(1.0, Sum.Select("Emp_No = '002'")(0)("Absent"))
+                ' The time view as shown: punches and worked time as hours, late and early minutes.
+                Assert.Equal({"08:20", "17:02", "07:40", "20", "0"}, Cells(Form.DataGridViewShift, "Shift_Emp_SN", "002", 4, "Shift_Cin", "Shift_Cout", "Shift_Real", "Shift_Late", "Shift_Early"))
 
                 Form.TSB_CalTime.PerformClick()
                 Form.CancelCalculate.PerformClick()
                 WaitFor(Form)
                 Assert.Equal("Cancel", Form.PgCaption.Text)
                 Assert.Equal(0, Form.DataGridViewShift.Rows.Count)
-            End Using
-        Finally
-            Thread.CurrentThread.CurrentCulture = SavedCulture
-        End Try
+            End Sub)
     End Sub
+
+    ''' <summary>
+    ''' The daily view's display settings, which the menu opens on the view's header table:
+    ''' Form_HeaderShiftTable hides a column and its set-up (FormHeaderConfig) shows late time in
+    ''' hours; the filter (FormRowFiltering) then keeps only the late days in both views.
+    ''' </summary>
+    <Fact>
+    Public Sub DisplaySettingsAndFilter_ChangeWhatTheViewsShow()
+        WithTwoEmployeesCalculated(
+            Sub(Form)
+                Answering(Sub() Form.TSMI_HeaderDayShift.PerformClick(),
+                          Sub(Dialog)
+                              If TypeOf Dialog Is Form_HeaderShiftTable Then
+                                  Dim Columns As Form_HeaderShiftTable = Dialog
+                                  Columns.ListViewShiftTableShow.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Reasons").Selected = True
+                                  Press(Columns, "Button4_Click")
+                                  Press(Columns, "Btn_HeaderConfig_Click")
+                              ElseIf TypeOf Dialog Is FormHeaderConfig Then
+                                  Dim SetUp As FormHeaderConfig = Dialog
+                                  SetUp.DataGridView_Header.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value = "Late").Cells(3).Value = "HH0.00"
+                                  Press(SetUp, "ButtonSave_Click")
+                              End If
+                              Dialog.Close()
+                          End Sub)
+                Assert.False(Form.DataGridViewShiftDaily.Columns.Contains("Reasons"))
+                Assert.Equal({"0.33"}, Cells(Form.DataGridViewShiftDaily, "Emp_No", "002", 4, "Late"))
+
+                Answering(Sub() Form.TSMI_DayFilter.PerformClick(),
+                          Sub(Dialog)
+                              If TypeOf Dialog Is FormRowFiltering Then
+                                  CType(Dialog, FormRowFiltering).CheckBox_L.Checked = True
+                                  Press(Dialog, "Button_Filter_Click")
+                              End If
+                              Dialog.Close()
+                          End Sub)
+                Assert.Equal(1, Form.DataGridViewShift.Rows.Count)
+                Assert.Equal({"0.33"}, Cells(Form.DataGridViewShiftDaily, "Emp_No", "002", 0, "Late"))
+                Assert.Equal(1, Form.DataGridViewShiftDaily.Rows.Count)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The shown text of the named cells in row RowIndex of Grid, which must belong to the
+    ''' employee KeyValue in column KeyColumn.
+    ''' </summary>
+    Private Shared Function Cells(ByVal Grid As DataGridView, ByVal KeyColumn As String, ByVal KeyValue As String, ByVal RowIndex As Integer, ByVal ParamArray Names() As String) As String()
+        Assert.Equal(KeyValue, CStr(Grid.Rows(RowIndex).Cells(KeyColumn).Value))
+        Return Names.Select(Function(n) CStr(Grid.Rows(RowIndex).Cells(n).FormattedValue)).ToArray()
+    End Function
 
     Private Shared Function LastID(ByVal TableName As String, ByVal IDColumn As String) As Integer
         Dim Result As DataTable = Nothing
