@@ -188,6 +188,7 @@ Public Class FormAttTextFormat
             dgvTextFile.Enabled = True
             AddNewFlag = ""
             MsgBox(LangText("Add completed"))
+            Me.DialogResult = Windows.Forms.DialogResult.Yes
         ElseIf AddNewFlag = "Edit" Then
             SytaToDatabase.QueryTextImport.Update(NowTxtID, txtName.Text, "Att", StrData)
             refresh_dgv()
@@ -196,6 +197,7 @@ Public Class FormAttTextFormat
             dgvTextFile.Enabled = True
             AddNewFlag = ""
             MsgBox(LangText("Update completed"))
+            Me.DialogResult = Windows.Forms.DialogResult.Yes
         End If
 
     End Sub

@@ -27,7 +27,7 @@ Public Class FormImportAttText
 
     Private Sub cbmType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbmType.SelectedIndexChanged
         ' Picking the trailing "Add..." entry opens the format editor, and the list is reloaded
-        ' only when that dialog returns Yes.
+        ' when that dialog returns Yes (a format was saved).
         If cbmType.Text = "Add..." Then
             If FormAttTextFormat.ShowDialog = Windows.Forms.DialogResult.Yes Then
                 RefreshComboText()
@@ -103,11 +103,13 @@ Public Class FormImportAttText
             Dim MyReader As New StreamReader(MyFile)
 
             TX_UserSN = ""
-            TX_Verify = ""
 
             MyReader.BaseStream.Seek(0, SeekOrigin.Begin)
             ' Reading stops at the end of the stream.
             While MyReader.Peek > -1
+                ' A line whose date does not read leaves TX_Verify empty, so its punch fails in
+                ' CDate and the outer handler reports the step reached.
+                TX_Verify = ""
                 Dim tmp As String = ""
                 tmp = MyReader.ReadLine
 
