@@ -18,13 +18,6 @@ Public Class ResourceTests
         ObnoLio.Var_NowAdmin = "admin"
     End Sub
 
-    ''' <summary>
-    ''' Runs the form's own handler, as its button does.
-    ''' </summary>
-    Private Shared Sub Press(ByVal form As Form, ByVal handler As String)
-        form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub EveryFormIsMadeWithItsResources()
         LoggedIn()

@@ -11,10 +11,6 @@ Imports ObnoLio.SytaToDatabase
 ''' </summary>
 Public Class StartTests
 
-    Private Shared Sub Press(ByVal form As Form, ByVal handler As String)
-        form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' The login form opened as the splash screen opens it, in the culture the program starts
     ''' with, with Register chosen in the registration dialog; TrialOffered tells whether Trial

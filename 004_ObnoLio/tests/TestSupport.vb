@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Mono.Data.Sqlite
 
 ' The program keeps its state in globals (connection string, logged-in administrator): one test at a time.
@@ -51,24 +53,51 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Runs action while a timer answers each modal window it brings up: by reply (given the
-    ''' window and its text) where reply takes it, else by closing it. Gives the texts of the
-    ''' windows met: a message box's text, else the title.
+    ''' Runs Action as a click does; each modal window it opens, also from inside another one, is
+    ''' handed once to Reply (with its text: a message box's text, else the title), which works it
+    ''' as the user would and returns True, or False to have it closed. What Reply throws closes
+    ''' its window and is thrown here. Gives the texts of the windows met.
     ''' </summary>
-    Public Function Answering(ByVal action As Action, Optional ByVal reply As Func(Of Windows.Forms.Form, String, Boolean) = Nothing) As List(Of String)
+    Public Function Answering(ByVal Action As Action, Optional ByVal Reply As Func(Of Form, String, Boolean) = Nothing) As List(Of String)
         Dim Met As New List(Of String)
-        Using t As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(x) x.Modal).ToArray()
-                                       Dim Text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       Met.Add(If(Text Is Nothing, f.Text, CStr(Text.GetValue(f))))
-                                       If reply Is Nothing OrElse Not reply(f, Met.Last()) Then f.Close()
-                                   Next
-                               End Sub
-            t.Start()
-            action()
+        Dim Seen As New HashSet(Of Form)
+        Dim Failure As Exception = Nothing
+        Using Clock As New Timer With {.Interval = 50}
+            AddHandler Clock.Tick, Sub()
+                                       For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Seen.Add(f)).ToArray()
+                                           Dim Field As FieldInfo = Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                           Dim Text As String = If(Field Is Nothing, Dialog.Text, CStr(Field.GetValue(Dialog)))
+                                           Met.Add(Text)
+                                           ' Answered from the dialog's own loop, where the clock goes on ticking.
+                                           Dialog.BeginInvoke(Sub()
+                                                                  Try
+                                                                      If Reply Is Nothing OrElse Not Reply(Dialog, Text) Then Dialog.Close()
+                                                                  Catch ex As Exception
+                                                                      Failure = If(Failure, ex)
+                                                                      Dialog.Close()
+                                                                  End Try
+                                                              End Sub)
+                                       Next
+                                   End Sub
+            Clock.Start()
+            Action()
         End Using
+        If Failure IsNot Nothing Then Throw New Exception("Answering a dialog failed", Failure)
         Return Met
     End Function
+
+    Public Sub Answering(ByVal Action As Action, ByVal Answer As Action(Of Form))
+        Answering(Action, Function(Dialog As Form, Text As String)
+                              Answer(Dialog)
+                              Return True
+                          End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the form's own handler, as its button does.
+    ''' </summary>
+    Public Sub Press(ByVal Form As Form, ByVal Handler As String)
+        Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, New Object() {Form, EventArgs.Empty})
+    End Sub
 
 End Module
