@@ -11,14 +11,6 @@ Imports System.Windows.Forms
 Public Class ResourceTests
 
     ''' <summary>
-    ''' The administrator logged in, as Form_PRL_Login leaves it on success, on a fresh database.
-    ''' </summary>
-    Private Shared Sub LoggedIn()
-        FreshDatabase()
-        ObnoLio.Var_NowAdmin = "admin"
-    End Sub
-
-    ''' <summary>
     ''' Runs the form's own handler, as its button does.
     ''' </summary>
     Private Shared Sub Press(ByVal form As Form, ByVal handler As String)
@@ -42,7 +34,7 @@ Public Class ResourceTests
 
     <Fact>
     Public Sub EveryFormIsMadeWithItsResources()
-        LoggedIn()
+        LogIn()
         Dim failed As New List(Of String)
         For Each t As Type In GetType(ObnoLio.FormMain).Assembly.GetTypes()
             If t.IsSubclassOf(GetType(Form)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing Then
@@ -63,7 +55,7 @@ Public Class ResourceTests
 
     <Fact>
     Public Sub ChosenColourIsSavedAndReadBack()
-        LoggedIn()
+        LogIn()
         Dim custom As Color = Color.FromArgb(10, 20, 30)
         Answering(Sub()
                       Using f As New ObnoLio.FormSoftwareConfig
@@ -84,11 +76,8 @@ Public Class ResourceTests
 
     <Fact>
     Public Sub PhotoTakenIsStoredWithTheEmployee()
-        LoggedIn()
-        Dim dept As DataTable = Nothing
-        Dim none As Boolean
-        ObnoLio.SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Department", "ORDER BY Depart_ID ASC", dept, none)
-        Assert.True(ObnoLio.SytaToDatabase.QueryAllEmployee.AddNewEmployee(101, "101", "Photo", dept.Rows(0)("Depart_ID"), CStr(dept.Rows(0)("Company_ID")), "101", "-1", 0, 0, 1, "1:0:0", 0, True))
+        LogIn()
+        Assert.True(ObnoLio.SytaToDatabase.QueryAllEmployee.AddNewEmployee(101, "101", "Photo", 0, "0", "101", "-1", 0, 0, 1, "1:0:0", 0, True))
         ObnoLio.Var_Employee_SN = "101"
         ObnoLio.Var_Employee_Name = "Photo"
         Answering(Sub()
