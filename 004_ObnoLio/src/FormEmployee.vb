@@ -153,6 +153,7 @@ Public Class FormEmployee
     End Sub
 
     Private Sub TSB_Import_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Import.Click
+        Var_DlgNewEmp_Dept = NowNodeDepID ' Grobal Var: the department DialogImportEmployee imports into
         If DialogImportEmployee.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.RefreshListViewEmployee()
         End If
