@@ -187,9 +187,9 @@ Public Class FormDepartment
             Call GetTable("*", "ALL_Employee", "", EmpTable, EmpTableFlag)
 
             ' Check there have user in deleted department
-            VerifyDelete = False
-            ' Only sub-departments are checked, not the selected department itself. VerifyDelete
-            ' is reset above because the check only ever sets it to True.
+            ' The selected department is checked here and its sub-departments below. VerifyDelete
+            ' is set first because the sub-department check only ever sets it to True.
+            VerifyDelete = CheckUser(Var_Grobal.Var_Department_DepartID)
             Call CheckUserInDepart(Var_Grobal.Var_Department_DepartID)
 
             If VerifyDelete = False Then
