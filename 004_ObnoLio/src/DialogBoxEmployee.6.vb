@@ -85,10 +85,13 @@ Partial Public Class DialogBoxEmployee
 
         If Not IsNothing(Emp_blobPictureBox.Image) Then
             ' In Visual Basic, Nothing = "" is True, so the first test already covers a Nothing
-            ' path. A photo is sent only when one is displayed and a file path is known; otherwise
-            ' Nothing goes to UpdateEmployee.
+            ' path. The displayed photo is sent: from its file when one was chosen, otherwise the
+            ' picture itself (the stored or captured photo). Nothing, which clears the stored
+            ' photo, goes to UpdateEmployee only when no photo is displayed.
             If LogoPath = "" Or LogoPath Is Nothing Then
-                ImageByte = Nothing
+                Dim ms As New System.IO.MemoryStream()
+                Emp_blobPictureBox.Image.Save(ms, ImageFormat.Jpeg)
+                ImageByte = ms.ToArray()
 
             Else
                 ImageByte = GetPhoto(LogoPath)
