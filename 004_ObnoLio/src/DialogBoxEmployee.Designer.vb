@@ -1101,7 +1101,6 @@ Partial Class DialogBoxEmployee
         'Emp_ShowNameTextBox
         '
         Me.Emp_ShowNameTextBox.Location = New System.Drawing.Point(111, 19)
-        Me.Emp_ShowNameTextBox.MaximumSize = New System.Drawing.Size(200, 4)
         Me.Emp_ShowNameTextBox.MaxLength = 8
         Me.Emp_ShowNameTextBox.Name = "Emp_ShowNameTextBox"
         Me.Emp_ShowNameTextBox.Size = New System.Drawing.Size(200, 20)
@@ -1121,7 +1120,6 @@ Partial Class DialogBoxEmployee
         '
         Me.Emp_McIdTextBox.BackColor = System.Drawing.Color.White
         Me.Emp_McIdTextBox.Location = New System.Drawing.Point(111, 45)
-        Me.Emp_McIdTextBox.MaximumSize = New System.Drawing.Size(200, 4)
         Me.Emp_McIdTextBox.Name = "Emp_McIdTextBox"
         Me.Emp_McIdTextBox.ReadOnly = True
         Me.Emp_McIdTextBox.Size = New System.Drawing.Size(200, 20)
