@@ -1,0 +1,416 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports ObnoLio
+Imports ObnoLio.SytaToDatabase
+
+''' <summary>
+''' Administrators, general settings, departments and employees, run as a user runs them behind the
+''' licence check (TestSupport.LogIn): FormMain's menu opens the window, its buttons open the
+''' dialogs, and each window that then comes up (dialog or message box) is answered in turn.
+''' </summary>
+Public Class PeopleTests
+
+    ''' <summary>
+    ''' Runs Action. Each modal window it brings up gets the next answer, once the window is up;
+    ''' windows beyond the answers, or still up 30 seconds after theirs, are closed.
+    ''' </summary>
+    Private Shared Sub Answering(ByVal Action As Action, ByVal ParamArray Answers() As Action(Of Form))
+        Dim Queue As New Queue(Of Action(Of Form))(Answers)
+        Dim Seen As New Dictionary(Of Form, Date)
+        Using Ticker As New Timer With {.Interval = 50}
+            AddHandler Ticker.Tick, Sub()
+                                        For Each Gone As Form In Seen.Keys.Where(Function(Window) Not Window.Visible).ToArray()
+                                            Seen.Remove(Gone)
+                                        Next
+                                        For Each Window As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToArray()
+                                            If Not Seen.ContainsKey(Window) Then
+                                                Seen(Window) = Now
+                                                Dim Answer As Action(Of Form) = If(Queue.Count > 0, Queue.Dequeue(), New Action(Of Form)(Sub(w) w.Close()))
+                                                Window.BeginInvoke(Answer, Window)
+                                            ElseIf Now > Seen(Window).AddSeconds(30) Then
+                                                Window.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            Ticker.Start()
+            Action()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Presses the message box's button with this text.
+    ''' </summary>
+    Private Shared Function Choose(ByVal Text As String) As Action(Of Form)
+        Return Sub(Box) Box.Controls.OfType(Of Button)().Single(Function(b) b.Text = Text).PerformClick()
+    End Function
+
+    ''' <summary>
+    ''' FormVerifyAction, which asks for an administrator before each change of administrators.
+    ''' </summary>
+    Private Shared Function Verified(Optional ByVal Name As String = "admin", Optional ByVal Password As String = "admin") As Action(Of Form)
+        Return Sub(Window)
+                   Dim Verify As FormVerifyAction = Window
+                   Verify.txtlogin_admin.Text = Name
+                   Verify.txtlogin_pass.Text = Password
+                   Verify.OK.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function NewAdmin(ByVal Name As String, ByVal Password As String) As Action(Of Form)
+        Return Sub(Window)
+                   Dim Dialog As DialogAdmin = Window
+                   Dialog.TxtName.Text = Name
+                   Dialog.TxtPassword.Text = Password
+                   Dialog.TxtAgain.Text = Password
+                   Dialog.OK_Button.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function Named(ByVal Name As String) As Action(Of Form)
+        Return Sub(Window)
+                   CType(Window, DialogBoxDepartment).TextBoxDepartName.Text = Name
+                   CType(Window, DialogBoxDepartment).OK_Button.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Sub Press(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
+        Target.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {Target, If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>
+    ''' Opens the window as FormMain's menu item does, in the program's culture (FormMain's Load
+    ''' sets it once; the test runner gives each test its own). Windows left by earlier tests close.
+    ''' </summary>
+    Private Shared Function Open(Of T As Form)(ByVal MenuHandler As String) As T
+        Dim Culture As New Globalization.CultureInfo("en-US")
+        Culture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        Threading.Thread.CurrentThread.CurrentCulture = Culture
+        Dim Main As FormMain = ObnoLio.My.MyProject.Forms.FormMain
+        For Each Child As Form In Main.MdiChildren
+            Child.Close()
+        Next
+        Main.Show()
+        Press(Main, MenuHandler)
+        Return Main.MdiChildren.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>
+    ''' Logged in (TestSupport.LogIn) with a company and these departments, each under the one
+    ''' before (Depart_ID 1, 2, ...), which the administrator is given to see, as FormAdminManage
+    ''' saves it, and logs in again to see.
+    ''' </summary>
+    Private Shared Function LoggedInWith(ByVal ParamArray Names() As String) As Integer()
+        LogIn()
+        Dim Company() As String = Enumerable.Repeat("", 13).ToArray()
+        Company(0) = "Acme"
+        QueryAllCompany.AddNewCompany(Company, Nothing)
+        For i As Integer = 0 To Names.Length - 1
+            QueryAllDepartment.AddNewDepartment(Names(i), 1, i)
+        Next
+        Dim IDs() As Integer = Enumerable.Range(1, Names.Length).ToArray()
+        QueryAllAdministrator.UpdateAdminViewer(1, New String() {"Comp0/Comp1"}.Concat(IDs.Select(Function(ID) "TDept" & ID)).ToArray())
+        LoggedInAs("admin", "admin")
+        Return IDs
+    End Function
+
+    ''' <summary>
+    ''' Employee number 15 (User SN and device number) in the department, as DialogBoxNewEmployee adds one.
+    ''' </summary>
+    Private Shared Sub Hired(ByVal Name As String, ByVal Department As Integer)
+        Assert.True(QueryAllEmployee.AddNewEmployee(15, "15", Name, Department, "1", Name, "-1", 0, 0, 1, "1:0:0", 0, True))
+    End Sub
+
+    Private Shared Function Table(ByVal Name As String) As DataTable
+        Dim Result As DataTable = Nothing
+        QuerySelectCommand.GetTable("*", Name, "", Result, False)
+        Return Result
+    End Function
+
+    Private Shared Function FindNode(ByVal Nodes As TreeNodeCollection, ByVal Match As Func(Of TreeNode, Boolean)) As TreeNode
+        For Each Node As TreeNode In Nodes
+            If Match(Node) Then Return Node
+            Dim Found As TreeNode = FindNode(Node.Nodes, Match)
+            If Found IsNot Nothing Then Return Found
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function Names(ByVal Grid As DataGridView, ByVal Column As Integer) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(Row) CStr(Row.Cells(Column).Value)).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Clicks the administrator in FormAdminManage's list.
+    ''' </summary>
+    Private Shared Sub Pick(ByVal Admins As FormAdminManage, ByVal Name As String)
+        Admins.DgvAdmins.ClearSelection()
+        Admins.DgvAdmins.Rows.Cast(Of DataGridViewRow)().Single(Function(Row) CStr(Row.Cells(0).Value) = Name).Selected = True
+        Press(Admins, "DgvAdmins_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+
+    ''' <summary>
+    ''' Logs in as the login form does (CheckUser); the administrator's rights, or Nothing.
+    ''' </summary>
+    Private Shared Function LoggedInAs(ByVal Name As String, ByVal Password As String) As Boolean()
+        Dim Privilege() As Boolean = Nothing
+        QuerySelectCompare.CheckUser(Name, Password, "", Privilege)
+        Return Privilege
+    End Function
+
+    <Fact>
+    Public Sub Administrators_AddedGivenRightsRenamedAndDeleted()
+        Dim Sales As Integer = LoggedInWith("Sales")(0)
+        Dim Admins As FormAdminManage = Open(Of FormAdminManage)("Menu1_Admin_Click")
+        Answering(Sub() Admins.TSB_Add.PerformClick(), Verified(), NewAdmin("clerk", "pw"))
+        Assert.Equal({"admin", "clerk"}, Names(Admins.DgvAdmins, 0))
+
+        ' The clerk may add employees (node 73) and sees Sales, nothing more.
+        Pick(Admins, "clerk")
+        FindNode(Admins.TreeViewPrivilege.Nodes, Function(Node) CStr(Node.Tag) = "73").Checked = True
+        FindNode(Admins.TreeViewDepartment.Nodes, Function(Node) CStr(Node.Tag) = "Dept" & Sales).Checked = True
+        Answering(Sub() Admins.ButtonSave.PerformClick(), Verified(), Choose("OK"), Choose("No"))
+        Dim Privilege() As Boolean = LoggedInAs("clerk", "pw")
+        Assert.True(Privilege(73))
+        Assert.False(Privilege(7))
+        Assert.True(Module_TreeView.GetBoolTreeViewDepartment(Sales))
+        Assert.True(Module_TreeView.GetBoolTreeViewCompany(1))
+        LoggedInAs("admin", "admin")
+
+        Pick(Admins, "clerk")
+        Answering(Sub() Admins.TSB_Edit.PerformClick(), Verified(), Sub(Window)
+                                                                        Dim Dialog As DialogAdminEdit = Window
+                                                                        Dialog.TxtName.Text = "cashier"
+                                                                        Dialog.TxtOldPassword.Text = "pw"
+                                                                        Dialog.TxtNewPassword.Text = "pw2"
+                                                                        Dialog.TxtAgain.Text = "pw2"
+                                                                        Dialog.OK_Button.PerformClick()
+                                                                    End Sub)
+        Assert.Equal({"admin", "cashier"}, Names(Admins.DgvAdmins, 0))
+        Assert.True(LoggedInAs("cashier", "pw2")(73))
+        LoggedInAs("admin", "admin")
+
+        Pick(Admins, "cashier")
+        Answering(Sub() Admins.TSB_Delete.PerformClick(), Choose("OK"), Verified(), Choose("OK"))
+        Assert.Equal({"admin"}, Names(Admins.DgvAdmins, 0))
+    End Sub
+
+    ''' <summary>
+    ''' Each change asks for an administrator with the right to manage administrators (node 7); the
+    ''' first administrator is never deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Administrators_ChangedOnlyByOneWithTheRight_TheFirstStays()
+        LogIn()
+        Assert.True(QueryAllAdministrator.AddNewAdmin("clerk", "pw", New Boolean(255) {}, New String() {"Comp0"}))
+        Dim Admins As FormAdminManage = Open(Of FormAdminManage)("Menu1_Admin_Click")
+        Answering(Sub() Admins.TSB_Add.PerformClick(), Verified("clerk", "pw"), NewAdmin("intruder", "x"))
+        Answering(Sub() Admins.TSB_Add.PerformClick(), Verified("admin", "wrong"), NewAdmin("intruder", "x"))
+        Pick(Admins, "admin")
+        Answering(Sub() Admins.TSB_Delete.PerformClick(), Choose("OK"), Verified(), Choose("OK"))
+        Assert.Equal({"admin", "clerk"}, Names(Admins.DgvAdmins, 0))
+    End Sub
+
+    ''' <summary>
+    ''' The automatic download schedule of General settings is stored and read back into the
+    ''' settings the timer uses; a time that is no time leaves it as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub GeneralSettings_DownloadScheduleSavedAndReadBack_BadTimeRefused()
+        LogIn()
+        Dim Settings As FormSoftwareConfig = Open(Of FormSoftwareConfig)("Menu1_Config_Click")
+        Settings.txtAutoRead.Text = "08:00/17:30"
+        Settings.txtDayCount.Text = "3"
+        Settings.cb_Monday.Checked = True
+        Answering(Sub() Settings.Button_save.PerformClick())
+        Assert.Equal("08:00/17:30", Var_AutoConnectTime)
+        Assert.Equal(3, Var_AutoConnectDayLoad)
+        Assert.True(Var_AutoConnectDayofWeek(2))
+
+        Settings = Open(Of FormSoftwareConfig)("Menu1_Config_Click")
+        Assert.Equal("08:00/17:30", Settings.txtAutoRead.Text)
+        Assert.True(Settings.cb_Monday.Checked)
+        Settings.txtAutoRead.Text = "08:00/25:00"
+        Answering(Sub() Settings.Button_save.PerformClick())
+        Assert.Equal("08:00/17:30", Var_AutoConnectTime)
+    End Sub
+
+    <Fact>
+    Public Sub Departments_AddedUnderTheCompanyRenamedAndDeletedWithTheirSubDepartments()
+        LogIn()
+        Dim Companies As FormCompany = Open(Of FormCompany)("Menu3_Company_Click")
+        Companies.TSB_Add.PerformClick()
+        Companies.dgvDetail.Rows(0).Cells(1).Value = "Acme"
+        Companies.TSB_Save.PerformClick()
+
+        Dim Depts As FormDepartment = Open(Of FormDepartment)("Menu3_Dept_Click")
+        Assert.True(Depts.Parent.ClientRectangle.Contains(Depts.Bounds), "shown in FormMain's window area")
+        Dim Tree As TreeView = Depts.TreeViewDepartment
+        For Each Pair As String() In {New String() {"Acme", "Sales"}, New String() {"Sales", "North"}}
+            Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = Pair(0))
+            Answering(Sub() Depts.TSB_Add.PerformClick(), Named(Pair(1)))
+        Next
+        Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "North")
+        Answering(Sub() Depts.Tsb_Edit.PerformClick(), Named("North 2"))
+        Assert.Equal("North 2", Tree.Nodes(0).Nodes(0).Nodes(0).Text)
+
+        Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "Sales")
+        Answering(Sub() Depts.TSB_Delete.PerformClick(), Choose("Yes"))
+        Assert.Empty(Tree.Nodes(0).Nodes)
+        Assert.Equal(0, Table("ALL_Department").Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A department is not deleted while it, or one below it, has an employee; a department
+    ''' needs a name.
+    ''' </summary>
+    <Fact>
+    Public Sub Departments_WithEmployeesOrWithoutNameRefused()
+        Dim IDs() As Integer = LoggedInWith("Sales", "North")
+        Hired("Bob", IDs(1))
+        Dim Depts As FormDepartment = Open(Of FormDepartment)("Menu3_Dept_Click")
+        For Each Name As String In {"North", "Sales"}
+            Depts.TreeViewDepartment.SelectedNode = FindNode(Depts.TreeViewDepartment.Nodes, Function(Node) Node.Text = Name)
+            Answering(Sub() Depts.TSB_Delete.PerformClick(), Choose("Yes"))
+            Assert.Equal(LangText("Also contains information on employees. Not allowed to delete."), Depts.tsbl_prefix.Text)
+        Next
+        Answering(Sub() Depts.TSB_Add.PerformClick(), Sub(Window)
+                                                          Named("")(Window)
+                                                          CType(Window, DialogBoxDepartment).Cancel_Button.PerformClick()
+                                                      End Sub, Choose("OK"))
+        Assert.Equal(2, Table("ALL_Department").Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A new employee in the selected department, then the record: a photo from the camera and
+    ''' the details, saved and read back.
+    ''' </summary>
+    <Fact>
+    Public Sub Employee_AddedThenDetailsAndPhotoSavedAndReadBack()
+        LoggedInWith("Sales")
+        Dim Staff As FormEmployee = Open(Of FormEmployee)("Menu3_Employee_Click")
+        Staff.TreeViewEmployee.SelectedNode = FindNode(Staff.TreeViewEmployee.Nodes, Function(Node) Node.Text = "Sales")
+        Answering(Sub() Staff.TSB_Add.PerformClick(), Sub(Window)
+                                                          Dim Dialog As DialogBoxNewEmployee = Window
+                                                          Dialog.Emp_SNTextBox.Text = "15"
+                                                          Dialog.Emp_Name_TextBox.Text = "Ann"
+                                                          Dialog.OK_Button.PerformClick()
+                                                      End Sub)
+        Assert.Equal({"Ann"}, Names(Staff.dgvEmployee, 3))
+
+        Staff.dgvEmployee.Rows(0).Selected = True
+        Answering(Sub() Press(Staff, "TSMI_OpenEmp_Click"), Sub(Window)
+                                                                Dim Record As DialogBoxEmployee = Window
+                                                                Press(Record, "Button1_Click")
+                                                                Press(Record, "Button3_Click")
+                                                                Press(Record, "btnSaveCapture_Click")
+                                                                Record.Emp_PositionTextBox.Text = "Clerk"
+                                                                Record.Emp_TelTextBox.Text = "02-555"
+                                                                Record.Emp_Bank_Acc_NoTextBox.Text = "123-4"
+                                                                Record.Emp_Cal_OTCheckBox.Checked = True
+                                                                Record.Button_UpdateEmp.PerformClick()
+                                                            End Sub)
+        Dim Shown() As Object = Nothing
+        Answering(Sub() Press(Staff, "TSMI_OpenEmp_Click"), Sub(Window)
+                                                                Dim Record As DialogBoxEmployee = Window
+                                                                Shown = {Record.Emp_PositionTextBox.Text, Record.Emp_TelTextBox.Text, Record.Emp_Bank_Acc_NoTextBox.Text, Record.Emp_Cal_OTCheckBox.Checked, Record.Emp_blobPictureBox.Image.Size}
+                                                                Record.Close()
+                                                            End Sub)
+        Assert.Equal(New Object() {"Clerk", "02-555", "123-4", True, New Drawing.Size(640, 480)}, Shown)
+    End Sub
+
+    ''' <summary>
+    ''' Moved to another department, found by part of the name, imported from the text file into
+    ''' the selected department, and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Employees_MovedFoundImportedAndDeleted()
+        Dim IDs() As Integer = LoggedInWith("Sales", "North")
+        Hired("Ann", IDs(0))
+        Dim Staff As FormEmployee = Open(Of FormEmployee)("Menu3_Employee_Click")
+        Dim Tree As TreeView = Staff.TreeViewEmployee
+        Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "Sales")
+        Staff.dgvEmployee.Rows(0).Selected = True
+        Answering(Sub() Staff.TSB_Move.PerformClick(), Sub(Window)
+                                                           Dim Dialog As DialogMoveDepartment = Window
+                                                           Dialog.TreeViewDepartment.SelectedNode = FindNode(Dialog.TreeViewDepartment.Nodes, Function(Node) Node.Text = "North")
+                                                           Dialog.OK_Button.PerformClick()
+                                                       End Sub)
+        Assert.Equal(IDs(1), CInt(Table("ALL_Employee").Rows(0)("Emp_Department")))
+
+        Dim Found As String = Nothing
+        Answering(Sub() Press(Staff, "STMI_SearchEmployee_Click"), Sub(Window)
+                                                                       CType(Window, DialogTreeViewSearch).txtSearch.Text = "nn"
+                                                                       CType(Window, DialogTreeViewSearch).OK_Button.PerformClick()
+                                                                   End Sub, Sub(Window)
+                                                                                Found = CType(Window, DialogBoxEmployee).Emp_Name_TextBox.Text
+                                                                                Window.Close()
+                                                                            End Sub)
+        Assert.Equal("Ann", Found)
+
+        ' The text file as the import setting describes it: a heading line, then the number in
+        ' columns 1 to 10 and the name from column 11.
+        Dim File As String = Path.Combine(Path.GetTempPath(), "obnolio-tests", Guid.NewGuid().ToString("N") & ".txt")
+        IO.File.WriteAllText(File, "Number    Name" & vbCrLf & "0000000021Bob" & vbCrLf)
+        Assert.True(QueryAllImportSetting.UpdateImport("Employee", File, {1, 11, 0, 0, 0}, {10, 0, 0, 0, 0}))
+        Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "North")
+        Answering(Sub() Staff.TSB_Import.PerformClick(), Sub(Window)
+                                                             Press(Window, "Btn_FromText_Click")
+                                                             CType(Window, DialogImportEmployee).CheckBox1.Checked = True
+                                                             CType(Window, DialogImportEmployee).OK_Button.PerformClick()
+                                                         End Sub)
+        Assert.Equal({"Ann", "Bob"}, Names(Staff.dgvEmployee, 3).OrderBy(Function(Name) Name))
+
+        For Each Row As DataGridViewRow In Staff.dgvEmployee.Rows
+            Row.Selected = True
+        Next
+        Answering(Sub() Staff.TSB_Delete.PerformClick(), Choose("Yes"))
+        Assert.Equal(0, Staff.dgvEmployee.Rows.Count)
+        Assert.Equal(0, Table("ALL_Employee").Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A finger enrolled at the connected clock from the employee's record is stored with the
+    ''' employee, and deleted from both again. The stand-in clock is a text file; the person at the
+    ''' clock puts a finger line in it.
+    ''' </summary>
+    <Fact>
+    Public Sub EmployeeFinger_EnrolledAtTheClockAndDeleted()
+        LogIn()
+        Hired("Ann", 0)
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
+        Dim Clock As String = Path.Combine(Folder, "127.0.0.1_4370.txt")
+        File.WriteAllText(Clock, "tft" & vbTab & "1" & vbLf)
+        Dim Series As DataTable = Table("Device_Series")
+        Assert.True(QueryDeviceConnection.AddNew("1", "CZ clock", Series.Select("Device_Series = 'CZ'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
+        Dim Connection As FormDeviceConnection = Open(Of FormDeviceConnection)("Menu2_DeviceConnect_Click")
+        Connection.dgvDevice.Rows(0).Selected = True
+        Press(Connection, "TSB_Connect_Click")
+
+        ' As FormEmployee opens the record.
+        Var_Employee_SN = "15"
+        Var_Employee_Name = "Ann"
+        Dim Flags As New List(Of Boolean)
+        Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), Sub(Window)
+                                                                                       Dim Record As DialogBoxEmployee = Window
+                                                                                       Record.dgvOnlineFp.ClearSelection()
+                                                                                       Record.dgvOnlineFp.Rows(3).Selected = True
+                                                                                       Press(Record, "btnOnEnrollAdd_Click")
+                                                                                       Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
+                                                                                       Record.cbDelDB.Checked = True
+                                                                                       Record.cbDelMC.Checked = True
+                                                                                       Record.dgvOnlineFp.ClearSelection()
+                                                                                       Record.dgvOnlineFp.Rows(3).Selected = True
+                                                                                       Press(Record, "btnOnEnrollDel_Click")
+                                                                                       Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
+                                                                                       Record.Close()
+                                                                                   End Sub, Sub(Enroll) File.AppendAllText(Clock, String.Join(vbTab, "finger", "15", "3", "0A0B0C") & vbLf), Choose("Yes"))
+        Connection.Close()
+        Assert.Equal({True, False}, Flags)
+        Assert.Equal(0, Table("ALL_EmployeeTemp").Rows.Count)
+        Assert.DoesNotContain("finger", File.ReadAllText(Clock))
+    End Sub
+
+End Class
