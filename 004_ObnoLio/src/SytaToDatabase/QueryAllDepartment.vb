@@ -2,8 +2,8 @@ Imports System.Data.OleDb
 
 Namespace SytaToDatabase
 ''' <summary>
-''' Shared, stateless helpers for ALL_Department. Each opens its own connection per call and reports
-''' only success or failure.
+''' Shared helpers for ALL_Department. AddNewDepartment opens its own connection and reports only
+''' success or failure; the functions of QueryAllDepartment.2.vb run on the shared AllConnection.
 ''' </summary>
 Partial Public Class QueryAllDepartment
     '======Add a new department=========================================
