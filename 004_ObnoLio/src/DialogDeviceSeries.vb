@@ -159,7 +159,7 @@ Public Class DialogDeviceSeries
 
         Dim Cell() As Object
         For Each Row As DataRow In DT_Series.Rows
-            Cell = {Row.Item("Device_ID"), Row.Item("Device_Picture"), Row.Item("Device_Name"), Row.Item("Device_Series"), Row.Item("Device_TZ"), Row.Item("Device_Bell"), Row.Item("Device_Bell"), ""}
+            Cell = {Row.Item("Device_ID"), If(IsDBNull(Row.Item("Device_Picture")), Nothing, Row.Item("Device_Picture")), Row.Item("Device_Name"), Row.Item("Device_Series"), Row.Item("Device_TZ"), Row.Item("Device_Bell"), Row.Item("Device_Bell"), ""}
             DGV_Series.Rows.Add(Cell)
         Next Row
 

@@ -349,6 +349,7 @@ Public Class FormDeviceConnection
         Me.Cursor = Cursors.Default
 
         If FormDeviceManage.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Call SetArrDeviceControl()
             Call RefreshListView()
         End If
     End Sub

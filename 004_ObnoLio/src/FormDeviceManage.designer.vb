@@ -309,6 +309,7 @@ Partial Class FormDeviceManage
         Me.Device_ComkeyTextBox.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.Device_ComkeyTextBox.Size = New System.Drawing.Size(237, 20)
         Me.Device_ComkeyTextBox.TabIndex = 17
+        Me.Device_ComkeyTextBox.Text = "0"
         Me.Device_ComkeyTextBox.UseSystemPasswordChar = True
         '
         'Device_SeriesComboBox

@@ -429,11 +429,11 @@ Public Class FormDeviceManage
                         Else
                             PictureBoxDevice.Image = Nothing
                         End If
-                        ' Series FK or SB default to port 5005 and 38400 baud. The model named
+                        ' Series FK or CB default to port 5005 and 38400 baud. The model named
                         ' TA-3000EX and all other models default to 4370 and 115200. Only the
                         ' other models offer the 5Code and 9Code USB drive types. These defaults
                         ' overwrite whatever port and baud were shown.
-                        If DRP.Item("Device_Series") = "FK" Or DRP.Item("Device_Series") = "SB" Then
+                        If DRP.Item("Device_Series") = "FK" Or DRP.Item("Device_Series") = "CB" Then
                             '--------------- อัตราถ่ายโอนข้อมูล -----------------------
                             'รูปแบบเชื่อมต่อ
                             Device_ConnectTypeComboBox.Items.Clear()
