@@ -207,7 +207,7 @@ Module DeviceGroupTimeZone
                     End Try
                 Case "CZ"
                     Try
-                        If ConType = "TCP/IP" Or ConType = "RS232/485" Or ConType = "USB Cable" Then
+                        If ConType = "TCP/IP" Or ConType = "RS232/RS485" Or ConType = "USB Cable" Then
                             Dim CzAxControl As New zkemkeeper.CZKEM
                             CzAxControl = CType(ConArr(0), zkemkeeper.CZKEM)
                             SetUtzMaxValue = 0
@@ -502,7 +502,7 @@ Module DeviceGroupTimeZone
                 Case "FK"
                     Dim FkAxControl As AxFKAttendLib.AxFKAttend = Nothing
                     FkAxControl = CType(ConArr(0), AxFKAttendLib.AxFKAttend)
-                    If ConType = "TCP/IP" Or ConType = "RS232/485" Or ConType = "USB Cable" Then
+                    If ConType = "TCP/IP" Or ConType = "RS232/RS485" Or ConType = "USB Cable" Then
                         Try
                             ' EnableDevice(0) is paired with EnableDevice(1) on both the success
                             ' path and in the Catch. Any new exit from this block must keep that
@@ -732,7 +732,7 @@ Module DeviceGroupTimeZone
                     End If
                 Case "CZ"
                     Try
-                        If ConType = "TCP/IP" Or ConType = "RS232/485" Or ConType = "USB Cable" Then
+                        If ConType = "TCP/IP" Or ConType = "RS232/RS485" Or ConType = "USB Cable" Then
                             Try
                                 Dim CzAxControl As New zkemkeeper.CZKEM
                                 CzAxControl = CType(ConArr(0), zkemkeeper.CZKEM)
@@ -938,7 +938,7 @@ Module DeviceGroupTimeZone
                 Case "FK"
                     Dim FkAxControl As AxFKAttendLib.AxFKAttend = Nothing
                     FkAxControl = CType(ConArr(0), AxFKAttendLib.AxFKAttend)
-                    If ConType = "TCP/IP" Or ConType = "RS232/485" Or ConType = "USB Cable" Then
+                    If ConType = "TCP/IP" Or ConType = "RS232/RS485" Or ConType = "USB Cable" Then
                         Try
                             FkAxControl.EnableDevice(0)
                             'read all information

@@ -48,8 +48,6 @@ Partial Module DeviceUser
         ' Only "CB", "CZ" and "FK" are handled. Any other method adds no rows.
         Select Case s_connect_method
             Case "CB"
-                ' The serial type string here is "RS232/RS485", while the CZ and FK branches
-                ' expect "RS232/485". Each branch matches its own string exactly.
                 If s_connect_type = "TCP/IP" Or s_connect_type = "RS232/RS485" Then
                     Dim CB_SB As AxSB100PCLib.AxSB100PC = Nothing
                     Try
@@ -124,7 +122,7 @@ Partial Module DeviceUser
                     End Try
                 End If
             Case "CZ"
-                If s_connect_type = "TCP/IP" Or s_connect_type = "RS232/485" Or s_connect_type = "USB Cable" Then
+                If s_connect_type = "TCP/IP" Or s_connect_type = "RS232/RS485" Or s_connect_type = "USB Cable" Then
                     Dim axCZKEM1 As zkemkeeper.CZKEM = New zkemkeeper.CZKEM()
                     axCZKEM1 = New zkemkeeper.CZKEM
                     Dim FpCount As Integer = 0
@@ -824,7 +822,7 @@ Partial Module DeviceUser
                 Try
                     Dim fk As AxFKAttendLib.AxFKAttend = Nothing
                     fk = structuser(0)
-                    If s_connect_type = "TCP/IP" Or s_connect_type = "RS232/485" Or s_connect_type = "USB Cable" Then
+                    If s_connect_type = "TCP/IP" Or s_connect_type = "RS232/RS485" Or s_connect_type = "USB Cable" Then
                         Try
                             fk.EnableDevice(0)
                             fk.GetDeviceStatus(1, ViewMaxCount) '取得指紋容量

@@ -75,9 +75,7 @@ Partial Module DeviceUser
             ' nothing and leaves progress at zero.
             Select Case sDeviceConnectType
                 Case "CB"
-                    ' Medium labels are compared exactly. This branch accepts "RS232/RS485", while
-                    ' the CZ and FK branches accept "RS232/485", so a serial caller must pass the
-                    ' spelling of its own device type.
+                    ' Medium labels are compared exactly.
                     If sMachineTypeIp = "TCP/IP" Or sMachineTypeIp = "RS232/RS485" Or sMachineTypeIp = "USB Cable" Then
                         Dim axSB100PC1 As AxSB100PC = Nothing
                         Try
@@ -174,7 +172,7 @@ Partial Module DeviceUser
                     Dim axZKFPEngX2 As New zkemkeeper.CZKEM
                     Dim IdCallFrom As Integer
                     Try
-                        If sMachineTypeIp = "TCP/IP" Or sMachineTypeIp = "RS232/485" Or sMachineTypeIp = "USB Cable" Then
+                        If sMachineTypeIp = "TCP/IP" Or sMachineTypeIp = "RS232/RS485" Or sMachineTypeIp = "USB Cable" Then
                             Try
                                 ' The caller's control must already be connected; this code
                                 ' neither connects nor disconnects it.
@@ -1175,7 +1173,7 @@ Partial Module DeviceUser
                         Dim axFKAttend1 As AxFKAttendLib.AxFKAttend = Nothing
                         axFKAttend1 = DirectCast(DataObject(0), AxFKAttendLib.AxFKAttend)
                         Dim stemplate As String
-                        If sMachineTypeIp = "TCP/IP" Or sMachineTypeIp = "RS232/485" Or sMachineTypeIp = "USB Cable" Then
+                        If sMachineTypeIp = "TCP/IP" Or sMachineTypeIp = "RS232/RS485" Or sMachineTypeIp = "USB Cable" Then
                             Try
                                 ' EnableDevice(0) disables the terminal while its users are read;
                                 ' EnableDevice(1) re-enables it on both the normal and the error

@@ -244,7 +244,7 @@ Namespace SytaToFpDevice
                       zkemCZ = CType(myargs(0), zkemkeeper.CZKEM)
 
                       Select Case Way
-                        Case "TCP/IP", "RS232/485", "USB Cable"
+                        Case "TCP/IP", "RS232/RS485", "USB Cable"
 
                           Try
 
@@ -920,7 +920,7 @@ Namespace SytaToFpDevice
                       FK = CType(myargs(0), AxFKAttendLib.AxFKAttend)
 
                       Select Case Way
-                        Case "TCP/IP", "RS232/485", "USB Cable"
+                        Case "TCP/IP", "RS232/RS485", "USB Cable"
 
                           Try
                             If Pic = True Then

@@ -531,7 +531,7 @@ Module ReadAttLog
 
                     End Try
 
-                ElseIf Att_ConType = "TCP/IP" Or Att_ConType = "RS232/485" Or Att_ConType = "USB Cable" Then
+                ElseIf Att_ConType = "TCP/IP" Or Att_ConType = "RS232/RS485" Or Att_ConType = "USB Cable" Then
                     Try
                         Dim vpdwYear As Integer = 0, vpdwMonth As Integer = 0, vpdwDay As Integer = 0
                         Dim vpdwHour As Integer = 0, vpdwMinute As Integer = 0, vpdwSecond As Integer = 0
@@ -905,7 +905,7 @@ Module ReadAttLog
                     Catch ex As Exception
                     End Try
 
-                ElseIf Att_ConType = "TCP/IP" Or Att_ConType = "RS232/485" Or Att_ConType = "USB Cable" Then
+                ElseIf Att_ConType = "TCP/IP" Or Att_ConType = "RS232/RS485" Or Att_ConType = "USB Cable" Then
                     Try
 
                         Dim DTDate As Date

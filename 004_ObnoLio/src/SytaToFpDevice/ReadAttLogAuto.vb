@@ -389,7 +389,7 @@ Module ReadAttLogAuto
                         reader.Close()
                     Catch ex As Exception
                     End Try
-                ElseIf DeviceConType = "TCP/IP" Or DeviceConType = "RS232/485" Or DeviceConType = "USB Cable" Then
+                ElseIf DeviceConType = "TCP/IP" Or DeviceConType = "RS232/RS485" Or DeviceConType = "USB Cable" Then
                     '-------------------------TCP/IP, RS232/485, USB CALBE----------------
                     Try
                         Dim Year_T As Integer = 0
@@ -660,7 +660,7 @@ Module ReadAttLogAuto
                         Loop
                     Catch ex As Exception
                     End Try
-                ElseIf DeviceConType = "TCP/IP" Or DeviceConType = "RS232/485" Or DeviceConType = "USB Cable" Then
+                ElseIf DeviceConType = "TCP/IP" Or DeviceConType = "RS232/RS485" Or DeviceConType = "USB Cable" Then
                     '--------------TCP/IP - Device Slave_FK ---------
                     Try
                         Dim vtime As Date
