@@ -121,6 +121,9 @@ Module ReadAttLogAuto
     ''' </summary>
     Private Sub bwReadAttLog_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwReadAttLog.DoWork
         'Set CurrentCulture to en-US for read/save to attlog
+        ' The caller's culture is put back at the end: the runtime carries the worker's culture on
+        ' into RunWorkerCompleted, whose export reads dates in the caller's (FormMain's) culture.
+        Dim CallerCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
         Dim DataStr As String = ""
         Dim DeviceSeries As String = ""
@@ -764,6 +767,7 @@ Module ReadAttLogAuto
                     End Try
                 End If
         End Select
+        System.Threading.Thread.CurrentThread.CurrentCulture = CallerCulture
     End Sub
 
     Private Sub bwReadAttLog_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwReadAttLog.ProgressChanged
