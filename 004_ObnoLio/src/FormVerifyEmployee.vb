@@ -46,7 +46,7 @@ Public Class FormVerifyEmployee
         SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Department", "", DT_Department, DT_DepartmentFlag)
 
         ' Events are registered and real-time reading starts only after the connection call.
-        Me.CZKEM_OnlineView.Connect_Net("192.168.1.125", 4370)
+        Me.CZKEM_OnlineView.Connect_Net(System.Configuration.ConfigurationManager.AppSettings("OnlineViewIP"), 4370)
         Me.CZKEM_OnlineView.BASE64 = 0
         Me.CZKEM_OnlineView.RegEvent(1, 32767)
         Me.CZKEM_OnlineView.ReadRTLog(1)
@@ -59,7 +59,7 @@ Public Class FormVerifyEmployee
             If DT_EmpRows("Emp_McId") = EnrollNo Then
                 Label_ID.Text = EnrollNo
                 Label_Name.Text = DT_EmpRows("Emp_Name")
-                Label_Pos.Text = DT_EmpRows("Emp_Position")
+                Label_Pos.Text = DT_EmpRows("Emp_Position").ToString
                 Label_SN.Text = DT_EmpRows("Emp_SN")
                 If SytaToDatabase.QuerySelectCommand.GetTable("Emp_blob", "ALL_EmployeeResume", "WHERE Emp_ID =" & DT_EmpRows("Emp_ID"), DT_Pic, DT_PicFlag) Then
                     Dim MStream As New MemoryStream
