@@ -124,8 +124,8 @@ namespace FKAttendLib
         public int GetEnrollDataWithString(int EnrollNumber, int BackupNumber, ref int Privilege, ref string EnrollData)
         {
             string value = Enroll(Live, EnrollNumber, BackupNumber, ref Privilege);
-            if (value != null && BackupNumber < 10) EnrollData = value;
-            return R(value != null && BackupNumber < 10);
+            if (value != null) EnrollData = value;
+            return R(value != null);
         }
 
         public int PutEnrollData(int EnrollNumber, int BackupNumber, int Privilege, int EnrollData, object Password)

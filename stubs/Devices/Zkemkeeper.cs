@@ -10,6 +10,7 @@ namespace zkemkeeper
 {
     public delegate void _IZKEMEvents_OnAttTransactionExEventHandler(string EnrollNumber, int IsInValid, int AttState, int VerifyMethod, int Year, int Month, int Day, int Hour, int Minute, int Second, int WorkCode);
     public delegate void _IZKEMEvents_OnEnrollFingerExEventHandler(string EnrollNumber, int FingerIndex, int ActionResult, int TemplateLength);
+    public delegate void _IZKEMEvents_OnFingerEventHandler();
 
     public class CZKEM : Clock
     {
@@ -24,6 +25,8 @@ namespace zkemkeeper
         public event _IZKEMEvents_OnAttTransactionExEventHandler OnAttTransactionEx;
         /// <summary>Raised when the finger asked for by StartEnrollEx appears in the clock's file.</summary>
         public event _IZKEMEvents_OnEnrollFingerExEventHandler OnEnrollFingerEx;
+        /// <summary>Raised for each of the three presses an enrolment takes, before OnEnrollFingerEx.</summary>
+        public event _IZKEMEvents_OnFingerEventHandler OnFinger;
 
         public bool SetCommPassword(int CommKey) { commKey = CommKey; return true; }
         public bool Connect_Net(string IPAdd, int Port) { return Open(IPAdd + "_" + Port, commKey); }
@@ -59,6 +62,7 @@ namespace zkemkeeper
             if (u != null && u.Fingers.ContainsKey(enrollFinger))
             {
                 enrollId = null;
+                for (int press = 0; press < 3 && OnFinger != null; press++) OnFinger();
                 if (OnEnrollFingerEx != null) OnEnrollFingerEx(u.Id, enrollFinger, 0, u.Fingers[enrollFinger].Length);
             }
             return Ok;
@@ -245,10 +249,11 @@ namespace zkemkeeper
 
         public bool SetUserGroup(int dwMachineNumber, int dwEnrollNumber, int UserGrp) { return ChangeUser(dwEnrollNumber, u => u.Group = UserGrp); }
 
+        /// <summary>A user's three time zones, "0:0:0" when none was set.</summary>
         public bool GetUserTZStr(int dwMachineNumber, int dwEnrollNumber, ref string TZs)
         {
             Device.User u = UserOf(dwEnrollNumber);
-            if (u != null) TZs = u.TimeZone;
+            if (u != null) TZs = u.TimeZone == "" ? "0:0:0" : u.TimeZone;
             return u != null;
         }
 

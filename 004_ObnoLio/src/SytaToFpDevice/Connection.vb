@@ -105,8 +105,9 @@ Module Connection
 
     ''' <summary>
     ''' Slot n's CZ control is served by DeviceRealTime.AxCZKEMn_OnAttTransactionEx and
-    ''' AxCZKEMn_OnEnrollFingerEx; only slots 0 to 24 have them. The handlers are detached first, so
-    ''' connecting again does not attach them twice.
+    ''' AxCZKEMn_OnEnrollFingerEx; only slots 0 to 24 have them. Every slot's finger presses go to
+    ''' AxCZKEM_OnFinger. The handlers are detached first, so connecting again does not attach them
+    ''' twice.
     ''' </summary>
     Private Sub LiveEvents(ByVal DeviceID As Integer, ByVal Attach As Boolean)
         Dim Slot As Integer = GetOCXnumber(DeviceID)
@@ -121,9 +122,11 @@ Module Connection
             [Delegate].CreateDelegate(GetType(zkemkeeper._IZKEMEvents_OnEnrollFingerExEventHandler), EnrollMethod)
         RemoveHandler CZ.OnAttTransactionEx, OnAtt
         RemoveHandler CZ.OnEnrollFingerEx, OnEnroll
+        RemoveHandler CZ.OnFinger, AddressOf DeviceRealTime.AxCZKEM_OnFinger
         If Attach Then
             AddHandler CZ.OnAttTransactionEx, OnAtt
             AddHandler CZ.OnEnrollFingerEx, OnEnroll
+            AddHandler CZ.OnFinger, AddressOf DeviceRealTime.AxCZKEM_OnFinger
         End If
     End Sub
 
