@@ -30,9 +30,9 @@ Public Class FormGetTimeZone
                 ' Only the first local row with this TZ_ID is checked. Exit For stops the scan
                 ' whether or not its seven day values match.
                 If row1("TZ_ID") = row("Tz_ID") Then
-                    If row1("TZ_Monday") = day(0) AndAlso row1("TZ_Tuesday") = day(1) AndAlso row1("TZ_Wendesday") = day(2) AndAlso _
-                        row1("TZ_Thursday") = day(3) AndAlso row1("TZ_Friday") = day(4) AndAlso row1("TZ_Saturday") = day(5) AndAlso _
-                        row1("TZ_Sunday") = day(6) Then
+                    If row1("TZ_Monday") = day(1) AndAlso row1("TZ_Tuesday") = day(2) AndAlso row1("TZ_Wendesday") = day(3) AndAlso _
+                        row1("TZ_Thursday") = day(4) AndAlso row1("TZ_Friday") = day(5) AndAlso row1("TZ_Saturday") = day(6) AndAlso _
+                        row1("TZ_Sunday") = day(0) Then
                         flag = True
                         ' The day columns take blocks 1 to 6 followed by block 0, so block 0 fills
                         ' the last column.
