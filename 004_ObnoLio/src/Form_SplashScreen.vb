@@ -17,9 +17,13 @@ Public NotInheritable Class Form_SplashScreen
     Private Sub Form_SplashScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ProcessChk As Process
         For Each ProcessChk In Process.GetProcesses()
-            If ProcessChk.ProcessName.ToLower = "SytaTo Software.exe" Then
-                Application.Exit()
-            End If
+            ' A process that ends while the list is read has no name any more.
+            Try
+                If ProcessChk.ProcessName.ToLower = "SytaTo Software.exe" Then
+                    Application.Exit()
+                End If
+            Catch ex As InvalidOperationException
+            End Try
         Next
 
         Label3.Text = "CopyRight@ " & LangText(ObnoLio_Name)
@@ -75,6 +79,9 @@ Public NotInheritable Class Form_SplashScreen
             If ReadConfig() = False Then
                 VarUnKnowDB = True
                 Form_SET_Database.ShowDialog()
+                ' Closing the dialog restarts or ends the program, but under Mono the quit that
+                ' Application.Exit posts from the dialog never reaches this loop.
+                End
             End If
         ElseIf ProgressBar1.Value <= 40 Then
             Loading.Text = "Loading Algorithm....."

@@ -18,28 +18,6 @@ Public Class ResourceTests
         ObnoLio.Var_NowAdmin = "admin"
     End Sub
 
-    ''' <summary>
-    ''' Runs the form's own handler, as its button does.
-    ''' </summary>
-    Private Shared Sub Press(ByVal form As Form, ByVal handler As String)
-        form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
-    ''' Runs action, closing each message box it brings up.
-    ''' </summary>
-    Private Shared Sub Answering(ByVal action As Action)
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If f.Modal Then f.Close()
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub EveryFormIsMadeWithItsResources()
         LoggedIn()

@@ -20,10 +20,6 @@ Public Class ScreenTests2
         ObnoLio.Var_NowAdmin = "admin"
     End Sub
 
-    Private Shared Sub Press(ByVal form As Form, ByVal handler As String)
-        form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' Files a clock, adds it as FormDeviceManage does and connects it in the connection window
     ''' that FormMain's menu opens, which leaves its grid in Var_DGVConnection with the clock's row

@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Mono.Data.Sqlite
 
 ' The program keeps its state in globals (connection string, logged-in administrator): one test at a time.
@@ -11,7 +13,8 @@ Public Module TestSupport
 
     ''' <summary>
     ''' Makes a new database file from SytaToDB.sql (the schema and first rows that ship with the
-    ''' program) and points the program's connection string at it, as the splash screen does.
+    ''' program) and points the program's connection string, and the config file's as read, at
+    ''' it, as the splash screen does.
     ''' </summary>
     Public Function FreshDatabase() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "obnolio-tests")
@@ -25,6 +28,14 @@ Public Module TestSupport
             End Using
         End Using
         ObnoLio.App_strConnection = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file & ";Jet OLEDB:Database Password=;"
+        ' The forms that read the config file's connection string (as the splash screen leaves it)
+        ' get it from where Mono keeps the file once read.
+        Dim Setting As Configuration.ConnectionStringSettings = Configuration.ConfigurationManager.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString")
+        If Setting Is Nothing Then
+            Configuration.ConfigurationManager.ConnectionStrings.Add(New Configuration.ConnectionStringSettings("ObnoLio.My.MySettings.SytaToConnectionString", ObnoLio.App_strConnection))
+        Else
+            Setting.ConnectionString = ObnoLio.App_strConnection
+        End If
         Return file
     End Function
 
@@ -39,6 +50,54 @@ Public Module TestSupport
         Assert.True(ObnoLio.SytaToDatabase.QuerySelectCompare.CheckUser(Name, Password, Login, Privilege))
         ObnoLio.VerifyDatabaseVersion()
         ObnoLio.Var_NowAdmin = Login
+    End Sub
+
+    ''' <summary>
+    ''' Runs Action as a click does; each modal window it opens, also from inside another one, is
+    ''' handed once to Reply (with its text: a message box's text, else the title), which works it
+    ''' as the user would and returns True, or False to have it closed. What Reply throws closes
+    ''' its window and is thrown here. Gives the texts of the windows met.
+    ''' </summary>
+    Public Function Answering(ByVal Action As Action, Optional ByVal Reply As Func(Of Form, String, Boolean) = Nothing) As List(Of String)
+        Dim Met As New List(Of String)
+        Dim Seen As New HashSet(Of Form)
+        Dim Failure As Exception = Nothing
+        Using Clock As New Timer With {.Interval = 50}
+            AddHandler Clock.Tick, Sub()
+                                       For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Seen.Add(f)).ToArray()
+                                           Dim Field As FieldInfo = Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                           Dim Text As String = If(Field Is Nothing, Dialog.Text, CStr(Field.GetValue(Dialog)))
+                                           Met.Add(Text)
+                                           ' Answered from the dialog's own loop, where the clock goes on ticking.
+                                           Dialog.BeginInvoke(Sub()
+                                                                  Try
+                                                                      If Reply Is Nothing OrElse Not Reply(Dialog, Text) Then Dialog.Close()
+                                                                  Catch ex As Exception
+                                                                      Failure = If(Failure, ex)
+                                                                      Dialog.Close()
+                                                                  End Try
+                                                              End Sub)
+                                       Next
+                                   End Sub
+            Clock.Start()
+            Action()
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception("Answering a dialog failed", Failure)
+        Return Met
+    End Function
+
+    Public Sub Answering(ByVal Action As Action, ByVal Answer As Action(Of Form))
+        Answering(Action, Function(Dialog As Form, Text As String)
+                              Answer(Dialog)
+                              Return True
+                          End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the form's own handler, as its button does.
+    ''' </summary>
+    Public Sub Press(ByVal Form As Form, ByVal Handler As String)
+        Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, New Object() {Form, EventArgs.Empty})
     End Sub
 
 End Module
