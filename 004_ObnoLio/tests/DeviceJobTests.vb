@@ -37,10 +37,6 @@ Public Class DeviceJobTests
         Main.Hide()
     End Sub
 
-    Private Shared Sub Press(ByVal Target As Object, ByVal Handler As String)
-        Target.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {Target, EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' Presses the button and returns the window it opened inside FormMain.
     ''' </summary>
@@ -50,38 +46,22 @@ Public Class DeviceJobTests
     End Function
 
     ''' <summary>
-    ''' Runs Action; each modal window it opens is handed to Answer and then closed, unless it closed
-    ''' itself. A message box with a Yes button is answered Yes. A failed answer fails the test. The
-    ''' windows are disposed at the end: a closed dialog outliving its owner breaks Mono's finalizer.
+    ''' Answering, with message boxes answered Yes and each window closed after Answer; the windows
+    ''' are disposed at the end, as a closed dialog outliving its owner breaks Mono's finalizer.
     ''' </summary>
     Private Shared Sub Modal(ByVal Action As Action, ByVal Answer As Action(Of Form))
-        Dim Seen As New HashSet(Of Form), Shown As New HashSet(Of Form)
-        Dim Failure As Exception = Nothing
-        Using T As New Timer With {.Interval = 50}
-            AddHandler T.Tick, Sub()
-                                   Seen.RemoveWhere(Function(f) Not f.Visible)
-                                   For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not Seen.Contains(x)).ToArray()
-                                       Seen.Add(F)
-                                       Shown.Add(F)
-                                       F.BeginInvoke(New Action(Sub()
-                                                                    Dim Yes As Button = F.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes")
-                                                                    If Yes IsNot Nothing Then Yes.PerformClick() : Exit Sub
-                                                                    Try
-                                                                        Answer(F)
-                                                                    Catch ex As Exception
-                                                                        Failure = If(Failure, ex)
-                                                                    End Try
-                                                                    If F.Visible Then F.Close()
-                                                                End Sub))
-                                   Next
-                               End Sub
-            T.Start()
-            Action()
-        End Using
-        For Each F As Form In Shown
-            F.Dispose()
-        Next
-        If Failure IsNot Nothing Then Throw New Exception("In a modal window", Failure)
+        Dim Shown As New List(Of Form)
+        Try
+            Answering(Action, Function(F As Form, Text As String)
+                                  Shown.Add(F)
+                                  Dim Yes As Button = F.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes")
+                                  If Yes IsNot Nothing Then Yes.PerformClick() : Return True
+                                  Answer(F)
+                                  Return False
+                              End Function)
+        Finally
+            Shown.ForEach(Sub(F) F.Dispose())
+        End Try
     End Sub
 
     Private Shared Function WaitFor(ByVal Done As Func(Of Boolean)) As Boolean
