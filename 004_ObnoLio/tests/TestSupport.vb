@@ -17,6 +17,16 @@ Public Module TestSupport
     ''' it, as the splash screen does.
     ''' </summary>
     Public Function FreshDatabase() As String
+        ' Each test starts the program's windows anew, as a new start does: the default instances
+        ' (My.Forms) that earlier tests left, made on other threads of the runner, are dropped.
+        Dim Forms As Object = ObnoLio.My.MyProject.Forms
+        For Each Field As FieldInfo In Forms.GetType().GetFields().Where(Function(f) f.Name.StartsWith("m_"))
+            Dim Window As Form = TryCast(Field.GetValue(Forms), Form)
+            If Window IsNot Nothing Then
+                Window.Dispose()
+                Field.SetValue(Forms, Nothing)
+            End If
+        Next
         Dim dir As String = Path.Combine(Path.GetTempPath(), "obnolio-tests")
         Directory.CreateDirectory(dir)
         Dim file As String = Path.Combine(dir, Guid.NewGuid().ToString("N") & ".mdb")
