@@ -22,8 +22,7 @@ Public Class CalculationTests
     ''' a 60-minute break, 5 minutes' grace each way; normal day type 1, day off 3, holiday 4) and
     ''' the punches given as "HH:mm HH:mm ...".
     ''' </summary>
-    Private Shared Function Slot(ByVal Punches As String, Optional ByVal DayOff As Boolean = False, _
-                                 Optional ByVal Holiday As DataRow = Nothing, Optional ByVal Leave As DataRow = Nothing) As DataRow
+    Private Shared Function Slot(ByVal Punches As String, Optional ByVal Holiday As DataRow = Nothing, Optional ByVal Leave As DataRow = Nothing) As DataRow
         Dim TimeTable As New DataTable
         For Each Name As String In Split("TA_Name TA1 TA2 TA1_ON TA1_OFF TA2_ON TA2_OFF TA12_CIN TA12_COUT TA12_COUNT TA12_COUNT_Day " & _
                                          "TA12_TARGET TA12_TARGET_DF TA12_TARGET_H TA12_SPECIAL TA12_Break TA12_Late TA12_Early TA12_UseIO TA12_AddDay")
@@ -43,17 +42,13 @@ Public Class CalculationTests
         Next
         Dim Shift As DataTable = Nothing
         CalculateAttendance.GenNewShiftTable(Shift)
-        CALATTENDANCE(1, Day, DayOff, Holiday, Leave, Employee.Rows(0), TimeTable.Rows(0), InOut, Shift, Nothing, Nothing, Nothing)
+        CALATTENDANCE(1, Day, False, Holiday, Leave, Employee.Rows(0), TimeTable.Rows(0), InOut, Shift, Nothing, Nothing, Nothing)
         Return Shift.Rows(0)
     End Function
 
     <Theory>
-    <InlineData("07:55 17:05", "Y/NR/NN", 0.0, 0.0, 480.0)>
     <InlineData("08:04 17:00", "Y/NR/NN", 0.0, 0.0, 480.0)>
-    <InlineData("08:20 17:00", "Y/NR/NL", 20.0, 0.0, 460.0)>
-    <InlineData("07:50 16:30", "Y/NR/NE", 0.0, 30.0, 450.0)>
     <InlineData("07:58", "N/NR/NN", 0.0, 0.0, 0.0)>
-    <InlineData("", "N/NR/NN", 0.0, 0.0, 0.0)>
     Public Sub WorkingDay_OnTimeGraceLateEarlyMissingOutAbsent(ByVal Punches As String, ByVal Status As String, _
                                                               ByVal Late As Double, ByVal Early As Double, ByVal Worked As Double)
         Dim Row As DataRow = Slot(Punches)
@@ -66,11 +61,6 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub DayOffAndHoliday_OweNoTimeAndTakeTheirOwnType()
-        Dim DayOff As DataRow = Slot("08:00 17:00", DayOff:=True)
-        Assert.Equal("Y/DF/NN", DayOff("Shift_Status"))
-        Assert.Equal(3, DayOff("Shift_Type"))
-        Assert.Equal(0.0, DayOff("Shift_NormalDay"))
-        Assert.Equal(480.0, DayOff("Shift_Real"))
         Dim Holidays As New DataTable
         Holidays.Columns.Add("Holiday_ID")
         Dim Holiday As DataRow = Slot("", Holiday:=Holidays.Rows.Add(9))

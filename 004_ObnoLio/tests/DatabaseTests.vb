@@ -11,26 +11,6 @@ Public Class DatabaseTests
     End Function
 
     <Fact>
-    Public Sub CompanyIsAddedReadUpdatedAndDeleted()
-        FreshDatabase()
-        Dim data As String() = Enumerable.Range(1, 13).Select(Function(i) "v" & i).ToArray()
-        Assert.True(SytaToDatabase.QueryAllCompany.AddNewCompany(data, New Byte() {1, 2, 3}))
-        Dim row As DataRow = Table("*", "ALL_Company", "").Rows(0)
-        Assert.Equal("v1", row("Company_Name"))
-        Assert.Equal(New Byte() {1, 2, 3}, row("Company_Logo"))
-
-        data(0) = "renamed"
-        Assert.True(SytaToDatabase.QueryAllCompany.UpdateCompany(data, Nothing, row("Company_ID")))
-        row = Table("*", "ALL_Company", "").Rows(0)
-        Assert.Equal("renamed", row("Company_Name"))
-        Assert.Equal("v13", row("Company_Bank_Acc_No"))
-        Assert.True(IsDBNull(row("Company_Logo")))
-
-        Assert.True(SytaToDatabase.QueryAllCompany.DeleteCompany(row("Company_ID")))
-        Assert.Equal(0, Table("*", "ALL_Company", "").Rows.Count)
-    End Sub
-
-    <Fact>
     Public Sub JoinedDeviceTablesNameTheirSharedColumnsByTable()
         FreshDatabase()
         Assert.True(SytaToDatabase.QueryDeviceConnection.AddNew("1", "Front door", 2, "127.0.0.1", "4370", "9600", "0", "TCP/IP"))

@@ -4,8 +4,9 @@ Imports ObnoLio.SytaToDatabase
 Imports ObnoLio.SytaToFpDevice
 
 ''' <summary>
-''' The clock families through the program's own device code (Connection, ReadAttLog, DeviceUser),
-''' against the stand-in clocks: one text file per clock in the folder OBNOLIO_DEVICES names.
+''' The branches of the program's own device code (Connection, ReadAttLog) that the device jobs
+''' from FormMain's menu (DeviceJobTests) do not take, against the stand-in clocks: one text file
+''' per clock in the folder OBNOLIO_DEVICES names.
 ''' </summary>
 Public Class DeviceTests
 
@@ -61,13 +62,11 @@ Public Class DeviceTests
     End Function
 
     ''' <summary>
-    ''' Each family's branch of ReadAttLog, run as FormReadAttLog runs it; the program keeps the time
-    ''' to the minute. The FK clock reports verify modes offset by 32: 33 is a finger. Serial clocks
-    ''' are read under the type FormDeviceManage stores.
+    ''' Serial clocks (the connection type FormDeviceManage stores) of each family connect through
+    ''' their COM port and are read as FormReadAttLog reads them; the program keeps the time to the
+    ''' minute. The FK clock reports verify modes offset by 32: 33 is a finger.
     ''' </summary>
     <Theory>
-    <InlineData("CZ", "127.0.0.1", "4370", "1", "TCP/IP")>
-    <InlineData("FK", "127.0.0.2", "5005", "33", "TCP/IP")>
     <InlineData("CZ", "", "1", "1", "RS232/RS485")>
     <InlineData("FK", "", "2", "33", "RS232/RS485")>
     Public Sub RecordsInTheClockGoIntoAttInOut(ByVal Series As String, ByVal IP As String, ByVal Port As String, ByVal Verify As String, ByVal Type As String)
@@ -77,30 +76,6 @@ Public Class DeviceTests
         Assert.Equal(1, InOut.Rows.Count)
         Assert.Equal("E007", InOut.Rows(0)("Emp_ID").ToString)
         Assert.Equal(#5/1/2024 8:01:00 AM#, CDate(InOut.Rows(0)("Emp_InOut")))
-    End Sub
-
-    <Fact>
-    Public Sub CbEmployeeSentToTheClockIsStoredThere()
-        QueryAllEmployee.AddNewEmployee(21, "E021", "Cy", 1, "1", "Cy", "", 0, 0, 1, "1:0:0", 0, True)
-        Dim Clock As DataGridView = ConnectedClock("CB", "127.0.0.3", "5005", "")
-        ' The ticks of FormUserPc2Mc: the device and the employee to send.
-        Dim Devices As New DataGridView With {.AllowUserToAddRows = False}
-        Dim Users As New DataGridView With {.AllowUserToAddRows = False}
-        Devices.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = "Tick"})
-        Devices.Columns.Add("Deviceid", "Deviceid")
-        Devices.Rows.Add(True, Clock.Rows(0).Cells("DeviceID").Value)
-        Users.Columns.Add("PcUserTick", "PcUserTick")
-        Users.Columns.Add("PcUserMcSN", "PcUserMcSN")
-        Users.Rows.Add(True, "21")
-
-        DeviceUser.SetUserInfo(Clock, Devices, Users, False)
-
-        ' The clock's file is read once the upload is done, not while it is written.
-        Dim Deadline As Date = Now.AddSeconds(30)
-        Do
-            Application.DoEvents()
-        Loop Until ObnoLio.My.MyProject.Forms.FormUserPc2Mc.LblStatusPrefix.Text.StartsWith("Upload successfully") Or Now > Deadline
-        Assert.Contains("user" & vbTab & "21" & vbTab & "Cy" & vbTab, File.ReadAllText(Path.Combine(Folder, "127.0.0.3_5005.txt")))
     End Sub
 
     ''' <summary>

@@ -1,10 +1,9 @@
-Imports Mono.Data.Sqlite
 Imports ObnoLio
 Imports ObnoLio.SytaToDatabase
 
 ''' <summary>
-''' The query classes written from their callers, run on a fresh copy of the program's database.
-''' Assumes the seed rows hold the administrator admin/admin and no registration code.
+''' The query classes written from their callers, run on a fresh copy of the program's database:
+''' the rules of the rows no job test reaches through a screen.
 ''' </summary>
 Public Class QueryTests
 
@@ -69,20 +68,6 @@ Public Class QueryTests
         Assert.Equal("H2", dt.Rows(0)("EmpWork_DayIDstr"))
     End Sub
 
-    ' Group time zones: the three time zone IDs are stored as "a:b:c", as the device upload reads them.
-    <Fact>
-    Public Sub GroupTimeZoneIsSaved()
-        Using cn As New SqliteConnection("Data Source=" & FreshDatabase())
-            cn.Open()
-            Call New SqliteCommand("INSERT INTO Device_GroupTimeZone(Gz_ID,Gz_Name,Gz_TzStr) VALUES (99,'G','0:0:0')", cn).ExecuteNonQuery()
-        End Using
-        Assert.True(QueryGroupTimeZone.Update(99, "Day", New Integer() {3, 0, 7}))
-        Dim r As DataRow = Rows("Device_GroupTimeZone", "WHERE Gz_ID = 99").Rows(0)
-        Assert.Equal("Day", r("Gz_Name"))
-        Assert.Equal("3:0:7", r("Gz_TzStr"))
-        Assert.False(QueryGroupTimeZone.Update(99, "Day", New Integer() {3}))
-    End Sub
-
     ' Database upgrade (Module_VerifyDB) adds and updates settings with fewer than five values.
     <Fact>
     Public Sub SettingWithFewerValuesIsSaved()
@@ -92,51 +77,6 @@ Public Class QueryTests
         Dim r As DataRow = Rows("App_SoftSetting", "WHERE Cf_Name = 'Test_Setting'").Rows(0)
         Assert.Equal("Yes", r("Cf_Value1"))
         Assert.Equal("", r("Cf_Value2"))
-    End Sub
-
-    ' Login: the seeded administrator gets in and becomes the logged-in one; a wrong password or
-    ' a name in other case does not.
-    <Fact>
-    Public Sub LoginAcceptsOnlyTheExactAdministrator()
-        FreshDatabase()
-        Dim name As String = ""
-        Dim priv() As Boolean = Nothing
-        Assert.False(QuerySelectCompare.CheckUser("admin", "wrong", name, priv))
-        Assert.False(QuerySelectCompare.CheckUser("ADMIN", "admin", name, priv))
-        Assert.Null(priv)
-        Assert.True(QuerySelectCompare.CheckUser("admin", "admin", name, priv))
-        Assert.Equal("admin", name)
-        Assert.NotNull(priv)
-        Assert.Same(priv, Var_Grobal.Var_AppPrivilege)
-        Assert.Equal("admin", Var_Grobal.Var_Admin_Name)
-        Assert.NotNull(Var_Grobal.Var_AppAdminViewer)
-    End Sub
-
-    ' Licence: with no registration code stored, this machine's code and an empty one are refused
-    ' and the program stays "Unregister".
-    <Fact>
-    Public Sub RegisterCheckRefusesWithoutRegistration()
-        FreshDatabase()
-        Dim regName As String = "Unregister"
-        Dim code As String = CalculateMD5("1A2B" & "SALT_PART_A" & "1C3D" & "SALT_PART_B", New System.Text.ASCIIEncoding)
-        Assert.False(QuerySelectCompare.CheckRegister(regName, code))
-        Assert.False(QuerySelectCompare.CheckRegister(regName, ""))
-        Assert.Equal("Unregister", regName)
-    End Sub
-
-    ' Combo boxes: fixed lists get IDs 0, 1, 2...; lists from a table keep their own IDs, and a
-    ' table passed in already filled is replaced.
-    <Fact>
-    Public Sub ComboTablesCarryIdAndText()
-        Dim dt As New DataTable
-        Module_ComboBox.GenDataComboBox(3, {"", "Round", "Condition"}, dt)
-        Assert.Equal(3, dt.Rows.Count)
-        Assert.Equal(2, dt.Rows(2)("Combo_ID"))
-        Assert.Equal("Condition", dt.Rows(2)("Combo_Text"))
-        Module_ComboBox.GenDataComboBoxFromDB(2, {0, 14}, {"", "Model"}, dt)
-        Assert.Equal(2, dt.Rows.Count)
-        Assert.Equal(14, dt.Rows(1)("Combo_ID"))
-        Assert.Equal("Model", dt.Rows(1)("Combo_Text"))
     End Sub
 
 End Class

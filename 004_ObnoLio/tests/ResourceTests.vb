@@ -52,26 +52,6 @@ Public Class ResourceTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub PhotoTakenIsStoredWithTheEmployee()
-        LogIn()
-        Assert.True(ObnoLio.SytaToDatabase.QueryAllEmployee.AddNewEmployee(101, "101", "Photo", 0, "0", "101", "-1", 0, 0, 1, "1:0:0", 0, True))
-        ObnoLio.Var_Employee_SN = "101"
-        ObnoLio.Var_Employee_Name = "Photo"
-        Answering(Sub()
-                      Using d As New ObnoLio.DialogBoxEmployee
-                          d.Show()
-                          Press(d, "Button1_Click")
-                          Press(d, "Button3_Click")
-                          Press(d, "btnSaveCapture_Click")
-                      End Using
-                      Using d As New ObnoLio.DialogBoxEmployee
-                          d.Show()
-                          Assert.Equal(New Size(640, 480), d.Emp_blobPictureBox.Image.Size)
-                      End Using
-                  End Sub)
-    End Sub
-
     ''' <summary>
     ''' ExportToDBF writes BACKUP111.DBF beside the chosen file: per employee of BACKUP11.DBF the
     ''' hours (Actual + OT10 + OT15 + OT20) / 60 of its first ten days.

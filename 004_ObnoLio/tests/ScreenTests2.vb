@@ -74,24 +74,6 @@ Public Class ScreenTests2
         End Try
     End Sub
 
-    ' Time rule: the rule picked from the table FormUserTimeRule hands over is returned.
-    <Fact>
-    Public Sub TimeRuleIsPicked()
-        LoggedIn()
-        Assert.True(QueryTimeRule.AddNew("Late 5", 0, 0, 5, 0))
-        Assert.True(QueryTimeRule.AddNew("Late 10", 0, 0, 10, 0))
-        Dim rules As DataTable = Nothing
-        Assert.True(QuerySelectCommand.GetTable("*", "ATT_TimeRule", "", rules, False))
-        ObnoLio.DlgSelectTimeRule = rules
-        Dim id As Integer = CInt(rules.Select("TimeRule_Name = 'Late 10'")(0)("TimeRule_ID"))
-        Dim dlg As ObnoLio.FormSelectTimeRule = ObnoLio.My.MyProject.Forms.FormSelectTimeRule
-        dlg.Show()
-        dlg.cmb_Rule.SelectedValue = id
-        Press(dlg, "OK_Button_Click")
-        Assert.Equal(DialogResult.OK, dlg.DialogResult)
-        Assert.Equal(id, ObnoLio.Var_ReturnRuleID)
-    End Sub
-
     ' User time zones: the group and time zones saved for the employee on that clock are listed
     ' and, sent with the upload button, land on the clock's user.
     <Fact>

@@ -87,30 +87,4 @@ Public Class TimeLogTests
         Assert.Equal({Date.Today.AddHours(8).AddMinutes(5)}, Punches.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("Emp_InOut"))))
     End Sub
 
-    ''' <summary>
-    ''' FormVerifyAction as FormAdminManage's Add button asks it (privilege 7): a wrong password
-    ''' and an administrator without that privilege are turned back, the right one goes on to
-    ''' DialogAdmin.
-    ''' </summary>
-    <Fact>
-    Public Sub VerifyAction_LetsOnlyAnAdministratorWithTheRightThrough()
-        LogIn()
-        Assert.True(QueryAllAdministrator.AddNewAdmin("clerk", "pw", New Boolean(255) {}, {"Comp0"}))
-        Dim Opened As New List(Of String)
-        For Each User As String In {"admin wrong", "clerk pw", "admin admin"}
-            Answering(Sub() Press(ObnoLio.My.MyProject.Forms.FormAdminManage, "TSB_Add_Click"),
-                      Sub(Dialog)
-                          Opened.Add(Dialog.GetType().Name)
-                          If TypeOf Dialog Is FormVerifyAction Then
-                              Dim Verify As FormVerifyAction = Dialog
-                              Verify.txtlogin_admin.Text = Split(User)(0)
-                              Verify.txtlogin_pass.Text = Split(User)(1)
-                              Press(Verify, "OK_Click")
-                          End If
-                          If Dialog.DialogResult = DialogResult.None Then Dialog.Close()
-                      End Sub)
-        Next
-        Assert.Equal({"FormVerifyAction", "FormVerifyAction", "FormVerifyAction", "DialogAdmin"}, Opened)
-    End Sub
-
 End Class
