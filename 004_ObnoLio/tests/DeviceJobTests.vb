@@ -46,19 +46,16 @@ Public Class DeviceJobTests
     End Function
 
     ''' <summary>
-    ''' Answering, with message boxes answered Yes and each window closed after Answer; the windows
-    ''' are disposed at the end, as a closed dialog outliving its owner breaks Mono's finalizer.
+    ''' Answering, with the windows Answer worked disposed at the end, as a closed dialog outliving
+    ''' its owner breaks Mono's finalizer.
     ''' </summary>
     Private Shared Sub Modal(ByVal Action As Action, ByVal Answer As Action(Of Form))
         Dim Shown As New List(Of Form)
         Try
-            Answering(Action, Function(F As Form, Text As String)
+            Answering(Action, Sub(F As Form)
                                   Shown.Add(F)
-                                  Dim Yes As Button = F.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes")
-                                  If Yes IsNot Nothing Then Yes.PerformClick() : Return True
                                   Answer(F)
-                                  Return False
-                              End Function)
+                              End Sub)
         Finally
             Shown.ForEach(Sub(F) F.Dispose())
         End Try

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports ObnoLio
 Imports ObnoLio.SytaToDatabase
@@ -10,33 +9,6 @@ Imports ObnoLio.SytaToDatabase
 ''' dialogs, and each window that then comes up (dialog or message box) is answered in turn.
 ''' </summary>
 Public Class PeopleTests
-
-    ''' <summary>
-    ''' Runs Action. Each modal window it brings up gets the next answer, once the window is up;
-    ''' windows beyond the answers, or still up 30 seconds after theirs, are closed.
-    ''' </summary>
-    Private Shared Sub Answering(ByVal Action As Action, ByVal ParamArray Answers() As Action(Of Form))
-        Dim Queue As New Queue(Of Action(Of Form))(Answers)
-        Dim Seen As New Dictionary(Of Form, Date)
-        Using Ticker As New Timer With {.Interval = 50}
-            AddHandler Ticker.Tick, Sub()
-                                        For Each Gone As Form In Seen.Keys.Where(Function(Window) Not Window.Visible).ToArray()
-                                            Seen.Remove(Gone)
-                                        Next
-                                        For Each Window As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToArray()
-                                            If Not Seen.ContainsKey(Window) Then
-                                                Seen(Window) = Now
-                                                Dim Answer As Action(Of Form) = If(Queue.Count > 0, Queue.Dequeue(), New Action(Of Form)(Sub(w) w.Close()))
-                                                Window.BeginInvoke(Answer, Window)
-                                            ElseIf Now > Seen(Window).AddSeconds(30) Then
-                                                Window.Close()
-                                            End If
-                                        Next
-                                    End Sub
-            Ticker.Start()
-            Action()
-        End Using
-    End Sub
 
     ''' <summary>
     ''' Presses the message box's button with this text.
@@ -73,10 +45,6 @@ Public Class PeopleTests
                    CType(Window, DialogBoxDepartment).OK_Button.PerformClick()
                End Sub
     End Function
-
-    Private Shared Sub Press(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
-        Target.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {Target, If(e, EventArgs.Empty)})
-    End Sub
 
     ''' <summary>
     ''' Opens the window as FormMain's menu item does, in the program's culture (FormMain's Load
@@ -162,14 +130,14 @@ Public Class PeopleTests
     Public Sub Administrators_AddedGivenRightsRenamedAndDeleted()
         Dim Sales As Integer = LoggedInWith("Sales")(0)
         Dim Admins As FormAdminManage = Open(Of FormAdminManage)("Menu1_Admin_Click")
-        Answering(Sub() Admins.TSB_Add.PerformClick(), Verified(), NewAdmin("clerk", "pw"))
+        Answering(Sub() Admins.TSB_Add.PerformClick(), InTurn(Verified(), NewAdmin("clerk", "pw")))
         Assert.Equal({"admin", "clerk"}, Names(Admins.DgvAdmins, 0))
 
         ' The clerk may add employees (node 73) and sees Sales, nothing more.
         Pick(Admins, "clerk")
         FindNode(Admins.TreeViewPrivilege.Nodes, Function(Node) CStr(Node.Tag) = "73").Checked = True
         FindNode(Admins.TreeViewDepartment.Nodes, Function(Node) CStr(Node.Tag) = "Dept" & Sales).Checked = True
-        Answering(Sub() Admins.ButtonSave.PerformClick(), Verified(), Choose("OK"), Choose("No"))
+        Answering(Sub() Admins.ButtonSave.PerformClick(), InTurn(Verified(), Choose("OK"), Choose("No")))
         Dim Privilege() As Boolean = LoggedInAs("clerk", "pw")
         Assert.True(Privilege(73))
         Assert.False(Privilege(7))
@@ -178,20 +146,20 @@ Public Class PeopleTests
         LoggedInAs("admin", "admin")
 
         Pick(Admins, "clerk")
-        Answering(Sub() Admins.TSB_Edit.PerformClick(), Verified(), Sub(Window)
-                                                                        Dim Dialog As DialogAdminEdit = Window
-                                                                        Dialog.TxtName.Text = "cashier"
-                                                                        Dialog.TxtOldPassword.Text = "pw"
-                                                                        Dialog.TxtNewPassword.Text = "pw2"
-                                                                        Dialog.TxtAgain.Text = "pw2"
-                                                                        Dialog.OK_Button.PerformClick()
-                                                                    End Sub)
+        Answering(Sub() Admins.TSB_Edit.PerformClick(), InTurn(Verified(), Sub(Window)
+                                                                               Dim Dialog As DialogAdminEdit = Window
+                                                                               Dialog.TxtName.Text = "cashier"
+                                                                               Dialog.TxtOldPassword.Text = "pw"
+                                                                               Dialog.TxtNewPassword.Text = "pw2"
+                                                                               Dialog.TxtAgain.Text = "pw2"
+                                                                               Dialog.OK_Button.PerformClick()
+                                                                           End Sub))
         Assert.Equal({"admin", "cashier"}, Names(Admins.DgvAdmins, 0))
         Assert.True(LoggedInAs("cashier", "pw2")(73))
         LoggedInAs("admin", "admin")
 
         Pick(Admins, "cashier")
-        Answering(Sub() Admins.TSB_Delete.PerformClick(), Choose("OK"), Verified(), Choose("OK"))
+        Answering(Sub() Admins.TSB_Delete.PerformClick(), InTurn(Choose("OK"), Verified(), Choose("OK")))
         Assert.Equal({"admin"}, Names(Admins.DgvAdmins, 0))
     End Sub
 
@@ -204,10 +172,10 @@ Public Class PeopleTests
         LogIn()
         Assert.True(QueryAllAdministrator.AddNewAdmin("clerk", "pw", New Boolean(255) {}, New String() {"Comp0"}))
         Dim Admins As FormAdminManage = Open(Of FormAdminManage)("Menu1_Admin_Click")
-        Answering(Sub() Admins.TSB_Add.PerformClick(), Verified("clerk", "pw"), NewAdmin("intruder", "x"))
-        Answering(Sub() Admins.TSB_Add.PerformClick(), Verified("admin", "wrong"), NewAdmin("intruder", "x"))
+        Answering(Sub() Admins.TSB_Add.PerformClick(), InTurn(Verified("clerk", "pw"), NewAdmin("intruder", "x")))
+        Answering(Sub() Admins.TSB_Add.PerformClick(), InTurn(Verified("admin", "wrong"), NewAdmin("intruder", "x")))
         Pick(Admins, "admin")
-        Answering(Sub() Admins.TSB_Delete.PerformClick(), Choose("OK"), Verified(), Choose("OK"))
+        Answering(Sub() Admins.TSB_Delete.PerformClick(), InTurn(Choose("OK"), Verified(), Choose("OK")))
         Assert.Equal({"admin", "clerk"}, Names(Admins.DgvAdmins, 0))
     End Sub
 
@@ -248,14 +216,14 @@ Public Class PeopleTests
         Dim Tree As TreeView = Depts.TreeViewDepartment
         For Each Pair As String() In {New String() {"Acme", "Sales"}, New String() {"Sales", "North"}}
             Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = Pair(0))
-            Answering(Sub() Depts.TSB_Add.PerformClick(), Named(Pair(1)))
+            Answering(Sub() Depts.TSB_Add.PerformClick(), InTurn(Named(Pair(1))))
         Next
         Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "North")
-        Answering(Sub() Depts.Tsb_Edit.PerformClick(), Named("North 2"))
+        Answering(Sub() Depts.Tsb_Edit.PerformClick(), InTurn(Named("North 2")))
         Assert.Equal("North 2", Tree.Nodes(0).Nodes(0).Nodes(0).Text)
 
         Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "Sales")
-        Answering(Sub() Depts.TSB_Delete.PerformClick(), Choose("Yes"))
+        Answering(Sub() Depts.TSB_Delete.PerformClick(), InTurn(Choose("Yes")))
         Assert.Empty(Tree.Nodes(0).Nodes)
         Assert.Equal(0, Table("ALL_Department").Rows.Count)
     End Sub
@@ -271,13 +239,13 @@ Public Class PeopleTests
         Dim Depts As FormDepartment = Open(Of FormDepartment)("Menu3_Dept_Click")
         For Each Name As String In {"North", "Sales"}
             Depts.TreeViewDepartment.SelectedNode = FindNode(Depts.TreeViewDepartment.Nodes, Function(Node) Node.Text = Name)
-            Answering(Sub() Depts.TSB_Delete.PerformClick(), Choose("Yes"))
+            Answering(Sub() Depts.TSB_Delete.PerformClick(), InTurn(Choose("Yes")))
             Assert.Equal(LangText("Also contains information on employees. Not allowed to delete."), Depts.tsbl_prefix.Text)
         Next
-        Answering(Sub() Depts.TSB_Add.PerformClick(), Sub(Window)
-                                                          Named("")(Window)
-                                                          CType(Window, DialogBoxDepartment).Cancel_Button.PerformClick()
-                                                      End Sub, Choose("OK"))
+        Answering(Sub() Depts.TSB_Add.PerformClick(), InTurn(Sub(Window)
+                                                                 Named("")(Window)
+                                                                 CType(Window, DialogBoxDepartment).Cancel_Button.PerformClick()
+                                                             End Sub, Choose("OK")))
         Assert.Equal(2, Table("ALL_Department").Rows.Count)
     End Sub
 
@@ -290,32 +258,32 @@ Public Class PeopleTests
         LoggedInWith("Sales")
         Dim Staff As FormEmployee = Open(Of FormEmployee)("Menu3_Employee_Click")
         Staff.TreeViewEmployee.SelectedNode = FindNode(Staff.TreeViewEmployee.Nodes, Function(Node) Node.Text = "Sales")
-        Answering(Sub() Staff.TSB_Add.PerformClick(), Sub(Window)
-                                                          Dim Dialog As DialogBoxNewEmployee = Window
-                                                          Dialog.Emp_SNTextBox.Text = "15"
-                                                          Dialog.Emp_Name_TextBox.Text = "Ann"
-                                                          Dialog.OK_Button.PerformClick()
-                                                      End Sub)
+        Answering(Sub() Staff.TSB_Add.PerformClick(), InTurn(Sub(Window)
+                                                                 Dim Dialog As DialogBoxNewEmployee = Window
+                                                                 Dialog.Emp_SNTextBox.Text = "15"
+                                                                 Dialog.Emp_Name_TextBox.Text = "Ann"
+                                                                 Dialog.OK_Button.PerformClick()
+                                                             End Sub))
         Assert.Equal({"Ann"}, Names(Staff.dgvEmployee, 3))
 
         Staff.dgvEmployee.Rows(0).Selected = True
-        Answering(Sub() Press(Staff, "TSMI_OpenEmp_Click"), Sub(Window)
-                                                                Dim Record As DialogBoxEmployee = Window
-                                                                Press(Record, "Button1_Click")
-                                                                Press(Record, "Button3_Click")
-                                                                Press(Record, "btnSaveCapture_Click")
-                                                                Record.Emp_PositionTextBox.Text = "Clerk"
-                                                                Record.Emp_TelTextBox.Text = "02-555"
-                                                                Record.Emp_Bank_Acc_NoTextBox.Text = "123-4"
-                                                                Record.Emp_Cal_OTCheckBox.Checked = True
-                                                                Record.Button_UpdateEmp.PerformClick()
-                                                            End Sub)
+        Answering(Sub() Press(Staff, "TSMI_OpenEmp_Click"), InTurn(Sub(Window)
+                                                                       Dim Record As DialogBoxEmployee = Window
+                                                                       Press(Record, "Button1_Click")
+                                                                       Press(Record, "Button3_Click")
+                                                                       Press(Record, "btnSaveCapture_Click")
+                                                                       Record.Emp_PositionTextBox.Text = "Clerk"
+                                                                       Record.Emp_TelTextBox.Text = "02-555"
+                                                                       Record.Emp_Bank_Acc_NoTextBox.Text = "123-4"
+                                                                       Record.Emp_Cal_OTCheckBox.Checked = True
+                                                                       Record.Button_UpdateEmp.PerformClick()
+                                                                   End Sub))
         Dim Shown() As Object = Nothing
-        Answering(Sub() Press(Staff, "TSMI_OpenEmp_Click"), Sub(Window)
-                                                                Dim Record As DialogBoxEmployee = Window
-                                                                Shown = {Record.Emp_PositionTextBox.Text, Record.Emp_TelTextBox.Text, Record.Emp_Bank_Acc_NoTextBox.Text, Record.Emp_Cal_OTCheckBox.Checked, Record.Emp_blobPictureBox.Image.Size}
-                                                                Record.Close()
-                                                            End Sub)
+        Answering(Sub() Press(Staff, "TSMI_OpenEmp_Click"), InTurn(Sub(Window)
+                                                                       Dim Record As DialogBoxEmployee = Window
+                                                                       Shown = {Record.Emp_PositionTextBox.Text, Record.Emp_TelTextBox.Text, Record.Emp_Bank_Acc_NoTextBox.Text, Record.Emp_Cal_OTCheckBox.Checked, Record.Emp_blobPictureBox.Image.Size}
+                                                                       Record.Close()
+                                                                   End Sub))
         Assert.Equal(New Object() {"Clerk", "02-555", "123-4", True, New Drawing.Size(640, 480)}, Shown)
     End Sub
 
@@ -331,21 +299,21 @@ Public Class PeopleTests
         Dim Tree As TreeView = Staff.TreeViewEmployee
         Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "Sales")
         Staff.dgvEmployee.Rows(0).Selected = True
-        Answering(Sub() Staff.TSB_Move.PerformClick(), Sub(Window)
-                                                           Dim Dialog As DialogMoveDepartment = Window
-                                                           Dialog.TreeViewDepartment.SelectedNode = FindNode(Dialog.TreeViewDepartment.Nodes, Function(Node) Node.Text = "North")
-                                                           Dialog.OK_Button.PerformClick()
-                                                       End Sub)
+        Answering(Sub() Staff.TSB_Move.PerformClick(), InTurn(Sub(Window)
+                                                                  Dim Dialog As DialogMoveDepartment = Window
+                                                                  Dialog.TreeViewDepartment.SelectedNode = FindNode(Dialog.TreeViewDepartment.Nodes, Function(Node) Node.Text = "North")
+                                                                  Dialog.OK_Button.PerformClick()
+                                                              End Sub))
         Assert.Equal(IDs(1), CInt(Table("ALL_Employee").Rows(0)("Emp_Department")))
 
         Dim Found As String = Nothing
-        Answering(Sub() Press(Staff, "STMI_SearchEmployee_Click"), Sub(Window)
-                                                                       CType(Window, DialogTreeViewSearch).txtSearch.Text = "nn"
-                                                                       CType(Window, DialogTreeViewSearch).OK_Button.PerformClick()
-                                                                   End Sub, Sub(Window)
-                                                                                Found = CType(Window, DialogBoxEmployee).Emp_Name_TextBox.Text
-                                                                                Window.Close()
-                                                                            End Sub)
+        Answering(Sub() Press(Staff, "STMI_SearchEmployee_Click"), InTurn(Sub(Window)
+                                                                              CType(Window, DialogTreeViewSearch).txtSearch.Text = "nn"
+                                                                              CType(Window, DialogTreeViewSearch).OK_Button.PerformClick()
+                                                                          End Sub, Sub(Window)
+                                                                                       Found = CType(Window, DialogBoxEmployee).Emp_Name_TextBox.Text
+                                                                                       Window.Close()
+                                                                                   End Sub))
         Assert.Equal("Ann", Found)
 
         ' The text file as the import setting describes it: a heading line, then the number in
@@ -354,17 +322,17 @@ Public Class PeopleTests
         IO.File.WriteAllText(File, "Number    Name" & vbCrLf & "0000000021Bob" & vbCrLf)
         Assert.True(QueryAllImportSetting.UpdateImport("Employee", File, {1, 11, 0, 0, 0}, {10, 0, 0, 0, 0}))
         Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "North")
-        Answering(Sub() Staff.TSB_Import.PerformClick(), Sub(Window)
-                                                             Press(Window, "Btn_FromText_Click")
-                                                             CType(Window, DialogImportEmployee).CheckBox1.Checked = True
-                                                             CType(Window, DialogImportEmployee).OK_Button.PerformClick()
-                                                         End Sub)
+        Answering(Sub() Staff.TSB_Import.PerformClick(), InTurn(Sub(Window)
+                                                                    Press(Window, "Btn_FromText_Click")
+                                                                    CType(Window, DialogImportEmployee).CheckBox1.Checked = True
+                                                                    CType(Window, DialogImportEmployee).OK_Button.PerformClick()
+                                                                End Sub))
         Assert.Equal({"Ann", "Bob"}, Names(Staff.dgvEmployee, 3).OrderBy(Function(Name) Name))
 
         For Each Row As DataGridViewRow In Staff.dgvEmployee.Rows
             Row.Selected = True
         Next
-        Answering(Sub() Staff.TSB_Delete.PerformClick(), Choose("Yes"))
+        Answering(Sub() Staff.TSB_Delete.PerformClick(), InTurn(Choose("Yes")))
         Assert.Equal(0, Staff.dgvEmployee.Rows.Count)
         Assert.Equal(0, Table("ALL_Employee").Rows.Count)
     End Sub
@@ -393,20 +361,20 @@ Public Class PeopleTests
         Var_Employee_SN = "15"
         Var_Employee_Name = "Ann"
         Dim Flags As New List(Of Boolean)
-        Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), Sub(Window)
-                                                                                       Dim Record As DialogBoxEmployee = Window
-                                                                                       Record.dgvOnlineFp.ClearSelection()
-                                                                                       Record.dgvOnlineFp.Rows(3).Selected = True
-                                                                                       Press(Record, "btnOnEnrollAdd_Click")
-                                                                                       Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
-                                                                                       Record.cbDelDB.Checked = True
-                                                                                       Record.cbDelMC.Checked = True
-                                                                                       Record.dgvOnlineFp.ClearSelection()
-                                                                                       Record.dgvOnlineFp.Rows(3).Selected = True
-                                                                                       Press(Record, "btnOnEnrollDel_Click")
-                                                                                       Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
-                                                                                       Record.Close()
-                                                                                   End Sub, Sub(Enroll) File.AppendAllText(Clock, String.Join(vbTab, "finger", "15", "3", "0A0B0C") & vbLf), Choose("Yes"))
+        Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), InTurn(Sub(Window)
+                                                                                              Dim Record As DialogBoxEmployee = Window
+                                                                                              Record.dgvOnlineFp.ClearSelection()
+                                                                                              Record.dgvOnlineFp.Rows(3).Selected = True
+                                                                                              Press(Record, "btnOnEnrollAdd_Click")
+                                                                                              Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
+                                                                                              Record.cbDelDB.Checked = True
+                                                                                              Record.cbDelMC.Checked = True
+                                                                                              Record.dgvOnlineFp.ClearSelection()
+                                                                                              Record.dgvOnlineFp.Rows(3).Selected = True
+                                                                                              Press(Record, "btnOnEnrollDel_Click")
+                                                                                              Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
+                                                                                              Record.Close()
+                                                                                          End Sub, Sub(Enroll) File.AppendAllText(Clock, String.Join(vbTab, "finger", "15", "3", "0A0B0C") & vbLf), Choose("Yes")))
         Connection.Close()
         Assert.Equal({True, False}, Flags)
         Assert.Equal(0, Table("ALL_EmployeeTemp").Rows.Count)

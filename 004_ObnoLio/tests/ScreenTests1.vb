@@ -6,19 +6,6 @@
 Public Class ScreenTests1
 
     ''' <summary>
-    ''' A fresh database and the administrator the login leaves behind, with every privilege.
-    ''' </summary>
-    Private Sub LoggedIn()
-        TestSupport.FreshDatabase()
-        LoadLanguage()
-        Var_NowAdmin = "admin"
-        ReDim Var_AppPrivilege(255)
-        For i As Integer = 0 To 255
-            Var_AppPrivilege(i) = True
-        Next
-    End Sub
-
-    ''' <summary>
     ''' One company and department that the administrator may see, with these employees.
     ''' </summary>
     Private Function Staff(ByVal ParamArray Names() As String) As Integer()
@@ -81,7 +68,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormCompany_AddsEditsAndDeletesCompanies()
-        LoggedIn()
+        LogIn()
         Dim Form As New FormCompany
         Form.Show()
         Dim Before As Integer = Form.dgvCompany.Rows.Count
@@ -120,7 +107,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormDayTable_EditsDayTablesAndHandsThePickToItsCaller()
-        TestSupport.LogIn()
+        LogIn()
         Var_DayDialogFlag = False
         Dim Form As New FormDayTable
         Form.Show()
@@ -172,7 +159,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormHoliDay_ListsTheYearsHolidaysForTheDialogToEditAndDeletes()
-        TestSupport.LogIn()
+        LogIn()
         ' Saved as DialogAddEditHoliday saves them.
         SytaToDatabase.QueryAllHoliday.AddNewHoliday("New Year", #1/1/2031#, #1/1/2031 11:59:00 PM#)
         SytaToDatabase.QueryAllHoliday.AddNewHoliday("Labour Day", #5/1/2031#, #5/1/2031 11:59:00 PM#)
@@ -198,7 +185,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormLeave_HandsCheckedEmployeesAndSelectedLeaveToTheDialog()
-        TestSupport.LogIn()
+        LogIn()
         Dim IDs() As Integer = Staff("Ann", "Bob")
         Dim Form As New FormLeave
         Form.Show()
@@ -235,7 +222,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub FormEmployeeLeaveLimit_SavesTheLimitsTheLeaveDialogReads()
-        LoggedIn()
+        LogIn()
         Dim IDs() As Integer = Staff("Cid")
         Dim Form As New FormEmployeeLeaveLimit
         Form.Show()
@@ -265,7 +252,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub DialogAdmin_AddsAnAdministratorWithoutRightsOnce()
-        LoggedIn()
+        LogIn()
         Dim Dialog As New DialogAdmin
         Dialog.Show()
         Dialog.TxtName.Text = "clerk"
@@ -289,7 +276,7 @@ Public Class ScreenTests1
 
     <Fact>
     Public Sub DialogAdminEdit_ChangesNameAndPasswordGivenTheOldPassword()
-        LoggedIn()
+        LogIn()
         SytaToDatabase.QueryAllAdministrator.AddNewAdmin("clerk", "pw1", New Boolean(255) {}, New String() {"Comp0"})
         ' What FormAdminManage leaves for the administrator clicked in its list.
         Var_EditAdmin_ID = CInt(AdminRow("clerk")("Admin_ID"))

@@ -12,15 +12,6 @@ Imports ObnoLio.SytaToDatabase
 Public Class ScreenTests2
 
     ''' <summary>
-    ''' The administrator logged in, as Form_PRL_Login leaves it on success, on a fresh database.
-    ''' </summary>
-    Private Shared Sub LoggedIn()
-        FreshDatabase()
-        ObnoLio.LoadLanguage()
-        ObnoLio.Var_NowAdmin = "admin"
-    End Sub
-
-    ''' <summary>
     ''' Files a clock, adds it as FormDeviceManage does and connects it in the connection window
     ''' that FormMain's menu opens, which leaves its grid in Var_DGVConnection with the clock's row
     ''' selected.
@@ -53,7 +44,7 @@ Public Class ScreenTests2
     ' "Fingerprint" leaves only the fingerprint punch.
     <Fact>
     Public Sub TimeLogListsTheMonthAndFiltersByVerifyMode()
-        LoggedIn()
+        LogIn()
         Dim t As Date = Date.Today.AddHours(8)
         Assert.True(QueryATTInOut.AddNew("E1", t, 1, 0, 0, "Cable"))
         Assert.True(QueryATTInOut.AddNew("E1", t.AddHours(9), 2, 1, 0, "Cable"))
@@ -78,7 +69,7 @@ Public Class ScreenTests2
     ' and, sent with the upload button, land on the clock's user.
     <Fact>
     Public Sub UserTimeZonesAreSentToTheClock()
-        LoggedIn()
+        LogIn()
         Dim Conn As ObnoLio.FormDeviceConnection = ConnectedClock("CZ", "127.0.0.13", "4370", "user" & vbTab & "7" & vbTab & "Ann" & vbLf)
         Try
             Assert.True(QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "1:0:0", 0, True))
@@ -108,7 +99,7 @@ Public Class ScreenTests2
     ' connection form opens.
     <Fact>
     Public Sub DeviceInfoShowsTheClocksCounts()
-        LoggedIn()
+        LogIn()
         Dim Conn As ObnoLio.FormDeviceConnection = ConnectedClock("CZ", "127.0.0.11", "4370", String.Join(vbLf, _
             "user" & vbTab & "1" & vbTab & "A", "user" & vbTab & "2" & vbTab & "B", _
             "att" & vbTab & "1" & vbTab & "2024-05-01 08:00:00", "att" & vbTab & "2" & vbTab & "2024-05-01 08:01:00", "att" & vbTab & "1" & vbTab & "2024-05-01 17:00:00"))
@@ -131,7 +122,7 @@ Public Class ScreenTests2
     ' Bell setting: bells written to the FK clock are read back when the screen opens again.
     <Fact>
     Public Sub BellTimesAreWrittenAndReadBack()
-        LoggedIn()
+        LogIn()
         Dim Conn As ObnoLio.FormDeviceConnection = ConnectedClock("FK", "127.0.0.12", "5005", "")
         Try
             Dim Bell As ObnoLio.FormBellSetting = ObnoLio.My.MyProject.Forms.FormBellSetting

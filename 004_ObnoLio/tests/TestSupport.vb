@@ -63,8 +63,8 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Runs Action as a click does; each modal window it opens, also from inside another one, is
-    ''' handed once to Reply (with its text: a message box's text, else the title), which works it
+    ''' Runs Action as a click does; each modal window it shows, also from inside another one and
+    ''' each time it is shown, is handed once to Reply (with its text: a message box's text, else the title), which works it
     ''' as the user would and returns True, or False to have it closed. What Reply throws closes
     ''' its window and is thrown here. Gives the texts of the windows met.
     ''' </summary>
@@ -74,7 +74,15 @@ Public Module TestSupport
         Dim Failure As Exception = Nothing
         Using Clock As New Timer With {.Interval = 50}
             AddHandler Clock.Tick, Sub()
-                                       For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Seen.Add(f)).ToArray()
+                                       For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible AndAlso Seen.Add(f)).ToArray()
+                                           ' Hidden, it is a new window when shown again.
+                                           Dim Hidden As EventHandler = Nothing
+                                           Hidden = Sub()
+                                                        If Dialog.Visible Then Exit Sub
+                                                        Seen.Remove(Dialog)
+                                                        RemoveHandler Dialog.VisibleChanged, Hidden
+                                                    End Sub
+                                           AddHandler Dialog.VisibleChanged, Hidden
                                            Dim Field As FieldInfo = Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                            Dim Text As String = If(Field Is Nothing, Dialog.Text, CStr(Field.GetValue(Dialog)))
                                            Met.Add(Text)
@@ -96,18 +104,40 @@ Public Module TestSupport
         Return Met
     End Function
 
+    ''' <summary>
+    ''' Answering as a user who agrees: the program's message boxes are answered Yes (or OK), every
+    ''' other window goes to Answer, and one that Answer leaves open is closed.
+    ''' </summary>
     Public Sub Answering(ByVal Action As Action, ByVal Answer As Action(Of Form))
         Answering(Action, Function(Dialog As Form, Text As String)
-                              Answer(Dialog)
-                              Return True
+                              Dim Agree As Button = Dialog.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes" OrElse b.Text = "OK")
+                              If Dialog.GetType().Name = "MessageBoxForm" AndAlso Agree IsNot Nothing Then
+                                  Agree.PerformClick()
+                              Else
+                                  Answer(Dialog)
+                              End If
+                              Return Not Dialog.Visible
                           End Function)
     End Sub
 
     ''' <summary>
-    ''' Runs the form's own handler, as its button does.
+    ''' A Reply for Answering that hands the windows met to Answers in turn, one each; the windows
+    ''' after them are closed.
     ''' </summary>
-    Public Sub Press(ByVal Form As Form, ByVal Handler As String)
-        Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, New Object() {Form, EventArgs.Empty})
+    Public Function InTurn(ByVal ParamArray Answers() As Action(Of Form)) As Func(Of Form, String, Boolean)
+        Dim Queue As New Queue(Of Action(Of Form))(Answers)
+        Return Function(Dialog As Form, Text As String)
+                   If Queue.Count = 0 Then Return False
+                   Queue.Dequeue()(Dialog)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' Runs the form's own handler, as its button (or with e, the mouse) does.
+    ''' </summary>
+    Public Sub Press(ByVal Form As Form, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
+        Form.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, New Object() {Form, If(e, EventArgs.Empty)})
     End Sub
 
 End Module

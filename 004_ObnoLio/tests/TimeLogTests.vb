@@ -78,7 +78,7 @@ Public Class TimeLogTests
         Try
             Import.cbmType.SelectedIndex = Import.cbmType.FindStringExact("SN")
             Import.txtFilePath.Text = ClockFile("E007 DATE 0805", "E007 1x" & Date.Today.ToString("MMyyyy") & " 1200", "E007 DATE 1702")
-            Answering(Sub() Press(Import, "btnLoadText_Click"), Sub(Dialog) Dialog.Close())
+            Answering(Sub() Press(Import, "btnLoadText_Click"))
         Finally
             Import.Close()
         End Try
