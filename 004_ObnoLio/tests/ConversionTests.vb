@@ -36,23 +36,6 @@ Public Class ConversionTests
     End Sub
 
     <Fact>
-    Public Sub FkTimeZoneTextRoundTripsThroughTheDownloadParsing()
-        Dim days() As String = {"08001730", "00000000", "23592359", "07300800", "12001300", "08001200", "00002359"}
-        Dim upload As String = String.Join(" ", days.Select(Function(d) DeviceGroupTimeZone.FK_Int2Hex_4Byte(d)))
-        Assert.StartsWith("08 00 11 1E 00 00", upload)
-        ' As bwGetGTZ_DoWork reads it back: 28 tokens of a space-filled buffer, joined.
-        Dim tokens() As String = (upload & Space(40)).Split(" "c)
-        Dim back As String = ""
-        For i As Integer = 0 To 27
-            back &= DeviceGroupTimeZone.FK_Hex2Int(tokens(i))
-        Next
-        Assert.Equal(String.Concat(days), back)
-        ' Group and user zones take one byte each, unlock combinations 16 bits low byte first.
-        Assert.Equal("0C", DeviceGroupTimeZone.FK_Int2Hex_1Byte("12"))
-        Assert.Equal("2C 01", DeviceGroupTimeZone.FK_Int2Hex_2Byte("300"))
-    End Sub
-
-    <Fact>
     Public Sub BellTableTextAndStructureRoundTrip()
         ' SetBellTime's starting text: all off, hours and minutes ff.
         Dim text As String = String.Join(" ", Enumerable.Repeat("00", 24).Concat(Enumerable.Repeat("ff", 48)))

@@ -11,20 +11,6 @@ Public Class DatabaseTests
     End Function
 
     <Fact>
-    Public Sub JoinedDeviceTablesNameTheirSharedColumnsByTable()
-        FreshDatabase()
-        Assert.True(SytaToDatabase.QueryDeviceConnection.AddNew("1", "Front door", 2, "127.0.0.1", "4370", "9600", "0", "TCP/IP"))
-        Dim rows As DataRowCollection = Table("*", "Device_Connection inner join Device_Series on Device_Connection.Device_Series=Device_Series.Device_id",
-                                              "WHERE Device_Series.Device_TZ=True ORDER By Device_Connection.Device_SN ASC").Rows
-        Assert.Equal(1, rows.Count)
-        Assert.Equal("Front door", rows(0)("Device_Connection.Device_Name"))
-        Assert.Equal("CZ series", rows(0)("Device_Series.Device_Name"))
-        Assert.Equal("CZ", rows(0)("Device_Series.Device_Series"))
-        Assert.Equal(1, rows(0)("Device_Connection.Device_ID"))
-        Assert.Equal("4370", rows(0)("Device_Port"))
-    End Sub
-
-    <Fact>
     Public Sub ParametersAreTakenInTheOrderTheyWereAdded()
         FreshDatabase()
         SytaToDatabase.QueryDeviceConnection.AddNew("1", "A", 1, "", "", "", "", "")

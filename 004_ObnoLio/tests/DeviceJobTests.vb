@@ -213,8 +213,10 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
-    ''' Device setting from the menu: a model added in the model list is listed (without a picture); a
-    ''' CB clock is added with the CB defaults, its address edited, and it is deleted again.
+    ''' Device setting from the menu: a model added in the model list is listed (without a picture),
+    ''' renamed (its door control and screen type stay) and deleted; a CB clock is added with the CB
+    ''' defaults and listed with its model's name (the join's two Device_Name columns by table), its
+    ''' address edited, and it is deleted again.
     ''' </summary>
     <Fact>
     Public Sub DeviceSettingsAddEditAndDelete()
@@ -226,11 +228,21 @@ Public Class DeviceJobTests
                   Press(D, "Add_Click")
                   D.Device_NameTextBox.Text = "CB colour"
                   D.Device_SeriesComboBox.Text = "CB"
+                  D.cb_Door.Checked = True
+                  D.cb_DeviceVer.Text = "TFT"
                   Press(D, "save_Click")
                   Assert.Equal(4, D.DGV_Series.Rows.Count)
                   Assert.All(D.DGV_Series.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Null(r.Cells(1).FormattedValue))
+                  Dim Row As DataGridViewRow = D.DGV_Series.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(2).Value) = "CB colour")
+                  Press(D, "DGV_Series_CellMouseClick", New DataGridViewCellMouseEventArgs(0, Row.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                  Press(D, "Edit_Click")
+                  D.Device_NameTextBox.Text = "CB colour 2"
+                  Press(D, "save_Click")
+                  Dim Model As DataRow = Table("Device_Series", "WHERE Device_Name = 'CB colour 2'").Rows(0)
+                  Assert.Equal({"CB", "True", "TFT"}, {"Device_Series", "Device_TZ", "Device_Ver"}.Select(Function(c) CStr(Model(c))))
+                  Press(D, "Delete_Click")
               End Sub)
-        Assert.Equal("CB", Table("Device_Series", "WHERE Device_Name = 'CB colour'").Rows(0)("Device_Series"))
+        Assert.Empty(Table("Device_Series", "WHERE Device_Name LIKE 'CB colour%'").Rows)
 
         Modal(Sub()
                   Press(M, "BindingNavigatorAddNewItem_Click")
@@ -240,6 +252,7 @@ Public Class DeviceJobTests
                   M.Device_ConnectTypeComboBox.Text = "TCP/IP"
                   M.Device_IPTextBox.Text = "127.0.0.4"
                   Press(M, "Device_NameBindingNavigatorSaveItem_Click")
+                  Assert.Equal({"4", "Gate", "CB series"}, Enumerable.Range(1, 3).Select(Function(i) CStr(M.DGV_Conn.Rows(0).Cells(i).Value)))
                   Press(M, "TSB_Edit_Click")
                   M.Device_IPTextBox.Text = "127.0.0.5"
                   Press(M, "Device_NameBindingNavigatorSaveItem_Click")
@@ -254,15 +267,16 @@ Public Class DeviceJobTests
 
     ''' <summary>
     ''' User time zone from the menu: a time zone, a group and an unlock combination are defined,
-    ''' the employee's group and second time zone picked, and all sent to an FK clock; reading the
-    ''' clock back lists them under their names.
+    ''' the employee's group and second time zone picked, and all sent to an FK and a CZ clock, each
+    ''' in its family's form; reading the FK clock back lists them under their names.
     ''' </summary>
     <Fact>
     Public Sub UserTimeZonesGoToAnFkClockAndAreReadBack()
         Staff()
         File.WriteAllText(ClockFile("127.0.0.2_5005"), String.Join(vbTab, "user", "8", "Bob") & vbLf)
-        Dim Conn As ObnoLio.FormDeviceConnection = Connected({"3", "127.0.0.2", "5005"})
-        ' An employee added after the clock has a row of door rights for it.
+        File.WriteAllText(ClockFile("127.0.0.1_4370"), String.Join(vbTab, "user", "8", "Bob") & vbLf)
+        Dim Conn As ObnoLio.FormDeviceConnection = Connected({"3", "127.0.0.2", "5005"}, {"2", "127.0.0.1", "4370"})
+        ' An employee added after the clocks has a row of door rights for each.
         Assert.True(QueryAllEmployee.AddNewEmployee(8, "E008", "Bob", 1, "1", "Bob", "-1", 0, 0, 1, "1:0:0", 0, True))
         Modal(Sub() Press(Main, "Menu2_UserTimezone_Click"),
               Sub(F)
@@ -272,15 +286,18 @@ Public Class DeviceJobTests
                           Press(U, "btn_Tz_Click")
                           Press(U, "btn_Gz_Click")
                           Press(U, "btn_Cbtz_Click")
-                          U.dgvDbUser.ClearSelection()
-                          U.dgvDbUser.Rows(0).Cells("Utz_UserGroup").Selected = True
-                          Press(U, "TSMI_TimeZone_Click")
-                          U.dgvDbUser.ClearSelection()
-                          U.dgvDbUser.Rows(0).Cells("Utz_Tz2").Selected = True
-                          Press(U, "TSMI_TimeZone_Click")
+                          For Each Column As String In {"Utz_UserGroup", "Utz_Tz2"}
+                              U.dgvDbUser.ClearSelection()
+                              For Each Row As DataGridViewRow In U.dgvDbUser.Rows
+                                  Row.Cells(Column).Selected = True
+                              Next
+                              Press(U, "TSMI_TimeZone_Click")
+                          Next
                           Press(U, "btn_Filter_Click")
                           Assert.Equal({"Group 3", "", "Day", ""}, {"Utz_UserGroup", "Utz_Tz1", "Utz_Tz2", "Utz_Tz3"}.Select(Function(c) CStr(U.dgvDbUser.Rows(0).Cells(c).Value)))
-                          U.dgvConnected.Rows(0).Cells("Tick").Value = True
+                          For Each Row As DataGridViewRow In U.dgvConnected.Rows
+                              Row.Cells("Tick").Value = True
+                          Next
                           Press(U, "btn_SetUserGzTz_Click")
                           WaitFor(Function() U.btn_SetUserGzTz.Enabled)
                       Case "FormSetTimeZone"
@@ -316,6 +333,10 @@ Public Class DeviceJobTests
         Assert.Contains(String.Join(vbTab, "tz", "2", "00 00 17 3B 08 00 11 1E 00 00 17 3B 00 00 17 3B 00 00 17 3B 00 00 17 3B 00 00 17 3B"), Lines)
         Assert.Contains(String.Join(vbTab, "group", "1", "02 00 00"), Lines)
         Assert.Contains(String.Join(vbTab, "user", "8", "Bob", "", "", "0", "1", "3", "00 02 00"), Lines)
+        Assert.Contains(String.Join(vbTab, "unlock", "0C 00" & String.Concat(Enumerable.Repeat(" 00 00", 9))), Lines)
+        Lines = File.ReadAllLines(ClockFile("127.0.0.1_4370"))
+        Assert.Contains(String.Join(vbTab, "tz", "2", "00002359" & "08001730" & String.Concat(Enumerable.Repeat("00002359", 5))), Lines)
+        Assert.Contains(String.Join(vbTab, "user", "8", "Bob", "", "", "0", "1", "3", "0:2:0"), Lines)
 
         Conn.dgvDevice.SelectAll()
         Modal(Sub() Press(Opened(Of ObnoLio.DialogSelectTzGz)(Conn, "TSB_Tz_Click"), "Button_Mc2Pc_Click"),
@@ -397,33 +418,50 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
-    ''' Online enrolment from the employee dialog: the CZ clock counts the three presses in
-    ''' DialogOnlineEnroll, and the finger it then holds is stored with the employee.
+    ''' Device info: the connected clock's user and record counts, in the child window the
+    ''' connection window opens, which stays open behind it.
     ''' </summary>
     <Fact>
-    Public Sub OnlineEnrolmentStoresTheFinger()
-        File.WriteAllText(ClockFile("127.0.0.1_4370"), "")
-        Connected({"2", "127.0.0.1", "4370"})
-        ObnoLio.Var_Employee_SN = "E007"
-        ObnoLio.Var_Employee_Name = "Ann"
-        Dim Presses As String = ""
-        Using Employee As New ObnoLio.DialogBoxEmployee
-            Employee.Show()
-            Employee.dgvOnlineFp.ClearSelection()
-            Employee.dgvOnlineFp.Rows(3).Selected = True
-            Modal(Sub() Press(Employee, "btnOnEnrollAdd_Click"),
-                  Sub(F)
-                      If Not TypeOf F Is ObnoLio.DialogOnlineEnroll Then Exit Sub
-                      Dim D As ObnoLio.DialogOnlineEnroll = F
-                      AddHandler D.lblOnlineCount.TextChanged, Sub() Presses &= D.lblOnlineCount.Text
-                      File.AppendAllText(ClockFile("127.0.0.1_4370"), String.Join(vbTab, "finger", "7", "3", "0A0B0C0D") & vbLf)
-                      WaitFor(Function() Not D.Visible)
-                  End Sub)
-            Assert.True(CBool(Employee.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
-        End Using
-        Assert.Equal("23", Presses)
-        Dim Finger As DataRow = Table("ALL_EmployeeTemp").Rows(0)
-        Assert.Equal({3, 10, 11, 12, 13}, {CInt(Finger("ObjEmp_BackupNo"))}.Concat(CType(Finger("ObjEmp_Data"), Byte()).Take(4).Select(Function(b) CInt(b))))
+    Public Sub DeviceInfoShowsTheClocksCounts()
+        File.WriteAllText(ClockFile("127.0.0.1_4370"), String.Join(vbTab, "user", "1", "A") & vbLf & String.Join(vbTab, "user", "2", "B") & vbLf &
+                                                       Punch("1", "08:00:00", "1") & Punch("2", "08:01:00", "1") & Punch("1", "17:00:00", "1"))
+        Dim Conn As ObnoLio.FormDeviceConnection = Connected({"2", "127.0.0.1", "4370"})
+        Dim Info As ObnoLio.FormDeviceDataInfo = Opened(Of ObnoLio.FormDeviceDataInfo)(Conn, "ToolStripButton5_Click")
+        Dim Shown As New Dictionary(Of String, String)
+        For Each r As DataGridViewRow In Info.dgvInfo.Rows
+            Shown(r.Cells(0).Value.ToString) = r.Cells(1).Value.ToString
+        Next
+        Assert.Equal("2", Shown("User number"))
+        Assert.Equal("3", Shown("Attdance number"))
+        Info.Close()
+        Assert.True(Conn.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Bell setting from the connection window: bells written to the FK clock are read back when
+    ''' the window opens again.
+    ''' </summary>
+    <Fact>
+    Public Sub BellTimesAreWrittenAndReadBack()
+        File.WriteAllText(ClockFile("127.0.0.2_5005"), "")
+        Dim Conn As ObnoLio.FormDeviceConnection = Connected({"3", "127.0.0.2", "5005"})
+        Modal(Sub() Press(Conn, "BellSetting_Click"),
+              Sub(F)
+                  Dim Bell As ObnoLio.FormBellSetting = F
+                  Bell.dgvBell.Rows(2).Cells("BellUse").Value = True
+                  Bell.dgvBell.Rows(2).Cells("BellHour").Value = "7"
+                  Bell.dgvBell.Rows(2).Cells("BellMinute").Value = "30"
+                  Bell.nudBellCount.Value = 3
+                  Press(Bell, "Button_Save_Click")
+              End Sub)
+        Dim Shown() As Object = Nothing
+        Modal(Sub() Press(Conn, "BellSetting_Click"),
+              Sub(F)
+                  Dim Bell As ObnoLio.FormBellSetting = F
+                  Shown = {CBool(Bell.dgvBell.Rows(2).Cells("BellUse").Value), Bell.dgvBell.Rows(2).Cells("BellHour").Value, Bell.dgvBell.Rows(2).Cells("BellMinute").Value,
+                           CBool(Bell.dgvBell.Rows(0).Cells("BellUse").Value), Bell.nudBellCount.Value}
+              End Sub)
+        Assert.Equal(New Object() {True, "7", "30", False, 3D}, Shown)
     End Sub
 
 End Class

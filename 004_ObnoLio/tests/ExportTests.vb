@@ -1,10 +1,11 @@
 Imports System.IO
+Imports System.Text
 Imports System.Windows.Forms
 Imports ObnoLio
 
 ''' <summary>
 ''' The exports of Calculate time: a view's menu hands its table to FormExportFile, where an
-''' export type is saved and chosen, and SytaToIO.Export writes the file.
+''' export type is saved and chosen, and SytaToIO.Export writes the file (text, CSV, Excel, DBF).
 ''' </summary>
 Public Class ExportTests
 
@@ -89,6 +90,38 @@ Public Class ExportTests
                 Assert.Equal({"1", "1", "0", "00:00", "00:00", "00:00"}, Fields(Lines(1)).Skip(18))
                 Assert.Equal({"0", "1", "0"}, Fields(Lines(2)).Skip(18).Take(3))
             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' ExportToDBF writes BACKUP111.DBF beside the chosen file: per employee of BACKUP11.DBF the
+    ''' hours (Actual + OT10 + OT15 + OT20) / 60 of its first ten days.
+    ''' </summary>
+    <Fact>
+    Public Sub DbfExportHoldsEachEmployeesHours()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "obnolio-tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim list As New DataSet
+        list.Tables.Add("BACKUP11").Columns.Add("emp_code", GetType(String))
+        list.Tables(0).Rows.Add("E001")
+        list.Tables(0).Rows.Add("E002")
+        Dim dbf As TeamNet.Data.FileExport.DataFileExport = TeamNet.Data.FileExport.DataFileExport.CreateDbf(list)
+        dbf.AddTextField("emp_code", 8)
+        dbf.Write(Path.Combine(dir, "BACKUP11.DBF"))
+        Dim days As New DataTable
+        For Each c As String In {"Actual", "OT10", "OT15", "OT20"}
+            days.Columns.Add(c, GetType(Integer))
+        Next
+        days.Columns.Add("Emp_No", GetType(String))
+        days.Rows.Add(480, 60, 0, 0, "E001")
+        days.Rows.Add(450, 0, 0, 0, "E001")
+
+        ObnoLio.SytaToIO.Export.ExportToDBF(days, dir & "\export.txt")
+
+        Dim b As Byte() = File.ReadAllBytes(Path.Combine(dir, "BACKUP111.DBF"))
+        Dim zeros As String = String.Concat(Enumerable.Repeat(" 0.0", 8))
+        Assert.Equal(2, BitConverter.ToInt32(b, 4))
+        Assert.Equal(" E001     9.0 7.5" & zeros & "    0    0" & " E002     0.0 0.0" & zeros & "    0    0",
+                     Encoding.ASCII.GetString(b, BitConverter.ToInt16(b, 8), 2 * BitConverter.ToInt16(b, 10)))
     End Sub
 
 End Class

@@ -4,9 +4,10 @@ Imports ObnoLio
 Imports ObnoLio.SytaToDatabase
 
 ''' <summary>
-''' Administrators, general settings, departments and employees, run as a user runs them behind the
-''' licence check (TestSupport.LogIn): FormMain's menu opens the window, its buttons open the
-''' dialogs, and each window that then comes up (dialog or message box) is answered in turn.
+''' Administrators, general settings, companies, departments and employees, run as a user runs them
+''' behind the licence check (TestSupport.LogIn): FormMain's menu opens the window, its buttons
+''' open the dialogs, and each window that then comes up (dialog or message box) is answered in
+''' turn (TestSupport.InTurn).
 ''' </summary>
 Public Class PeopleTests
 
@@ -104,6 +105,10 @@ Public Class PeopleTests
         Return Nothing
     End Function
 
+    Private Shared Function RowOf(ByVal Grid As DataGridView, ByVal Column As String, ByVal Value As Object) As DataGridViewRow
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Single(Function(Row) CStr(Row.Cells(Column).Value) = CStr(Value))
+    End Function
+
     Private Shared Function Names(ByVal Grid As DataGridView, ByVal Column As Integer) As String()
         Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(Row) CStr(Row.Cells(Column).Value)).ToArray()
     End Function
@@ -149,11 +154,13 @@ Public Class PeopleTests
         Answering(Sub() Admins.TSB_Edit.PerformClick(), InTurn(Verified(), Sub(Window)
                                                                                Dim Dialog As DialogAdminEdit = Window
                                                                                Dialog.TxtName.Text = "cashier"
-                                                                               Dialog.TxtOldPassword.Text = "pw"
+                                                                               Dialog.TxtOldPassword.Text = "wrong"
                                                                                Dialog.TxtNewPassword.Text = "pw2"
                                                                                Dialog.TxtAgain.Text = "pw2"
                                                                                Dialog.OK_Button.PerformClick()
-                                                                           End Sub))
+                                                                               Dialog.TxtOldPassword.Text = "pw"
+                                                                               Dialog.OK_Button.PerformClick()
+                                                                           End Sub, Choose("OK")))
         Assert.Equal({"admin", "cashier"}, Names(Admins.DgvAdmins, 0))
         Assert.True(LoggedInAs("cashier", "pw2")(73))
         LoggedInAs("admin", "admin")
@@ -164,8 +171,8 @@ Public Class PeopleTests
     End Sub
 
     ''' <summary>
-    ''' Each change asks for an administrator with the right to manage administrators (node 7); the
-    ''' first administrator is never deleted.
+    ''' Each change asks for an administrator with the right to manage administrators (node 7); a
+    ''' name is taken once; the first administrator is never deleted.
     ''' </summary>
     <Fact>
     Public Sub Administrators_ChangedOnlyByOneWithTheRight_TheFirstStays()
@@ -174,6 +181,10 @@ Public Class PeopleTests
         Dim Admins As FormAdminManage = Open(Of FormAdminManage)("Menu1_Admin_Click")
         Answering(Sub() Admins.TSB_Add.PerformClick(), InTurn(Verified("clerk", "pw"), NewAdmin("intruder", "x")))
         Answering(Sub() Admins.TSB_Add.PerformClick(), InTurn(Verified("admin", "wrong"), NewAdmin("intruder", "x")))
+        Answering(Sub() Admins.TSB_Add.PerformClick(), InTurn(Verified(), Sub(Window)
+                                                                              NewAdmin("clerk", "x")(Window)
+                                                                              Window.Close()
+                                                                          End Sub, Choose("OK")))
         Pick(Admins, "admin")
         Answering(Sub() Admins.TSB_Delete.PerformClick(), InTurn(Choose("OK"), Verified(), Choose("OK")))
         Assert.Equal({"admin", "clerk"}, Names(Admins.DgvAdmins, 0))
@@ -181,7 +192,8 @@ Public Class PeopleTests
 
     ''' <summary>
     ''' The automatic download schedule of General settings is stored and read back into the
-    ''' settings the timer uses; a time that is no time leaves it as it was.
+    ''' settings the timer uses, the colours chosen (one from the list, one of the user's own) into
+    ''' the ones the views use; a time that is no time leaves it as it was.
     ''' </summary>
     <Fact>
     Public Sub GeneralSettings_DownloadScheduleSavedAndReadBack_BadTimeRefused()
@@ -190,17 +202,64 @@ Public Class PeopleTests
         Settings.txtAutoRead.Text = "08:00/17:30"
         Settings.txtDayCount.Text = "3"
         Settings.cb_Monday.Checked = True
+        Settings.Color_7.SelectedColor = Drawing.Color.DarkOrchid
+        Settings.Color_8.SelectedColor = Drawing.Color.FromArgb(10, 20, 30)
         Answering(Sub() Settings.Button_save.PerformClick())
         Assert.Equal("08:00/17:30", Var_AutoConnectTime)
         Assert.Equal(3, Var_AutoConnectDayLoad)
         Assert.True(Var_AutoConnectDayofWeek(2))
 
+        Module_ColorConFig.BackColorConFig_Late = Drawing.Color.Empty
         Settings = Open(Of FormSoftwareConfig)("Menu1_Config_Click")
         Assert.Equal("08:00/17:30", Settings.txtAutoRead.Text)
         Assert.True(Settings.cb_Monday.Checked)
+        Assert.Equal(Drawing.Color.DarkOrchid.ToArgb(), Module_ColorConFig.BackColorConFig_Late.ToArgb())
+        Assert.Equal(Drawing.Color.FromArgb(10, 20, 30).ToArgb(), Settings.Color_8.SelectedColor.ToArgb())
         Settings.txtAutoRead.Text = "08:00/25:00"
         Answering(Sub() Settings.Button_save.PerformClick())
         Assert.Equal("08:00/17:30", Var_AutoConnectTime)
+    End Sub
+
+    ''' <summary>
+    ''' Companies from the menu: added, the one shown renamed, an empty and a taken name refused; a
+    ''' company with a department is kept, one without is deleted; the department tree reads them.
+    ''' </summary>
+    <Fact>
+    Public Sub FormCompany_AddsEditsAndDeletesCompanies()
+        LogIn()
+        Dim Form As FormCompany = Open(Of FormCompany)("Menu3_Company_Click")
+        Dim Before As Integer = Form.dgvCompany.Rows.Count
+        For Each Name As String In New String() {"Alpha Co", "Beta Co"}
+            Form.TSB_Add.PerformClick()
+            Form.dgvDetail.Rows(0).Cells(1).Value = Name
+            Form.dgvDetail.Rows(4).Cells(1).Value = "02-555"
+            Form.TSB_Save.PerformClick()
+        Next
+        ' Beta stays shown after its save and is renamed; an empty and a taken name are refused.
+        Form.dgvDetail.Rows(0).Cells(1).Value = "Beta Ltd"
+        Form.TSB_Save.PerformClick()
+        Form.TSB_Add.PerformClick()
+        Form.TSB_Save.PerformClick()
+        Form.dgvDetail.Rows(0).Cells(1).Value = "Alpha Co"
+        Form.TSB_Save.PerformClick()
+        Assert.Equal(Before + 2, Form.dgvCompany.Rows.Count)
+
+        Dim Alpha As DataGridViewRow = RowOf(Form.dgvCompany, "Company_Name", "Alpha Co")
+        Form.dgvCompany.ClearSelection()
+        Alpha.Selected = True
+        Assert.Equal("02-555", Form.dgvDetail.Rows(4).Cells(1).Value)
+        QueryAllDepartment.AddNewDepartment("Sales", CInt(Alpha.Cells("Company_ID").Value), 0)
+        Answering(Sub() Form.TSB_Delete.PerformClick(), InTurn(Choose("Yes")))
+        Form.dgvCompany.ClearSelection()
+        RowOf(Form.dgvCompany, "Company_Name", "Beta Ltd").Selected = True
+        Answering(Sub() Form.TSB_Delete.PerformClick(), InTurn(Choose("Yes")))
+
+        Dim Tree As New TreeView
+        CreateTreeView(Tree, Nothing, Nothing)
+        Dim Companies As List(Of String) = Tree.Nodes.Cast(Of TreeNode)().Select(Function(Node) Node.Text).ToList()
+        Assert.Contains("Alpha Co", Companies)
+        Assert.DoesNotContain("Beta Ltd", Companies)
+        Assert.DoesNotContain("Beta Co", Companies)
     End Sub
 
     <Fact>
@@ -338,8 +397,32 @@ Public Class PeopleTests
     End Sub
 
     ''' <summary>
-    ''' A finger enrolled at the connected clock from the employee's record is stored with the
-    ''' employee, and deleted from both again. The stand-in clock is a text file; the person at the
+    ''' Leave limits from the employee screen: one that is no number is not saved; the limits saved
+    ''' are where DialogAddEditLeave reads them: leave name n (HeaderShift_ID) in column n of the
+    ''' employee's row for the year.
+    ''' </summary>
+    <Fact>
+    Public Sub FormEmployeeLeaveLimit_SavesTheLimitsTheLeaveDialogReads()
+        Hired("Cid", LoggedInWith("Sales")(0))
+        Dim ID As Integer = Table("ALL_Employee").Rows(0)("Emp_ID")
+        Press(Open(Of FormEmployee)("Menu3_Employee_Click"), "TSM_LeaveLimit_Click")
+        Dim Form As FormEmployeeLeaveLimit = ObnoLio.My.MyProject.Forms.FormMain.MdiChildren.OfType(Of FormEmployeeLeaveLimit).Single()
+        RowOf(Form.dgvLimit, "Emp_ID", ID).Cells("LV_01").Value = "five"
+        Form.TSB_Save.PerformClick()
+        Assert.Equal(0, Table("ALL_EmployeeLeaveLimit").Rows.Count)
+        RowOf(Form.dgvLimit, "Emp_ID", ID).Cells("LV_01").Value = 5
+        Form.TSB_Save.PerformClick()
+        RowOf(Form.dgvLimit, "Emp_ID", ID).Cells("LV_02").Value = 2.5
+        Form.TSB_Save.PerformClick()
+        Dim Limits() As DataRow = Table("ALL_EmployeeLeaveLimit").Select("LV_EmpID = " & ID & " AND LV_Year = " & Today.Year)
+        Assert.Single(Limits)
+        Assert.Equal(5.0, CDbl(Limits(0)(3)))
+        Assert.Equal(2.5, CDbl(Limits(0)(4)))
+    End Sub
+
+    ''' <summary>
+    ''' A finger enrolled at the connected clock from the employee's record (DialogOnlineEnroll) is
+    ''' stored with the employee under its finger number, and deleted from both again. The stand-in clock is a text file; the person at the
     ''' clock puts a finger line in it.
     ''' </summary>
     <Fact>
@@ -361,12 +444,14 @@ Public Class PeopleTests
         Var_Employee_SN = "15"
         Var_Employee_Name = "Ann"
         Dim Flags As New List(Of Boolean)
+        Dim Stored As DataRow = Nothing
         Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), InTurn(Sub(Window)
                                                                                               Dim Record As DialogBoxEmployee = Window
                                                                                               Record.dgvOnlineFp.ClearSelection()
                                                                                               Record.dgvOnlineFp.Rows(3).Selected = True
                                                                                               Press(Record, "btnOnEnrollAdd_Click")
                                                                                               Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
+                                                                                              Stored = Table("ALL_EmployeeTemp").Rows(0)
                                                                                               Record.cbDelDB.Checked = True
                                                                                               Record.cbDelMC.Checked = True
                                                                                               Record.dgvOnlineFp.ClearSelection()
@@ -377,6 +462,7 @@ Public Class PeopleTests
                                                                                           End Sub, Sub(Enroll) File.AppendAllText(Clock, String.Join(vbTab, "finger", "15", "3", "0A0B0C") & vbLf), Choose("Yes")))
         Connection.Close()
         Assert.Equal({True, False}, Flags)
+        Assert.Equal({3, 10, 11, 12}, {CInt(Stored("ObjEmp_BackupNo"))}.Concat(CType(Stored("ObjEmp_Data"), Byte()).Take(3).Select(Function(b) CInt(b))))
         Assert.Equal(0, Table("ALL_EmployeeTemp").Rows.Count)
         Assert.DoesNotContain("finger", File.ReadAllText(Clock))
     End Sub

@@ -35,24 +35,6 @@ Public Class QueryTests
         Assert.Equal(1, dt.Select("Emp_ID = 'E2'").Length)
     End Sub
 
-    ' Device list: editing a model keeps its door, bell and screen settings; delete removes it.
-    <Fact>
-    Public Sub DeviceModelIsAddedEditedAndDeleted()
-        FreshDatabase()
-        Assert.True(QueryDeviceSeries.AddNew("TestModel", "CZ", New Byte() {1, 2}, True, False, "TFT"))
-        Dim id As Integer = CInt(Rows("Device_Series", "WHERE Device_Name = 'TestModel'").Rows(0)("Device_ID"))
-        Assert.True(QueryDeviceSeries.Update(id, "TestModel2", "FK", Nothing))
-        Dim r As DataRow = Rows("Device_Series", "WHERE Device_ID = " & id).Rows(0)
-        Assert.Equal("TestModel2", r("Device_Name"))
-        Assert.Equal("FK", r("Device_Series"))
-        Assert.True(IsDBNull(r("Device_Picture")))
-        Assert.True(CBool(r("Device_TZ")))
-        Assert.False(CBool(r("Device_Bell")))
-        Assert.Equal("TFT", r("Device_Ver"))
-        Assert.True(QueryDeviceSeries.Delete(id))
-        Assert.Equal(0, Rows("Device_Series", "WHERE Device_ID = " & id).Rows.Count)
-    End Sub
-
     ' Schedule: a day override is added, changed and deleted for that employee and date only.
     <Fact>
     Public Sub ScheduleDayOverrideIsAddedChangedAndDeleted()

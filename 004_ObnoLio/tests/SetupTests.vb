@@ -61,34 +61,41 @@ Public Class SetupTests
     End Function
 
     ' A holiday added with the dialog's own date (today) and a name only; the year button's
-    ' calendar stays open for the pick and moves the list to the picked year.
+    ' calendar stays open for the pick and moves the list to the picked year, whose holiday is
+    ' then deleted.
     <Fact>
     Public Sub Holidays_AddedOnTodayAndListedByThePickedYear()
-        Dim Holidays As FormHoliDay = Screen(Of FormHoliDay)(Function(Window) Window.Menu3_Holiday)
+        Dim Picked As New Date(Today.Year + 1, 2, 3)
+        Dim Holidays As FormHoliDay = Screen(Of FormHoliDay)(Function(Window) Window.Menu3_Holiday, Sub() QueryAllHoliday.AddNewHoliday("Next Year", Picked, Picked.AddHours(23)))
         Answering(Sub() Holidays.TSB_Add.PerformClick(), Sub(Dialog)
                                                              Dim Add As DialogAddEditHoliday = Dialog
                                                              Add.TextHolidayName.Text = "Founding Day"
                                                              Add.OK_Button.PerformClick()
                                                          End Sub)
-        Dim Saved As DataRow = Table("ALL_Holiday").Rows(0)
+        Dim Saved As DataRow = Table("ALL_Holiday", "WHERE Holiday_Name = 'Founding Day'").Rows(0)
         Assert.Equal(Today, CDate(Saved("Holiday_DateBegin")))
         Assert.Equal(Today.AddHours(23).AddMinutes(59), CDate(Saved("Holiday_DateEnd")))
+        Assert.Equal(1, Holidays.dgvHoliday.Rows.Count)
         Assert.Equal("Founding Day", Holidays.dgvHoliday.Rows(0).Cells("Holiday_Name").Value)
 
         Answering(Sub() Holidays.TSB_Year.PerformClick(), Sub(Dialog)
                                                               Dim Calendar As DialogCalendar = Dialog
-                                                              Dim Picked As New Date(Today.Year + 1, 2, 3)
                                                               Calendar.MonthCalendar1.SetDate(Picked)
                                                               GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                                                                   .Invoke(Calendar.MonthCalendar1, New Object() {New DateRangeEventArgs(Picked, Picked)})
                                                           End Sub)
         Assert.Equal(Today.Year + 1, Var_Holiday_NowYear)
+        Assert.Equal("Next Year", Holidays.dgvHoliday.Rows.Cast(Of DataGridViewRow).Single().Cells("Holiday_Name").Value)
+        Holidays.dgvHoliday.Rows(0).Selected = True
+        Answering(Sub() Holidays.TSB_Delete.PerformClick(), Sub(Dialog) Dialog.Close())
         Assert.Equal(0, Holidays.dgvHoliday.Rows.Count)
+        Assert.Equal(1, Table("ALL_Holiday").Rows.Count)
         Holidays.Close()
     End Sub
 
-    ' Leave of one leave name is refused past the employee's limit for the year (column n of
-    ' ALL_EmployeeLeaveLimit for leave name n); an edit counts the other leave only.
+    ' Leave needs a checked employee; leave of one leave name is refused past the employee's limit
+    ' for the year (column n of ALL_EmployeeLeaveLimit for leave name n); an edit counts the other
+    ' leave only; the leave is deleted.
     <Fact>
     Public Sub Leave_KeptWithinTheYearsLimitOfItsLeaveName()
         Dim EmpID As Integer
@@ -96,6 +103,8 @@ Public Class SetupTests
         Dim Limits(19) As Double
         Limits(0) = 5
         Assert.True(QueryAllEmployee.AddNewLeaveLimit(EmpID, Today.Year, Limits))
+        Answering(Sub() Leave.TSB_Add.PerformClick())
+        Assert.Equal(LangText("Please select") & " " & LangText("Employee"), Leave.tsbl_prefix.Text)
         Dim Node As TreeNode = Leave.TreeViewEmployee.Nodes(0).Nodes(0).Nodes(0)
         Node.Checked = True
         For Each Days As String In New String() {"2", "4"}
@@ -121,6 +130,10 @@ Public Class SetupTests
         Dim Saved As DataRow = Table("ALL_EmployeeLeave").Rows.Cast(Of DataRow).Single()
         Assert.Equal(5.0, CDbl(Saved("Leave_DayCount")))
         Assert.Equal(Today, CDate(Saved("Leave_DateStart")))
+        Leave.dgvLeave.Rows(0).Selected = True
+        Answering(Sub() Leave.TSB_Delete.PerformClick(), Sub(Dialog) Dialog.Close())
+        Assert.Equal(0, Leave.dgvLeave.Rows.Count)
+        Assert.Equal(0, Table("ALL_EmployeeLeave").Rows.Count)
         Leave.Close()
     End Sub
 
@@ -205,11 +218,17 @@ Public Class SetupTests
         Employees.Close()
     End Sub
 
-    ' An auto shift takes its days from DialogAutoDayTable, which offers the plain day tables.
+    ' A day table keeps its colour as the schedule screens read it; an auto shift takes its days
+    ' from DialogAutoDayTable, which offers the plain day tables; the auto shift is deleted.
     <Fact>
     Public Sub DayTable_AutoShiftPicksItsDaysInTheDialog()
-        Dim ShiftID As Integer
-        Dim Days As FormDayTable = Screen(Of FormDayTable)(Function(Window) Window.Menu4_DayTable, Sub() ShiftID = DayTable("Shift A"))
+        Dim Days As FormDayTable = Screen(Of FormDayTable)(Function(Window) Window.Menu4_DayTable)
+        Days.TSB_Add.PerformClick()
+        Days.TxtDayName.Text = "Shift A"
+        Days.LblColor.BackColor = Drawing.Color.Yellow
+        Days.TSB_Save.PerformClick()
+        Dim Shift As DataRow = Table("ATT_DayTable", "WHERE Day_Name = 'Shift A'").Rows(0)
+        Assert.Equal(Drawing.Color.Yellow.ToArgb(), Drawing.ColorTranslator.FromWin32(CInt(CDbl(Shift("Day_BackColor")))).ToArgb())
         Days.TSB_Add.PerformClick()
         Days.TxtDayName.Text = "Rotate"
         Days.ChkAuto.Checked = True
@@ -220,8 +239,10 @@ Public Class SetupTests
                                                         End Sub)
         Days.TSB_Save.PerformClick()
         Dim Saved As DataRow = Table("ATT_DayTable", "WHERE Day_Name = 'Rotate'").Rows(0)
-        Assert.Equal("/" & ShiftID, Saved("Day_AutoShift"))
+        Assert.Equal("/" & Shift("Day_ID"), Saved("Day_AutoShift"))
         Assert.Equal(1, CInt(Saved("Day_Function")))
+        Answering(Sub() Days.TSB_Delete.PerformClick(), Sub(Dialog) Dialog.Close())
+        Assert.Empty(Table("ATT_DayTable", "WHERE Day_Name = 'Rotate'").Rows)
         Days.Close()
     End Sub
 

@@ -87,4 +87,31 @@ Public Class TimeLogTests
         Assert.Equal({Date.Today.AddHours(8).AddMinutes(5)}, Punches.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("Emp_InOut"))))
     End Sub
 
+    ''' <summary>
+    ''' The time log lists the month's punches (not last year's) and FormFilterDgvIO's choice
+    ''' "Fingerprint" leaves only the fingerprint punch.
+    ''' </summary>
+    <Fact>
+    Public Sub TimeLogListsTheMonthAndFiltersByVerifyMode()
+        LogIn()
+        Dim t As Date = Date.Today.AddHours(8)
+        Assert.True(QueryATTInOut.AddNew("E1", t, 1, 0, 0, "Cable"))
+        Assert.True(QueryATTInOut.AddNew("E1", t.AddHours(9), 2, 1, 0, "Cable"))
+        Assert.True(QueryATTInOut.AddNew("E1", t.AddYears(-1), 1, 0, 0, "Cable"))
+        Dim view As FormATTLogView = ObnoLio.My.MyProject.Forms.FormATTLogView
+        view.Show()
+        Try
+            Assert.Equal(2, view.dgvIO.Rows.Count)
+            Dim filter As FormFilterDgvIO = ObnoLio.My.MyProject.Forms.FormFilterDgvIO
+            filter.Show()
+            filter.CheckBox_Fp.Checked = True
+            Press(filter, "Button_Filter_Click")
+            Assert.Equal(1, view.dgvIO.Rows.Count)
+            Assert.Equal(t, CDate(view.dgvIO.Rows(0).Cells("IO_Log").Value))
+            Assert.Equal("Check in", view.dgvIO.Rows(0).Cells("IO_Type").Value)
+        Finally
+            view.Close()
+        End Try
+    End Sub
+
 End Class
