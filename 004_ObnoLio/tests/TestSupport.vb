@@ -63,10 +63,10 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Runs Action as a click does; each modal window it shows, also from inside another one and
-    ''' each time it is shown, is handed once to Reply (with its text: a message box's text, else the title), which works it
-    ''' as the user would and returns True, or False to have it closed. What Reply throws closes
-    ''' its window and is thrown here. Gives the texts of the windows met.
+    ''' Runs Action as a click does; each modal window it shows, also from inside another one, is
+    ''' handed to Reply once each time it is shown (with its text: a message box's text, else the
+    ''' title); Reply works it as the user would and returns True, or False to have it closed. What
+    ''' Reply throws closes its window and is thrown here. Gives the texts of the windows met.
     ''' </summary>
     Public Function Answering(ByVal Action As Action, Optional ByVal Reply As Func(Of Form, String, Boolean) = Nothing) As List(Of String)
         Dim Met As New List(Of String)
