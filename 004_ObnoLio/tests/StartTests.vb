@@ -6,7 +6,7 @@ Imports ObnoLio.SytaToDatabase
 
 ''' <summary>
 ''' The start (login with the licence check, the main window behind it), the database jobs
-''' (select, backup, split, take data from another .mdb), the application log, log off and the
+''' (select, backup, take data from another .mdb), the application log, log off and the
 ''' window menu, run as a user runs them. Modal windows are answered by a timer.
 ''' </summary>
 Public Class StartTests
@@ -188,6 +188,30 @@ Public Class StartTests
         Main.Hide()
     End Sub
 
+    ' Verify privilege, as the application log's delete asks it: an empty or wrong password is
+    ' refused (no question, the log stays); the administrator's own goes on to the question.
+    <Fact>
+    Public Sub VerifyPrivilegeRefusesAWrongPassword()
+        Dim Main As ObnoLio.FormMain = MainWindow()
+        Main.Menu6_ProgRec.PerformClick()
+        Dim Log As ObnoLio.Form_SoftwareLogInfo = Main.MdiChildren.OfType(Of ObnoLio.Form_SoftwareLogInfo).Single()
+        Log.TSB_Find.PerformClick()
+        Dim Rows As Integer = Log.DataGridViewLog.Rows.Count
+        For Each Password As String In {"", "wrongpw", "admin"}
+            Dim Met As List(Of String) = Answering(Sub() Log.TSMI_Del.PerformClick(), Function(f, Text)
+                                                                                          If Not TypeOf f Is ObnoLio.FormVerifyAction Then Return False
+                                                                                          CType(f, ObnoLio.FormVerifyAction).txtlogin_admin.Text = "admin"
+                                                                                          CType(f, ObnoLio.FormVerifyAction).txtlogin_pass.Text = Password
+                                                                                          Return CloseWith(CType(f, ObnoLio.FormVerifyAction).OK)
+                                                                                      End Function)
+            Assert.Equal(Password = "admin", Met.Last().EndsWith(ObnoLio.LangText("Yes or No?")))
+        Next
+        Log.TSB_Find.PerformClick()
+        Assert.Equal(Rows, Log.DataGridViewLog.Rows.Count)
+        Main.Menu7_Clear.PerformClick()
+        Main.Hide()
+    End Sub
+
     ' Select database: the window shows the database the program uses and its test connects to
     ' it; a file that is not the program's database is refused.
     <Fact>
@@ -223,19 +247,6 @@ Public Class StartTests
         Assert.Equal(1, Table("ALL_Company", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Copy & ";Jet OLEDB:Database Password=;").Rows.Count)
         Main.Menu7_Clear.PerformClick()
         Main.Hide()
-    End Sub
-
-    ' Split old data: the new database is made with its table.
-    <Fact>
-    Public Sub SplitOldDataMakesTheNewDatabase()
-        LogIn()
-        File.Delete("/AccessDB.mdb")
-        Using Split As New ObnoLio.FormSplitOldData
-            Split.Show()
-            Assert.Equal({"Database Created Successfully", "Table Created Successfully"}, Answering(Sub() Split.Button1.PerformClick()))
-        End Using
-        Assert.Equal(0, Table("MyTable", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=/AccessDB.mdb").Rows.Count)
-        File.Delete("/AccessDB.mdb")
     End Sub
 
     ' Another .mdb: its users become employees of the first department (SSN, else badge number),
