@@ -162,13 +162,13 @@ Public Class DeviceJobTests
     ''' <summary>
     ''' Device user, computer → device: the ticked employee goes to a clock of each family with name,
     ''' password and privilege; device → computer lists him on each, and saves a user that only the
-    ''' CZ clock has into the picked department.
+    ''' CZ clock has (listed with his password and card) into the picked department.
     ''' </summary>
     <Fact>
     Public Sub AnEmployeeGoesToEachFamilyAndComesBack()
         Staff()
         Assert.True(QueryAllEmployee.AddNewEmployee(21, "E021", "Cy", 1, "1", "Cy", "4321", 2, 777, 1, "1:0:0", 0, True))
-        File.WriteAllText(ClockFile("127.0.0.1_4370"), String.Join(vbTab, "user", "8", "Bob", "123", "0", "1", "1") & vbLf)
+        File.WriteAllText(ClockFile("127.0.0.1_4370"), String.Join(vbTab, "user", "8", "Bob", "123", "9001", "1", "1") & vbLf)
         File.WriteAllText(ClockFile("127.0.0.2_5005"), "")
         File.WriteAllText(ClockFile("127.0.0.3_5005"), "")
         Dim Conn As ObnoLio.FormDeviceConnection = Connected({"2", "127.0.0.1", "4370"}, {"3", "127.0.0.2", "5005"}, {"1", "127.0.0.3", "5005"})
@@ -201,6 +201,8 @@ Public Class DeviceJobTests
                       Dim Cy As DataGridViewRow = U.dgvViewMcUser.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "21")
                       Assert.True(CBool(Cy.Cells(4).Value))
                       If Row.Cells("DeviceFpType").Value = "CZ" Then
+                          Dim BobRow As DataGridViewRow = U.dgvViewMcUser.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "8")
+                          Assert.True(CBool(BobRow.Cells(4).Value) And CBool(BobRow.Cells(5).Value))
                           U.TreeViewDepart.SelectedNode = U.TreeViewDepart.Nodes(0).Nodes(0)
                           Press(U, "btnSaveTodatabase_Click")
                           WaitFor(Function() U.LblStatusPrefix.Text.StartsWith("Save successfully"))

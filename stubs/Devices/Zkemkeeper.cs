@@ -199,9 +199,10 @@ namespace zkemkeeper
 
         public bool GetEnrollDataStr(int dwMachineNumber, int dwEnrollNumber, int dwEMachineNumber, int dwBackupNumber, ref int dwMachinePrivilege, ref string dwEnrollData, ref int dwPassWord)
         {
-            int length = 0;
-            if (!SSR_GetUserTmpStr(dwMachineNumber, dwEnrollNumber.ToString(), dwBackupNumber, ref dwEnrollData, ref length)) return false;
-            Device.User u = Dev.UserOf(dwEnrollNumber);
+            // Backup numbers 0-9 are the fingers, 10 the password, 11 the card.
+            Device.User u = UserOf(dwEnrollNumber);
+            if (u == null || dwBackupNumber < 0 || !u.Backups().Contains(dwBackupNumber)) return false;
+            dwEnrollData = dwBackupNumber == 10 ? u.Password : dwBackupNumber == 11 ? u.Card : u.Fingers[dwBackupNumber];
             dwMachinePrivilege = u.Privilege;
             dwPassWord = Number(u.Password);
             return true;
