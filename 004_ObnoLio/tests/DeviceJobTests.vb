@@ -268,7 +268,7 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
-    ''' User time zone from the menu: a time zone, a group and an unlock combination are defined,
+    ''' User time zone from the menu: a time zone (number 10), a group and an unlock combination are defined,
     ''' the employee's group and second time zone picked, and all sent to an FK and a CZ clock, each
     ''' in its family's form; reading the FK clock back lists them under their names.
     ''' </summary>
@@ -306,7 +306,7 @@ Public Class DeviceJobTests
                           Press(F, "TSB_Add_Click")
                       Case "DialogSetTimeZone"
                           Dim D As ObnoLio.DialogSetTimeZone = F
-                          D.CmbTz_ID.Text = "2"
+                          D.CmbTz_ID.Text = "10"
                           D.txt_TzName.Text = "Day"
                           D.MT1_1.Text = "0800"
                           D.MT2_1.Text = "1730"
@@ -324,7 +324,7 @@ Public Class DeviceJobTests
                           CType(F, ObnoLio.Dlg_SetGz).cmb_Gz.SelectedValue = 3
                           Press(F, "OK_Button_Click")
                       Case "Dlg_SetTz"
-                          CType(F, ObnoLio.Dlg_SetTz).cmb_Tz.SelectedValue = 2
+                          CType(F, ObnoLio.Dlg_SetTz).cmb_Tz.SelectedValue = 10
                           Press(F, "OK_Button_Click")
                       Case "DialogUserTzGzFilter"
                           Press(F, "TickMcAll_Click")
@@ -332,13 +332,14 @@ Public Class DeviceJobTests
                   End Select
               End Sub)
         Dim Lines() As String = File.ReadAllLines(ClockFile("127.0.0.2_5005"))
-        Assert.Contains(String.Join(vbTab, "tz", "2", "00 00 17 3B 08 00 11 1E 00 00 17 3B 00 00 17 3B 00 00 17 3B 00 00 17 3B 00 00 17 3B"), Lines)
-        Assert.Contains(String.Join(vbTab, "group", "1", "02 00 00"), Lines)
-        Assert.Contains(String.Join(vbTab, "user", "8", "Bob", "", "", "0", "1", "3", "00 02 00"), Lines)
+        Assert.Contains(String.Join(vbTab, "tz", "10", "00 00 17 3B 08 00 11 1E 00 00 17 3B 00 00 17 3B 00 00 17 3B 00 00 17 3B 00 00 17 3B"), Lines)
+        Assert.Contains(String.Join(vbTab, "group", "1", "0A 00 00"), Lines)
+        Assert.Contains(String.Join(vbTab, "user", "8", "Bob", "", "", "0", "1", "3", "00 0A 00"), Lines)
         Assert.Contains(String.Join(vbTab, "unlock", "0C 00" & String.Concat(Enumerable.Repeat(" 00 00", 9))), Lines)
         Lines = File.ReadAllLines(ClockFile("127.0.0.1_4370"))
-        Assert.Contains(String.Join(vbTab, "tz", "2", "00002359" & "08001730" & String.Concat(Enumerable.Repeat("00002359", 5))), Lines)
-        Assert.Contains(String.Join(vbTab, "user", "8", "Bob", "", "", "0", "1", "3", "0:2:0"), Lines)
+        Assert.Contains(String.Join(vbTab, "tz", "10", "00002359" & "08001730" & String.Concat(Enumerable.Repeat("00002359", 5))), Lines)
+        Assert.Contains(String.Join(vbTab, "user", "8", "Bob", "", "", "0", "1", "3", "0:10:0"), Lines)
+        Assert.Contains(String.Join(vbTab, "group", "1", "10::"), Lines)
 
         Conn.dgvDevice.SelectAll()
         Modal(Sub() Press(Opened(Of ObnoLio.DialogSelectTzGz)(Conn, "TSB_Tz_Click"), "Button_Mc2Pc_Click"),
@@ -355,7 +356,7 @@ Public Class DeviceJobTests
                           Press(U, "Button_GetCmTz_Click")
                       Case "FormGetTimeZone"
                           Dim Z As ObnoLio.FormGetTimeZone = F
-                          Assert.Equal({"2", "Day", "08:00 - 17:30"}, Enumerable.Range(0, 3).Select(Function(i) CStr(Z.dgv_TZ.Rows(0).Cells(i).Value)))
+                          Assert.Equal({"10", "Day", "08:00 - 17:30"}, Enumerable.Range(0, 3).Select(Function(i) CStr(Z.dgv_TZ.Rows(0).Cells(i).Value)))
                       Case "FormGetUnlockCombine"
                           Dim C As ObnoLio.FormGetUnlockCombine = F
                           Assert.Equal({"Group 1", "Group 2", ""}, Enumerable.Range(2, 3).Select(Function(i) CStr(C.dgv_Combine.Rows(0).Cells(i).Value)))

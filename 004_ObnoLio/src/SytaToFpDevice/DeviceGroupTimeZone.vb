@@ -236,9 +236,9 @@ Module DeviceGroupTimeZone
                             For Each drgz As DataRow In dtgz.Rows
                                 Dim StrGzTzTest As String
                                 StrGzTzTest = drgz("Gz_Tzstr")
-                                ' Every "0" is dropped before sending, e.g. "1:0:3" is sent as
-                                ' "1::3".
-                                CzAxControl.SetGroupTZStr(ConID, drgz("Gz_ID"), StrGzTzTest.Replace("0", ""))
+                                ' Entries that are "0" (no zone) are sent empty, e.g. "1:0:3" as
+                                ' "1::3" and "1:10:0" as "1:10:".
+                                CzAxControl.SetGroupTZStr(ConID, drgz("Gz_ID"), String.Join(":", StrGzTzTest.Split(":"c).Select(Function(Tz) If(Tz = "0", "", Tz))))
                                 SetUtzNowValue = SetUtzNowValue + 1
                                 bwSetGTZ.ReportProgress(SetUtzNowValue)
                             Next
