@@ -273,11 +273,11 @@ Partial Public Class FormMain
     Private Sub TSMI_WorkTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu4_WorkTable.Click, BtnSideBar18.Click
         ' This opens the default form instance as a modal dialog, and the main window waits until
         ' it closes. The same applies to the other ShowDialog handlers.
-        FormWorkTable.ShowDialog()
+        FormScheduleTemplate.ShowDialog()
     End Sub
 
     Private Sub TSMI_Schedule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu4_Schedule.Click, BtnSideBar19.Click
-        FormScheduleTemplate.ShowDialog()
+        FormSchedule.ShowDialog()
     End Sub
 
     ''' <summary>

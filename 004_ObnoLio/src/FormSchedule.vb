@@ -1189,7 +1189,7 @@ RefreshCalendar:
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        FormWorkTable.ShowDialog()
+        FormScheduleTemplate.ShowDialog()
     End Sub
 
 End Class

@@ -112,11 +112,12 @@ Public Class CalculationTests
 
     ''' <summary>
     ''' Calculate time as FormMain opens it (its default instance, in FormMain's culture), behind
-    ''' the login: two employees on a Monday-to-Friday work table (weekend days off), Thursday 7 to
-    ''' Saturday 9 March 2024. Ann: on time, early by 30, works the Saturday (overtime counted for
-    ''' both). Ben: absent, late by 20, Saturday off. Assumes the schema and seed rows (the
-    ''' administrator, the header tables), the query classes (QueryATTInOut.AddNew as
-    ''' FormShiftTime's cell edit calls it) and GetPrivilege reading Var_AppPrivilege.
+    ''' the login: two employees given a Monday-to-Friday work table (weekend days off) in Work
+    ''' schedule, Thursday 7 to Saturday 9 March 2024. Ann: on time, early by 30, works the
+    ''' Saturday (overtime counted for both). Ben: absent, late by 20, Saturday off. Assumes the
+    ''' schema and seed rows (the administrator, the header tables), the query classes
+    ''' (QueryATTInOut.AddNew as FormShiftTime's cell edit calls it) and GetPrivilege reading
+    ''' Var_AppPrivilege.
     ''' </summary>
     Friend Shared Sub WithTwoEmployeesCalculated(ByVal Check As Action(Of FormShiftTime))
         LogIn()
@@ -143,7 +144,6 @@ Public Class CalculationTests
             Next
             For Each Emp As String In {"001 Ann", "002 Ben"}
                 Assert.True(QueryAllEmployee.AddNewEmployee(CInt(Split(Emp)(0)), Split(Emp)(0), Split(Emp)(1), DeptID, CStr(ComID), Split(Emp)(1), "", 0, 0, 1, "", 0, False))
-                Assert.True(QueryEmpScheduleFix.Update(LastID("ALL_Employee", "Emp_ID"), WorkID))
             Next
             Using Cn As New SqliteConnection("Data Source=" & App_strConnection.Split(";"c)(1).Split("="c)(1))
                 Cn.Open()
@@ -160,6 +160,8 @@ Public Class CalculationTests
             ' again.
             Assert.True(QueryAllAdministrator.UpdateAdminViewer(1, {"Comp0/Comp" & ComID, "TDept" & DeptID}))
             Assert.True(QuerySelectCompare.CheckUser("admin", "admin", "", Nothing))
+            ' Both get the work table in Work schedule, the screen FormMain's menu opens.
+            Answering(Sub() ObnoLio.My.MyProject.Forms.FormSchedule.ShowDialog(), Sub(Dialog) SetupTests.GiveWorkTable(Dialog, WorkID))
 
             Form = ObnoLio.My.MyProject.Forms.FormShiftTime
             Form.Show()

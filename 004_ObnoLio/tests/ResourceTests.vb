@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' The forms and their resources: every form is made, and every picture of My.Resources read
-''' (some forms, e.g. FormSchedule, FormHeaderLeaveConfig, FormGetGroupTz and
+''' (some forms, e.g. FormWorkTable, FormHeaderLeaveConfig, FormGetGroupTz and
 ''' FormBackOfficeLanguage, are reached by no other test).
 ''' </summary>
 Public Class ResourceTests

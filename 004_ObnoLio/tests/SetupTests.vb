@@ -246,44 +246,13 @@ Public Class SetupTests
         Days.Close()
     End Sub
 
-    ' A week added to a work table gets its days from the day table picker, Sunday as a holiday.
+    ' Work table: a temporary work table gets one day per date of its range; a day is then set off.
     <Fact>
-    Public Sub WorkTable_WeekOfPickedDaysIsSaved()
-        Dim Window As FormMain = Main()
-        Dim ShiftID As Integer = DayTable("Shift A")
-        Assert.True(QueryATTWorkTable.AddNew("Office", #1/4/2010#, #1/10/2010#, 0, ShiftID))
-        Answering(Sub() Window.Menu4_WorkTable.PerformClick(), Sub(Dialog)
-                                                                   If TypeOf Dialog Is FormDayTable Then
-                                                                       Dim Pick As FormDayTable = Dialog
-                                                                       Pick.dgvDay.ClearSelection()
-                                                                       Pick.dgvDay.Rows(0).Selected = True
-                                                                       Pick.TSB_Select.PerformClick()
-                                                                   Else
-                                                                       Dim Work As FormWorkTable = Dialog
-                                                                       Work.ListViewWeek.Items(0).Selected = True
-                                                                       Work.CMT_WE03.PerformClick()
-                                                                       For Day As Integer = 1 To 7
-                                                                           Work.DataGridView.Item(Day, 0).Selected = True
-                                                                       Next
-                                                                       Work.CMT_WE02.PerformClick()
-                                                                       Work.DataGridView.ClearSelection()
-                                                                       Work.DataGridView.Item(7, 0).Selected = True
-                                                                       Work.CMT_WE01.PerformClick()
-                                                                       Work.TSB_Save.PerformClick()
-                                                                   End If
-                                                               End Sub)
-        Dim Week As DataRow = Table("ATT_WeekTable").Rows.Cast(Of DataRow).Single()
-        Assert.Equal("W" & ShiftID, Week("Week_Monday"))
-        Assert.Equal("H" & ShiftID, Week("Week_Sunday"))
-    End Sub
-
-    ' A temporary work schedule gets one day per date of its range; a day is then set off.
-    <Fact>
-    Public Sub WorkSchedule_TemporaryScheduleFillsItsDates()
+    Public Sub WorkTable_TemporaryTableFillsItsDates()
         Dim Window As FormMain = Main()
         Dim ShiftID As Integer = DayTable("Shift A")
         Dim First As New Date(Today.Year, Today.Month, 1)
-        Answering(Sub() Window.Menu4_Schedule.PerformClick(), Sub(Dialog)
+        Answering(Sub() Window.Menu4_WorkTable.PerformClick(), Sub(Dialog)
                                                                   If TypeOf Dialog Is DlgAddEditWorkTable Then
                                                                       Dim Add As DlgAddEditWorkTable = Dialog
                                                                       Add.WnameTextBox.Text = "Month"
@@ -307,6 +276,36 @@ Public Class SetupTests
         Assert.Equal(First.AddDays(9), CDate(Days.Rows(9)("Schedule_Date")))
         Assert.Equal("W" & ShiftID, Days.Rows(0)("Schedule_DayIDstr"))
         Assert.Equal("H" & ShiftID, Days.Rows(2)("Schedule_DayIDstr"))
+    End Sub
+
+    ''' <summary>
+    ''' Works FormSchedule (Dialog, as shown) as a user gives the first department's employees a
+    ''' work table: the department picked in the tree, all its employees in the list, the work
+    ''' table WorkID chosen, Run.
+    ''' </summary>
+    Friend Shared Sub GiveWorkTable(ByVal Dialog As Form, ByVal WorkID As Integer)
+        Dim Schedule As FormSchedule = Dialog
+        Schedule.TreeViewEmployee.SelectedNode = Schedule.TreeViewEmployee.Nodes(0).Nodes(0)
+        For Each Item As ListViewItem In Schedule.ListViewEmpSchedule.Items
+            Item.Selected = True
+        Next
+        Schedule.ComboBoxWork.SelectedValue = WorkID
+        Schedule.TSB_Run.PerformClick()
+    End Sub
+
+    ' Work schedule: both employees of the department picked get the chosen work table.
+    <Fact>
+    Public Sub WorkSchedule_EmployeesOfADepartmentGetAWorkTable()
+        Dim Window As FormMain = Main(Sub()
+                                          Ann()
+                                          Dim Staff As DataRow = Table("ALL_Department").Rows(0)
+                                          QueryAllEmployee.AddNewEmployee(9002, "S9002", "Ben", Staff("Depart_ID"), CStr(Staff("Company_ID")), "Ben", "", 0, 0, 1, "", 0, False)
+                                      End Sub)
+        Assert.True(QueryATTWorkTable.AddNew("Office", #1/4/2010#, #1/10/2010#, 0, DayTable("Shift A")))
+        Dim WorkID As Integer = Table("ATT_WorkTable").Rows(0)("Work_ID")
+        Answering(Sub() Window.Menu4_Schedule.PerformClick(), Sub(Dialog) GiveWorkTable(Dialog, WorkID))
+        Assert.Equal(Table("ALL_Employee").Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Emp_ID"))).OrderBy(Function(id) id),
+                     Table("ALL_EmployeeWorkTableFix", "WHERE EmpWork_WorkID = " & WorkID).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("EmpWork_EmpID"))).OrderBy(Function(id) id))
     End Sub
 
 End Class
