@@ -268,9 +268,9 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
-    ''' User time zone from the menu: a time zone (number 10), a group and an unlock combination are defined,
-    ''' the employee's group and second time zone picked, and all sent to an FK and a CZ clock, each
-    ''' in its family's form; reading the FK clock back lists them under their names.
+    ''' User time zone from the menu: a time zone (number 10), a group and an unlock combination are
+    ''' defined, the employee's group and second time zone picked, and all sent to an FK and a CZ
+    ''' clock, each in its family's form; reading the FK clock back lists them under their names.
     ''' </summary>
     <Fact>
     Public Sub UserTimeZonesGoToAnFkClockAndAreReadBack()
