@@ -30,6 +30,15 @@ namespace DeviceStandIns
                 if (Card != "" && Card != "0") list.Add(11);
                 return list.Count > 0 ? list : new List<int> { -1 };
             }
+            /// <summary>The finger template, password or card in backup number b; null when there is none.</summary>
+            public string Enrolled(int b) { return b < 0 || !Backups().Contains(b) ? null : b == 10 ? Password : b == 11 ? Card : Fingers[b]; }
+            /// <summary>Clears backup number b: the password, the card or the finger.</summary>
+            public void Remove(int b)
+            {
+                if (b == 10) Password = "";
+                if (b == 11) Card = "0";
+                Fingers.Remove(b);
+            }
         }
 
         public class Record

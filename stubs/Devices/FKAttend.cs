@@ -142,12 +142,7 @@ namespace FKAttendLib
 
         public int DeleteEnrollData(int EnrollNumber, int BackupNumber)
         {
-            return R(ChangeUser(EnrollNumber, u =>
-            {
-                if (BackupNumber == 10) u.Password = "";
-                if (BackupNumber == 11) u.Card = "0";
-                u.Fingers.Remove(BackupNumber);
-            }));
+            return R(ChangeUser(EnrollNumber, u => u.Remove(BackupNumber)));
         }
 
         public int EnableUser(int EnrollNumber, int BackupNumber, int Flag) { return R(ChangeUser(EnrollNumber, u => u.Enabled = Flag != 0)); }
@@ -248,9 +243,9 @@ namespace FKAttendLib
         private static string Enroll(Device d, int EnrollNumber, int BackupNumber, ref int Privilege)
         {
             Device.User u = d == null ? null : d.UserOf(EnrollNumber);
-            if (u == null || BackupNumber < 0 || !u.Backups().Contains(BackupNumber)) return null;
-            Privilege = u.Privilege;
-            return BackupNumber == 10 ? u.Password : BackupNumber == 11 ? u.Card : u.Fingers[BackupNumber];
+            string value = u == null ? null : u.Enrolled(BackupNumber);
+            if (value != null) Privilege = u.Privilege;
+            return value;
         }
 
         private int NextEnroll(ref int EnrollNumber, ref int BackupNumber, ref int Privilege, ref string EnrollData, ref int Enable, ref string Name)
@@ -259,7 +254,7 @@ namespace FKAttendLib
             var e = EnrollList.Dequeue();
             Device.User u = e.Key;
             EnrollNumber = Number(u.Id); BackupNumber = e.Value; Privilege = u.Privilege; Enable = u.Enabled ? 1 : 0; Name = u.Name;
-            EnrollData = e.Value == 10 ? u.Password : e.Value == 11 ? u.Card : e.Value < 0 ? "" : u.Fingers[e.Value];
+            EnrollData = u.Enrolled(e.Value) ?? "";
             return 1;
         }
 

@@ -51,7 +51,7 @@ namespace SB100PCLib
         public bool GetEnrollData(int dwMachineNumber, int dwEnrollNumber, int dwEMachineNumber, int dwBackupNumber, ref int dwMachinePrivilege, ref object dwEnrollData, ref int dwPassWord)
         {
             Device.User u = UserOf(dwEnrollNumber);
-            if (u == null || !u.Backups().Contains(dwBackupNumber) || dwBackupNumber < 0) return false;
+            if (u == null || u.Enrolled(dwBackupNumber) == null) return false;
             dwMachinePrivilege = u.Privilege;
             dwPassWord = Number(dwBackupNumber == 11 ? u.Card : u.Password);
             if (dwBackupNumber < 10)
@@ -78,12 +78,7 @@ namespace SB100PCLib
 
         public bool DeleteEnrollData(int dwMachineNumber, int dwEnrollNumber, int dwEMachineNumber, int dwBackupNumber)
         {
-            return ChangeUser(dwEnrollNumber, u =>
-            {
-                if (dwBackupNumber == 10) u.Password = "";
-                if (dwBackupNumber == 11) u.Card = "0";
-                u.Fingers.Remove(dwBackupNumber);
-            });
+            return ChangeUser(dwEnrollNumber, u => u.Remove(dwBackupNumber));
         }
 
         public bool EnableUser(int dwMachineNumber, int dwEnrollNumber, int dwEMachineNumber, int dwBackupNumber, int bFlag)

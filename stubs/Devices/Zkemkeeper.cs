@@ -201,8 +201,9 @@ namespace zkemkeeper
         {
             // Backup numbers 0-9 are the fingers, 10 the password, 11 the card.
             Device.User u = UserOf(dwEnrollNumber);
-            if (u == null || dwBackupNumber < 0 || !u.Backups().Contains(dwBackupNumber)) return false;
-            dwEnrollData = dwBackupNumber == 10 ? u.Password : dwBackupNumber == 11 ? u.Card : u.Fingers[dwBackupNumber];
+            string value = u == null ? null : u.Enrolled(dwBackupNumber);
+            if (value == null) return false;
+            dwEnrollData = value;
             dwMachinePrivilege = u.Privilege;
             dwPassWord = Number(u.Password);
             return true;
