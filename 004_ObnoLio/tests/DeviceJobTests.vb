@@ -78,12 +78,6 @@ Public Class DeviceJobTests
         Return String.Join(vbTab, "att", Id, Date.Today.ToString("yyyy-MM-dd ") & Time, Verify, "0", "0") & vbLf
     End Function
 
-    Private Shared Function Table(ByVal Name As String, Optional ByVal Condition As String = "") As DataTable
-        Dim DT As DataTable = Nothing
-        QuerySelectCommand.ReadTable("*", Name, Condition, DT)
-        Return DT
-    End Function
-
     ''' <summary>
     ''' Company 1 with department 1 (where the employees are), which the administrator may see.
     ''' </summary>

@@ -90,12 +90,6 @@ Public Class PeopleTests
         Assert.True(QueryAllEmployee.AddNewEmployee(15, "15", Name, Department, "1", Name, "-1", 0, 0, 1, "1:0:0", 0, True))
     End Sub
 
-    Private Shared Function Table(ByVal Name As String) As DataTable
-        Dim Result As DataTable = Nothing
-        QuerySelectCommand.GetTable("*", Name, "", Result, False)
-        Return Result
-    End Function
-
     Private Shared Function FindNode(ByVal Nodes As TreeNodeCollection, ByVal Match As Func(Of TreeNode, Boolean)) As TreeNode
         For Each Node As TreeNode In Nodes
             If Match(Node) Then Return Node

@@ -31,12 +31,6 @@ Public Class SetupTests
         Return Window.MdiChildren.OfType(Of T).Single()
     End Function
 
-    Private Shared Function Table(ByVal Name As String, Optional ByVal Where As String = "") As DataTable
-        Dim DT As DataTable = Nothing
-        QuerySelectCommand.ReadTable("*", Name, Where, DT)
-        Return DT
-    End Function
-
     ''' <summary>
     ''' Ann in department Staff of a new company, which the administrator is given the right to
     ''' see as FormAdminManage saves it and the login reads it. Returns her Emp_ID.

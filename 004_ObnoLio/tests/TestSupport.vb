@@ -134,6 +134,15 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
+    ''' The rows of the program's table Name as its own queries read them (Condition: WHERE, ORDER BY).
+    ''' </summary>
+    Public Function Table(ByVal Name As String, Optional ByVal Condition As String = "") As DataTable
+        Dim DT As DataTable = Nothing
+        ObnoLio.SytaToDatabase.QuerySelectCommand.ReadTable("*", Name, Condition, DT)
+        Return DT
+    End Function
+
+    ''' <summary>
     ''' Runs the form's own handler, as its button (or with e, the mouse) does.
     ''' </summary>
     Public Sub Press(ByVal Form As Form, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
