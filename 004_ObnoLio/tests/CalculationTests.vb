@@ -262,11 +262,7 @@ Public Class CalculationTests
     End Function
 
     Private Shared Sub WaitFor(ByVal Form As FormShiftTime)
-        Dim Limit As Date = Now.AddSeconds(60)
-        While Form.BgWCalculate.IsBusy And Now < Limit
-            Application.DoEvents()
-        End While
-        Assert.False(Form.BgWCalculate.IsBusy)
+        Assert.True(TestSupport.WaitFor(Function() Not Form.BgWCalculate.IsBusy, 60))
     End Sub
 
     ''' <summary>

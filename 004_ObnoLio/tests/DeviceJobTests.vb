@@ -61,15 +61,6 @@ Public Class DeviceJobTests
         End Try
     End Sub
 
-    Private Shared Function WaitFor(ByVal Done As Func(Of Boolean)) As Boolean
-        Dim Deadline As Date = Now.AddSeconds(30)
-        Do Until Done() OrElse Now > Deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return Done()
-    End Function
-
     Private Function ClockFile(ByVal Name As String) As String
         Return Path.Combine(Folder, Name & ".txt")
     End Function

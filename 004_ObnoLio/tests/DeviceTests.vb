@@ -53,10 +53,7 @@ Public Class DeviceTests
         QuerySelectCommand.ReadTable("*", "ALL_Employee", "ORDER BY Emp_SN", Emp)
         QuerySelectCommand.ReadTable("*", "ATT_InOut", "ORDER BY Emp_InOut ASC", InOut)
         ReadAttLog.SyncAtt_To_Database(Grid, Emp, InOut, Date.Today, Date.Today, True)
-        Dim Deadline As Date = Now.AddSeconds(30)
-        Do
-            Application.DoEvents()
-        Loop Until ObnoLio.My.MyProject.Forms.FormReadAttLog.btnRead.Enabled Or Now > Deadline
+        WaitFor(Function() ObnoLio.My.MyProject.Forms.FormReadAttLog.btnRead.Enabled)
         QuerySelectCommand.ReadTable("*", "ATT_InOut", "ORDER BY Emp_InOut ASC", InOut)
         Return InOut
     End Function

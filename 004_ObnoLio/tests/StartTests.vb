@@ -266,13 +266,12 @@ Public Class StartTests
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-        Dim Deadline As Date = Now.AddSeconds(20)
         Using Delegate_ As New ObnoLio.FormDelegateMDB
             Delegate_.Show()
             Delegate_.txtFilePath.Text = Other
             For Each Import As Button In {Delegate_.btnSync, Delegate_.btnAtt}
                 Import.PerformClick()
-                While Not Delegate_.lblStatus.Text.Contains("completed") And Now < Deadline : Application.DoEvents() : End While
+                WaitFor(Function() Delegate_.lblStatus.Text.Contains("completed"))
             Next
         End Using
         Assert.Equal({"S101/Ann", "102/Bob"}, Table("ALL_Employee").Rows.Cast(Of DataRow).Select(Function(r) r("Emp_SN") & "/" & r("Emp_Name")))

@@ -143,6 +143,18 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
+    ''' Runs the program's messages until Done holds or Seconds have passed; tells whether Done holds.
+    ''' </summary>
+    Public Function WaitFor(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Integer = 30) As Boolean
+        Dim Deadline As Date = Now.AddSeconds(Seconds)
+        Do Until Done() OrElse Now > Deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return Done()
+    End Function
+
+    ''' <summary>
     ''' Runs the form's own handler, as its button (or with e, the mouse) does.
     ''' </summary>
     Public Sub Press(ByVal Form As Form, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
