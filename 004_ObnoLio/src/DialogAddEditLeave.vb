@@ -36,12 +36,11 @@ Public Class DialogAddEditLeave
 
         Dim SetDate1 As Date = CDate(DTP1.Value)
         Dim SetDate2 As Date = CDate(DTP2.Value)
-        ' The round trip through text drops the time of day. CDate reads that text with the
-        ' current culture.
-        SetDate(0) = CDate(SetDate1.ToString("dd/MM/yyyy"))
-        SetDate(1) = CDate(SetDate2.ToString("dd/MM/yyyy"))
+        ' Taking the Date part drops the time of day.
+        SetDate(0) = SetDate1.Date
+        SetDate(1) = SetDate2.Date
         Try
-            SetDate(2) = CDate(SetDate1.ToString("dd/MM/yyyy") + " " + Time1.Text + ":00")
+            SetDate(2) = SetDate1.Date.Add(CDate(Time1.Text + ":00").TimeOfDay)
             Time1.BackColor = Color.White
         Catch ex As Exception
             _secondError = True
@@ -50,7 +49,7 @@ Public Class DialogAddEditLeave
         Try
             ' Ending on second 59 makes the stop time cover its whole minute, so "17:30" becomes
             ' 17:30:59.
-            SetDate(3) = CDate(SetDate2.ToString("dd/MM/yyyy") + " " + Time2.Text + ":59")
+            SetDate(3) = SetDate2.Date.Add(CDate(Time2.Text + ":59").TimeOfDay)
             Time2.BackColor = Color.White
         Catch ex As Exception
             _minuteError = True
