@@ -59,10 +59,12 @@ Public Class DialogAutoDayTable
                     DgvDayTable.Rows.Add(RowSD)
                 End If
             Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
             ' Once used as the exclusion list, it is reset to one zero slot; OK or Cancel rebuilds
             ' it.
             ReDim Var_Grobal.Var_DayAuto(0)
-        Catch ex As Exception
         End Try
     End Sub
 
