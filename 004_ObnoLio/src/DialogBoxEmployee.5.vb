@@ -81,7 +81,7 @@ Partial Public Class DialogBoxEmployee
         ' FileMode.Open throws if the file does not exist. CInt of the length throws
         ' OverflowException for files longer than Integer.MaxValue bytes.
         Dim stream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
-        ReDim photo(CInt(stream.Length))
+        ReDim photo(CInt(stream.Length) - 1)
         stream.Read(photo, 0, photo.Length)
         stream.Close()
         Return photo
