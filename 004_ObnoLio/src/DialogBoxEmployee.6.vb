@@ -113,8 +113,9 @@ Partial Public Class DialogBoxEmployee
             MessageBox.Show(LangText("Save successfully"), LangText("Employee"), MessageBoxButtons.OK, MessageBoxIcon.None)
         Else
             MessageBox.Show(LangText("Save failed"), LangText("Employee"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
-        ' The log entry is written after either message, and the dialog then closes with OK.
+        ' The log entry is written after a successful save, and the dialog then closes with OK.
         QueryAllLogData.AddNewSoftlog(Var_NowAdmin, LangTextID("Employee"), LangTextID("Edit"))
         Me.DialogResult = DialogResult.OK
         Me.Close()
@@ -158,11 +159,9 @@ Partial Public Class DialogBoxEmployee
         Try
 
             Data_eSalary(0) = DBE_EmpID
-            ' The round trip through "dd/MM/yyyy" drops the time of day. CDate then parses with
-            ' the current culture, so under a month-first culture a day above 12 fails to parse.
-            ' The Catch then aborts the save.
-            Data_eSalary(1) = CDate(DTP_DateBegin.Value.ToString("dd/MM/yyyy"))
-            Data_eSalary(2) = CDate(DTP_DateEnd.Value.ToString("dd/MM/yyyy"))
+            ' Taking the Date part drops the time of day.
+            Data_eSalary(1) = DTP_DateBegin.Value.Date
+            Data_eSalary(2) = DTP_DateEnd.Value.Date
             ' CDbl throws on empty or non-numeric text. Every conversion happens before any store
             ' call, so a bad field stops the whole save with nothing written.
             Data_eSalary(3) = CDbl(Emp_SalaryTextBox.Text)
@@ -297,6 +296,9 @@ Partial Public Class DialogBoxEmployee
         Dim ICam As Integer = 0
         pictureBoxCam.Image = Nothing
         ICam = ComboCam.SelectedValue
+        If cam IsNot Nothing Then
+            cam.Dispose()
+        End If
         cam = Nothing
         ' The camera opens at 640 by 480 with 24 bits per pixel, previewing into pictureBoxCam.
         ' Button3 builds its Bitmap as Format24bppRgb to match.
@@ -338,9 +340,10 @@ Partial Public Class DialogBoxEmployee
             PictureBoxCapture.Image = b
 
         Catch ex As Exception
+            MessageBox.Show(LangText("Error"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        ' This runs even when the capture failed, because the Catch discards the error, for
+        ' This runs even when the capture failed, because the Catch handles the error, for
         ' example when cam is Nothing because no camera was started.
         Cursor.Current = Cursors.Default
 
