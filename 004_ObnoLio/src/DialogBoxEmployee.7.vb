@@ -5,8 +5,8 @@ Partial Public Class DialogBoxEmployee
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Stores the captured image against DBE_EmpID. Any exception is swallowed, so a failure shows
-    ''' no message.
+    ''' Stores the captured image against DBE_EmpID. Any exception is shown to the user in a
+    ''' message.
     ''' </summary>
     Private Sub btnSaveCapture_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveCapture.Click
         Try
@@ -32,6 +32,7 @@ Partial Public Class DialogBoxEmployee
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -81,7 +82,9 @@ Partial Public Class DialogBoxEmployee
             '*CHECK FILE SIZE LOGO*
             If GetFileSize(OFD02.FileName) <= 52224& Then
                 ' Image.FromFile keeps the file open until the image is disposed.
-                Emp_blobPictureBox.Image = Image.FromFile(OFD02.FileName)
+                Using img As Image = Image.FromFile(OFD02.FileName)
+                    Emp_blobPictureBox.Image = New Bitmap(img)
+                End Using
                 LogoPath = OFD02.FileName
             Else
                 ' The picture box keeps whatever image it showed before, and only LogoPath is
@@ -132,7 +135,7 @@ Partial Public Class DialogBoxEmployee
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -155,6 +158,7 @@ Partial Public Class DialogBoxEmployee
                 ' An exception on any row skips the remaining rows and this refresh.
                 Me.RefreshOnlineTemplate()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -235,7 +239,7 @@ Partial Public Class DialogBoxEmployee
             ' call throws.
             MessageBox.Show(LangText("Verify completed"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -254,7 +258,7 @@ Partial Public Class DialogBoxEmployee
 
             MessageBox.Show(LangText("Verify completed"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -263,15 +267,15 @@ Partial Public Class DialogBoxEmployee
             If txtRFID.Text = "" Then
                 ' An empty card number is still sent to the device and written to the database,
                 ' replacing the stored card.
-                SytaToFpDevice.DeviceRealTime.OnlineModifyCardRFID(Emp_McIdTextBox.Text, Emp_ShowNameTextBox.Text, txtRFID.Text, "-1", cbbPriv.SelectedValue, True)
+                SytaToFpDevice.DeviceRealTime.OnlineModifyCardRFID(Emp_McIdTextBox.Text, Emp_ShowNameTextBox.Text, txtRFID.Text, If(txtPassword.Text = "", "-1", txtPassword.Text), cbbPriv.SelectedValue, True)
                 SytaToDatabase.QueryAllEmployee.UpdateEmployeeCardID(DBE_EmpID, txtRFID.Text)
             Else
-                SytaToFpDevice.DeviceRealTime.OnlineModifyCardRFID(Emp_McIdTextBox.Text, Emp_ShowNameTextBox.Text, txtRFID.Text, txtPassword.Text, cbbPriv.SelectedValue, True)
+                SytaToFpDevice.DeviceRealTime.OnlineModifyCardRFID(Emp_McIdTextBox.Text, Emp_ShowNameTextBox.Text, txtRFID.Text, If(txtPassword.Text = "", "-1", txtPassword.Text), cbbPriv.SelectedValue, True)
                 SytaToDatabase.QueryAllEmployee.UpdateEmployeeCardID(DBE_EmpID, txtRFID.Text)
             End If
             MessageBox.Show(LangText("Verify completed"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
