@@ -51,6 +51,8 @@ Public Class DialogDeviceSeries
         If result1 = DialogResult.Yes Then
             ' Delete Data
             SytaToDatabase.QueryDeviceSeries.Delete(CInt(txtDeviceID.Text))
+            RefreshDgv()
+            txtDeviceID.Text = ""
             PicDevice.Image = Nothing
             Device_NameTextBox.Text = ""
             Device_SeriesComboBox.Text = ""
@@ -186,7 +188,10 @@ Public Class DialogDeviceSeries
             OFD02.ValidateNames = False
             Dim ReturnValue As DialogResult = OFD02.ShowDialog
             If ReturnValue = Windows.Forms.DialogResult.OK Then
-                PicDevice.Image = Image.FromFile(OFD02.FileName)
+                Dim OldImage As Image = PicDevice.Image
+                Dim PicStream As New MemoryStream(File.ReadAllBytes(OFD02.FileName))
+                PicDevice.Image = Image.FromStream(PicStream)
+                If OldImage IsNot Nothing Then OldImage.Dispose()
 
             End If
 
