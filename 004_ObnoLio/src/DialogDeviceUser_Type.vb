@@ -52,7 +52,7 @@ Public Class DialogDeviceUser_Type
             FormUserPc2Mc.ShowDialog()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -62,7 +62,7 @@ Public Class DialogDeviceUser_Type
             Me.Close()
             FormUserMc2Pc.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
