@@ -12,6 +12,7 @@ Public Class DialogImportEmployee
     Dim DT_DeptFlag As Boolean
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ProgressBarStatus.Maximum = CLB_ImportEmp.Items.Count
+        ProgressBarStatus.Value = 0
         Me.Cursor = Cursors.WaitCursor
         Dim DIE_IDCard As Integer
         Dim DIE_FName_TH As String
@@ -41,6 +42,7 @@ Public Class DialogImportEmployee
                 DIE_FName_TH = Mid(DIE_Name, DIE_NOTamp + 4, DIE_LText + 1 - (DIE_NOTamp + 4))
                 'Insert New Employee
                 SytaToDatabase.QueryAllEmployee.AddNewEmployee(DIE_IDCard, DIE_IDCard, DIE_FName_TH, DIE_Depart, DIE_Comp, "", "", 0, 0, 0, "1::", 0, True)
+                CLB_ImportEmp.SetItemChecked(DIE_NOSlot, False)
             End If
             ' Advances for every item, checked or not, to match the Maximum set from Items.Count.
             ProgressBarStatus.Value = ProgressBarStatus.Value + 1
@@ -80,6 +82,7 @@ Public Class DialogImportEmployee
             Dim lFirstRow As Boolean
             Dim f As New System.IO.FileStream(DT_Text.Rows(0).Item("Import_Path"), IO.FileMode.Open, IO.FileAccess.Read)
             Dim sr As StreamReader = New StreamReader(f)
+            Try
             ' Positions are 1-based because Mid reads them as character positions.
             nPos(0) = DT_Text.Rows(0).Item("Import_Pos1")  'Field Name pos
             nPos(1) = DT_Text.Rows(0).Item("Import_Pos2")  'Field weight pos
@@ -108,7 +111,7 @@ Public Class DialogImportEmployee
                         Else
                             iLen = nLen(i)
                             If iLen > iLineLen Then iLen = iLineLen
-                            strToken = Mid(strLineData, iStartPos, iLen)
+                            strToken = Mid(strLine, iStartPos, iLen)
                         End If
                         ColData(i) = strToken
                     Next i
@@ -126,7 +129,9 @@ Public Class DialogImportEmployee
                     End If
                 End If
             Loop
-            sr.Close()
+            Finally
+                sr.Close()
+            End Try
         End If
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
