@@ -26,6 +26,8 @@ Public Class DialogTimeRule
                 ' rules getting the largest ID.
                 QuerySelectCommand.GetTable("*", "ATT_TimeRule", "ORDER By TimeRule_ID DESC", DT_Rule, DT_RuleFlag)
                 Var_Grobal.Var_TimeRuleID = DT_Rule.Rows(0).Item("TimeRule_ID")
+            Else
+                Exit Sub
             End If
             ' On load in AddNew mode the grid is cleared and the step panel disabled, so this loop
             ' normally has no rows to insert.
@@ -43,6 +45,8 @@ Public Class DialogTimeRule
                         QueryTimeRuleStep.Update(R.Cells("StepID").Value, R.Cells("Column1").Value, R.Cells("Column2").Value, R.Cells("Column3").Value)
                     End If
                 Next
+            Else
+                Exit Sub
             End If
         End If
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -126,7 +130,8 @@ Public Class DialogTimeRule
     End Sub
 
     Private Sub ButtonDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDelete.Click
-        For Each R As DataGridViewRow In dgvStep.Rows
+        For i As Integer = dgvStep.Rows.Count - 1 To 0 Step -1
+            Dim R As DataGridViewRow = dgvStep.Rows(i)
             If R.Cells("Column1").Selected = True Or R.Cells("Column2").Selected = True Or R.Cells("Column3").Selected = True Then
                 ' The step is deleted from the database at once, so Cancel does not bring it back.
                 QueryTimeRuleStep.Delete(R.Cells("StepID").Value)
