@@ -53,9 +53,8 @@ Public Class DlgAddEditWorkTable
             Exit Sub
         End If
 
-        ' Start must not be after end, and equal dates pass. This order is checked only in Edit
-        ' mode.
-        If ((DateStart > DateEnd) And (DlgWorkTime(6) = "Edit")) Then
+        ' Start must not be after end, and equal dates pass. This order is checked in both modes.
+        If (DateStart > DateEnd) Then
             DtpDate1.BackColor = Color.Red
             DtpDate1.ForeColor = Color.White
             DtpDate2.BackColor = Color.Red
