@@ -349,7 +349,7 @@ CHECK_CHILDREN:
 
     Private Sub TSB_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Delete.Click
         '-----------------------------Check Event Delete-----------------------
-        If MessageBox.Show(Var_Grobal.Var_Admin_Name & " > " & LangText("Are you sure to delete yes or no?"), LangText("Warning"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
+        If MessageBox.Show(Var_Grobal.Var_EditAdmin_Name & " > " & LangText("Are you sure to delete yes or no?"), LangText("Warning"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
             Var_Grobal.Var_VirifyCode = 7
             If FormVerifyAction.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Deletes the administrator last selected in the grid.
@@ -408,7 +408,9 @@ FOUND_JOBID:
             'bAdminSave = True,saving completed
             If bAdminSave = True Then
                 MessageBox.Show(LangText("Save successfully"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Dim editAdminName As String = Var_Grobal.Var_EditAdmin_Name
                 RefreshAdminListView()
+                Var_Grobal.Var_EditAdmin_Name = editAdminName
                 RefreshAdminTreeView()
 
                 For Each rowDeviceTable In DT_Admin.Rows
@@ -420,6 +422,8 @@ FOUND_JOBID:
                         AdminPriv = ObjectByteArrayConverter.ByteArrayToObject(rowDeviceTable.Item("Admin_Privilege"))
                         AdminViewDept = ObjectByteArrayConverter.ByteArrayToObject(rowDeviceTable.Item("Admin_Viewer"))
                         RefreshAdminTreeView()
+                        DgvAdmins.ClearSelection()
+                        DgvAdmins.Rows(DT_Admin.Rows.IndexOf(rowDeviceTable)).Selected = True
                         Exit For
                     End If
                 Next
