@@ -62,8 +62,7 @@ Public Class FormAttTextFormat
             Dim newRow As DataRow
             For Each newRow In DT_Text.Rows
                 ' If a column is DBNull or cannot be converted, the exception stops filling
-                ' partway. The panel keeps the values set so far, and the buttons are still
-                ' re-enabled.
+                ' partway. The panel keeps the values set so far, and Save is disabled.
                 If newRow("txt_id") = txtid Then
                     txtName.Text = newRow("txt_Name")
                     txtcode1.Text = newRow("txt_No01_P")
@@ -91,7 +90,7 @@ Public Class FormAttTextFormat
                 End If
             Next
         Catch ex As Exception
-            btnEnable(True, True, True)
+            btnEnable(True, True, False)
         End Try
     End Sub
     ''' <summary>
@@ -138,13 +137,14 @@ Public Class FormAttTextFormat
             refresh_dgv()
             NowTxtID = 0
             refresh_Panel(0)
+            AddNewFlag = ""
         End If
         dgvTextFile.Enabled = True
 
     End Sub
     ''' <summary>
-    ''' An empty name returns with no message. With AddNewFlag still "" (after load, delete or a new
-    ''' add), nothing is written.
+    ''' An empty name returns with no message. With AddNewFlag still "" (after load, cancel, delete or
+    ''' a new add), nothing is written.
     ''' </summary>
     Private Sub TSB_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Save.Click
         Dim StrData(39) As String
@@ -207,6 +207,7 @@ Public Class FormAttTextFormat
         NowTxtID = 0
         refresh_Panel(NowTxtID)
         dgvTextFile.Enabled = True
+        AddNewFlag = ""
     End Sub
     Private Sub dgvTextFile_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvTextFile.CellMouseDown
         ' RowIndex is -1 on the header row, which carries no id.
