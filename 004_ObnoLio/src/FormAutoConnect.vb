@@ -102,9 +102,14 @@ Public Class FormAutoConnect
 
             ' The range always spans whole days, from the start of BefTime to 23:59:59 of AftTime.
             ReadAttLogAuto.ReadAttLog(DT_AutoConnected, EmpTable, InOutTable, CDate(BefTime.ToString("yyyy/MM/dd") & " 00:00:00"), CDate(AftTime.ToString("yyyy/MM/dd") & " 23:59:59"), NetDevice)
+            ' With a device connected, the end of its read closes this form.
+            If DT_AutoConnected.Rows.Count > 0 Then Exit Sub
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
+
+        ' Nothing is read, so this worker's completion closes the form.
+        BgW_Auto.RunWorkerAsync()
     End Sub
 
     Private Sub SetArrDeviceControl()
