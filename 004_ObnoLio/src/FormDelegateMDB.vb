@@ -112,6 +112,8 @@ Public Class FormDelegateMDB
                                 ' the completed handler writes no summary.
                                 If bgUser.CancellationPending Then Return
                             Next
+                        Else
+                            Throw New Exception(LangText("Connection failed"))
                         End If
                         Exit For
                     Next
@@ -121,6 +123,7 @@ Public Class FormDelegateMDB
                 e.Result = sResult
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -132,8 +135,11 @@ Public Class FormDelegateMDB
     End Sub
 
     Private Sub bgUser_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgUser.RunWorkerCompleted
-        ' DoWork swallows its exceptions, so a failed import arrives here with e.Result as Nothing
-        ' and ends silently.
+        ' DoWork rethrows its exceptions, so a failed import arrives here with e.Error set.
+        If e.Error IsNot Nothing Then
+            lblStatus.Text &= "Import user failed : " & e.Error.Message
+            Return
+        End If
         Dim AllResults() As Object = e.Result
         If AllResults Is Nothing Then Return
         lblStatus.Text &= "Import user completed : All=" & AllResults(0) & " New=" & AllResults(1) & " Error=" & AllResults(2)
@@ -219,8 +225,11 @@ Public Class FormDelegateMDB
                     If bgAtt.CancellationPending Then Return
                 Next
                 e.Result = sResult
+            Else
+                Throw New Exception(LangText("Connection failed"))
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -232,6 +241,10 @@ Public Class FormDelegateMDB
     End Sub
 
     Private Sub bgAtt_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgAtt.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            lblStatus.Text &= "Import Time Attendance failed : " & e.Error.Message
+            Return
+        End If
         Dim AllResults() As Object = e.Result
         If AllResults Is Nothing Then Return
         lblStatus.Text &= "Import Time Attendance completed : All=" & AllResults(0) & " New=" & AllResults(1) & " Error=" & AllResults(2)
