@@ -248,7 +248,7 @@ Public Class FormDeviceConnection
 
     ''' <summary>
     ''' Tries only selected rows that show as disconnected. A row's status changes only on success.
-    ''' An exception leaves the rows after it untouched.
+    ''' An exception on one row is reported in the status box and the next rows are still tried.
     ''' </summary>
     Private Sub TSB_Connect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Connect.Click
         Me.Cursor = Cursors.WaitCursor
@@ -257,10 +257,15 @@ Public Class FormDeviceConnection
 
             For Each row As DataGridViewRow In dgvDevice.Rows
                 If row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Disconnect") Then
-                    If ConnectToDevice(row) = True Then
-                        row.Cells("StatusImg").Value = My.Resources.DeviceRefresh32
-                        row.Cells("DeviceStatus").Value = LangText("Connected")
-                    End If
+                    Try
+                        If ConnectToDevice(row) = True Then
+                            row.Cells("StatusImg").Value = My.Resources.DeviceRefresh32
+                            row.Cells("DeviceStatus").Value = LangText("Connected")
+                        End If
+                    Catch ex As Exception
+                        TextBoxShowStatus.Text &= row.Cells("DeviceName").Value & " : " & LangText("Connection failed") & " " & ex.Message & vbNewLine
+                        lblStatus.Text = row.Cells("DeviceName").Value & " : " & LangText("Connection failed")
+                    End Try
                 End If
             Next
         Catch ex As Exception
