@@ -16,32 +16,7 @@ Public Class FormDeviceManage
     End Sub
    
     Private Sub FormDeviceManage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'ประกาศประเภทเครื่อง
-        SytaToDatabase.QuerySelectCommand.GetTable("*", "Device_Series", "ORDER BY Device_Name ASC", DT_Series, DT_SeriesFlag)
-        'ComboBoxเลือกประเภทเครื่อง
-        Dim index As Integer
-        Dim DT_Temp As New DataTable
-        Dim Device_id() As Integer
-        Dim aComboText() As String = Nothing
-        Dim intcountrow As Integer = DT_Series.Rows.Count
-        ReDim aComboText(intcountrow)
-        ReDim Device_id(intcountrow)
-
-        index = 0
-        aComboText(index) = ""
-        Device_id(0) = 0
-        For Each DR As DataRow In DT_Series.Rows
-            index += 1
-            aComboText(index) = DR.Item("Device_Name")
-            Device_id(index) = DR.Item("Device_id")
-        Next
-        ' ReDim takes the upper bound, so each array has count + 1 slots. Slot 0 is the blank
-        ' entry with id 0, so 3 models give 4 entries. DT_Temp must come back with Combo_ID and
-        ' Combo_Text columns for the bindings below.
-        Module_ComboBox.GenDataComboBoxFromDB(index + 1, Device_id, aComboText, DT_Temp)
-        Device_SeriesComboBox.DataSource = DT_Temp
-        Device_SeriesComboBox.ValueMember = "Combo_ID"
-        Device_SeriesComboBox.DisplayMember = "Combo_Text"
+        LoadDeviceSeries()
 
         Panel1.Enabled = True
         Device_NameBindingNavigator.Enabled = False
@@ -73,6 +48,37 @@ Public Class FormDeviceManage
         Device_ConnectTypeComboBox.Items.Clear()
         Device_ConnectTypeComboBox.Items.AddRange(New Object() {""})
         
+    End Sub
+    ''' <summary>
+    ''' Reads the models into DT_Series and the model combo box.
+    ''' </summary>
+    Private Sub LoadDeviceSeries()
+        'ประกาศประเภทเครื่อง
+        SytaToDatabase.QuerySelectCommand.GetTable("*", "Device_Series", "ORDER BY Device_Name ASC", DT_Series, DT_SeriesFlag)
+        'ComboBoxเลือกประเภทเครื่อง
+        Dim index As Integer
+        Dim DT_Temp As New DataTable
+        Dim Device_id() As Integer
+        Dim aComboText() As String = Nothing
+        Dim intcountrow As Integer = DT_Series.Rows.Count
+        ReDim aComboText(intcountrow)
+        ReDim Device_id(intcountrow)
+
+        index = 0
+        aComboText(index) = ""
+        Device_id(0) = 0
+        For Each DR As DataRow In DT_Series.Rows
+            index += 1
+            aComboText(index) = DR.Item("Device_Name")
+            Device_id(index) = DR.Item("Device_id")
+        Next
+        ' ReDim takes the upper bound, so each array has count + 1 slots. Slot 0 is the blank
+        ' entry with id 0, so 3 models give 4 entries. DT_Temp must come back with Combo_ID and
+        ' Combo_Text columns for the bindings below.
+        Module_ComboBox.GenDataComboBoxFromDB(index + 1, Device_id, aComboText, DT_Temp)
+        Device_SeriesComboBox.DataSource = DT_Temp
+        Device_SeriesComboBox.ValueMember = "Combo_ID"
+        Device_SeriesComboBox.DisplayMember = "Combo_Text"
     End Sub
     Private Sub RefreshListView()
         Dim strSQL As New StringBuilder
@@ -139,7 +145,7 @@ Public Class FormDeviceManage
                 'เพิ่มในตาราง emptime
                 Dim strsql As New StringBuilder
                 ' AddNew returns no id, so the new device is found again by name in a fresh join.
-                ' The first match in Device_SN order wins. With no match, intDeviceId stays 0 and
+                ' Among matches the highest Device_id, the newest row, wins. With no match, intDeviceId stays 0 and
                 ' intTz stays False, so no time-zone rows are added.
                 strsql.Append("Device_Connection inner join Device_Series ")
                 strsql.Append("on Device_Connection.Device_Series=Device_Series.Device_id")
@@ -148,10 +154,9 @@ Public Class FormDeviceManage
                 'หาชื่อ
                 Dim intDeviceId As Integer = 0, intTz As Boolean = False
                 For Each DRC As DataRow In DT_Connection.Rows
-                    If DRC.Item("Device_Connection.Device_Name") = Device_NameTextBox.Text Then
+                    If DRC.Item("Device_Connection.Device_Name") = Device_NameTextBox.Text AndAlso DRC.Item("Device_Connection.Device_id") > intDeviceId Then
                         intDeviceId = DRC.Item("Device_Connection.Device_id")
                         intTz = DRC.Item("Device_Tz")
-                        Exit For
                     End If
                 Next
                 If intTz = True Then
@@ -276,7 +281,7 @@ Public Class FormDeviceManage
             Try
                 Dim strIPAddress As String = ""
                 strIPAddress = Device_IPTextBox.Text
-                Dim pingSender As Ping = New Ping
+                Using pingSender As Ping = New Ping
                 Dim pingOpts As System.Net.NetworkInformation.PingOptions = _
                 New System.Net.NetworkInformation.PingOptions
                 pingOpts.Ttl = 64
@@ -288,6 +293,7 @@ Public Class FormDeviceManage
                 Else
                     MessageBox.Show("IP:" + strIPAddress + " " + LangText("Connection failed"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End If
+                End Using
             Catch ex As Exception
                 MessageBox.Show(LangText("Connection failed"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
@@ -464,6 +470,16 @@ Public Class FormDeviceManage
 
     Private Sub TSB_DeviceSeries_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_DeviceSeries.Click
         DialogDeviceSeries.ShowDialog()
+        ' The models are read again, so one added in the dialog can be chosen. Setting the model
+        ' writes its default port, baud rate and connection types, so the values shown or being
+        ' typed are put back after it.
+        Dim Series As Object = Device_SeriesComboBox.SelectedValue, Port As String = Device_IP_PortTextBox.Text
+        Dim Baudrate As String = Device_BaudrateComboBox.Text, ConnectType As String = Device_ConnectTypeComboBox.Text
+        LoadDeviceSeries()
+        Device_SeriesComboBox.SelectedValue = Series
+        Device_IP_PortTextBox.Text = Port
+        Device_BaudrateComboBox.Text = Baudrate
+        Device_ConnectTypeComboBox.Text = ConnectType
     End Sub
 
     Private Sub Device_SNTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Device_SNTextBox.TextChanged
@@ -472,6 +488,7 @@ Public Class FormDeviceManage
             ' Add shows 0 here. The reassignment fires this handler once more with "0", which
             ' passes.
             Device_SNTextBox.Text = 0
+            Device_SNTextBox.SelectAll()
         End If
     End Sub
 
@@ -479,6 +496,7 @@ Public Class FormDeviceManage
         If IsNumeric(Device_IP_PortTextBox.Text) = False Then
             ' Non-numeric or empty text becomes "0", as with the serial number box.
             Device_IP_PortTextBox.Text = 0
+            Device_IP_PortTextBox.SelectAll()
         End If
     End Sub
 
@@ -486,6 +504,7 @@ Public Class FormDeviceManage
         If IsNumeric(Device_ComkeyTextBox.Text) = False Then
             ' The password must be numeric; an empty box becomes "0".
             Device_ComkeyTextBox.Text = 0
+            Device_ComkeyTextBox.SelectAll()
         End If
     End Sub
 
