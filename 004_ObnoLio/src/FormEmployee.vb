@@ -138,13 +138,14 @@ Public Class FormEmployee
             Me.Cursor = Cursors.WaitCursor
             Try
                 ' Rows are deleted one by one using the hidden Emp_ID column. A failure skips the
-                ' rest without telling the user, and the grid is rebuilt afterwards either way.
+                ' rest and shows the error, and the grid is rebuilt afterwards either way.
                 For Each row In dgvEmployee.Rows()
                     If row.Selected = True Then
                         QueryAllEmployee.DeleteEmployee(row.Cells("Emp_ID").Value)
                     End If
                 Next
             Catch ex As Exception
+                MessageBox.Show(ex.Message, LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             Me.RefreshListViewEmployee()
@@ -173,9 +174,11 @@ Public Class FormEmployee
                     MoveCompanyID = DT_MoveDept.Rows(0).Item("Company_ID")
                 Else
                     Me.Close()
+                    Exit Sub
                 End If
             Else
                 Me.Close()
+                Exit Sub
             End If
         Else
             Exit Sub
@@ -183,13 +186,14 @@ Public Class FormEmployee
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Every selected row is updated one at a time. An exception stops the remaining rows
-            ' without any message, but the grid is still refreshed.
+            ' and shows the error, but the grid is still refreshed.
             For Each row In dgvEmployee.Rows()
                 If row.Selected = True Then
                     QueryAllEmployee.UpdateEmployeeForMoveDepartment(MoveDepartID, MoveCompanyID, row.Cells("Emp_ID").Value)
                 End If
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Me.RefreshListViewEmployee()
@@ -218,9 +222,9 @@ Public Class FormEmployee
                                 For Each itemuser As System.Data.DataRow In DT_EmpTable.Rows
                                     ' An employee is listed only if their department also passes
                                     ' GetBoolTreeViewDepartment.
-                                    If CInt(itemuser("Emp_Department")) = ViewNodeDepID AndAlso Module_TreeView.GetBoolTreeViewDepartment(CInt(itemuser("Emp_Department"))) = True Then
+                                    If Not IsDBNull(itemuser("Emp_Department")) AndAlso CInt(itemuser("Emp_Department")) = ViewNodeDepID AndAlso Module_TreeView.GetBoolTreeViewDepartment(CInt(itemuser("Emp_Department"))) = True Then
                                         ViewNodeEmpID = CInt(itemuser("Emp_ID"))
-                                        ViewNodeEmpName = CStr(itemuser("Emp_Name"))
+                                        ViewNodeEmpName = itemuser("Emp_Name").ToString()
 
                                         'Print to view
                                         dgvEmployee.Rows.Add(ViewNodeEmpID, itemuser("Emp_SN"), itemuser("Emp_McId"), ViewNodeEmpName, ViewNodeDepName)
@@ -243,9 +247,9 @@ Public Class FormEmployee
 
                         'List user Employee
                         For Each itemuser As System.Data.DataRow In DT_EmpTable.Rows
-                            If CInt(itemuser("Emp_Department")) = ViewNodeDepID AndAlso Module_TreeView.GetBoolTreeViewDepartment(CInt(itemuser("Emp_Department"))) = True Then
+                            If Not IsDBNull(itemuser("Emp_Department")) AndAlso CInt(itemuser("Emp_Department")) = ViewNodeDepID AndAlso Module_TreeView.GetBoolTreeViewDepartment(CInt(itemuser("Emp_Department"))) = True Then
                                 ViewNodeEmpID = CInt(itemuser("Emp_ID"))
-                                ViewNodeEmpName = CStr(itemuser("Emp_Name"))
+                                ViewNodeEmpName = itemuser("Emp_Name").ToString()
 
                                 'Print On Node Child
                                 dgvEmployee.Rows.Add(ViewNodeEmpID, itemuser("Emp_SN"), itemuser("Emp_McId"), ViewNodeEmpName, ViewNodeDepName)
@@ -288,9 +292,9 @@ Public Class FormEmployee
 
                 'List user Employee
                 For Each itemuser In DT_EmpTable.Rows
-                    If CInt(itemuser("Emp_Department")) = ViewNodeDepID AndAlso Module_TreeView.GetBoolTreeViewDepartment(CInt(itemuser("Emp_Department"))) = True Then
+                    If Not IsDBNull(itemuser("Emp_Department")) AndAlso CInt(itemuser("Emp_Department")) = ViewNodeDepID AndAlso Module_TreeView.GetBoolTreeViewDepartment(CInt(itemuser("Emp_Department"))) = True Then
                         ViewNodeEmpID = CInt(itemuser("Emp_ID"))
-                        ViewNodeEmpName = CStr(itemuser("Emp_Name"))
+                        ViewNodeEmpName = itemuser("Emp_Name").ToString()
 
                         'Print On Node Child
                         EmpRow = New Object(4) {}
