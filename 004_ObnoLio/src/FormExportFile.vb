@@ -241,8 +241,9 @@ Public Class FormExportFile
             OK_Button.Enabled = True
             For Each RowMain As DataRow In DT_ExportName.Rows
                 ' DT_ExportName must already be loaded by RefreshListViewExportName. The first
-                ' template whose name, minus its one-character prefix, matches is used.
-                If Mid(RowMain.Item("Export_Name").ToString, 2) = ExportName Then
+                ' template of the current table whose name, minus its one-character prefix,
+                ' matches is used.
+                If CInt(RowMain.Item("Export_TableID")) = NowTableID AndAlso Mid(RowMain.Item("Export_Name").ToString, 2) = ExportName Then
                     Me.Text = "ส่งออกไฟล์  รูปแบบ :" & ExportName
                     Me.Refresh()
 
@@ -317,15 +318,17 @@ Public Class FormExportFile
                 End If
             Next
         Catch ex As Exception
+            OK_Button.Enabled = False
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub CheckBoxText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxText.CheckedChanged
         If CheckBoxText.Checked = True Then
             Dim dX As String = TextBoxdestination.Text
-            ' The path is cut at its first dot anywhere, including a dot in a folder name. For
-            ' example, "C:\Export.txt" keeps "C:\Export" and gets ".txt" appended.
-            Dim aaaa As Integer = dX.IndexOf(".")
-            If aaaa < 0 Then aaaa = dX.Length
+            ' The path is cut at the last dot after its last backslash, so a dot in a folder name
+            ' is kept. For example, "C:\Export.txt" keeps "C:\Export" and gets ".txt" appended.
+            Dim aaaa As Integer = dX.LastIndexOf(".")
+            If aaaa < 0 OrElse aaaa < dX.LastIndexOf("\") Then aaaa = dX.Length
             TextBoxdestination.Text = Mid(dX, 1, aaaa) & ".txt"
             ' Unchecking the other two raises their CheckedChanged, which does nothing when
             ' unchecked, so the three handlers do not loop.
@@ -336,8 +339,8 @@ Public Class FormExportFile
     Private Sub CheckBoxExcel_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxExcel.CheckedChanged
         If CheckBoxExcel.Checked = True Then
             Dim dX As String = TextBoxdestination.Text
-            Dim aaaa As Integer = dX.IndexOf(".")
-            If aaaa < 0 Then aaaa = dX.Length
+            Dim aaaa As Integer = dX.LastIndexOf(".")
+            If aaaa < 0 OrElse aaaa < dX.LastIndexOf("\") Then aaaa = dX.Length
             TextBoxdestination.Text = Mid(dX, 1, aaaa) & ".xls"
             CheckBoxText.Checked = False
             CheckBoxCSV.Checked = False
@@ -346,8 +349,8 @@ Public Class FormExportFile
     Private Sub CheckBoxCSV_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCSV.CheckedChanged
         If CheckBoxCSV.Checked = True Then
             Dim dX As String = TextBoxdestination.Text
-            Dim aaaa As Integer = dX.IndexOf(".")
-            If aaaa < 0 Then aaaa = dX.Length
+            Dim aaaa As Integer = dX.LastIndexOf(".")
+            If aaaa < 0 OrElse aaaa < dX.LastIndexOf("\") Then aaaa = dX.Length
             TextBoxdestination.Text = Mid(dX, 1, aaaa) & ".csv"
             CheckBoxText.Checked = False
             CheckBoxExcel.Checked = False
@@ -696,11 +699,10 @@ Public Class FormExportFile
                 SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_ExportOption", "ORDER BY Export_id ASC", DT_MainExport, DT_MainExportFlag)
 
                 For Each RowMain As DataRow In DT_MainExport.Rows
-                    ' Stored names are the table ID followed by the template name, and Mid from
-                    ' position 2 drops one leading character, e.g. "3Payroll" gives "Payroll". The
-                    ' match is on that name alone, so the first row with it receives the
-                    ' sub-export rows.
-                    If Mid(RowMain.Item("Export_Name").ToString, 2) = Var_ExportNewName Then
+                    ' Stored names are the table ID followed by the template name, e.g.
+                    ' "3Payroll". The match is on the whole stored name and the current table, so
+                    ' the first such row receives the sub-export rows.
+                    If CInt(RowMain.Item("Export_TableID")) = NowTableID AndAlso RowMain.Item("Export_Name").ToString = Var_ExportTableID & Var_ExportNewName Then
                         For Each RowShift As DataRow In DT_ShiftTable.Rows
                             ' One sub-export row is created per header-shift row of the current
                             ' table, copying its ID, name, order, format, type and field. The rest
@@ -775,7 +777,7 @@ Public Class FormExportFile
             If CheckBoxText.Checked Then
                 TextBoxdestination.Text = dPath & ".txt"
             ElseIf CheckBoxExcel.Checked Then
-                TextBoxdestination.Text = dPath & ".excel"
+                TextBoxdestination.Text = dPath & ".xls"
             ElseIf CheckBoxCSV.Checked Then
                 TextBoxdestination.Text = dPath & ".csv"
             End If
@@ -814,13 +816,11 @@ Public Class FormExportFile
     End Sub
     Private Sub Button_NoneAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_NoneAll.Click
         For Each ITEM As ListViewItem In ListViewShiftTableShow.Items
-            If ITEM.Selected Then
-                For Each RowMain As DataRow In DT_SubExport.Rows
-                    If LangText(CType(RowMain.Item("Export_CaptionText"), String)) = ITEM.Text Then
-                        SytaToDatabase.QueryAddSubExport.ModifyOrder(RowMain.Item("Export_id"), 0)
-                    End If
-                Next
-            End If
+            For Each RowMain As DataRow In DT_SubExport.Rows
+                If LangText(CType(RowMain.Item("Export_CaptionText"), String)) = ITEM.Text Then
+                    SytaToDatabase.QueryAddSubExport.ModifyOrder(RowMain.Item("Export_id"), 0)
+                End If
+            Next
         Next
         RefreshListViewExport()
     End Sub
