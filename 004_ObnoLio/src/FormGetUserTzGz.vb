@@ -185,11 +185,13 @@ Public Class FormGetUserTzGz
     Private Sub RefreshGetTzGz()
         ' Clearing first keeps repeated refreshes from doubling the rows.
         dgvDbUser.Rows.Clear()
+        ' Until a device has been read, there is no employee table and nothing to list.
+        If DT_EmpTable Is Nothing Then Exit Sub
 
         'ตัวแปร + DataGridViewRow
         Dim EmpTzArr() As String
         Dim IsFind As Boolean
-        ' Any exception ends the fill without a message. Rows added before the failure stay in the
+        ' Any exception ends the fill and shows its message. Rows added before the failure stay in the
         ' grid.
         Try
 
@@ -260,7 +262,7 @@ Public Class FormGetUserTzGz
                 Next
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
