@@ -26,6 +26,7 @@ Public Class FormHeaderConfig
 
     Private Sub RefreshGridView()
         Try
+            Me.ButtonSave.Enabled = True
             Me.DataGridView_Header.Rows.Clear()
 
             '---------แสดงปกติ---------
@@ -56,10 +57,13 @@ Public Class FormHeaderConfig
                         Case 9 : ShowData(5) = dr(i) 'unit
                     End Select
                 Next
-                Me.DataGridView_Header.Rows.Add(ShowData)
+                Dim RowIndex As Integer = Me.DataGridView_Header.Rows.Add(ShowData)
+                Me.DataGridView_Header.Rows(RowIndex).Cells(1).Tag = dr(1)
             Next
 
         Catch ex As Exception
+            Me.ButtonSave.Enabled = False
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -81,7 +85,12 @@ Public Class FormHeaderConfig
                 Var_Hunit = dr.Cells(5).Value
             End If
 
-            SytaToDatabase.QueryHeaderColumn.UpdateHeaderShift(Me.DatabaseExcute, dr.Cells(0).Value, dr.Cells(1).Value, dr.Cells(2).Value, dr.Cells(3).Value, Var_HAlign, Var_Hunit)
+            Dim Var_HName As Object = dr.Cells(1).Value
+            If dr.Cells(1).Tag IsNot Nothing AndAlso Object.Equals(dr.Cells(1).Value, Module_Language.LangText(CStr(dr.Cells(1).Tag))) Then
+                Var_HName = dr.Cells(1).Tag
+            End If
+
+            SytaToDatabase.QueryHeaderColumn.UpdateHeaderShift(Me.DatabaseExcute, dr.Cells(0).Value, Var_HName, dr.Cells(2).Value, dr.Cells(3).Value, Var_HAlign, Var_Hunit)
         Next
 
         ' Show returns OK, which converts to True, so the form always closes after the message.
