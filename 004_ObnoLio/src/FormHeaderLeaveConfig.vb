@@ -66,17 +66,23 @@ Public Class FormHeaderLeaveConfig
                             row1(2) = dr(i)
                     End Select
                 Next
-                DataGridView_Header.Rows.Add(row1)
+                Dim RowIndex As Integer = DataGridView_Header.Rows.Add(row1)
+                DataGridView_Header.Rows(RowIndex).Cells(1).Tag = dr(1)
 
             Next
-            ' The first two items cannot change Deduct or Show. With fewer than two rows this
-            ' throws, and the empty Catch ends the refresh.
-            DataGridView_Header.Rows(0).Cells(2).ReadOnly = True
-            DataGridView_Header.Rows(0).Cells(3).ReadOnly = True
+            ' The first two items cannot change Deduct or Show. Rows that do not exist are skipped.
+            If DataGridView_Header.Rows.Count > 0 Then
+                DataGridView_Header.Rows(0).Cells(2).ReadOnly = True
+                DataGridView_Header.Rows(0).Cells(3).ReadOnly = True
+            End If
 
-            DataGridView_Header.Rows(1).Cells(2).ReadOnly = True
-            DataGridView_Header.Rows(1).Cells(3).ReadOnly = True
+            If DataGridView_Header.Rows.Count > 1 Then
+                DataGridView_Header.Rows(1).Cells(2).ReadOnly = True
+                DataGridView_Header.Rows(1).Cells(3).ReadOnly = True
+            End If
         Catch ex As Exception
+            DataGridView_Header.Rows.Clear()
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
@@ -90,7 +96,11 @@ Public Class FormHeaderLeaveConfig
             Else
                 H_Width = "16" 'AllignLeft= 16
             End If
-            QueryHeaderColumn.UpdateHeaderLeaveShift(DatabaseExcute, row.Cells(0).Value, row.Cells(1).Value, row.Cells(2).Value, row.Cells(3).Value, row.Cells(4).Value, H_Width)
+            Dim H_Name As Object = row.Cells(1).Value
+            If row.Cells(1).Tag IsNot Nothing AndAlso Object.Equals(row.Cells(1).Value, LangText(CStr(row.Cells(1).Tag))) Then
+                H_Name = row.Cells(1).Tag
+            End If
+            QueryHeaderColumn.UpdateHeaderLeaveShift(DatabaseExcute, row.Cells(0).Value, H_Name, row.Cells(2).Value, row.Cells(3).Value, row.Cells(4).Value, H_Width)
         Next
         If MessageBox.Show(LangText("Save successfully"), "", MessageBoxButtons.OK, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
