@@ -10,7 +10,7 @@ Public Class FormImportAttText
 
     Private Sub FormImportAttText_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dgvAttLog.Rows.Clear()
-        ' Employees and stored punches are loaded once per form load and used for matching and for
+        ' Employees and stored punches are loaded at form load and used for matching and for
         ' the duplicate check.
         SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Employee", "", EmpTable, EmpTableFlag)
         SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_INOUT", "", InOutTable, InOutTableFlag)
@@ -99,8 +99,8 @@ Public Class FormImportAttText
                 End If
             Next
 
-            Dim MyFile As New FileStream(txtFilePath.Text, FileMode.Open, FileAccess.Read)
-            Dim MyReader As New StreamReader(MyFile)
+            Using MyFile As New FileStream(txtFilePath.Text, FileMode.Open, FileAccess.Read)
+            Using MyReader As New StreamReader(MyFile)
 
             TX_UserSN = ""
 
@@ -167,8 +167,8 @@ Public Class FormImportAttText
                         If ro1("Emp_McId") = TX_UserSN Then
                             TX_EmpSN = ro1("Emp_SN")
                             Dim FoundOldAttLogflag As Boolean = False
-                            ' InOutTable is the snapshot taken at form load, and the rows inserted
-                            ' here are not added to it.
+                            ' InOutTable is reloaded after each insert, so the rows inserted
+                            ' here are also checked.
                             For Each ro2 As DataRow In InOutTable.Rows
                                 If ro2("Emp_ID") = TX_EmpSN And ro2("Emp_INOUT") = CDate(TX_Verify) Then
                                     FoundOldAttLogflag = True
@@ -177,6 +177,7 @@ Public Class FormImportAttText
                             If Not FoundOldAttLogflag Then
                                 NewAttCount = NewAttCount + 1
                                 SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_Verify), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
+                                SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_INOUT", "", InOutTable, InOutTableFlag)
                             End If
                             item(0) = TX_EmpSN
                             ' The seconds shown in the grid are always 00.
@@ -219,6 +220,7 @@ Public Class FormImportAttText
                             If Not FoundOldAttLogflag Then
                                 NewAttCount = NewAttCount + 1
                                 SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_Verify), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
+                                SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_INOUT", "", InOutTable, InOutTableFlag)
                             End If
                             item(0) = TX_EmpSN
                             item(1) = CDate(TX_Verify).ToString("dd/MM/yyyy HH:mm:ss")
@@ -252,6 +254,8 @@ Public Class FormImportAttText
                 Next
             End While
             MyReader.Close()
+            End Using
+            End Using
 
             Me.Cursor = Cursors.Default
             MsgBox("Import Completed")
