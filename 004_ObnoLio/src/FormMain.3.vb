@@ -76,7 +76,7 @@ Partial Public Class FormMain
                 '------END THREAD -----
             End If
         Catch ex As Exception
-
+            Var_Grobal.Var_AutoConnectAlarm = False
         End Try
     End Sub
 
