@@ -314,7 +314,7 @@ Public Class FormSchedule
     End Sub
 
     Private Sub TreeViewEmployee_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewEmployee.AfterSelect
-        ' Errors are swallowed, so the views keep whatever was drawn before the failure.
+        ' Errors are reported, and the views keep whatever was drawn before the failure.
         Try
             NowNodeTag = e.Node.Tag
             NowNodeText = e.Node.Text
@@ -338,6 +338,9 @@ Public Class FormSchedule
                 Next
             End If
         Catch ex As Exception
+            MessageBox.Show(LangText("Error"), _
+                            "", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -1053,12 +1056,12 @@ RefreshCalendar:
                     End If
                 Next s
             Next i
+            MessageBox.Show(LangText("Done successfully."), _
+                    "", _
+                    MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
-        Var_DayDialogFlag = False
-        MessageBox.Show(LangText("Done successfully."), _
-                "", _
-                MessageBoxButtons.OK, MessageBoxIcon.Information)
 RefreshCalendar:
+        Var_DayDialogFlag = False
         CreateItemDGVCalendar(ViewNodeEmpID, ViewNodeEmpFixworkID, ViewNodeWorkStyle)
         Me.Cursor = Cursors.Default
     End Sub
@@ -1127,7 +1130,7 @@ RefreshCalendar:
     Private Sub CMT_WE05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMT_WE05.Click
         ' The menu text carries the toggle state: it reads "Show leave" while leave is hidden.
         If CMT_WE05.Text = LangText("Show leave") Then
-            CMT_WE05.Text = LangText("Do not Show leave")
+            CMT_WE05.Text = LangText("Do not show leave")
             LeaveShowSelect = True
             CreateItemDGVCalendar(ViewNodeEmpID, ViewNodeEmpFixworkID, ViewNodeWorkStyle)
         Else
