@@ -82,7 +82,7 @@ Public Class FormScheduleTemplate
 
         CMT_WE01.Text = LangText("Set day off")
         CMT_WE02.Text = LangText("Select work table")
-        CMT_WE04.Text = LangText("Set holiday")
+        CMT_WE04.Text = LangText("Do not show holidays")
 
         tsbl_Firstdate.Text = LangText("From date")
         tsbl_Lastdate.Text = LangText("To date")
@@ -163,7 +163,7 @@ Public Class FormScheduleTemplate
                             StatusLabel.Text = StatusLabel.Text & LangText("Date start") & " = " & (RowData("Work_DateBegin"))
                             StatusLabel.Text = StatusLabel.Text & LangText("Date stop") & " = " & (RowData("Work_DateEnd"))
 
-                            ButtonEnable(True, True, True, False, True)
+                            ButtonEnable(GetPrivilege(99), GetPrivilege(99), GetPrivilege(99), False, True)
                         End If
                     Next
                     For j = 0 To ListViewWeek.Items.Count - 1
@@ -347,6 +347,7 @@ Public Class FormScheduleTemplate
         Dim DateBegin, DateFinish As Date
         Dim DtVar As Date
         Dim AddFlag As Boolean
+        Dim EditMode As Boolean = (AddEditFlag = "Edit")
         Pg_AddDate.Visible = True
         Me.Refresh()
 
@@ -379,6 +380,12 @@ Public Class FormScheduleTemplate
         End If
         If ResultFlag = False Then
             MessageBox.Show(LangText("Save failed"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            AddEditFlag = ""
+            refreshListView()
+            StatusTopic.Text = LangText("Status :")
+            StatusLabel.Text = LangText("Ready")
+            Pg_AddDate.Visible = False
+            Exit Sub
         Else
             SytaToDatabase.QueryAllLogData.AddNewSoftlog(Var_Grobal.Var_NowAdmin, LangTextID("Work Schedule"), CStr(LangTextID("Save")))
             MessageBox.Show(LangText("Save successfully"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -393,12 +400,13 @@ Public Class FormScheduleTemplate
         Me.Cursor = Cursors.WaitCursor
         For Each RowDataWork As DataRow In DT_Work.Rows
 
-            ' The record is found by name, and the first matching row wins.
-            If RowDataWork("Work_Name") = DayName Then
+            ' An edited record is found by its id. A new record is found by name, and the highest
+            ' Work_ID with that name wins.
+            If (EditMode AndAlso CInt(RowDataWork("Work_ID")) = NowWorkID) OrElse (Not EditMode AndAlso RowDataWork("Work_Name") = DayName AndAlso CInt(RowDataWork("Work_ID")) > WorkID) Then
                 WorkID = CInt(RowDataWork("Work_id"))
                 DateBegin = CDate(RowDataWork("Work_DateBegin"))
                 DateFinish = CDate(RowDataWork("Work_DateEnd"))
-                Exit For
+                If EditMode Then Exit For
             End If
         Next
         SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_ScheduleTemplate", "WHERE Schedule_WorkID =" & WorkID & " ORDER BY Schedule_Date ASC", DT_SchDay, DT_SchDayFlag)
@@ -493,7 +501,7 @@ Public Class FormScheduleTemplate
                     DayName = Mid(strText, pos, leng)
                     ' A cell that shows a holiday name matches no Day_Name unless DT_Day has one,
                     ' so ReturnDayID falls back to "U0" for it.
-                    If Not SytaToDatabase.QueryATTScheduleTemplate.Update(NowWorkID, CDate(DateDay), ReturnDayID(DayName, True)) Then
+                    If Not SytaToDatabase.QueryATTScheduleTemplate.Update(NowWorkID, Date.ParseExact(DateDay, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), ReturnDayID(DayName, True)) Then
                         ' Updates stop at the first failure. Days already written stay saved, and
                         ' the grid is reloaded from the database.
                         MessageBox.Show(LangText("Some information is incorrect, please try again."), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -543,6 +551,7 @@ Public Class FormScheduleTemplate
                         DGVCalendar.Item(j, i).Style.ForeColor = NowForecolor
                         DGVCalendar.Item(j, i).Style.BackColor = NowBackColor
                         If Not SytaToDatabase.QueryATTScheduleTemplate.Update(NowWorkID, CDate(DateDay), ReturnDayID(DayName, False)) Then
+                            Var_Grobal.Var_DayDialogFlag = False
                             MessageBox.Show(LangText("Some information is incorrect, please try again."), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             CreateItemDGVCalendar(NowWorkID, NowStyle)
                             Me.Cursor = Cursors.Default
@@ -551,9 +560,9 @@ Public Class FormScheduleTemplate
                     End If
                 Next
             Next
+            MessageBox.Show(LangText("Done successfully."), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         Var_Grobal.Var_DayDialogFlag = False
-        MessageBox.Show(LangText("Done successfully."), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         CreateItemDGVCalendar(NowWorkID, NowStyle)
         Me.Cursor = Cursors.Default
     End Sub
@@ -604,8 +613,8 @@ Public Class FormScheduleTemplate
     End Function
 
     ''' <summary>
-    ''' The menu text doubles as the toggle state. Load leaves it as "Set holiday" rather than "Show
-    ''' holidays", so the first click takes the Else branch and hides holidays.
+    ''' The menu text doubles as the toggle state. Load leaves it as "Do not show holidays", so the
+    ''' first click takes the Else branch and hides holidays.
     ''' </summary>
     Private Sub CMT_WE04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMT_WE04.Click
         If CMT_WE04.Text = LangText("Show holidays") Then
