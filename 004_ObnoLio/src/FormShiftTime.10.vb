@@ -318,7 +318,7 @@ Partial Public Class FormShiftTime
                     EmpName = DrShiftDaily("Shift_Emp_Name")
                     ' The status is split on "/" into ArrStatus(0) and ArrStatus(1). Both parts
                     ' are read below, so the value needs at least one "/".
-                    Dim BfrStatus As String = DrShiftDaily("Shift_Status")
+                    Dim BfrStatus As String = IIf(IsDBNull(DrShiftDaily("Shift_Status")), "/", DrShiftDaily("Shift_Status"))
                     Dim ArrStatus() As String = BfrStatus.Split("/"c)
                     '****************'
                     'CalCulate Status'
@@ -829,13 +829,13 @@ Partial Public Class FormShiftTime
 
                     If Fm(0) = "dd" Then
                         ' Example: Leave_Inc 4 with BufNormal 8 adds 0.5. A day with BufNormal 0
-                        ' makes the division Infinity or NaN, and that carries into the total.
-                        TlLeaveInc += CDbl(DrDaily("Leave_Inc")) / CDbl(DrDaily("BufNormal"))
+                        ' gives no day fraction and adds nothing.
+                        If CDbl(DrDaily("BufNormal")) <> 0 Then TlLeaveInc += CDbl(DrDaily("Leave_Inc")) / CDbl(DrDaily("BufNormal"))
                     Else
                         TlLeaveInc += CDbl(DrDaily("Leave_Inc"))
                     End If
                     If Fm(1) = "dd" Then
-                        TlLeaveDec += CDbl(DrDaily("Leave_Dec")) / CDbl(DrDaily("BufNormal"))
+                        If CDbl(DrDaily("BufNormal")) <> 0 Then TlLeaveDec += CDbl(DrDaily("Leave_Dec")) / CDbl(DrDaily("BufNormal"))
                     Else
                         TlLeaveDec += CDbl(DrDaily("Leave_Dec"))
                     End If
@@ -881,7 +881,7 @@ Partial Public Class FormShiftTime
                         If DrColLeave("HeaderShift_ID") > 2 Then
                             'Cal Leave'
                             If Fm(2) = "dd" Then
-                                ArrLeave(DrColLeave("HeaderShift_ID") - 3) += CDbl(DrDaily("Leave" & CInt(DrColLeave("HeaderShift_ID") - 2).ToString("#00"))) / CDbl(DrDaily("BufNormal"))
+                                If CDbl(DrDaily("BufNormal")) <> 0 Then ArrLeave(DrColLeave("HeaderShift_ID") - 3) += CDbl(DrDaily("Leave" & CInt(DrColLeave("HeaderShift_ID") - 2).ToString("#00"))) / CDbl(DrDaily("BufNormal"))
                             Else
                                 ArrLeave(DrColLeave("HeaderShift_ID") - 3) += CDbl(DrDaily("Leave" & CInt(DrColLeave("HeaderShift_ID") - 2).ToString("#00")))
                             End If
