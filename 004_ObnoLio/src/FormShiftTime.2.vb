@@ -84,8 +84,8 @@ Partial Public Class FormShiftTime
             DaysCount = DaysCount + 1
             ' Every day row uses the same clock times as the first day. Both ends are moved
             ' forward one day per iteration below.
-            Dim DateStart As Date = CDate(dateBegin.ToString("dd/MM/yyyy") & " " & TimeStart.ToString("HH:mm") & ":00")
-            Dim DateStop As Date = CDate(dateBegin.ToString("dd/MM/yyyy") & " " & TimeStop.ToString("HH:mm") & ":00")
+            Dim DateStart As Date = dateBegin.Date.AddHours(TimeStart.Hour).AddMinutes(TimeStart.Minute)
+            Dim DateStop As Date = dateBegin.Date.AddHours(TimeStop.Hour).AddMinutes(TimeStop.Minute)
             For j = 1 To DaysCount
                 ' Type 2 leave copies Leave_DayCount into every day row. All other types record 1
                 ' per day.
@@ -164,9 +164,9 @@ Partial Public Class FormShiftTime
                 checkdayOrder = Weekday(CheckDate, FirstDayOfWeek.Monday)
                 nameA(checkdayOrder) = schDayIDStr
             Next
-            ' Passing the date through text drops the time of day, so equality tests against
+            ' Taking the date part drops the time of day, so equality tests against
             ' stored dates compare whole days.
-            CheckDate = DtpDate1.ToString("dd/MM/yyyy")
+            CheckDate = DtpDate1.Date
             Dim Calindex As Integer = 0
 
             ' This walks each day from DtpDate1 to DtpDate2. The body runs at least once.
@@ -206,7 +206,7 @@ Partial Public Class FormShiftTime
                     Dim drLeave As DataRow
                     For Each drLeave In NewLeaveTable.Rows
                         Dim dateBegin As Date = CDate(drLeave("DateStart"))
-                        If CDate(dateBegin.ToString("dd/MM/yyyy")) = CheckDate Then
+                        If dateBegin.Date = CheckDate Then
                             CalDr_Leave = drLeave
                             Exit For
                         End If
@@ -219,14 +219,14 @@ Partial Public Class FormShiftTime
                 Dim drHoliday As DataRow
                 For Each drHoliday In DT_Holiday.Rows
                     Dim dateBegin As Date = CDate(drHoliday("Holiday_DateBegin"))
-                    If CheckDate = CDate(dateBegin.ToString("dd/MM/yyyy")) Then
+                    If CheckDate = dateBegin.Date Then
                         CalDr_Holiday = drHoliday
                         Exit For
                     End If
                 Next
 
                 ChkAutoShift = False
-                AutoShift(0) = 0
+                ReDim AutoShift(0), ScanIn(0), ScanInA(0), ScanOutA(0)
                 StartAutoTime = 0
                 StopAutoTime = 0
 
@@ -405,7 +405,7 @@ FindDayNextStep:
                 CheckDate = DateAdd(DateInterval.Day, 1, CheckDate)
                 ' The loop exits only after the step past DtpDate2, so DtpDate2 itself is
                 ' processed.
-                If CheckDate > DtpDate2.ToString("dd/MM/yyyy") Then Exit Do
+                If CheckDate > DtpDate2.Date Then Exit Do
                 Calindex = Calindex + 1
             Loop
 
@@ -445,7 +445,7 @@ loopedit1:
                     Dim drLeave As DataRow
                     For Each drLeave In NewLeaveTable.Rows
                         Dim dateBegin As Date = CDate(drLeave("DateStart"))
-                        If CDate(dateBegin.ToString("dd/MM/yyyy")) = CheckDate Then
+                        If dateBegin.Date = CheckDate Then
                             CalDr_Leave = drLeave
                             Exit For
                         End If
@@ -456,14 +456,14 @@ loopedit1:
                 Dim drHoliday As DataRow
                 For Each drHoliday In DT_Holiday.Rows
                     Dim dateBegin As Date = CDate(drHoliday("Holiday_DateBegin"))
-                    If CheckDate = CDate(dateBegin.ToString("dd/MM/yyyy")) Then
+                    If CheckDate = dateBegin.Date Then
                         CalDr_Holiday = drHoliday
                         Exit For
                     End If
                 Next
 
                 ChkAutoShift = False
-                AutoShift(0) = 0
+                ReDim AutoShift(0), ScanIn(0), ScanInA(0), ScanOutA(0)
                 StartAutoTime = 0
                 StopAutoTime = 0
                 For Each sDrX As DataRow In DT_Day.Rows
