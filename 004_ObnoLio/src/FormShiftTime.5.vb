@@ -108,9 +108,13 @@ Partial Public Class FormShiftTime
                                 DataGridViewShiftDaily(_strHeader, iRow).Value = SytaToCalculate.CalculateAttendance.Minute2TimeFormat(dtDataview.Rows(iRow).Item(_strHeader))
                             ElseIf Config_NormalReal = "Day" Then
                                 ' Leave is shown as a fraction of the day's normal minutes, e.g.
-                                ' 240 / 480 = 0.5 day. A zero BufNormal is a Double division, so
-                                ' it gives Infinity, or NaN for 0 / 0, rather than an error.
-                                DataGridViewShiftDaily(_strHeader, iRow).Value = CDbl(dtDataview.Rows(iRow).Item(_strHeader)) / CDbl(dtDataview.Rows(iRow).Item("BufNormal"))
+                                ' 240 / 480 = 0.5 day. A zero BufNormal gives no day fraction, so
+                                ' the cell is left empty.
+                                If CDbl(dtDataview.Rows(iRow).Item("BufNormal")) = 0 Then
+                                    DataGridViewShiftDaily(_strHeader, iRow).Value = Nothing
+                                Else
+                                    DataGridViewShiftDaily(_strHeader, iRow).Value = CDbl(dtDataview.Rows(iRow).Item(_strHeader)) / CDbl(dtDataview.Rows(iRow).Item("BufNormal"))
+                                End If
                             ElseIf Config_NormalReal = "Hour" Then
                                 DataGridViewShiftDaily(_strHeader, iRow).Value = CDbl(dtDataview.Rows(iRow).Item(_strHeader)) / 60
                             Else
