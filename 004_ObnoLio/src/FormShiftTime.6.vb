@@ -5,8 +5,8 @@ Partial Public Class FormShiftTime
 
     ''' <summary>
     ''' Fills DataGridViewShiftSum with one grid row per summary row, writing only the enabled
-    ''' columns from DT_ColumnShiftSum. Any exception is swallowed, so a failure leaves the grid
-    ''' filled up to the failing cell.
+    ''' columns from DT_ColumnShiftSum. Any exception is shown to the user, and a failure leaves
+    ''' the grid filled up to the failing cell.
     ''' </summary>
     Private Sub CreateCellStypeShiftSum(ByVal dtSumDataview As DataTable)
         Try
@@ -185,6 +185,7 @@ Partial Public Class FormShiftTime
             Next
             DataGridViewShiftSum.Refresh()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
     End Sub
@@ -195,6 +196,7 @@ Partial Public Class FormShiftTime
     ''' same row is editable.
     ''' </summary>
     Private Sub DataGridViewShift_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewShift.CellDoubleClick
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         DataGridViewShift(e.ColumnIndex, e.RowIndex).ReadOnly = False
         ' Double-clicking Shift_Cin or Shift_Cout always passes this test, because the line above
         ' has just unlocked that cell. Any other column stays editable only if one of those two is
