@@ -14,11 +14,10 @@ Partial Public Class FormShiftTime
                 If Not IsDBNull(DataGridViewShift.Item("Shift_Cin", e.RowIndex).Value) Then
                     CellEdit_Cin = DataGridViewShift.Item("Shift_Cin", e.RowIndex).Value
                     ' An emptied cell means delete the value captured on the daily grid. With
-                    ' nothing captured, the method returns before the relock at the end.
+                    ' nothing captured, nothing is deleted.
                     If CellEdit_Cin Is Nothing Or CellEdit_Cin = "" Then
                         If CellEdit_DateBefore Is Nothing Or CellEdit_DateBefore = "" Then
                             'not anythings to delete
-                            Exit Sub
                         Else
                             Dim AlertMessage As String
                             AlertMessage = "" & LangText("Delete") & " " & CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm:ss") & " " & LangText("Yes or No?")
@@ -30,9 +29,10 @@ Partial Public Class FormShiftTime
                                     ' Deletes the whole minute of the earlier value. For example,
                                     ' 08:15:42 removes entries from 08:15:00 through 08:15:59. The
                                     ' last argument is 0 for the clock-in column and 1 for the
-                                    ' clock-out column. The round trip through a dd/MM/yyyy string
-                                    ' needs a culture that reads dates day-first.
-                                    SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":00"), CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":59"), 0)
+                                    ' clock-out column.
+                                    Dim minuteStartIn As Date = CDate(CellEdit_DateBefore)
+                                    minuteStartIn = New Date(minuteStartIn.Year, minuteStartIn.Month, minuteStartIn.Day, minuteStartIn.Hour, minuteStartIn.Minute, 0)
+                                    SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartIn, minuteStartIn.AddSeconds(59), 0)
                             End Select
 
                         End If
@@ -108,7 +108,6 @@ Partial Public Class FormShiftTime
                     If CellEdit_COut Is Nothing Or CellEdit_COut = "" Then
                         If CellEdit_DateBefore Is Nothing Or CellEdit_DateBefore = "" Then
                             'not anythings to delete
-                            Exit Sub
                         Else
                             Dim AlertMessage As String
                             AlertMessage = "" & LangText("Delete") & " " & CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm:ss") & " " & LangText("Yes or No?")
@@ -117,7 +116,9 @@ Partial Public Class FormShiftTime
                                 Case Windows.Forms.DialogResult.OK
                                     ' Same whole-minute delete as the clock-in branch, with 1 for
                                     ' the clock-out column.
-                                    SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":00"), CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":59"), 1)
+                                    Dim minuteStartOut As Date = CDate(CellEdit_DateBefore)
+                                    minuteStartOut = New Date(minuteStartOut.Year, minuteStartOut.Month, minuteStartOut.Day, minuteStartOut.Hour, minuteStartOut.Minute, 0)
+                                    SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartOut, minuteStartOut.AddSeconds(59), 1)
                             End Select
                         End If
                     ElseIf CellEdit_COut.Length = 6 Then
@@ -178,7 +179,7 @@ Partial Public Class FormShiftTime
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "" & LangText("Time Log") & "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         ' Runs after every edit, including one that threw inside the Try. It drops the remembered
         ' value and relocks both cells, so each unlock from the daily grid allows one edit only.
@@ -195,6 +196,7 @@ Partial Public Class FormShiftTime
     ''' leads to a relock.
     ''' </summary>
     Private Sub DataGridViewShiftDaily_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridViewShiftDaily.CellDoubleClick
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         DataGridViewShiftDaily.Item(e.ColumnIndex, e.RowIndex).ReadOnly = False
         ' Visits header orders 1 to 39 in sequence. The first active header with an in/out field
         ' name decides the outcome.
