@@ -27,6 +27,8 @@ Partial Public Class FormShiftTime
                                         ' Sub skips the reset at the end, which leaves the field
                                         ' empty anyway.
                                         If (CellEdit_DateBefore Is Nothing) Or (CellEdit_DateBefore = "") Then
+                                            DataGridViewShiftDaily.Item("TP_In" & indexText, e.RowIndex).ReadOnly = True
+                                            DataGridViewShiftDaily.Item("TP_Out" & indexText, e.RowIndex).ReadOnly = True
                                             Exit Sub
                                         Else
                                             If MessageBox.Show(LangText("Delete") & " " & CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm:ss") & " " & LangText("Yes or No?"), LangText("Delete") & " " & LangText("Time Log"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
@@ -35,7 +37,9 @@ Partial Public Class FormShiftTime
                                                 ' from :00 to :59, so stored seconds don't matter.
                                                 ' For example, 08:15:42 removes punches from
                                                 ' 08:15:00 through 08:15:59.
-                                                SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":00"), CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":59"), 0)
+                                                Dim minuteStartIn As Date = CDate(CellEdit_DateBefore)
+                                                minuteStartIn = New Date(minuteStartIn.Year, minuteStartIn.Month, minuteStartIn.Day, minuteStartIn.Hour, minuteStartIn.Minute, 0)
+                                                SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartIn, minuteStartIn.AddSeconds(59), 0)
                                             End If
                                         End If
                                     ElseIf CellEdit_Cin.Length = 6 Then
@@ -119,12 +123,16 @@ Partial Public Class FormShiftTime
                                     CellEdit_COut = DataGridViewShiftDaily.Item("TP_Out" & indexText, e.RowIndex).Value
                                     If CellEdit_COut Is Nothing Or CellEdit_COut = "" Then
                                         If (CellEdit_DateBefore Is Nothing) Or (CellEdit_DateBefore = "") Then
+                                            DataGridViewShiftDaily.Item("TP_In" & indexText, e.RowIndex).ReadOnly = True
+                                            DataGridViewShiftDaily.Item("TP_Out" & indexText, e.RowIndex).ReadOnly = True
                                             Exit Sub
                                         Else
                                             If MessageBox.Show(LangText("Delete") & " " & CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm:ss") & " " & LangText("Yes or No?"), LangText("Delete") & " " & LangText("Time Log"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
                                                 ' Same minute-wide delete as for the in-cell, with
                                                 ' last argument 1 for the out-cell.
-                                                SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":00"), CDate(CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm") & ":59"), 1)
+                                                Dim minuteStartOut As Date = CDate(CellEdit_DateBefore)
+                                                minuteStartOut = New Date(minuteStartOut.Year, minuteStartOut.Month, minuteStartOut.Day, minuteStartOut.Hour, minuteStartOut.Minute, 0)
+                                                SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartOut, minuteStartOut.AddSeconds(59), 1)
                                             End If
                                         End If
                                     ElseIf CellEdit_COut.Length = 6 Then
