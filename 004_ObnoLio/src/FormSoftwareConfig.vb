@@ -261,6 +261,7 @@ Public Class FormSoftwareConfig
                     SytaToDatabase.QueryConfiguration.Update("AutoConnect_Export", FinalData01, FinalData02, FinalData03, FinalData04, FinalData05)
                 Else
                     MsgBox("Time format is invalid")
+                    Exit Sub
                 End If
             End If
 
