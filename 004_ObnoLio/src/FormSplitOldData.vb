@@ -14,15 +14,17 @@ Public Class FormSplitOldData
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim FileName As String = "C:\AccessDB.mdb"
+        Dim FileName As String = Path.Combine(TextBox1.Text, "AccessDB.mdb")
         Dim TableName As String = "MyTable"
 
         'Create the Database
         Dim Catalog As New ADOX.Catalog
-        ' Engine Type 5 makes a Jet 4.0 file. This call fails if the file already exists, so a
-        ' second click stops here.
-        Catalog.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FileName & ";Jet OLEDB:Engine Type=5")
-        MessageBox.Show("Database Created Successfully")
+        ' Engine Type 5 makes a Jet 4.0 file. Create fails if the file already exists, so an
+        ' existing file is reused as it is.
+        If Not File.Exists(FileName) Then
+            Catalog.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FileName & ";Jet OLEDB:Engine Type=5")
+            MessageBox.Show("Database Created Successfully")
+        End If
         Catalog = Nothing
 
         'Create the Table
