@@ -33,6 +33,8 @@ Public Class FormTimeRule
     End Sub
 
     Private Sub TSB_EditDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_EditDay.Click
+        If dgvRule.CurrentRow Is Nothing Then Exit Sub
+        Var_TimeRuleID = CInt(dgvRule.CurrentRow.Cells("RuleID").Value)
         Var_TimeRuleDlgFlag = "Edit"
         If DialogTimeRule.ShowDialog() = DialogResult.OK Then
             RefreshList()
