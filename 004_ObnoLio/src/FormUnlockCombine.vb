@@ -117,7 +117,7 @@ Public Class FormUnlockCombine
         Dim RetrunId As Integer = 0
 
         For Each row As DataRow In DT_Gz.Rows
-            If IsDBNull(row("Gz_Name")) = True Or row("Gz_Name") = "" Then
+            If IsDBNull(row("Gz_Name")) = True OrElse row("Gz_Name") = "" Then
                 Continue For
             End If
             If row("Gz_Name") = GTzName Then
