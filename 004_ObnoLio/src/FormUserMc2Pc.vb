@@ -210,7 +210,7 @@ Public Class FormUserMc2Pc
 
         dgvDbUser.Rows.Clear()
         ' Any exception while listing, such as a password that does not decrypt to a number, is
-        ' swallowed here and ends the listing, leaving only the rows added so far.
+        ' shown to the user here and ends the listing, leaving only the rows added so far.
         Try
 
             'Add Employee in company and department on table Department and Company
@@ -561,7 +561,7 @@ Public Class FormUserMc2Pc
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -570,8 +570,8 @@ Public Class FormUserMc2Pc
     ''' Adds the employees of every department whose Depart_parent is departID, then recurses into
     ''' that department, giving depth-first order. This relies on the Depart_parent links forming a
     ''' tree: a department that is its own ancestor would recurse without end. The Try sits inside
-    ''' each call, so an exception cuts short only the level where it happens, and the caller goes
-    ''' on with its next department.
+    ''' each call, so an exception cuts short only the level where it happens, its message is shown,
+    ''' and the caller goes on with its next department.
     ''' </summary>
     Private Sub GetShowEmployeeWork(departID As Integer)
 
@@ -683,14 +683,16 @@ Public Class FormUserMc2Pc
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Changing the filter redraws the grid for the current node.
+    ''' Changing the filter redraws the grid for the current node. InitializeComponent checks the
+    ''' box before Load has read the tables, and then there is nothing to redraw.
     ''' </summary>
     Private Sub CB_FilterDBUser_CheckedChanged(sender As Object, e As EventArgs) Handles CB_FilterDBUser.CheckedChanged
+        If DT_EmpTable Is Nothing Then Exit Sub
         RefreshListViewSchedule()
     End Sub
 
