@@ -167,8 +167,8 @@ Public Class FormUserPc2Mc
 
                                         ' The decrypted password must parse as an integer, and -1
                                         ' means the employee has none. A value CInt cannot parse
-                                        ' throws, the outer Catch swallows it, and the grid keeps
-                                        ' only the rows added before that employee.
+                                        ' throws, the outer Catch shows its message, and the grid
+                                        ' keeps only the rows added before that employee.
                                         If CInt(SytaToCrypt.StringCrypt.RDeCrypt(row3("Emp_Password"))) <> -1 Then  '<--- ห้ามไม่เข้าใจเรื่อง Pw ถ้ามีค่าเข้า = 0 แล้วถ้าไม่เข้าลงมาข้างล่างค่าจะเปลี่ยนเป็น 1
                                             PwCount = 1
                                         End If
@@ -523,7 +523,7 @@ Public Class FormUserPc2Mc
                 Exit Sub
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
     '-----Get Show Employee Child Depart-----
