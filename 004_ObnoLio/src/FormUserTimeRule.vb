@@ -136,6 +136,7 @@ Public Class FormUserTimeRule
             ' after filling.
             dgvEmployee.Sort(dgvEmployee.Columns("Emp_SN"), System.ComponentModel.ListSortDirection.Ascending)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
