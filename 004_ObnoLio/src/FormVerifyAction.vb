@@ -39,7 +39,7 @@ Public Class FormVerifyAction
             If Len(txtlogin_admin.Text) = 0 Then txtlogin_admin.BackColor = Color.Red
             If Len(txtlogin_pass.Text) = 0 Then txtlogin_pass.BackColor = Color.Red
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
         End If
     End Sub
 
@@ -50,6 +50,7 @@ Public Class FormVerifyAction
 
     Private Sub FormVerifyAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblAction.Text = ""
+        Me.KeyPreview = True
         Me.Text = LangText("Verify privilege")
         Cancel.Text = LangText("Cancel")
         OK.Text = LangText("Verify privilege")
