@@ -160,6 +160,14 @@ Public Class FormWorkTable
         Dim Arraylist(6) As String
         Dim NowWeek_ID As Integer, CheckData As Boolean = True
         For i As Integer = 0 To DataGridView.Rows.Count - 1
+            For j As Integer = 1 To 7
+                If ReturnDayID(DataGridView.Item(j, i).Value, DataGridView.Item(j, i).Style.BackColor, DataGridView.Item(j, i).Style.ForeColor) = "H0" Then
+                    MessageBox.Show("เลือกข้อมูลไม่ครบถ้วน กรุณาลองใหม่", "รูปแบบการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
+                End If
+            Next
+        Next
+        For i As Integer = 0 To DataGridView.Rows.Count - 1
             NowWeek_ID = DataGridView.Item(0, i).Value
             ' Rows added by CMT_WE03 carry 0 in column 0 and are inserted. All other rows update
             ' the DT_Week row at the same index.
@@ -174,7 +182,7 @@ Public Class FormWorkTable
                 For j As Integer = 0 To 6
                     If Arraylist(j) = "H0" Then
                         MessageBox.Show("เลือกข้อมูลไม่ครบถ้วน กรุณาลองใหม่", "รูปแบบการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                        ' Rows before this one have already been written when this exits.
+                        ' Every row was checked above, so nothing has been written when this exits.
                         Exit Sub
                     End If
                 Next
@@ -298,6 +306,7 @@ Public Class FormWorkTable
                 Next
             Next
         End If
+        ShowDayFormat.Dispose()
         Var_Grobal.Var_DayDialogFlag = False
     End Sub
 
