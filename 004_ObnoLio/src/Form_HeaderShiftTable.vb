@@ -48,7 +48,7 @@ Public Class Form_HeaderShiftTable
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
