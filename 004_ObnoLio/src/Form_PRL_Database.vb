@@ -14,7 +14,7 @@ Public Class Form_PRL_Database
     Dim Passcount As Integer = 0
 
     Private Sub BTN_Show_dir1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Show_dir1.Click
-        Folder_PRL.ShowDialog()
+        If Folder_PRL.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
         FolderBrowser_open_prl = Folder_PRL.SelectedPath
         TB_File.Text = FolderBrowser_open_prl
         TB_File_Name.Text = "Backup" & Now.ToString("ddMMyyyy") & ".mdb"
