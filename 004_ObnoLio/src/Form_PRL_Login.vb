@@ -207,7 +207,7 @@ Public Class Form_PRL_Login
                 FormMain.Show()
                 AddNewSoftlog(Var_NowAdmin, LangTextID("Login"), LangTextID("Success"))
             Else
-                AddNewSoftlog(Var_NowAdmin, LangTextID("Login"), LangTextID("Failed"))
+                AddNewSoftlog(vl1, LangTextID("Login"), LangTextID("Failed"))
                 txt1 = ""
                 txt2 = ""
                 txtlogin_admin.BackColor = Color.Red
