@@ -76,6 +76,8 @@ Public Class Form_SET_Database
 
         Catch ex As Exception
             MsgBox(LangText("Connection failed"), MsgBoxStyle.Critical, LangText("Test database connection"))
+        Finally
+            connection.Dispose()
         End Try
 
     End Sub
@@ -95,11 +97,15 @@ Public Class Form_SET_Database
                 ' The configuration file is written only after the query succeeds. It holds the
                 ' RCrypt form of the password, so Load must decrypt it.
                 connectionStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TextBoxConn.Text & ";Jet OLEDB:Database Password=" & StringCrypt.RCrypt(TextBoxPass.Text) & ";"
-                Dim config As Configuration
-                config = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
-                config.ConnectionStrings.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString").ConnectionString = connectionStr
-                config.Save(ConfigurationSaveMode.Modified)
-                ConfigurationManager.RefreshSection("ConnectionStrings")
+                Try
+                    Dim config As Configuration
+                    config = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
+                    config.ConnectionStrings.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString").ConnectionString = connectionStr
+                    config.Save(ConfigurationSaveMode.Modified)
+                Catch exConfig As Exception
+                    MsgBox(exConfig.Message, MsgBoxStyle.Critical, LangText("Save")) : Exit Sub
+                End Try
+                ConfigurationManager.RefreshSection("connectionStrings")
                 MsgBox(LangText("Save Completed"))
                 ' Gives the log entry an actor name when no database was known on entry.
                 If VarUnKnowDB = True Then : Var_NowAdmin = "Unknow user" : End If
@@ -114,6 +120,8 @@ Public Class Form_SET_Database
 
         Catch ex As Exception
             MsgBox(LangText("Connection failed"), MsgBoxStyle.Critical, LangText("Test database connection"))
+        Finally
+            connection.Dispose()
         End Try
 
     End Sub
