@@ -19,7 +19,7 @@ Public NotInheritable Class Form_SplashScreen
         For Each ProcessChk In Process.GetProcesses()
             ' A process that ends while the list is read has no name any more.
             Try
-                If ProcessChk.ProcessName.ToLower = "SytaTo Software.exe" Then
+                If ProcessChk.ProcessName.ToLower = "sytato software" AndAlso ProcessChk.Id <> Process.GetCurrentProcess().Id Then
                     Application.Exit()
                 End If
             Catch ex As InvalidOperationException
@@ -57,7 +57,7 @@ Public NotInheritable Class Form_SplashScreen
             Dim config As System.Configuration.Configuration = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None)
             config.ConnectionStrings.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString").ConnectionString = connectionStr
             config.Save(System.Configuration.ConfigurationSaveMode.Modified)
-            System.Configuration.ConfigurationManager.RefreshSection("ConnectionStrings")
+            System.Configuration.ConfigurationManager.RefreshSection("connectionStrings")
 
             Var_CheckLogOff = False
 
