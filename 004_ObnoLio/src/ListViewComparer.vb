@@ -41,7 +41,7 @@ Class ListViewComparer
             ' Both must be numeric, so "9" sorts before "10"; otherwise dates, then text, are
             ' tried.
             If (IsNumeric(string_x) And IsNumeric(string_y)) Then
-                Return Val(string_x).CompareTo(Val(string_y))
+                Return CDbl(string_x).CompareTo(CDbl(string_y))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return DateTime.Parse(string_x).CompareTo(DateTime.Parse(string_y))
             Else
@@ -50,7 +50,7 @@ Class ListViewComparer
         Else
             ' Descending swaps the operands rather than negating the result.
             If (IsNumeric(string_x) And IsNumeric(string_y)) Then
-                Return Val(string_y).CompareTo(Val(string_x))
+                Return CDbl(string_y).CompareTo(CDbl(string_x))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return DateTime.Parse(string_y).CompareTo(DateTime.Parse(string_x))
             Else
