@@ -6,7 +6,7 @@ Module Module_Photo
     '----------------- Picture Box ----------------------
     Public Function GetPhoto(ByVal filePath As String) As Byte()
         Dim fs As New FileStream(filePath, FileMode.Open, FileAccess.Read)
-        Dim imgByte(fs.Length) As Byte
+        Dim imgByte(fs.Length - 1) As Byte
         fs.Read(imgByte, 0, imgByte.Length)
         fs.Close()
         Return imgByte
