@@ -35,6 +35,7 @@ Module Module_TreeView
             Emp_da.Fill(Emp_ds, "Emp_Table2")
         Catch ex As Exception
             MsgBox(ex.Message)
+            Emp_cn.Close()
             Exit Sub
         End Try
         Emp_cn.Close()
@@ -49,6 +50,7 @@ Module Module_TreeView
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            dept_cn.Close()
             Exit Sub
         End Try
         dept_cn.Close()
@@ -63,6 +65,7 @@ Module Module_TreeView
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            com_cn.Close()
             Exit Sub
         End Try
         com_cn.Close()
@@ -289,7 +292,8 @@ Module Module_TreeView
                             For Each DrEmpRow As DataRow In DT_EmpTable.Rows
                                 Dim DepartIDEmp, DepartIDDepart As Integer
                                 ' Emp_Department is assigned to an Integer, so an employee row
-                                ' with a null department throws here.
+                                ' with a null department is skipped.
+                                If IsDBNull(DrEmpRow("Emp_Department")) Then Continue For
                                 DepartIDEmp = DrEmpRow("Emp_Department")
                                 DepartIDDepart = DT_DepartTable.Rows(rowB).Item("Depart_ID")
                                 If DepartIDEmp = DepartIDDepart Then
@@ -323,6 +327,7 @@ Module Module_TreeView
                     Dim empnode As TreeNode
                     For Each DrEmpRow As DataRow In DT_EMPLOY.Rows
                         Dim DepartIDEmp, DepartIDDepart As Integer
+                        If IsDBNull(DrEmpRow("Emp_Department")) Then Continue For
                         DepartIDEmp = DrEmpRow("Emp_Department")
                         DepartIDDepart = DT_DPART.Rows(row).Item("Depart_ID")
                         If DepartIDEmp = DepartIDDepart Then
@@ -368,6 +373,7 @@ Module Module_TreeView
                             Dim empnode As TreeNode
                             For Each DrEmpRow As DataRow In DT_EmpTable.Rows
                                 Dim DepartIDEmp, DepartIDDepart As Integer
+                                If IsDBNull(DrEmpRow("Emp_Department")) Then Continue For
                                 DepartIDEmp = DrEmpRow("Emp_Department")
                                 DepartIDDepart = DT_DepartTable.Rows(rowB).Item("Depart_ID")
                                 If DepartIDEmp = DepartIDDepart Then
@@ -399,6 +405,7 @@ Module Module_TreeView
                     Dim empnode As TreeNode
                     For Each DrEmpRow As DataRow In DT_EMPLOY.Rows
                         Dim DepartIDEmp, DepartIDDepart As Integer
+                        If IsDBNull(DrEmpRow("Emp_Department")) Then Continue For
                         DepartIDEmp = DrEmpRow("Emp_Department")
                         DepartIDDepart = DT_DPART.Rows(row).Item("Depart_ID")
                         If DepartIDEmp = DepartIDDepart Then
