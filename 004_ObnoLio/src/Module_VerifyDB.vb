@@ -49,12 +49,12 @@ Module Module_VerifyDB
                                 ' the stored version does not advance.
                                 Try
                                     Dim CommandString As String
-                                    Dim AddConnectionOle As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle As New OleDbConnection(App_strConnection)
                                     Dim cmdOle As New OleDbCommand("ALTER TABLE ATT_InOut ADD Emp_Admin Int NOT NULL DEFAULT 0,Emp_AdminEvent Text(255)", AddConnectionOle)
                                     AddConnectionOle.Open()
                                     cmdOle.ExecuteNonQuery()
                                     AddConnectionOle.Close()
-                                    AddConnectionOle = Nothing
+                                    End Using
 
                                     ' OleDb binds parameters by position, not by name, so the Add
                                     ' calls must follow the order of the placeholders in this
@@ -64,9 +64,11 @@ Module Module_VerifyDB
                                     Dim cmdOle2 As New OleDbCommand(CommandString, New OleDbConnection(App_strConnection))
                                     cmdOle2.Parameters.Add("@Emp_Admin", OleDbType.Integer).Value = 0
                                     cmdOle2.Parameters.Add("@Emp_AdminEvent", OleDbType.Char).Value = ""
+                                    Using cmdOle2.Connection
                                     cmdOle2.Connection.Open()
                                     cmdOle2.ExecuteNonQuery()
                                     cmdOle2.Connection.Close()
+                                    End Using
                                     cmdOle2 = Nothing
 
                                     ' The version is saved before the two header columns are
@@ -84,21 +86,21 @@ Module Module_VerifyDB
 
                             If DatabaseLastVersion > DatabaseVersion And DatabaseVersion = 3 Then
                                 Try
-                                    Dim AddConnectionOle As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle As New OleDbConnection(App_strConnection)
                                     Dim cmdOle As New OleDbCommand("ALTER TABLE ALL_Employee ADD Emp_TimeRule Text(255)", AddConnectionOle)
                                     AddConnectionOle.Open()
                                     cmdOle.ExecuteNonQuery()
                                     AddConnectionOle.Close()
-                                    AddConnectionOle = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle2 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle2 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle2 As New OleDbCommand("ALTER TABLE ALL_ExportOption ADD COLUMN Export_DosType BIT", AddConnectionOle2)
                                     AddConnectionOle2.Open()
                                     cmdOle2.ExecuteNonQuery()
                                     AddConnectionOle2.Close()
-                                    AddConnectionOle2 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle3 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle3 As New OleDbConnection(App_strConnection)
                                     ' This drop must come before the ALTER below, which adds
                                     ' TimeRule_UpDownSplit again as Double. Adding it while the
                                     ' old column exists would fail.
@@ -106,26 +108,26 @@ Module Module_VerifyDB
                                     AddConnectionOle3.Open()
                                     cmdOle3.ExecuteNonQuery()
                                     AddConnectionOle3.Close()
-                                    AddConnectionOle3 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle4 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle4 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle4 As New OleDbCommand("ALTER TABLE ATT_TimeRule ADD TimeRule_DivideValue Double NOT NULL DEFAULT 0,TimeRule_UpDownSplit Double NOT NULL DEFAULT 0", AddConnectionOle4)
                                     AddConnectionOle4.Open()
                                     cmdOle4.ExecuteNonQuery()
                                     AddConnectionOle4.Close()
-                                    AddConnectionOle4 = Nothing
+                                    End Using
 
                                     ' Existing time rules are deleted because their Start, Stop
                                     ' and Count columns were dropped above. The table created next
                                     ' holds those three values per row, with a Tr_RuleID column.
                                     SytaToDatabase.QueryTimeRule.DeleteAll()
 
-                                    Dim AddConnectionOle5 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle5 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle5 As New OleDbCommand("CREATE TABLE ATT_TimeRuleStep ( Tr_id int identity ,Tr_RuleID int NOT NULL DEFAULT 0,Tr_Start double NOT NULL DEFAULT 0,Tr_Stop double NOT NULL DEFAULT 0,Tr_Count double NOT NULL DEFAULT 0,CONSTRAINT [pk_Tr_id] PRIMARY KEY (Tr_id)) ", AddConnectionOle5)
                                     AddConnectionOle5.Open()
                                     cmdOle5.ExecuteNonQuery()
                                     AddConnectionOle5.Close()
-                                    AddConnectionOle5 = Nothing
+                                    End Using
 
                                     ' Column formats of ATT_Header_ShiftDaily and
                                     ' ATT_Header_ShiftSum are switched to "HH:mm" by the position
@@ -157,19 +159,23 @@ Module Module_VerifyDB
 
                             If DatabaseLastVersion > DatabaseVersion And DatabaseVersion = 4 Then
                                 Try
-                                    Dim AddConnectionOle As New OleDbConnection(App_strConnection)
+                                    If ColumnExists("ATT_InOut", "Emp_AdminText") Then
+                                    Using AddConnectionOle As New OleDbConnection(App_strConnection)
                                     Dim cmdOle As New OleDbCommand("ALTER TABLE ATT_InOut DROP Emp_AdminText", AddConnectionOle)
                                     AddConnectionOle.Open()
                                     cmdOle.ExecuteNonQuery()
                                     AddConnectionOle.Close()
-                                    AddConnectionOle = Nothing
+                                    End Using
+                                    End If
 
-                                    Dim AddConnectionOle2 As New OleDbConnection(App_strConnection)
+                                    If Not ColumnExists("ATT_InOut", "Emp_AdminEvent") Then
+                                    Using AddConnectionOle2 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle2 As New OleDbCommand("ALTER TABLE ATT_InOut ADD Emp_AdminEvent Text(255)", AddConnectionOle2)
                                     AddConnectionOle2.Open()
                                     cmdOle2.ExecuteNonQuery()
                                     AddConnectionOle2.Close()
-                                    AddConnectionOle2 = Nothing
+                                    End Using
+                                    End If
 
                                     DatabaseVersion = 5
                                     SytaToDatabase.QueryConfiguration.Update("Database_Version", "db" & DatabaseVersion)
@@ -180,14 +186,14 @@ Module Module_VerifyDB
 
                             If DatabaseLastVersion > DatabaseVersion And DatabaseVersion = 5 Then
                                 Try
-                                    Dim AddConnectionOle As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle As New OleDbConnection(App_strConnection)
                                     Dim cmdOle As New OleDbCommand("ALTER TABLE Device_Series ADD Device_Ver Text(255)", AddConnectionOle)
                                     AddConnectionOle.Open()
                                     cmdOle.ExecuteNonQuery()
                                     AddConnectionOle.Close()
-                                    AddConnectionOle = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle2 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle2 As New OleDbConnection(App_strConnection)
                                     ' HeaderShift_Unit is added to five header tables in turn. A
                                     ' failure on one stops the step, and the tables before it keep
                                     ' the new column.
@@ -195,42 +201,42 @@ Module Module_VerifyDB
                                     AddConnectionOle2.Open()
                                     cmdOle2.ExecuteNonQuery()
                                     AddConnectionOle2.Close()
-                                    AddConnectionOle2 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle3 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle3 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle3 As New OleDbCommand("ALTER TABLE ATT_Header_ShiftSum ADD HeaderShift_Unit Text(50)", AddConnectionOle3)
                                     AddConnectionOle3.Open()
                                     cmdOle3.ExecuteNonQuery()
                                     AddConnectionOle3.Close()
-                                    AddConnectionOle3 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle4 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle4 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle4 As New OleDbCommand("ALTER TABLE ATT_Header_ShiftTable ADD HeaderShift_Unit Text(50)", AddConnectionOle4)
                                     AddConnectionOle4.Open()
                                     cmdOle4.ExecuteNonQuery()
                                     AddConnectionOle4.Close()
-                                    AddConnectionOle4 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle5 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle5 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle5 As New OleDbCommand("ALTER TABLE ATT_Header_AttLog ADD HeaderShift_Unit Text(50)", AddConnectionOle5)
                                     AddConnectionOle5.Open()
                                     cmdOle5.ExecuteNonQuery()
                                     AddConnectionOle5.Close()
-                                    AddConnectionOle5 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle6 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle6 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle6 As New OleDbCommand("ALTER TABLE ATT_Header_AttLogDay ADD HeaderShift_Unit Text(50)", AddConnectionOle6)
                                     AddConnectionOle6.Open()
                                     cmdOle6.ExecuteNonQuery()
                                     AddConnectionOle6.Close()
-                                    AddConnectionOle6 = Nothing
+                                    End Using
 
-                                    Dim AddConnectionOle7 As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle7 As New OleDbConnection(App_strConnection)
                                     Dim cmdOle7 As New OleDbCommand("ALTER TABLE ATT_Header_AttLogSumHour ADD HeaderShift_Unit Text(50)", AddConnectionOle7)
                                     AddConnectionOle7.Open()
                                     cmdOle7.ExecuteNonQuery()
                                     AddConnectionOle7.Close()
-                                    AddConnectionOle7 = Nothing
+                                    End Using
 
                                     'Minor Bug/ Changes
                                     Dim tmpTableDeviceSeries As DataTable = Nothing
@@ -272,12 +278,12 @@ Module Module_VerifyDB
 
                             If DatabaseLastVersion > DatabaseVersion And DatabaseVersion = 7 Then
                                 Try
-                                    Dim AddConnectionOle As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle As New OleDbConnection(App_strConnection)
                                     Dim cmdOle As New OleDbCommand("ALTER TABLE ALL_ExportOption ADD Export_ExtFunction Text(50)", AddConnectionOle)
                                     AddConnectionOle.Open()
                                     cmdOle.ExecuteNonQuery()
                                     AddConnectionOle.Close()
-                                    AddConnectionOle = Nothing
+                                    End Using
 
                                     DatabaseVersion = 8
                                     SytaToDatabase.QueryConfiguration.Update("Database_Version", "db" & DatabaseVersion)
@@ -302,12 +308,12 @@ Module Module_VerifyDB
                             If DatabaseLastVersion > DatabaseVersion And DatabaseVersion = 9 Then
                                 Try
 
-                                    Dim AddConnectionOle As New OleDbConnection(App_strConnection)
+                                    Using AddConnectionOle As New OleDbConnection(App_strConnection)
                                     Dim cmdOle As New OleDbCommand("ALTER TABLE ALL_ExportOption ADD Export_Encoding Text(100)", AddConnectionOle)
                                     AddConnectionOle.Open()
                                     cmdOle.ExecuteNonQuery()
                                     AddConnectionOle.Close()
-                                    AddConnectionOle = Nothing
+                                    End Using
 
                                     DatabaseVersion = 10
                                     SytaToDatabase.QueryConfiguration.Update("Database_Version", "db" & DatabaseVersion)
@@ -390,6 +396,17 @@ Module Module_VerifyDB
         End Try
 
 
+    End Function
+
+    ''' <summary>
+    ''' Returns True when the given table of the local database has a column with the given name.
+    ''' </summary>
+    Private Function ColumnExists(ByVal tableName As String, ByVal columnName As String) As Boolean
+        Using conn As New OleDbConnection(App_strConnection)
+            conn.Open()
+            Dim schema As DataTable = conn.GetOleDbSchemaTable(OleDbSchemaGuid.Columns, New Object() {Nothing, Nothing, tableName, columnName})
+            Return schema IsNot Nothing AndAlso schema.Rows.Count > 0
+        End Using
     End Function
 
 

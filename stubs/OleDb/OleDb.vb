@@ -21,6 +21,7 @@ Namespace Global.System.Data.OleDb
 
     Public NotInheritable Class OleDbSchemaGuid
         Public Shared ReadOnly Tables As New Guid("c8b52229-5cf3-11ce-ade5-00aa0044773d")
+        Public Shared ReadOnly Columns As New Guid("c8b52214-5cf3-11ce-ade5-00aa0044773d")
     End Class
 
     Public Class OleDbConnection
@@ -69,8 +70,10 @@ Namespace Global.System.Data.OleDb
             Close()
         End Sub
 
-        ''' <summary>Tables only (all are of type TABLE); restrictions(2) is the table name.</summary>
+        ''' <summary>Tables (all are of type TABLE; restrictions(2) is the table name) or Columns
+        ''' (restrictions(2) the table, restrictions(3) the column).</summary>
         Public Function GetOleDbSchemaTable(ByVal schema As Guid, ByVal restrictions As Object()) As DataTable
+            If schema = OleDbSchemaGuid.Columns Then Return ColumnsTable(restrictions(2), restrictions(3))
             Dim dt As New DataTable("Tables")
             For Each c As String In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "TABLE_TYPE"}
                 dt.Columns.Add(c, GetType(String))
@@ -80,6 +83,23 @@ Namespace Global.System.Data.OleDb
                     While r.Read()
                         If restrictions(2) Is Nothing OrElse String.Equals(restrictions(2), r.GetString(0), StringComparison.OrdinalIgnoreCase) Then
                             dt.Rows.Add(Nothing, Nothing, r.GetString(0), "TABLE")
+                        End If
+                    End While
+                End Using
+            End Using
+            Return dt
+        End Function
+
+        Private Function ColumnsTable(ByVal table As String, ByVal column As String) As DataTable
+            Dim dt As New DataTable("Columns")
+            dt.Columns.Add("TABLE_NAME", GetType(String))
+            dt.Columns.Add("COLUMN_NAME", GetType(String))
+            Using cmd As New SqliteCommand("SELECT name FROM pragma_table_info(@t)", Sqlite)
+                cmd.Parameters.AddWithValue("@t", table)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        If column Is Nothing OrElse String.Equals(column, r.GetString(0), StringComparison.OrdinalIgnoreCase) Then
+                            dt.Rows.Add(table, r.GetString(0))
                         End If
                     End While
                 End Using
