@@ -12,7 +12,7 @@ Namespace My
             '===== Declare System Culture ======
             Var_ComCultureInfo = Thread.CurrentThread.CurrentCulture 'Declare a System Culture on the Grobal' 
             '====================
-            If (Now.Year > 2500) Then
+            If (Thread.CurrentThread.CurrentCulture.Calendar.GetYear(Now) > 2500) Then
                 Var_Year = "th-TH"
             Else
                 Var_Year = "en-US"
