@@ -38,6 +38,9 @@ Public Class FindByEmployeeID
                                                 "WHERE Work_ID = " & WorkID & " ORDER BY Week_ID ASC", _
                                                 DT_Week_Table_Row, There_Is_Row) Then
                     RowsCount = DT_Week_Table_Row.Rows.Count
+                    If There_Is_Row AndAlso RowsCount > 0 Then
+                        DT_Work_Table_Row = DT_Week_Table_Row.Rows(CInt(DateDiff(DateInterval.WeekOfYear, CDate(Row.Item("EmpWork_DateBegin")), FindDay, FirstDayOfWeek.Monday) Mod RowsCount))
+                    End If
                 End If
                 GoTo FindDayRow
             End If
