@@ -53,9 +53,12 @@ Public Class QueryATTDayTable
             com.Parameters.Add("@Day_AutoShift", OleDbType.Char).Value = AutoShiftString
             com.Parameters.Add("@Day_MinuteShift", OleDbType.Integer).Value = AutoMinute
 
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+            Finally
+                cn.Dispose()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -116,9 +119,12 @@ Public Class QueryATTDayTable
             com.Parameters.Add("@Day_AutoShift", OleDbType.Char).Value = AutoShiftString
             com.Parameters.Add("@Day_MinuteShift", OleDbType.Integer).Value = AutoMinute
 
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+            Finally
+                cn.Dispose()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -137,9 +143,12 @@ Public Class QueryATTDayTable
             Dim cn As New OleDb.OleDbConnection(App_strConnection)
             Dim com As New OleDb.OleDbCommand(strSQL.ToString(), cn)
 
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+            Finally
+                cn.Dispose()
+            End Try
 
             Return True
         Catch ex As Exception
