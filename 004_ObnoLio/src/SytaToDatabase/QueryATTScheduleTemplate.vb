@@ -18,14 +18,15 @@ Public Class QueryATTScheduleTemplate
             Dim Str As New StringBuilder
             Str.Append("INSERT INTO ATT_ScheduleTemplate(Schedule_WorkID,Schedule_Date,Schedule_DayIDstr)")
             Str.Append(" VALUES (@Schedule_WorkID,@Schedule_Date,@Schedule_DayIDstr)")
-            Dim Conn As New OleDbConnection(App_strConnection)
-            Dim Cmd As New OleDbCommand(Str.ToString, Conn)
-            Cmd.Parameters.Add("@Schedule_WorkID", Data.OleDb.OleDbType.Integer).Value = WorkID
-            Cmd.Parameters.Add("@Schedule_Date", Data.OleDb.OleDbType.Date).Value = SchDate
-            Cmd.Parameters.Add("@Schedule_DayIDstr", Data.OleDb.OleDbType.Char).Value = SchDayIDstr
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Using Conn As New OleDbConnection(App_strConnection)
+                Dim Cmd As New OleDbCommand(Str.ToString, Conn)
+                Cmd.Parameters.Add("@Schedule_WorkID", Data.OleDb.OleDbType.Integer).Value = WorkID
+                Cmd.Parameters.Add("@Schedule_Date", Data.OleDb.OleDbType.Date).Value = SchDate
+                Cmd.Parameters.Add("@Schedule_DayIDstr", Data.OleDb.OleDbType.Char).Value = SchDayIDstr
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -46,12 +47,13 @@ Public Class QueryATTScheduleTemplate
             ' matched.
             Str.Append("WHERE Schedule_Date =  CDate('" + SchDate.ToString("yyyy/MM/dd", Var_ComCultureInfo) + _
             "') AND Schedule_WorkID =" & SchWorkID)
-            Dim Conn As New OleDbConnection(App_strConnection)
-            Dim Cmd As New OleDbCommand(Str.ToString(), Conn)
-            Cmd.Parameters.Add("@Schedule_DayIDstr", Data.OleDb.OleDbType.Char).Value = SchDayIDstr
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Using Conn As New OleDbConnection(App_strConnection)
+                Dim Cmd As New OleDbCommand(Str.ToString(), Conn)
+                Cmd.Parameters.Add("@Schedule_DayIDstr", Data.OleDb.OleDbType.Char).Value = SchDayIDstr
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -68,10 +70,12 @@ Public Class QueryATTScheduleTemplate
             Dim Str As String = "DELETE FROM ATT_ScheduleTemplate WHERE " & _
             "Schedule_Date = CDate('" & SchDate.ToString("yyyy/MM/dd", Var_ComCultureInfo) & "')"
             Conn = New OleDbConnection(App_strConnection)
-            Cmd = New OleDbCommand(Str, Conn)
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Using Conn
+                Cmd = New OleDbCommand(Str, Conn)
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
