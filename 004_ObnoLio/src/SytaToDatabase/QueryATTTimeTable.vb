@@ -84,8 +84,11 @@ Public Class QueryATTTimeTable
             com.Parameters.Add("@TA12_Command", OleDbType.Char).Value = TA12_Command
 
             com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -161,8 +164,11 @@ Public Class QueryATTTimeTable
             com.Parameters.Add("@TA12_Command", OleDbType.Char).Value = TA12_Command
 
             com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -182,8 +188,11 @@ Public Class QueryATTTimeTable
             Dim com As New OleDb.OleDbCommand(strSQL.ToString(), cn)
 
             com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
