@@ -41,9 +41,11 @@ Public Class QueryATTWeekTable
             com.Parameters.Add("@Week_Saturday", OleDbType.Char).Value = WeekData(5)
             com.Parameters.Add("@Week_Sunday", OleDbType.Char).Value = WeekData(6)
 
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Using cn
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+                com.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -87,9 +89,11 @@ Public Class QueryATTWeekTable
             com.Parameters.Add("@Week_Saturday", OleDbType.Char).Value = WeekData(5)
             com.Parameters.Add("@Week_Sunday", OleDbType.Char).Value = WeekData(6)
 
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Using cn
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+                com.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -108,9 +112,11 @@ Public Class QueryATTWeekTable
             Dim cn As New OleDb.OleDbConnection(App_strConnection)
             Dim com As New OleDb.OleDbCommand(strSQL.ToString(), cn)
 
-            com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Using cn
+                com.Connection.Open()
+                com.ExecuteNonQuery()
+                com.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
