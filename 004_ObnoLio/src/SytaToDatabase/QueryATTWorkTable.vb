@@ -39,8 +39,11 @@ Public Class QueryATTWorkTable
             com.Parameters.Add("@Work_DayID", OleDbType.Integer).Value = WorkDayID
 
             com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -82,8 +85,11 @@ Public Class QueryATTWorkTable
             com.Parameters.Add("@Work_DayID", OleDbType.Integer).Value = WorkDayID
 
             com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -103,8 +109,11 @@ Public Class QueryATTWorkTable
             Dim com As New OleDb.OleDbCommand(strSQL.ToString(), cn)
 
             com.Connection.Open()
-            com.ExecuteNonQuery()
-            com.Connection.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                com.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
