@@ -15,7 +15,7 @@ Public Class QueryAddMainExport
             strSQL.Append("INSERT INTO ALL_ExportOption(Export_Name,Export_Type,")
             strSQL.Append("Export_Destination,Export_Culture,Export_OpenAfterExport,Export_CaptionShow,Export_TableID,Export_DosType,Export_ExtFunction,Export_Encoding")
             strSQL.Append(") VALUES (?,?,?,?,?,?,?,?,?,?)")
-            Dim cn As New OleDbConnection(App_strConnection)
+            Using cn As New OleDbConnection(App_strConnection)
             Dim cm As New OleDbCommand(strSQL.ToString, cn)
             cm.Parameters.Add("@Export_Name", OleDbType.Char).Value = ExportName
             cm.Parameters.Add("@Export_Type", OleDbType.Char).Value = ExportType
@@ -31,6 +31,7 @@ Public Class QueryAddMainExport
             cm.ExecuteNonQuery()
             cm.Connection.Close()
             Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -48,7 +49,7 @@ Public Class QueryAddMainExport
             ' The ID is written into the SQL text instead of being bound, so the ten parameters
             ' map only to the ten ? in the SET list, in order.
             strSQL.Append(" WHERE Export_ID =" & ExportID)
-            Dim cn As New OleDbConnection(App_strConnection)
+            Using cn As New OleDbConnection(App_strConnection)
             Dim cm As New OleDbCommand(strSQL.ToString, cn)
             ' The parameter order must match the SET list above, for the same positional binding
             ' reason as in AddNew.
@@ -65,6 +66,7 @@ Public Class QueryAddMainExport
             cm.Connection.Open()
             cm.ExecuteNonQuery()
             cm.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -77,11 +79,12 @@ Public Class QueryAddMainExport
         Try
             Dim strSQL As String
             strSQL = "DELETE FROM ALL_ExportOption WHERE Export_ID =" & ExportID
-            Dim cn As New OleDbConnection(App_strConnection)
+            Using cn As New OleDbConnection(App_strConnection)
             Dim cm As New OleDbCommand(strSQL, cn)
             cm.Connection.Open()
             cm.ExecuteNonQuery()
             cm.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
