@@ -22,7 +22,7 @@ Public Class QueryAddSubExport
             strSQL.Append("Export_Length,Export_Alignment,Export_TextPrefix,Export_TextSuffix,Export_SepPrefix,")
             strSQL.Append("Export_SepSuffix,Export_TextStyle,Export_TextFormat,Export_BlankFill,Export_Replace,Export_FieldName")
             strSQL.Append(") VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)")
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@Export_SN", OleDbType.Integer).Value = ExportSN
             objComm.Parameters.Add("@Export_CaptionID", OleDbType.Integer).Value = CaptionID
@@ -42,6 +42,7 @@ Public Class QueryAddSubExport
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -64,7 +65,7 @@ Public Class QueryAddSubExport
             ' Both keys are part of the statement text, so the eleven parameters below map only to
             ' the SET list. Any ? added to this WHERE would need its Add call after the last one.
             strSQL.Append(" WHERE Export_SN =" & ExportSN & " And  Export_CaptionID =" & CaptionID)
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
 
             objComm.Parameters.Add("@Export_CaptionText", OleDbType.Char).Value = CaptionText
@@ -81,6 +82,7 @@ Public Class QueryAddSubExport
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -94,11 +96,12 @@ Public Class QueryAddSubExport
     Public Shared Function Delete(ByVal ExportID As Integer) As Boolean
         Try
             Dim strSQL As String = "DELETE FROM ALL_Export WHERE Export_ID =" & ExportID
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL, objConn)
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -114,12 +117,13 @@ Public Class QueryAddSubExport
             Dim strSQL As New StringBuilder
             strSQL.Append("UPDATE ALL_Export SET Export_CaptionOrder=?")
             strSQL.Append(" WHERE Export_ID =" & ExportID)
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@Export_CaptionOrder", OleDbType.Integer).Value = CaptionOrder
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
