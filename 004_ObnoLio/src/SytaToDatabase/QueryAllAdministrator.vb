@@ -24,8 +24,11 @@ Public Class QueryAllAdministrator
             cmd.Parameters.Add("@Admin_Privilege", OleDbType.LongVarBinary, PrivValue.Length).Value = PrivValue
             cmd.Parameters.Add("@Admin_Viewer", OleDbType.LongVarBinary, ViewValue.Length).Value = ViewValue
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -56,8 +59,11 @@ Public Class QueryAllAdministrator
             cmd.Parameters.Add("@Admin_Privilege", OleDbType.LongVarBinary, PrivValue.Length).Value = PrivValue
             cmd.Parameters.Add("@Admin_Viewer", OleDbType.LongVarBinary, ViewValue.Length).Value = ViewValue
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -82,8 +88,11 @@ Public Class QueryAllAdministrator
             cmd.Parameters.Add("@Admin_Name", OleDbType.LongVarBinary, NameByteValue.Length).Value = NameByteValue
             cmd.Parameters.Add("@Admin_Password", OleDbType.LongVarBinary, PasswordByteValue.Length).Value = PasswordByteValue
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -104,8 +113,11 @@ Public Class QueryAllAdministrator
             cmd.Parameters.Add("@Admin_Privilege", OleDbType.LongVarBinary, PrivValue.Length).Value = PrivValue
             cmd.Parameters.Add("@Admin_Viewer", OleDbType.LongVarBinary, ViewValue.Length).Value = ViewValue
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -124,8 +136,11 @@ Public Class QueryAllAdministrator
             Dim ViewValue() As Byte = ObjectByteArrayConverter.ObjectToByteArray(ViewDepart)
             cmd.Parameters.Add("@Admin_Viewer", OleDbType.LongVarBinary, ViewValue.Length).Value = ViewValue
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -144,8 +159,11 @@ Public Class QueryAllAdministrator
             Dim DeleteCon As New OleDbConnection(App_strConnection)
             DeleteCmd = New OleDbCommand(DeleteStr, DeleteCon)
             DeleteCmd.Connection.Open()
-            DeleteCmd.ExecuteNonQuery()
-            DeleteCmd.Connection.Close()
+            Try
+                DeleteCmd.ExecuteNonQuery()
+            Finally
+                DeleteCmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
