@@ -44,9 +44,12 @@ Public Class QueryAllCompany
             cmd.Parameters.Add("@Company_Bank_Acc_Type", OleDbType.Char).Value = DataStrStack(11)
             cmd.Parameters.Add("@Company_Bank_Acc_No", OleDbType.Char).Value = DataStrStack(12)
 
-            cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.Connection.Open()
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -93,9 +96,12 @@ Public Class QueryAllCompany
         cmd.Parameters.Add("@Company_Bank_Acc_Type", OleDbType.Char).Value = DataStrStack(11)
         cmd.Parameters.Add("@Company_Bank_Acc_No", OleDbType.Char).Value = DataStrStack(12)
 
-        cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        cmd.Connection.Close()
+        Try
+            cmd.Connection.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd.Connection.Close()
+        End Try
         Return True
     End Function
 
@@ -106,9 +112,12 @@ Public Class QueryAllCompany
 
             Dim DeleteCon As New OleDbConnection(App_strConnection)
             DeleteCmd = New OleDbCommand(DeleteStr, DeleteCon)
-            DeleteCmd.Connection.Open()
-            DeleteCmd.ExecuteNonQuery()
-            DeleteCmd.Connection.Close()
+            Try
+                DeleteCmd.Connection.Open()
+                DeleteCmd.ExecuteNonQuery()
+            Finally
+                DeleteCmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
