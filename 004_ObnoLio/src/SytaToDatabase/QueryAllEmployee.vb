@@ -46,7 +46,7 @@ Public Class QueryAllEmployee
                     strCom.Append("Emp_EnableRename,Emp_Enable,Emp_Cal_Late,Emp_Cal_Early,Emp_Cal_OT,")
                     strCom.Append("Emp_Cin,Emp_Cout,Emp_Cal_Holiday,Emp_Cal_RealDay) ")
                     strCom.Append("VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)")
-                    Dim connection As New OleDbConnection(App_strConnection)
+                    Using connection As New OleDbConnection(App_strConnection)
                     ' OLE DB binds each ? marker by position, so the Parameters.Add calls below
                     ' must stay in the same order as the column list. The @names play no part in
                     ' the matching.
@@ -81,6 +81,7 @@ Public Class QueryAllEmployee
                     cmd.Connection.Open()
                     cmd.ExecuteNonQuery()
                     cmd.Connection.Close()
+                    End Using
                 Catch ex As Exception
                     Return False
                 End Try
@@ -99,7 +100,7 @@ Public Class QueryAllEmployee
                     Dim strCom As New StringBuilder
                     strCom.Append("INSERT INTO ALL_EmployeeResume(Emp_ID,Emp_Startjob,Emp_Turnpro,Emp_Birthday) ")
                     strCom.Append("VALUES (?,?,?,?)")
-                    Dim connection2 As New OleDbConnection(App_strConnection)
+                    Using connection2 As New OleDbConnection(App_strConnection)
                     Dim cmd2 As New OleDbCommand(strCom.ToString, connection2)
                     cmd2.Parameters.Add("@Emp_ID", OleDbType.Integer).Value = SqlEmpID
                     ' All three dates start at the current moment. They stay that way until
@@ -110,14 +111,16 @@ Public Class QueryAllEmployee
                     cmd2.Connection.Open()
                     cmd2.ExecuteNonQuery()
                     cmd2.Connection.Close()
+                    End Using
                     Dim strCom2 As String
                     strCom2 = "INSERT INTO ALL_EmployeeBookBanks(Emp_ID) VALUES (?)"
-                    Dim connection3 As New OleDbConnection(App_strConnection)
+                    Using connection3 As New OleDbConnection(App_strConnection)
                     Dim cmd3 As New OleDbCommand(strCom2, connection3)
                     cmd3.Parameters.Add("@Emp_ID", OleDbType.Integer).Value = SqlEmpID
                     cmd3.Connection.Open()
                     cmd3.ExecuteNonQuery()
                     cmd3.Connection.Close()
+                    End Using
                     For Each DEVrow As DataRow In MyTable_DevCon.Rows
                         ' Only devices with Device_TZ set get a time-zone row for the new
                         ' employee. Each row starts at 0 and "0:0:0".
@@ -140,7 +143,7 @@ Public Class QueryAllEmployee
                 strCom.Append("Emp_privilege = ?,")
                 strCom.Append("Emp_Password = ?")
                 strCom.Append(" WHERE Emp_ID = " & tmpEmp_ID)
-                Dim sqlconnection As New OleDbConnection(App_strConnection)
+                Using sqlconnection As New OleDbConnection(App_strConnection)
                 Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
                 sqlcommand.Parameters.Add("@Emp_ShowName", OleDbType.VarChar).Value = SEmp_ShowName
                 sqlcommand.Parameters.Add("@Emp_privilege", OleDbType.Integer).Value = SEmp_Privilege
@@ -148,6 +151,7 @@ Public Class QueryAllEmployee
                 sqlcommand.Connection.Open()
                 sqlcommand.ExecuteNonQuery()
                 sqlcommand.Connection.Close()
+                End Using
             End If
             Return True
         Catch ex As Exception
@@ -184,7 +188,7 @@ Public Class QueryAllEmployee
             ' are not read here. The array needs at least 20 elements, or an
             ' IndexOutOfRangeException makes the method return False.
             strCom1.Append(" WHERE Emp_ID = " & CInt(StrEmployee(0)))
-            Dim sqlconnection1 As New OleDbConnection(App_strConnection)
+            Using sqlconnection1 As New OleDbConnection(App_strConnection)
             Dim sqlcommand1 As New OleDbCommand(strCom1.ToString, sqlconnection1)
             sqlcommand1.Parameters.Add("@Emp_McId", OleDbType.Integer).Value = CInt(StrEmployee(1))
             sqlcommand1.Parameters.Add("@Emp_SN", OleDbType.VarChar).Value = StrEmployee(2)
@@ -207,6 +211,7 @@ Public Class QueryAllEmployee
             sqlcommand1.Connection.Open()
             sqlcommand1.ExecuteNonQuery()
             sqlcommand1.Connection.Close()
+            End Using
 
             Dim strCom2 As New StringBuilder
             strCom2.Append("UPDATE ALL_EmployeeResume SET ")
@@ -255,7 +260,7 @@ Public Class QueryAllEmployee
             ' 39 fill the columns in the order listed.
             strCom2.Append(" WHERE Emp_ID = " & CInt(StrEmpResume(0)))
 
-            Dim sqlconnection2 As New OleDbConnection(App_strConnection)
+            Using sqlconnection2 As New OleDbConnection(App_strConnection)
             Dim sqlcommand2 As New OleDbCommand(strCom2.ToString, sqlconnection2)
 
             sqlcommand2.Parameters.Add("@Emp_ID_Card", OleDbType.VarChar).Value = StrEmpResume(1)
@@ -311,6 +316,7 @@ Public Class QueryAllEmployee
             sqlcommand2.Connection.Open()
             sqlcommand2.ExecuteNonQuery()
             sqlcommand2.Connection.Close()
+            End Using
 
             Dim strCom3 As New StringBuilder
             strCom3.Append("UPDATE ALL_EmployeeBookBanks SET ")
@@ -322,7 +328,7 @@ Public Class QueryAllEmployee
             ' StrEmpBank needs six elements: 0 is the Emp_ID, and 1 to 5 fill the five account
             ' columns in the order listed.
             strCom3.Append(" WHERE Emp_ID = " & CInt(StrEmpBank(0)))
-            Dim sqlconnection3 As New OleDbConnection(App_strConnection)
+            Using sqlconnection3 As New OleDbConnection(App_strConnection)
             Dim sqlcommand3 As New OleDbCommand(strCom3.ToString, sqlconnection3)
             sqlcommand3.Parameters.Add("@Emp_Bank_Acc_Name", OleDbType.VarChar).Value = StrEmpBank(1)
             sqlcommand3.Parameters.Add("@Emp_Bank_Acc_Bank", OleDbType.VarChar).Value = StrEmpBank(2)
@@ -332,6 +338,7 @@ Public Class QueryAllEmployee
             sqlcommand3.Connection.Open()
             sqlcommand3.ExecuteNonQuery()
             sqlcommand3.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -372,7 +379,7 @@ Public Class QueryAllEmployee
                 Else
                     strCom.Append(") VALUES (?,?,?,?,?,?)")
                 End If
-                Dim connection As New OleDbConnection(App_strConnection)
+                Using connection As New OleDbConnection(App_strConnection)
                 Dim cmd As New OleDbCommand(strCom.ToString, connection)
                 cmd.Parameters.Add("@ObjEmp_Emp_ID", OleDbType.Integer).Value = ObjEmp_Emp_ID
                 If (ObjEmp_Data Is Nothing) Then
@@ -386,6 +393,7 @@ Public Class QueryAllEmployee
                 cmd.Connection.Open()
                 cmd.ExecuteNonQuery()
                 cmd.Connection.Close()
+                End Using
             Else
                 Dim strCom As New StringBuilder
                 strCom.Append("UPDATE ALL_EmployeeTemp SET ")
@@ -402,7 +410,7 @@ Public Class QueryAllEmployee
                 ' Type is the last ? marker because it sits in the WHERE clause. Its parameter
                 ' must therefore be added after all the SET values.
                 strCom.Append(" And ObjEmp_Type = ?")
-                Dim connection As New OleDbConnection(App_strConnection)
+                Using connection As New OleDbConnection(App_strConnection)
                 Dim cmd As New OleDbCommand(strCom.ToString, connection)
                 If (ObjEmp_Data Is Nothing) Then
                 Else
@@ -414,6 +422,7 @@ Public Class QueryAllEmployee
                 cmd.Connection.Open()
                 cmd.ExecuteNonQuery()
                 cmd.Connection.Close()
+                End Using
             End If
             Return True
         Catch ex As Exception
@@ -427,11 +436,12 @@ Public Class QueryAllEmployee
             ' Deletes by the template row's own ObjEmp_ID, not by employee, so one call removes at
             ' most one template.
             strCom = "DELETE FROM ALL_EmployeeTemp Where ObjEmp_ID = " & TempID
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom, connection)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -444,11 +454,12 @@ Public Class QueryAllEmployee
             ' Removes only the ALL_Employee row. Resume, bank, template, special-fix, salary and
             ' leave-limit rows are not deleted here.
             strCom = "DELETE FROM ALL_Employee Where Emp_ID = " & EmpID
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom, connection)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -460,7 +471,7 @@ Public Class QueryAllEmployee
             strCom1.Append("UPDATE ALL_EmployeeResume SET ")
             strCom1.Append(" Emp_blob = ?")
             strCom1.Append(" WHERE Emp_ID = " & EmpID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom1.ToString, sqlconnection)
             If IsNothing(UserPic) = False Then
                 sqlcommand.Parameters.Add("@Emp_blob", OleDbType.LongVarBinary, UserPic.Length).Value = UserPic
@@ -470,6 +481,7 @@ Public Class QueryAllEmployee
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -485,13 +497,14 @@ Public Class QueryAllEmployee
             strComm1.Append("UPDATE ALL_Employee SET Emp_Department = @Emp_Department,")
             strComm1.Append("Emp_Company = @Emp_Company")
             strComm1.Append(" WHERE Emp_ID =" & UE_EMP_ID)
-            Dim sqlconnection1 As New OleDbConnection(App_strConnection)
+            Using sqlconnection1 As New OleDbConnection(App_strConnection)
             Dim sqlcommand1 As New OleDbCommand(strComm1.ToString, sqlconnection1)
             sqlcommand1.Parameters.Add("@Emp_Department", OleDbType.Integer).Value = UE_DEPT_ID
             sqlcommand1.Parameters.Add("@Emp_Company", OleDbType.Integer).Value = UE_COM_ID
             sqlcommand1.Connection.Open()
             sqlcommand1.ExecuteNonQuery()
             sqlcommand1.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -507,7 +520,7 @@ Public Class QueryAllEmployee
             ' Binding is positional here as well. The six Add calls must follow the column order.
             strCom.Append("VALUES (@Emp_ID,@SpecialFix_Topic,")
             strCom.Append("@SpecialFix_Value,@SpecialFix_Type,@SpecialFix_Sos,@SpecialFix_Enable) ")
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_ID", OleDbType.Integer).Value = Emp_ID
             sqlcommand.Parameters.Add("@SpecialFix_Topic", OleDbType.Char).Value = Fix_Topic
@@ -520,6 +533,7 @@ Public Class QueryAllEmployee
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -537,7 +551,7 @@ Public Class QueryAllEmployee
             strCom.Append("SpecialFix_Sos=@SpecialFix_Sos,")
             strCom.Append("SpecialFix_Enable=@SpecialFix_Enable")
             strCom.Append(" WHERE SpecialFix_ID =" & FixID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_ID", OleDbType.Integer).Value = Emp_ID
             sqlcommand.Parameters.Add("@SpecialFix_Topic", OleDbType.Char).Value = Fix_Topic
@@ -548,6 +562,7 @@ Public Class QueryAllEmployee
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -557,11 +572,12 @@ Public Class QueryAllEmployee
         Try
             Dim strCom As String
             strCom = "DELETE FROM ALL_EmployeeSpecialFix WHERE SpecialFix_ID = " & FixID
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom, connection)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -577,7 +593,7 @@ Public Class QueryAllEmployee
             strCom.Append("Emp_Cal_Select,Emp_Cal_Sos,Emp_Sos_Base,Emp_Hr_Div,")
             strCom.Append("Emp_LE_Type,Emp_LE_Value,Emp_Work_Type,Emp_Enable)")
             strCom.Append(" VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)")
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom.ToString, connection)
             cmd.Parameters.Add("@Emp_ID", OleDbType.Integer).Value = NewData(0)
             cmd.Parameters.Add("@Emp_DateBegin", OleDbType.Date).Value = NewData(1)
@@ -601,6 +617,7 @@ Public Class QueryAllEmployee
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -618,7 +635,7 @@ Public Class QueryAllEmployee
             strCom.Append("Emp_Cal_Select=?,Emp_Cal_Sos=?,Emp_Sos_Base=?,Emp_Hr_Div=?,")
             strCom.Append("Emp_LE_Type=?,Emp_LE_Value=?,Emp_Work_Type=?,Emp_Enable=?")
             strCom.Append(" WHERE Emp_No =" & UpSalEmpNo)
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom.ToString, connection)
             ' Element 0 is skipped on purpose. Binding it here would shift every later value into
             ' the wrong column.
@@ -643,6 +660,7 @@ Public Class QueryAllEmployee
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -653,11 +671,12 @@ Public Class QueryAllEmployee
         Try
             Dim strCom As String
             strCom = "DELETE FROM ALL_EmployeeIncome WHERE Emp_No = " & UpSalEmpNo
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom, connection)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -672,12 +691,13 @@ Public Class QueryAllEmployee
             strCom.Append("UPDATE ALL_Employee SET ")
             strCom.Append("Emp_privilege = ?")
             strCom.Append(" WHERE Emp_Id = " & EmployeeID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_privilege", OleDbType.Integer).Value = NewPrivilege
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -689,7 +709,7 @@ Public Class QueryAllEmployee
             strCom.Append("UPDATE ALL_Employee SET ")
             strCom.Append("Emp_Password = ?")
             strCom.Append(" WHERE Emp_ID = " & EmployeeID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             ' The Integer is turned into text before encryption, so leading zeros are lost. For
             ' example, 0123 is stored as the encrypted form of "123".
@@ -697,6 +717,7 @@ Public Class QueryAllEmployee
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -708,12 +729,13 @@ Public Class QueryAllEmployee
             strCom.Append("UPDATE ALL_Employee SET ")
             strCom.Append("Emp_CardID = ?")
             strCom.Append(" WHERE Emp_Id = " & EmployeeID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_CardID", OleDbType.Integer).Value = NewCardID
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -725,12 +747,13 @@ Public Class QueryAllEmployee
             strCom.Append("UPDATE ALL_Employee SET ")
             strCom.Append("Emp_TimeZone = ?")
             strCom.Append(" WHERE Emp_Id = " & EmployeeID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_TimeZone", OleDbType.VarChar).Value = TimeZone
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -742,12 +765,13 @@ Public Class QueryAllEmployee
             strCom.Append("UPDATE ALL_Employee SET ")
             strCom.Append("Emp_Group = ?")
             strCom.Append(" WHERE Emp_Id = " & EmployeeID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_Group", OleDbType.VarChar).Value = Group
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -766,7 +790,7 @@ Public Class QueryAllEmployee
             strCom.Append("LV_04,LV_05,LV_06,LV_07,LV_08,LV_09,LV_10,LV_11,LV_12,LV_13,")
             strCom.Append("LV_14,LV_15,LV_16,LV_17,LV_18,LV_19,LV_20)")
             strCom.Append(" VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)")
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom.ToString, connection)
             cmd.Parameters.Add("@LV_EmpID", OleDbType.Integer).Value = Emp_ID
             cmd.Parameters.Add("@LV_Year", OleDbType.Integer).Value = Year
@@ -793,6 +817,7 @@ Public Class QueryAllEmployee
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -807,7 +832,7 @@ Public Class QueryAllEmployee
             ' The row is keyed by employee and year. If no such row exists, nothing is written and
             ' the method still returns True.
             strCom.Append(" WHERE LV_EmpID=" & Emp_ID & " AND LV_Year =" & Year)
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom.ToString, connection)
             ' Same index mapping as AddNewLeaveLimit. Employee and year are inlined in the WHERE
             ' clause, so only the 20 limit values are bound.
@@ -834,6 +859,7 @@ Public Class QueryAllEmployee
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -844,11 +870,12 @@ Public Class QueryAllEmployee
             Dim strCom As String
             ' Removes one employee's limits for one year only. Other years are kept.
             strCom = "DELETE FROM ALL_EmployeeLeaveLimit WHERE LV_EmpID=" & EmpID & " AND LV_Year =" & EmpLVyear
-            Dim connection As New OleDbConnection(App_strConnection)
+            Using connection As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCom, connection)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -860,12 +887,13 @@ Public Class QueryAllEmployee
             strCom.Append("UPDATE ALL_Employee SET ")
             strCom.Append("Emp_TimeRule = ?")
             strCom.Append(" WHERE Emp_Id = " & EmployeeID)
-            Dim sqlconnection As New OleDbConnection(App_strConnection)
+            Using sqlconnection As New OleDbConnection(App_strConnection)
             Dim sqlcommand As New OleDbCommand(strCom.ToString, sqlconnection)
             sqlcommand.Parameters.Add("@Emp_TimeRule", OleDbType.VarChar).Value = RuleString
             sqlcommand.Connection.Open()
             sqlcommand.ExecuteNonQuery()
             sqlcommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
