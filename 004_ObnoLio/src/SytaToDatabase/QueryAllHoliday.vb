@@ -27,8 +27,11 @@ Public Class QueryAllHoliday
             myCommand.Parameters.Add("@Holiday_Count", OleDbType.Integer).Value = 1    '计数
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -57,8 +60,11 @@ Public Class QueryAllHoliday
             myCommand.Parameters.Add("@Holiday_Count", OleDbType.Integer).Value = 1    '计数
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -76,8 +82,11 @@ Public Class QueryAllHoliday
             Dim myCommand As New OleDbCommand(strSQL, myConnection)
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
