@@ -47,8 +47,11 @@ Public Class QueryAllImportSetting
             myCommand.Parameters.Add("@Import_Key", OleDbType.Char).Value = ImpKey    '导入设置键
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
