@@ -18,8 +18,11 @@ Public Class QueryAllLogData
             cmd.Parameters.Add("@log_Actio_Expand", OleDbType.Char).Value = Log_ActionExp
 
             cmd.Connection.Open()
-            cmd.ExecuteNonQuery()
-            cmd.Connection.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -38,8 +41,11 @@ Public Class QueryAllLogData
             Dim DeleteCon As New OleDbConnection(App_strConnection)
             DeleteCmd = New OleDbCommand(mystringBuild.ToString(), DeleteCon)
             DeleteCmd.Connection.Open()
-            DeleteCmd.ExecuteNonQuery()
-            DeleteCmd.Connection.Close()
+            Try
+                DeleteCmd.ExecuteNonQuery()
+            Finally
+                DeleteCmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
