@@ -26,9 +26,12 @@ Public Class QueryConfiguration
             objComm.Parameters.Add("@Cf_Value4", OleDbType.Char).Value = Con_Value4
             objComm.Parameters.Add("@Cf_Value5", OleDbType.Char).Value = Con_Value5
 
-            objComm.Connection.Open()
-            objComm.ExecuteNonQuery()
-            objComm.Connection.Close()
+            Try
+                objComm.Connection.Open()
+                objComm.ExecuteNonQuery()
+            Finally
+                objComm.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -59,9 +62,12 @@ Public Class QueryConfiguration
             ' Added last because its ? is the last one, in the WHERE clause.
             objComm.Parameters.Add("@Cf_Name", OleDbType.Char).Value = Con_Name
 
-            objComm.Connection.Open()
-            objComm.ExecuteNonQuery()
-            objComm.Connection.Close()
+            Try
+                objComm.Connection.Open()
+                objComm.ExecuteNonQuery()
+            Finally
+                objComm.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
