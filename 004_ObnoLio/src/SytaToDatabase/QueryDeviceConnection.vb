@@ -19,7 +19,7 @@ Public Class QueryDeviceConnection
             strSQL.Append("VALUES (@Device_SN,@Device_Name,@Device_Series,@Device_IP,")
             strSQL.Append("@Device_Port,@Device_Baudrate,@Device_Comkey,@Device_ConnectType,@Device_BellTime,@Device_BellPoint)")
 
-            Dim myConnection As New OleDbConnection(App_strConnection)
+            Using myConnection As New OleDbConnection(App_strConnection)
             Dim myCommand As New OleDbCommand(strSQL.ToString, myConnection)
 
             ' OLE DB ignores the @ names and binds by position, so parameters are added in the
@@ -42,6 +42,7 @@ Public Class QueryDeviceConnection
             myCommand.Connection.Open()
             myCommand.ExecuteNonQuery()
             myCommand.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -63,7 +64,7 @@ Public Class QueryDeviceConnection
             strSQL.Append("Device_ConnectType=@Device_ConnectType")
             strSQL.Append(" WHERE Device_ID = @Device_ID")
 
-            Dim myConnection As New OleDbConnection(App_strConnection)
+            Using myConnection As New OleDbConnection(App_strConnection)
             Dim myCommand As New OleDbCommand(strSQL.ToString, myConnection)
 
             myCommand.Parameters.Add("@Device_SN", OleDbType.Char).Value = DeviceSN    '设备序列号
@@ -81,6 +82,7 @@ Public Class QueryDeviceConnection
             myCommand.Connection.Open()
             myCommand.ExecuteNonQuery()
             myCommand.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -94,12 +96,13 @@ Public Class QueryDeviceConnection
             ' Deleting a device ID that matches no row still returns True, because the affected
             ' row count is not read.
             Dim strSQL As String = "DELETE FROM Device_Connection WHERE Device_ID = " & DeviceID
-            Dim myConnection As New OleDbConnection(App_strConnection)
+            Using myConnection As New OleDbConnection(App_strConnection)
             Dim myCommand As New OleDbCommand(strSQL, myConnection)
 
             myCommand.Connection.Open()
             myCommand.ExecuteNonQuery()
             myCommand.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -116,7 +119,7 @@ Public Class QueryDeviceConnection
             ' the order they appear in the SET list.
             strSQL.Append(" WHERE Device_ID = " & DeviceID)
 
-            Dim myConnection As New OleDbConnection(App_strConnection)
+            Using myConnection As New OleDbConnection(App_strConnection)
             Dim myCommand As New OleDbCommand(strSQL.ToString, myConnection)
 
             ' BellTime is text bound as Integer. A value that is not a whole number makes the
@@ -127,6 +130,7 @@ Public Class QueryDeviceConnection
             myCommand.Connection.Open()
             myCommand.ExecuteNonQuery()
             myCommand.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
