@@ -48,8 +48,11 @@ Public Class QueryEmpLeave
             Cmd.Parameters.Add("@Leave_NameID", Data.OleDb.OleDbType.Integer).Value = LV_Value(4)
 
             Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Try
+                Cmd.ExecuteNonQuery()
+            Finally
+                Cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -79,7 +82,7 @@ Public Class QueryEmpLeave
             Str.Append("Leave_Type=?,Leave_NameID=?")
             ' Leave_ID is part of the text, so only the nine SET placeholders take parameters, in
             ' the order of the SET list.
-            Str.Append("WHERE Leave_ID =" & LV_ID)
+            Str.Append(" WHERE Leave_ID =" & LV_ID)
             Dim Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString, Conn)
             Cmd.Parameters.Add("@Leave_DateStart", Data.OleDb.OleDbType.Date).Value = LV_Date(0)
@@ -94,8 +97,11 @@ Public Class QueryEmpLeave
             Cmd.Parameters.Add("@Leave_NameID", Data.OleDb.OleDbType.Integer).Value = LV_Value(4)
 
             Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Try
+                Cmd.ExecuteNonQuery()
+            Finally
+                Cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -113,8 +119,11 @@ Public Class QueryEmpLeave
             Conn = New OleDbConnection(App_strConnection)
             Cmd = New OleDbCommand(Str, Conn)
             Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Try
+                Cmd.ExecuteNonQuery()
+            Finally
+                Cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
