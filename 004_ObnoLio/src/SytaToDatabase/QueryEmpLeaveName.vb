@@ -13,7 +13,7 @@ Public Class QueryEmpLeaveName
             ' Positional placeholders: the name first, then the flag, the same order as the Add
             ' calls.
             Str.Append("INSERT INTO ALL_LeaveName(Leave_Name,Leave_IncDec) VALUES (?,?)")
-            Dim Conn As New OleDbConnection(App_strConnection)
+            Using Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString, Conn)
             Cmd.Parameters.Add("@Leave_Name", Data.OleDb.OleDbType.Char).Value = Lname
             Cmd.Parameters.Add("@Leave_IncDec", Data.OleDb.OleDbType.Boolean).Value = DecIncFlag
@@ -21,6 +21,7 @@ Public Class QueryEmpLeaveName
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
             Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -34,7 +35,7 @@ Public Class QueryEmpLeaveName
             Dim Str As New StringBuilder
             Str.Append("UPDATE ALL_LeaveName SET Leave_Name=?,Leave_IncDec=?")
             Str.Append(" WHERE Leave_ID =" & Lid)
-            Dim Conn As New OleDbConnection(App_strConnection)
+            Using Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString, Conn)
             Cmd.Parameters.Add("@Leave_Name", Data.OleDb.OleDbType.Char).Value = Lname
             Cmd.Parameters.Add("@Leave_IncDec", Data.OleDb.OleDbType.Boolean).Value = DecIncFlag
@@ -42,6 +43,7 @@ Public Class QueryEmpLeaveName
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
             Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -57,10 +59,12 @@ Public Class QueryEmpLeaveName
             Dim Conn As OleDbConnection
             Dim Str As String = "DELETE FROM ALL_LeaveName WHERE Leave_ID =" & LV_ID
             Conn = New OleDbConnection(App_strConnection)
+            Using Conn
             Cmd = New OleDbCommand(Str, Conn)
             Cmd.Connection.Open()
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
