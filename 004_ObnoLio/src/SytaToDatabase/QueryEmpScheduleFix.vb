@@ -12,13 +12,14 @@ Public Class QueryEmpScheduleFix
             Dim Str As New StringBuilder
             Str.Append("INSERT INTO ALL_EmployeeWorkTableFix(EmpWork_EmpID,EmpWork_WorkID)")
             Str.Append(" VALUES (@EmpWork_EmpID,@EmpWork_WorkID)")
-            Dim Conn As New OleDbConnection(App_strConnection)
+            Using Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString, Conn)
             Cmd.Parameters.Add("@EmpWork_EmpID", Data.OleDb.OleDbType.Integer).Value = EmpID
             Cmd.Parameters.Add("@EmpWork_WorkID", Data.OleDb.OleDbType.Integer).Value = WorkID
             Cmd.Connection.Open()
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -35,12 +36,13 @@ Public Class QueryEmpScheduleFix
             Str.Append("UPDATE ALL_EmployeeWorkTableFix SET EmpWork_WorkID = @EmpWork_WorkID ")
             ' Only the work ID is a parameter. The employee ID is part of the SQL text.
             Str.Append("WHERE EmpWork_EmpID =" & EmpID)
-            Dim Conn As New OleDbConnection(App_strConnection)
+            Using Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString(), Conn)
             Cmd.Parameters.Add("@EmpWork_WorkID", Data.OleDb.OleDbType.Integer).Value = WorkID
             Cmd.Connection.Open()
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -56,10 +58,12 @@ Public Class QueryEmpScheduleFix
             Dim Conn As OleDbConnection
             Dim Str As String = "DELETE FROM ALL_EmployeeWorkTableFix WHERE EmpWork_EmpID =" & EmpID
             Conn = New OleDbConnection(App_strConnection)
+            Using Conn
             Cmd = New OleDbCommand(Str, Conn)
             Cmd.Connection.Open()
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
