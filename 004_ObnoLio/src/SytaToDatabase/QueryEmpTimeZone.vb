@@ -16,15 +16,17 @@ Public Class QueryEmpTimeZone
             ' OleDb fills placeholders by position.
             Str.Append("INSERT INTO ALL_EmployeeTimezone(EmpTz_Emp,EmpTz_DeviceID,EmpTz_Group,EmpTz_TZstr) VALUES (?,?,?,?)")
             Dim Conn As New OleDbConnection(App_strConnection)
-            Dim Cmd As New OleDbCommand(Str.ToString, Conn)
-            Cmd.Parameters.Add("@EmpTz_Emp", Data.OleDb.OleDbType.Integer).Value = EmpId
-            Cmd.Parameters.Add("@EmpTz_DeviceID", Data.OleDb.OleDbType.Integer).Value = DeviceID
-            Cmd.Parameters.Add("@EmpTz_Group", Data.OleDb.OleDbType.Integer).Value = Group
-            Cmd.Parameters.Add("@EmpTz_TZstr", Data.OleDb.OleDbType.Char).Value = TzString
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
-            Return True
+            Using Conn
+                Dim Cmd As New OleDbCommand(Str.ToString, Conn)
+                Cmd.Parameters.Add("@EmpTz_Emp", Data.OleDb.OleDbType.Integer).Value = EmpId
+                Cmd.Parameters.Add("@EmpTz_DeviceID", Data.OleDb.OleDbType.Integer).Value = DeviceID
+                Cmd.Parameters.Add("@EmpTz_Group", Data.OleDb.OleDbType.Integer).Value = Group
+                Cmd.Parameters.Add("@EmpTz_TZstr", Data.OleDb.OleDbType.Char).Value = TzString
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+                Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -40,12 +42,14 @@ Public Class QueryEmpTimeZone
             Str.Append("UPDATE ALL_EmployeeTimezone SET EmpTz_Group=?")
             Str.Append(" WHERE EmpTz_id =" & EmpTzId)
             Dim Conn As New OleDbConnection(App_strConnection)
-            Dim Cmd As New OleDbCommand(Str.ToString, Conn)
-            Cmd.Parameters.Add("@EmpTz_Group", Data.OleDb.OleDbType.Integer).Value = Group
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
-            Return True
+            Using Conn
+                Dim Cmd As New OleDbCommand(Str.ToString, Conn)
+                Cmd.Parameters.Add("@EmpTz_Group", Data.OleDb.OleDbType.Integer).Value = Group
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+                Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -61,12 +65,14 @@ Public Class QueryEmpTimeZone
             Str.Append("UPDATE ALL_EmployeeTimezone SET EmpTz_TZstr=?")
             Str.Append(" WHERE EmpTz_id =" & EmpTzId)
             Dim Conn As New OleDbConnection(App_strConnection)
-            Dim Cmd As New OleDbCommand(Str.ToString, Conn)
-            Cmd.Parameters.Add("@EmpTz_TZstr", Data.OleDb.OleDbType.Char).Value = TzString
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
-            Return True
+            Using Conn
+                Dim Cmd As New OleDbCommand(Str.ToString, Conn)
+                Cmd.Parameters.Add("@EmpTz_TZstr", Data.OleDb.OleDbType.Char).Value = TzString
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+                Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -83,11 +89,13 @@ Public Class QueryEmpTimeZone
             Dim Conn As OleDbConnection
             Dim Str As String = "DELETE FROM ALL_EmployeeTimezone WHERE EmpTz_DeviceID =" & DeviceId
             Conn = New OleDbConnection(App_strConnection)
-            Cmd = New OleDbCommand(Str, Conn)
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
-            Return True
+            Using Conn
+                Cmd = New OleDbCommand(Str, Conn)
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+                Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -102,11 +110,13 @@ Public Class QueryEmpTimeZone
             Dim Conn As OleDbConnection
             Dim Str As String = "DELETE FROM ALL_EmployeeTimezone WHERE EmpTz_Emp =" & EmpId
             Conn = New OleDbConnection(App_strConnection)
-            Cmd = New OleDbCommand(Str, Conn)
-            Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
-            Return True
+            Using Conn
+                Cmd = New OleDbCommand(Str, Conn)
+                Cmd.Connection.Open()
+                Cmd.ExecuteNonQuery()
+                Cmd.Connection.Close()
+                Return True
+            End Using
         Catch ex As Exception
             Return False
         End Try
