@@ -17,13 +17,14 @@ Public Class QueryGroupCombine
 
             ' Returns True even if no row matches Combineid.
             strSQL.Append(" WHERE Combine_ID =" & Combineid)
-            Dim cn As New OleDbConnection(App_strConnection)
+            Using cn As New OleDbConnection(App_strConnection)
             Dim cm As New OleDbCommand(strSQL.ToString, cn)
             cm.Parameters.Add("@Combine_Name", OleDbType.Char).Value = CombineName
             cm.Parameters.Add("@Combine_Group", OleDbType.Char).Value = CombineGroup
             cm.Connection.Open()
             cm.ExecuteNonQuery()
             cm.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
