@@ -21,7 +21,7 @@ Public Class QueryHeaderColumn
             ' Status then Order.
             strSQL.Append(" WHERE HeaderShift_ID =" & THeaderID)
 
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@HeaderShift_Status", OleDbType.Boolean).Value = TStatus
             objComm.Parameters.Add("@HeaderShift_Order", OleDbType.Integer).Value = TOrder
@@ -30,6 +30,7 @@ Public Class QueryHeaderColumn
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -49,7 +50,7 @@ Public Class QueryHeaderColumn
             strSQL.Append("HeaderShift_Format,HeaderShift_Alignment,HeaderShift_Field,HeaderShift_Type,HeaderShift_Unit")
             strSQL.Append(") VALUES (?,?,?,?,?,?,?,?,?)")
 
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@HeaderShift_Name", OleDbType.Char).Value = Hname
             objComm.Parameters.Add("@HeaderShift_Status", OleDbType.Boolean).Value = False
@@ -65,6 +66,7 @@ Public Class QueryHeaderColumn
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -85,7 +87,7 @@ Public Class QueryHeaderColumn
 
             strSQL.Append(" WHERE HeaderShift_ID =" & Hid)
 
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@HeaderShift_Name", OleDbType.Char).Value = Hname
             objComm.Parameters.Add("@HeaderShift_Width", OleDbType.Integer).Value = Hwidth
@@ -96,6 +98,7 @@ Public Class QueryHeaderColumn
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -116,7 +119,7 @@ Public Class QueryHeaderColumn
 
             strSQL.Append(" WHERE HeaderShift_ID =" & Hid)
 
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@HeaderShift_Name", OleDbType.Char).Value = Hname
             objComm.Parameters.Add("@HeaderShift_Deduct", OleDbType.Boolean).Value = HDeduct
@@ -128,6 +131,7 @@ Public Class QueryHeaderColumn
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -146,13 +150,14 @@ Public Class QueryHeaderColumn
             strSQL.Append(" SET HeaderShift_Format=?")
             strSQL.Append(" WHERE HeaderShift_ID =" & Hid)
 
-            Dim objConn As New OleDbConnection(App_strConnection)
+            Using objConn As New OleDbConnection(App_strConnection)
             Dim objComm As New OleDbCommand(strSQL.ToString(), objConn)
             objComm.Parameters.Add("@HeaderShift_Format", OleDbType.Char).Value = Hformat
 
             objComm.Connection.Open()
             objComm.ExecuteNonQuery()
             objComm.Connection.Close()
+            End Using
 
             Return True
         Catch ex As Exception
