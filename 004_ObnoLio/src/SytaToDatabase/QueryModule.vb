@@ -103,9 +103,12 @@ Namespace SytaToDatabase
 
                 ' The row count from ExecuteNonQuery is not checked, so True means only that no
                 ' exception was raised.
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -206,9 +209,12 @@ Namespace SytaToDatabase
                 appCommand.Parameters.Add("@txt_No20_P", OleDbType.Char).Value = txtArrString(38)
                 appCommand.Parameters.Add("@txt_No20_C", OleDbType.Char).Value = txtArrString(39)
 
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -241,9 +247,12 @@ Namespace SytaToDatabase
                 'กำหนดตัวแปร Connectionsting และ ทำการ Delete ข้อมูล
                 Dim strAcc = New System.Data.OleDb.OleDbConnection(App_strConnection)
                 appCommand = New OleDbCommand(strEmpSQL, strAcc)
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -303,9 +312,12 @@ Namespace SytaToDatabase
                 appCommand.Parameters.Add("@TimeRule_RoundUpDown", OleDbType.Integer).Value = txtUpDown
                 appCommand.Parameters.Add("@TimeRule_DivideValue", OleDbType.Double).Value = txtValue
                 appCommand.Parameters.Add("@TimeRule_UpDownSplit", OleDbType.Double).Value = txtSplit
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -356,9 +368,12 @@ Namespace SytaToDatabase
                 appCommand.Parameters.Add("@TimeRule_RoundUpDown", OleDbType.Integer).Value = txtUpDown
                 appCommand.Parameters.Add("@TimeRule_DivideValue", OleDbType.Double).Value = txtValue
                 appCommand.Parameters.Add("@TimeRule_UpDownSplit", OleDbType.Double).Value = txtSplit
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -392,9 +407,12 @@ Namespace SytaToDatabase
                 'กำหนดตัวแปร Connectionsting และ ทำการ Delete ข้อมูล
                 Dim strAcc = New System.Data.OleDb.OleDbConnection(App_strConnection)
                 appCommand = New OleDbCommand(strEmpSQL, strAcc)
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -423,9 +441,12 @@ Namespace SytaToDatabase
                 'กำหนดตัวแปร Connectionsting และ ทำการ Delete ข้อมูล
                 Dim strAcc = New System.Data.OleDb.OleDbConnection(App_strConnection)
                 appCommand = New OleDbCommand(strEmpSQL, strAcc)
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -478,9 +499,12 @@ Namespace SytaToDatabase
                 appCommand.Parameters.Add("@Tr_Start", OleDbType.Double).Value = VStart
                 appCommand.Parameters.Add("@Tr_Stop", OleDbType.Double).Value = VStop
                 appCommand.Parameters.Add("@Tr_Count", OleDbType.Double).Value = Vcount
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -521,9 +545,12 @@ Namespace SytaToDatabase
                 appCommand.Parameters.Add("@Tr_Start", OleDbType.Double).Value = VStart
                 appCommand.Parameters.Add("@Tr_Stop", OleDbType.Double).Value = VStop
                 appCommand.Parameters.Add("@Tr_Count", OleDbType.Double).Value = Vcount
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
@@ -556,9 +583,12 @@ Namespace SytaToDatabase
                 'กำหนดตัวแปร Connectionsting และ ทำการ Delete ข้อมูล
                 Dim strAcc = New System.Data.OleDb.OleDbConnection(App_strConnection)
                 appCommand = New OleDbCommand(strEmpSQL, strAcc)
-                appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.Connection.Open()
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
