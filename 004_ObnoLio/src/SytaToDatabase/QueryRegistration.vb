@@ -15,7 +15,7 @@ Public Class QueryRegistration
             Dim Str As New StringBuilder
             Str.Append("UPDATE ALL_Registration SET Reg_Activate=?")
             Str.Append("WHERE Reg_id =?")
-            Dim Conn As New OleDbConnection(App_strConnection)
+            Using Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString, Conn)
             ' The activation value is added before the ID, because the SET placeholder comes
             ' before the WHERE placeholder.
@@ -24,6 +24,7 @@ Public Class QueryRegistration
             Cmd.Connection.Open()
             Cmd.ExecuteNonQuery()
             Cmd.Connection.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
