@@ -30,8 +30,11 @@ Public Class QueryTimeZone
             cm.Parameters.Add("@TZ_Saturday", OleDbType.Char).Value = tzArrString(7).Replace(":", "")
             cm.Parameters.Add("@TZ_Sunday", OleDbType.Char).Value = tzArrString(8).Replace(":", "")
             cm.Connection.Open()
-            cm.ExecuteNonQuery()
-            cm.Connection.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                cm.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -62,8 +65,11 @@ Public Class QueryTimeZone
             cm.Parameters.Add("@TZ_Saturday", OleDbType.Char).Value = tzArrString(7).Replace(":", "")
             cm.Parameters.Add("@TZ_Sunday", OleDbType.Char).Value = tzArrString(8).Replace(":", "")
             cm.Connection.Open()
-            cm.ExecuteNonQuery()
-            cm.Connection.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                cm.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -77,8 +83,11 @@ Public Class QueryTimeZone
             Dim cn As New OleDbConnection(App_strConnection)
             Dim cm As New OleDbCommand(strSQL, cn)
             cm.Connection.Open()
-            cm.ExecuteNonQuery()
-            cm.Connection.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                cm.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
