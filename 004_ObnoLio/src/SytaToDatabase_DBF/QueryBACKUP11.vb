@@ -44,7 +44,11 @@ Namespace SytaToDatabase_DBF
                 da = New OdbcDataAdapter(sql, MyConn)
                 ' dtMDF is assigned only after this Fill succeeds. On any exception it keeps
                 ' whatever the caller passed in, and the method returns False.
-                da.Fill(dt)
+                Try
+                    da.Fill(dt)
+                Finally
+                    MyConn.Close()
+                End Try
                 '-------------------------------------
                 'กำหนดตาราง Return
                 dtMDF = dt
@@ -85,8 +89,11 @@ Namespace SytaToDatabase_DBF
                 appCommand.Parameters.Add("@Tr_Stop", OleDbType.Double).Value = VStop
                 appCommand.Parameters.Add("@Tr_Count", OleDbType.Double).Value = Vcount
                 appCommand.Connection.Open()
-                appCommand.ExecuteNonQuery()
-                appCommand.Connection.Close()
+                Try
+                    appCommand.ExecuteNonQuery()
+                Finally
+                    appCommand.Connection.Close()
+                End Try
                 '------------------------------------------
                 Return True
             Catch ex As Exception
