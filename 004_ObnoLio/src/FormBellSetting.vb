@@ -48,7 +48,8 @@ Public Class FormBellSetting
         Dim BellHour() As String = Nothing
         Dim BellMinute() As String = Nothing
         ' A device that keeps no bells answers True without filling the arrays; the grid then stays as
-        ' it is. One with no bell table yet gives no hours and minutes, shown as 0.
+        ' it is. A read that fails (as on a clock with no bell table yet) answers False, and the grid
+        ' keeps the 0:00 rows Load put in.
         If SytaToFpDevice.DeviceBellSetting.GetBellTime(row.Cells("DeviceID").Value, row.Cells("DeviceSN").Value, row.Cells("DeviceFpType").Value, _
                                                          BellCount, UsedState, BellHour, BellMinute) And UsedState IsNot Nothing Then
             nudBellCount.Value = BellCount

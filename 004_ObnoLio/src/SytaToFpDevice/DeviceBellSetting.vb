@@ -37,8 +37,8 @@ Module DeviceBellSetting
                         axFKAttend1.EnableDevice(0)
 
                         tmpStr = Space(256)
-                        ' If the call returns 0 or less, the outputs are still replaced: every
-                        ' entry False, with Nothing for hour and minute.
+                        ' If the call returns 0 or less, the outputs are left untouched and
+                        ' False is returned.
                         If axFKAttend1.GetBellTimeWithString(BellCount, tmpStr) > 0 Then
                             BellInfo = ConvertStringToMarshalStructure(tmpStr, 1)
 
@@ -48,6 +48,9 @@ Module DeviceBellSetting
                                 SpBellTimeHour(i) = BellInfo.mHour(i).ToString
                                 SpBellTimeMinute(i) = BellInfo.mMinute(i).ToString
                             Next
+                        Else
+                            axFKAttend1.EnableDevice(1)
+                            Return False
                         End If
 
                         UsedState = SpUsedState
@@ -115,9 +118,11 @@ Module DeviceBellSetting
 
                         tmpStr = ConvertMarshalStructureToString(BellInfo)
 
-                        ' True is returned whenever this call does not throw, whatever value it
-                        ' returns.
+                        ' False is returned if this call returns 0 or less.
                         If axFKAttend1.SetBellTimeWithString(BellCount, tmpStr) > 0 Then
+                        Else
+                            axFKAttend1.EnableDevice(1)
+                            Return False
                         End If
 
                         axFKAttend1.EnableDevice(1)
