@@ -7,8 +7,9 @@ Partial Module DeviceUser
     '檢視人員資料_DoWork
     Private Sub bwViewUser_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwViewUser.DoWork
         ' This runs on the BackgroundWorker thread and fills DT_ViewUser. bwViewUser must have
-        ' WorkerReportsProgress set, or ReportProgress throws. Errors are swallowed by the Catch
-        ' blocks, so the table keeps whatever rows were added before a failure.
+        ' WorkerReportsProgress set, or ReportProgress throws. Errors in the CZ "USB Drive", 5Code
+        ' and 9Code branches (drive files) are passed on to the caller; other errors are swallowed by
+        ' the Catch blocks. Either way the table keeps whatever rows were added before a failure.
         Dim vCount As Integer
         Dim vUserID As Integer        '讀出機台內的使用者SN
         Dim vEMachineNumber As Integer
@@ -162,15 +163,13 @@ Partial Module DeviceUser
                                     If isPWD = False Then
                                         Dim nCount As Integer
                                         nCount = 0
-                                        ' Finger indexes are tried from 0 upward and stop at the
-                                        ' first index with no template, so only the unbroken run
-                                        ' starting at index 0 is counted.
-                                        While axCZKEM1.SSR_GetUserTmpStr(s_Address, CStr(vUserID), nCount, enrollment, vTempNO)
-                                            If nCount < 10 Then
+                                        ' Finger indexes 0 to 9 are each tried, so gaps do not
+                                        ' stop the count.
+                                        For nCount = 0 To 9
+                                            If axCZKEM1.SSR_GetUserTmpStr(s_Address, CStr(vUserID), nCount, enrollment, vTempNO) Then
                                                 PicCount = PicCount + 1
                                             End If
-                                            nCount = nCount + 1
-                                        End While
+                                        Next
                                         ' Index 11 is probed separately, and a hit sets the 0/1
                                         ' flag that fills the Cr column.
                                         If axCZKEM1.SSR_GetUserTmpStr(s_Address, CStr(vUserID), 11, enrollment, vTempNO) Then
@@ -197,7 +196,7 @@ Partial Module DeviceUser
                                         PasswordCount = 1
                                     End If
                                     If isPWD = False Then
-                                        ' Unlike the TFT loop, every slot from 0 to 11 is tried,
+                                        ' Every slot from 0 to 11 is tried,
                                         ' so gaps do not stop the count. Slots 10 and 11 set flags
                                         ' to 1 rather than adding to a count.
                                         For vTempNO = 0 To 11
@@ -436,6 +435,7 @@ Partial Module DeviceUser
                                     Next
                                 End If
                             Catch ex As Exception
+                                Throw
                             End Try
                         Else
 
@@ -562,9 +562,11 @@ Partial Module DeviceUser
                                     Next
                                 End If
                             Catch ex As Exception
+                                Throw
                             End Try
                         End If
                     Catch ex As Exception
+                        Throw
                     End Try
                 ElseIf s_connect_type = "USB Drive(5Code)" Then
                     Try
@@ -689,6 +691,7 @@ Partial Module DeviceUser
                             Next
                         End If
                     Catch ex As Exception
+                        Throw
                     End Try
                 ElseIf s_connect_type = "USB Drive(9Code)" Then
                     Try
@@ -784,6 +787,9 @@ Partial Module DeviceUser
                                     If uCardNo > 0 Then
                                         uPassword2 = 1
                                     End If
+                                    Dim SwapID As Integer = uCardSN
+                                    uCardSN = upacketLength
+                                    upacketLength = SwapID
                                     '讀Template
                                     If datalength2 Mod 608 = 0 Then
                                         Dim Recordlength2 As Integer = datalength2 / 608
@@ -793,9 +799,6 @@ Partial Module DeviceUser
                                             Dim fgTTempID = Convert.ToInt32(bytTemplateByte(vcount2 + 2)) + 256 * Convert.ToInt32(bytTemplateByte(vcount2 + 3))
                                             Dim fgTMode = Convert.ToInt32(bytTemplateByte(vcount2 + 4))
                                             Dim fgTValid = Convert.ToInt32(bytTemplateByte(vcount2 + 5))
-                                            Dim SwapID As Integer = uCardSN
-                                            uCardSN = upacketLength
-                                            upacketLength = SwapID
                                             If upacketLength = fgTTempID Then
                                                 vFpCount = vFpCount + 1
                                             End If
@@ -816,6 +819,7 @@ Partial Module DeviceUser
                             Next
                         End If
                     Catch ex As Exception
+                        Throw
                     End Try
                 End If
             Case "FK"

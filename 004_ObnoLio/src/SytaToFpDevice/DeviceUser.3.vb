@@ -38,6 +38,8 @@ Partial Module DeviceUser
 
     Private Sub bwViewUser_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwViewUser.RunWorkerCompleted
         Try
+            ' An error that DoWork passed on (a drive file that does not read) goes to the Catch.
+            If e.Error IsNot Nothing Then Throw e.Error
             If FormNameView = "FormUserMc2Pc" Then
                 FormUserMc2Pc.dgvViewMcUser.Rows.Clear()
                 Dim DgvRows As New DataGridViewRow
