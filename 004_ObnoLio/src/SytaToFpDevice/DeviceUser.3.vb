@@ -122,6 +122,16 @@ Partial Module DeviceUser
                 FormUserPc2Mc.Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            If FormNameView = "FormUserMc2Pc" Then
+                FormUserMc2Pc.dgvViewMcUser.Rows.Clear()
+                FormUserMc2Pc.PgStatus.Visible = False
+                FormUserMc2Pc.Cursor = Cursors.Default
+            ElseIf FormNameView = "FormUserPc2Mc" Then
+                FormUserPc2Mc.dgvViewMcUser.Rows.Clear()
+                FormUserPc2Mc.PgStatus.Visible = False
+                FormUserPc2Mc.Cursor = Cursors.Default
+            End If
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
