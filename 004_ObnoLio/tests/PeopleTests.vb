@@ -461,4 +461,42 @@ Public Class PeopleTests
         Assert.DoesNotContain("finger", File.ReadAllText(Clock))
     End Sub
 
+    ''' <summary>
+    ''' A card set at the connected clock from the employee's record, for an employee with no
+    ''' password, is stored with the employee; clearing it again keeps the password given since.
+    ''' </summary>
+    <Fact>
+    Public Sub EmployeeCard_SetAndClearedAtTheClock()
+        LogIn()
+        Hired("Ann", 0)
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
+        Dim Clock As String = Path.Combine(Folder, "127.0.0.1_4370.txt")
+        File.WriteAllText(Clock, "tft" & vbTab & "1" & vbLf)
+        Dim Series As DataTable = Table("Device_Series")
+        Assert.True(QueryDeviceConnection.AddNew("1", "CZ clock", Series.Select("Device_Series = 'CZ'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
+        Dim Connection As FormDeviceConnection = Open(Of FormDeviceConnection)("Menu2_DeviceConnect_Click")
+        Connection.dgvDevice.Rows(0).Selected = True
+        Press(Connection, "TSB_Connect_Click")
+
+        Var_Employee_SN = "15"
+        Var_Employee_Name = "Ann"
+        Dim Card As String = Nothing
+        Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), InTurn(Sub(Window)
+                                                                                              Dim Record As DialogBoxEmployee = Window
+                                                                                              Record.txtRFID.Text = "123"
+                                                                                              Press(Record, "btnModifyCard_Click")
+                                                                                              Card = CStr(Table("ALL_Employee").Rows(0)("Emp_CardID"))
+                                                                                              Record.txtPassword.Text = "4321"
+                                                                                              Press(Record, "btnModifyPassword_Click")
+                                                                                              Record.txtRFID.Text = ""
+                                                                                              Press(Record, "btnModifyCard_Click")
+                                                                                              Record.Close()
+                                                                                          End Sub, Choose("OK"), Choose("OK"), Choose("OK")))
+        Connection.Close()
+        Assert.Equal("123", Card)
+        Assert.Contains(String.Join(vbTab, "user", "15", "Ann", "4321", "", ""), File.ReadAllText(Clock))
+    End Sub
+
 End Class
