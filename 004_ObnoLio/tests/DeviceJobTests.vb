@@ -228,6 +228,7 @@ Public Class DeviceJobTests
                   Dim Model As DataRow = Table("Device_Series", "WHERE Device_Name = 'CB colour 2'").Rows(0)
                   Assert.Equal({"CB", "True", "TFT"}, {"Device_Series", "Device_TZ", "Device_Ver"}.Select(Function(c) CStr(Model(c))))
                   Press(D, "Delete_Click")
+                  Assert.Equal(3, D.DGV_Series.Rows.Count)
               End Sub)
         Assert.Empty(Table("Device_Series", "WHERE Device_Name LIKE 'CB colour%'").Rows)
 
