@@ -88,6 +88,27 @@ Public Class TimeLogTests
     End Sub
 
     ''' <summary>
+    ''' A punch the file holds twice is stored once.
+    ''' </summary>
+    <Fact>
+    Public Sub APunchTwiceInTheFile_IsStoredOnce()
+        LogIn()
+        Assert.True(QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "", 0, False))
+        Dim Layout() As String = Split("1 4 False True 10 4 False True 8 2 6 2 15 2 17 2 0 0 I O" & Replace(Space(20), " ", " 0"))
+        Assert.True(QueryTextImport.AddNew("SN", "Att", Layout))
+        Dim Import As FormImportAttText = ObnoLio.My.MyProject.Forms.FormImportAttText
+        Import.Show()
+        Try
+            Import.cbmType.SelectedIndex = Import.cbmType.FindStringExact("SN")
+            Import.txtFilePath.Text = ClockFile("E007 DATE 0805", "E007 DATE 0805")
+            Answering(Sub() Press(Import, "btnLoadText_Click"))
+        Finally
+            Import.Close()
+        End Try
+        Assert.Equal(1, Table("ATT_InOut").Rows.Count)
+    End Sub
+
+    ''' <summary>
     ''' The time log lists the month's punches (not last year's) and FormFilterDgvIO's choice
     ''' "Fingerprint" leaves only the fingerprint punch.
     ''' </summary>
