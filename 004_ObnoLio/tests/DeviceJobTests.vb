@@ -393,6 +393,17 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
+    ''' Automatic download when no clock answers: its window still closes.
+    ''' </summary>
+    <Fact>
+    Public Sub AutomaticDownloadWithNoClockAnswering_ClosesItsWindow()
+        Assert.True(QueryDeviceConnection.AddNew("1", "127.0.0.9", 2, "127.0.0.9", "4370", "115200", "0", "TCP/IP"))
+        ObnoLio.Var_AutoConnectAlarm = True
+        Modal(Sub() Main.GetType().GetMethod("bgWTimer_RunWorkerCompleted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, New Object() {Main, New System.ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)}),
+              Sub(F) Assert.True(WaitFor(Function() Not F.Visible, 5)))
+    End Sub
+
+    ''' <summary>
     ''' The live monitor watches the CZ clock App.config's OnlineViewIP names: a punch made there
     ''' shows the employee and is stored.
     ''' </summary>
