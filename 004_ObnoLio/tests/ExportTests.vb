@@ -68,6 +68,22 @@ Public Class ExportTests
     End Sub
 
     ''' <summary>
+    ''' A type of the same name saved earlier for the summary stays the summary's: the daily view
+    ''' gets its own columns and exports them.
+    ''' </summary>
+    <Fact>
+    Public Sub DailyView_ExportsItsOwnTypeBesideTheSummarysOfTheSameName()
+        CalculationTests.WithTwoEmployeesCalculated(
+            Sub(Form)
+                Assert.True(SytaToDatabase.QueryAddMainExport.AddNew("8Test", "Text", "C:\Export.txt", "en-US", False, False, 8, False, "", ""))
+                Dim Folder As String = Exported(Form.TSMI_DayShiftExport, Sub(Export) Export.CheckBoxText.Checked = True)
+                Dim Lines() As String = File.ReadAllLines(Path.Combine(Folder, "Export.txt"))
+                Assert.Equal(6, Lines.Length)
+                Assert.Equal("Ann", Lines(1).Substring(20, 20).Trim())
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The summary with every column shown and its captions: Loop_Day spreads into one column per
     ''' day of the period (worked days, captioned dd/MM) and Loop_Leave into the leave names shown
     ''' in ATT_Header_LeaveLimit.
