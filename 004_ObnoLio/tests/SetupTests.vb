@@ -272,6 +272,30 @@ Public Class SetupTests
         Assert.Equal("H" & ShiftID, Days.Rows(2)("Schedule_DayIDstr"))
     End Sub
 
+    ' Work table: a new work table named as an existing one gets the days of its own range.
+    <Fact>
+    Public Sub WorkTable_NamedAsAnotherFillsItsOwnDates()
+        Dim Window As FormMain = Main()
+        Dim ShiftID As Integer = DayTable("Shift A")
+        Assert.True(QueryATTWorkTable.AddNew("Month", #1/4/2010#, #1/10/2010#, 0, ShiftID))
+        Dim First As New Date(Today.Year, Today.Month, 1)
+        Answering(Sub() Window.Menu4_WorkTable.PerformClick(), Sub(Dialog)
+                                                                  If TypeOf Dialog Is DlgAddEditWorkTable Then
+                                                                      Dim Add As DlgAddEditWorkTable = Dialog
+                                                                      Add.WnameTextBox.Text = "Month"
+                                                                      Add.cmbtype.SelectedValue = 1
+                                                                      Add.CmbDayTable.SelectedValue = ShiftID
+                                                                      Add.DtpDate1.Value = CStr(First)
+                                                                      Add.DtpDate2.Value = CStr(First.AddDays(9))
+                                                                      Add.OK_Button.PerformClick()
+                                                                  Else
+                                                                      CType(Dialog, FormScheduleTemplate).TSB_Add.PerformClick()
+                                                                  End If
+                                                              End Sub)
+        Dim NewID As Integer = Table("ATT_WorkTable", "ORDER BY Work_ID DESC").Rows(0)("Work_ID")
+        Assert.Equal(10, Table("ATT_ScheduleTemplate", "WHERE Schedule_WorkID = " & NewID).Rows.Count)
+    End Sub
+
     ''' <summary>
     ''' Works FormSchedule (Dialog, as shown) as a user gives the first department's employees a
     ''' work table: the department picked in the tree, all its employees in the list, the work
