@@ -247,6 +247,31 @@ Public Class CalculationTests
     End Sub
 
     ''' <summary>
+    ''' The display settings saved in Thai keep the headers' own names, which the views translate.
+    ''' </summary>
+    <Fact>
+    Public Sub DisplaySettingsSavedInThai_KeepTheHeadersNames()
+        WithTwoEmployeesCalculated(
+            Sub(Form)
+                Var_Language = "th-TH"
+                Try
+                    Answering(Sub() Form.TSMI_HeaderDayShift.PerformClick(),
+                              Sub(Dialog)
+                                  If TypeOf Dialog Is Form_HeaderShiftTable Then
+                                      Press(Dialog, "Btn_HeaderConfig_Click")
+                                  ElseIf TypeOf Dialog Is FormHeaderConfig Then
+                                      Press(Dialog, "ButtonSave_Click")
+                                  End If
+                                  Dialog.Close()
+                              End Sub)
+                Finally
+                    Var_Language = "en-US"
+                End Try
+                Assert.Single(TestSupport.Table("ATT_Header_ShiftDaily", "WHERE HeaderShift_Name = 'Late'").Rows)
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The shown text of the named cells in row RowIndex of Grid, which must belong to the
     ''' employee KeyValue in column KeyColumn.
     ''' </summary>
