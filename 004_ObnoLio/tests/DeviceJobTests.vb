@@ -203,7 +203,8 @@ Public Class DeviceJobTests
     ''' Device setting from the menu: a model added in the model list is listed (without a picture),
     ''' renamed (its door control and screen type stay) and deleted; a CB clock is added with the CB
     ''' defaults and listed with its model's name (the join's two Device_Name columns by table), its
-    ''' address edited, and it is deleted again.
+    ''' address edited, and it is deleted again; an FK clock added under a name already listed gets
+    ''' the employees' time-zone rows.
     ''' </summary>
     <Fact>
     Public Sub DeviceSettingsAddEditAndDelete()
@@ -251,6 +252,19 @@ Public Class DeviceJobTests
         Modal(Sub() Press(M, "BindingNavigatorDeleteItem_Click"), Sub(F)
                                                                   End Sub)
         Assert.Equal(0, Table("Device_Connection").Rows.Count)
+
+        Assert.True(QueryDeviceConnection.AddNew("4", "Gate", 1, "127.0.0.4", "5005", "38400", "0", "TCP/IP"))
+        Modal(Sub()
+                  Press(M, "BindingNavigatorAddNewItem_Click")
+                  M.Device_SNTextBox.Text = "5"
+                  M.Device_NameTextBox.Text = "Gate"
+                  M.Device_SeriesComboBox.Text = "FK series"
+                  M.Device_ConnectTypeComboBox.Text = "RS232/RS485"
+                  Press(M, "Device_NameBindingNavigatorSaveItem_Click")
+              End Sub, Sub(F)
+                       End Sub)
+        Dim NewGate As Integer = CInt(Table("Device_Connection", "WHERE Device_SN = '5'").Rows(0)("Device_ID"))
+        Assert.Equal({NewGate}, Table("ALL_EmployeeTimezone").Rows.Cast(Of DataRow).Select(Function(r) CInt(r("EmpTz_DeviceID"))))
     End Sub
 
     ''' <summary>
