@@ -238,7 +238,7 @@ Public Class StartTests
         Main.Menu1_Backup.PerformClick()
         Dim Backup As ObnoLio.Form_PRL_Database = Main.MdiChildren.OfType(Of ObnoLio.Form_PRL_Database).Single()
         Backup.Folder_PRL.SelectedPath = Folder
-        Answering(Sub() Backup.BTN_Show_dir1.PerformClick())
+        Answering(Sub() Backup.BTN_Show_dir1.PerformClick(), InTurn(Sub(Dialog) Dialog.AcceptButton.PerformClick()))
         Assert.Equal("Backup" & Now.ToString("ddMMyyyy") & ".mdb", Backup.TB_File_Name.Text)
         Assert.StartsWith(ObnoLio.LangText("Backup database successfully"), Answering(Sub() Backup.Btn_Save_db.PerformClick()).Single())
         Dim Copy As String = Path.Combine(Folder, "Backup" & Now.ToString("ddMMyyyy") & ".mdb")
