@@ -249,6 +249,16 @@ Public Class StartTests
         Main.Hide()
     End Sub
 
+    ' Upgrade at the login: a database whose step 2 added Emp_AdminEvent (Emp_AdminText never
+    ' was) goes on past step 4.
+    <Fact>
+    Public Sub UpgradeGoesOnPastStepFour()
+        LogIn()
+        QueryConfiguration.Update("Database_Version", "db4")
+        Answering(Sub() ObnoLio.VerifyDatabaseVersion())
+        Assert.NotEqual("db4", Table("App_SoftSetting").Select("Cf_Name = 'Database_Version'")(0)("Cf_Value1"))
+    End Sub
+
     ' Another .mdb: its users become employees of the first department (SSN, else badge number),
     ' then its check records become time records of those employees, in and out.
     <Fact>
