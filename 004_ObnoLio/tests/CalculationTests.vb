@@ -197,6 +197,13 @@ Public Class CalculationTests
                 Assert.Equal(1.0, Sum.Select("Emp_No = '002'")(0)("Absent"))
                 ' The time view as shown: punches and worked time as hours, late and early minutes.
                 Assert.Equal({"08:20", "17:02", "07:40", "20", "0"}, Cells(Form.DataGridViewShift, "Shift_Emp_SN", "002", 4, "Shift_Cin", "Shift_Cout", "Shift_Real", "Shift_Late", "Shift_Early"))
+                ' Leave shown in days: Saturday, a day off with no normal minutes, gives no NaN.
+                Assert.True(QueryHeaderColumn.UpdateHeaderFormat("ATT_Header_ShiftDaily", 19, "dd0.00"))
+                Assert.True(QueryHeaderColumn.UpdateHeaderFormat("ATT_Header_ShiftSum", 12, "dd0.00"))
+                Form.TSB_CalTime.PerformClick()
+                WaitFor(Form)
+                Assert.Equal({""}, Cells(Form.DataGridViewShiftDaily, "Emp_No", "001", 2, "Leave_Dec"))
+                Assert.Equal(0.0, Table(Form, "DT_ShiftSum").Select("Emp_No = '001'")(0)("Leave_Dec"))
 
                 Form.TSB_CalTime.PerformClick()
                 Form.CancelCalculate.PerformClick()
