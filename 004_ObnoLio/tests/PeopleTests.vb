@@ -210,7 +210,7 @@ Public Class PeopleTests
         Assert.Equal(Drawing.Color.DarkOrchid.ToArgb(), Module_ColorConFig.BackColorConFig_Late.ToArgb())
         Assert.Equal(Drawing.Color.FromArgb(10, 20, 30).ToArgb(), Settings.Color_8.SelectedColor.ToArgb())
         Settings.txtAutoRead.Text = "08:00/25:00"
-        Answering(Sub() Settings.Button_save.PerformClick())
+        Assert.Equal({"Time format is invalid"}, Answering(Sub() Settings.Button_save.PerformClick()))
         Assert.Equal("08:00/17:30", Var_AutoConnectTime)
     End Sub
 
