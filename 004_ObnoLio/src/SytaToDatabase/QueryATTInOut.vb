@@ -31,8 +31,11 @@ Public Class QueryATTInOut
             myCommand.Parameters.Add("@Emp_AdminEvent", OleDbType.Char).Value = AdminEvent
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -58,8 +61,11 @@ Public Class QueryATTInOut
             myCommand.Parameters.Add("@Emp_dwInOutMode", OleDbType.Integer).Value = InOutMode
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
