@@ -21,8 +21,11 @@ Partial Public Class QueryAllDepartment
             cmdAddNew.Parameters.Add("@Depart_parent", OleDbType.Integer).Value = DepartParent
 
             cmdAddNew.Connection.Open()
-            cmdAddNew.ExecuteNonQuery()
-            cmdAddNew.Connection.Close()
+            Try
+                cmdAddNew.ExecuteNonQuery()
+            Finally
+                cmdAddNew.Connection.Close()
+            End Try
 
             Return True
         Catch EX As Exception
