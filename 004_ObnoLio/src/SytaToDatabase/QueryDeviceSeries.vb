@@ -31,8 +31,11 @@ Public Class QueryDeviceSeries
             myCommand.Parameters.Add("@Device_Ver", OleDbType.Char).Value = DeviceVer
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -58,8 +61,11 @@ Public Class QueryDeviceSeries
             myCommand.Parameters.Add("@Device_ID", OleDbType.Integer).Value = DeviceID
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -88,8 +94,11 @@ Public Class QueryDeviceSeries
             myCommand.Parameters.Add("@Device_ID", OleDbType.Integer).Value = DeviceID
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
 
             Return True
         Catch ex As Exception
@@ -104,8 +113,11 @@ Public Class QueryDeviceSeries
             myCommand.Parameters.Add("@Device_ID", OleDbType.Integer).Value = DeviceID
 
             myCommand.Connection.Open()
-            myCommand.ExecuteNonQuery()
-            myCommand.Connection.Close()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myCommand.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
