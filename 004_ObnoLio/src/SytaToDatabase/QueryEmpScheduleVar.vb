@@ -19,8 +19,11 @@ Public Class QueryEmpScheduleVar
             Cmd.Parameters.Add("@EmpWork_Date", Data.OleDb.OleDbType.Date).Value = WorkDate
             Cmd.Parameters.Add("@EmpWork_DayIDstr", Data.OleDb.OleDbType.Char).Value = DayIDstr
             Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Try
+                Cmd.ExecuteNonQuery()
+            Finally
+                Cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -41,8 +44,11 @@ Public Class QueryEmpScheduleVar
             Cmd.Parameters.Add("@EmpWork_EmpID", Data.OleDb.OleDbType.Integer).Value = EmpID
             Cmd.Parameters.Add("@EmpWork_Date", Data.OleDb.OleDbType.Date).Value = WorkDate
             Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Try
+                Cmd.ExecuteNonQuery()
+            Finally
+                Cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
@@ -56,8 +62,11 @@ Public Class QueryEmpScheduleVar
             Cmd.Parameters.Add("@EmpWork_EmpID", Data.OleDb.OleDbType.Integer).Value = EmpID
             Cmd.Parameters.Add("@EmpWork_Date", Data.OleDb.OleDbType.Date).Value = WorkDate
             Cmd.Connection.Open()
-            Cmd.ExecuteNonQuery()
-            Cmd.Connection.Close()
+            Try
+                Cmd.ExecuteNonQuery()
+            Finally
+                Cmd.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
