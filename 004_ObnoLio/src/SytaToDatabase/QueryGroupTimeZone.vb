@@ -17,8 +17,11 @@ Public Class QueryGroupTimeZone
             cm.Parameters.Add("@Gz_TzStr", OleDbType.Char).Value = GzArrTz(0) & ":" & GzArrTz(1) & ":" & GzArrTz(2)
             cm.Parameters.Add("@Gz_ID", OleDbType.Integer).Value = GzID
             cm.Connection.Open()
-            cm.ExecuteNonQuery()
-            cm.Connection.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                cm.Connection.Close()
+            End Try
             Return True
         Catch ex As Exception
             Return False
