@@ -136,7 +136,9 @@ Public Class PeopleTests
         Pick(Admins, "clerk")
         FindNode(Admins.TreeViewPrivilege.Nodes, Function(Node) CStr(Node.Tag) = "73").Checked = True
         FindNode(Admins.TreeViewDepartment.Nodes, Function(Node) CStr(Node.Tag) = "Dept" & Sales).Checked = True
-        Answering(Sub() Admins.ButtonSave.PerformClick(), InTurn(Verified(), Choose("OK"), Choose("No")))
+        Answering(Sub() Admins.ButtonSave.PerformClick(), InTurn(Verified(), Choose("OK")))
+        ' The list stays on the clerk, with his rights.
+        Assert.False(FindNode(Admins.TreeViewPrivilege.Nodes, Function(Node) CStr(Node.Tag) = "7").Checked)
         Dim Privilege() As Boolean = LoggedInAs("clerk", "pw")
         Assert.True(Privilege(73))
         Assert.False(Privilege(7))
