@@ -167,8 +167,8 @@ Public Class FormImportAttText
                         If ro1("Emp_McId") = TX_UserSN Then
                             TX_EmpSN = ro1("Emp_SN")
                             Dim FoundOldAttLogflag As Boolean = False
-                            ' InOutTable is reloaded after each insert, so the rows inserted
-                            ' here are also checked.
+                            ' Each row inserted here is added to InOutTable, so it is also
+                            ' checked.
                             For Each ro2 As DataRow In InOutTable.Rows
                                 If ro2("Emp_ID") = TX_EmpSN And ro2("Emp_INOUT") = CDate(TX_Verify) Then
                                     FoundOldAttLogflag = True
@@ -177,7 +177,10 @@ Public Class FormImportAttText
                             If Not FoundOldAttLogflag Then
                                 NewAttCount = NewAttCount + 1
                                 SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_Verify), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
-                                SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_INOUT", "", InOutTable, InOutTableFlag)
+                                Dim Inserted As DataRow = InOutTable.NewRow()
+                                Inserted("Emp_ID") = TX_EmpSN
+                                Inserted("Emp_INOUT") = CDate(TX_Verify)
+                                InOutTable.Rows.Add(Inserted)
                             End If
                             item(0) = TX_EmpSN
                             ' The seconds shown in the grid are always 00.
@@ -220,7 +223,10 @@ Public Class FormImportAttText
                             If Not FoundOldAttLogflag Then
                                 NewAttCount = NewAttCount + 1
                                 SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_Verify), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
-                                SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_INOUT", "", InOutTable, InOutTableFlag)
+                                Dim Inserted As DataRow = InOutTable.NewRow()
+                                Inserted("Emp_ID") = TX_EmpSN
+                                Inserted("Emp_INOUT") = CDate(TX_Verify)
+                                InOutTable.Rows.Add(Inserted)
                             End If
                             item(0) = TX_EmpSN
                             item(1) = CDate(TX_Verify).ToString("dd/MM/yyyy HH:mm:ss")
