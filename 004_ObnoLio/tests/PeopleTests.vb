@@ -417,6 +417,24 @@ Public Class PeopleTests
     End Sub
 
     ''' <summary>
+    ''' A stand-in CZ clock (Clock, its text file) registered and connected in the connection window,
+    ''' which is returned.
+    ''' </summary>
+    Private Shared Function ConnectedClock(ByRef Clock As String) As FormDeviceConnection
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
+        Clock = Path.Combine(Folder, "127.0.0.1_4370.txt")
+        File.WriteAllText(Clock, "tft" & vbTab & "1" & vbLf)
+        Dim Series As DataTable = Table("Device_Series")
+        Assert.True(QueryDeviceConnection.AddNew("1", "CZ clock", Series.Select("Device_Series = 'CZ'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
+        Dim Connection As FormDeviceConnection = Open(Of FormDeviceConnection)("Menu2_DeviceConnect_Click")
+        Connection.dgvDevice.Rows(0).Selected = True
+        Press(Connection, "TSB_Connect_Click")
+        Return Connection
+    End Function
+
+    ''' <summary>
     ''' A finger enrolled at the connected clock from the employee's record (DialogOnlineEnroll) is
     ''' stored with the employee under its finger number, and deleted from both again. The stand-in clock is a text file; the person at the
     ''' clock puts a finger line in it.
@@ -425,16 +443,8 @@ Public Class PeopleTests
     Public Sub EmployeeFinger_EnrolledAtTheClockAndDeleted()
         LogIn()
         Hired("Ann", 0)
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Folder)
-        Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
-        Dim Clock As String = Path.Combine(Folder, "127.0.0.1_4370.txt")
-        File.WriteAllText(Clock, "tft" & vbTab & "1" & vbLf)
-        Dim Series As DataTable = Table("Device_Series")
-        Assert.True(QueryDeviceConnection.AddNew("1", "CZ clock", Series.Select("Device_Series = 'CZ'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
-        Dim Connection As FormDeviceConnection = Open(Of FormDeviceConnection)("Menu2_DeviceConnect_Click")
-        Connection.dgvDevice.Rows(0).Selected = True
-        Press(Connection, "TSB_Connect_Click")
+        Dim Clock As String = Nothing
+        Dim Connection As FormDeviceConnection = ConnectedClock(Clock)
 
         ' As FormEmployee opens the record.
         Var_Employee_SN = "15"
@@ -471,16 +481,8 @@ Public Class PeopleTests
     Public Sub EmployeeCard_SetAndClearedAtTheClock()
         LogIn()
         Hired("Ann", 0)
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Folder)
-        Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
-        Dim Clock As String = Path.Combine(Folder, "127.0.0.1_4370.txt")
-        File.WriteAllText(Clock, "tft" & vbTab & "1" & vbLf)
-        Dim Series As DataTable = Table("Device_Series")
-        Assert.True(QueryDeviceConnection.AddNew("1", "CZ clock", Series.Select("Device_Series = 'CZ'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
-        Dim Connection As FormDeviceConnection = Open(Of FormDeviceConnection)("Menu2_DeviceConnect_Click")
-        Connection.dgvDevice.Rows(0).Selected = True
-        Press(Connection, "TSB_Connect_Click")
+        Dim Clock As String = Nothing
+        Dim Connection As FormDeviceConnection = ConnectedClock(Clock)
 
         Var_Employee_SN = "15"
         Var_Employee_Name = "Ann"

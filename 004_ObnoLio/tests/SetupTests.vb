@@ -240,6 +240,19 @@ Public Class SetupTests
         Days.Close()
     End Sub
 
+    ''' <summary>
+    ''' Fills the new work table dialog as the temporary table "Month" of the shift, for the ten days
+    ''' from First, and presses OK.
+    ''' </summary>
+    Private Shared Sub AddTemporaryMonth(ByVal Add As DlgAddEditWorkTable, ByVal ShiftID As Integer, ByVal First As Date)
+        Add.WnameTextBox.Text = "Month"
+        Add.cmbtype.SelectedValue = 1
+        Add.CmbDayTable.SelectedValue = ShiftID
+        Add.DtpDate1.Value = CStr(First)
+        Add.DtpDate2.Value = CStr(First.AddDays(9))
+        Add.OK_Button.PerformClick()
+    End Sub
+
     ' Work table: a temporary work table gets one day per date of its range; a day is then set off.
     <Fact>
     Public Sub WorkTable_TemporaryTableFillsItsDates()
@@ -248,13 +261,7 @@ Public Class SetupTests
         Dim First As New Date(Today.Year, Today.Month, 1)
         Answering(Sub() Window.Menu4_WorkTable.PerformClick(), Sub(Dialog)
                                                                   If TypeOf Dialog Is DlgAddEditWorkTable Then
-                                                                      Dim Add As DlgAddEditWorkTable = Dialog
-                                                                      Add.WnameTextBox.Text = "Month"
-                                                                      Add.cmbtype.SelectedValue = 1
-                                                                      Add.CmbDayTable.SelectedValue = ShiftID
-                                                                      Add.DtpDate1.Value = CStr(First)
-                                                                      Add.DtpDate2.Value = CStr(First.AddDays(9))
-                                                                      Add.OK_Button.PerformClick()
+                                                                      AddTemporaryMonth(Dialog, ShiftID, First)
                                                                   Else
                                                                       Dim Schedules As FormScheduleTemplate = Dialog
                                                                       Schedules.TSB_Add.PerformClick()
@@ -281,13 +288,7 @@ Public Class SetupTests
         Dim First As New Date(Today.Year, Today.Month, 1)
         Answering(Sub() Window.Menu4_WorkTable.PerformClick(), Sub(Dialog)
                                                                   If TypeOf Dialog Is DlgAddEditWorkTable Then
-                                                                      Dim Add As DlgAddEditWorkTable = Dialog
-                                                                      Add.WnameTextBox.Text = "Month"
-                                                                      Add.cmbtype.SelectedValue = 1
-                                                                      Add.CmbDayTable.SelectedValue = ShiftID
-                                                                      Add.DtpDate1.Value = CStr(First)
-                                                                      Add.DtpDate2.Value = CStr(First.AddDays(9))
-                                                                      Add.OK_Button.PerformClick()
+                                                                      AddTemporaryMonth(Dialog, ShiftID, First)
                                                                   Else
                                                                       CType(Dialog, FormScheduleTemplate).TSB_Add.PerformClick()
                                                                   End If

@@ -21,6 +21,27 @@ Public Class TimeLogTests
     End Function
 
     ''' <summary>
+    ''' Ann (user SN E007), then the lines imported in FormImportAttText with a format that matches
+    ''' the code against the user SN.
+    ''' </summary>
+    Private Shared Sub ImportedBySN(ByVal ParamArray Lines() As String)
+        LogIn()
+        Assert.True(QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "", 0, False))
+        ' As FormAttTextFormat saves it: position and length pairs, the match flags as text.
+        Dim Layout() As String = Split("1 4 False True 10 4 False True 8 2 6 2 15 2 17 2 0 0 I O" & Replace(Space(20), " ", " 0"))
+        Assert.True(QueryTextImport.AddNew("SN", "Att", Layout))
+        Dim Import As FormImportAttText = ObnoLio.My.MyProject.Forms.FormImportAttText
+        Import.Show()
+        Try
+            Import.cbmType.SelectedIndex = Import.cbmType.FindStringExact("SN")
+            Import.txtFilePath.Text = ClockFile(Lines)
+            Answering(Sub() Press(Import, "btnLoadText_Click"))
+        Finally
+            Import.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Time log from FormMain's menu, its Import button, the format added from the import's
     ''' "Add..." entry (and offered as soon as it is saved), then the file read: Ann's two punches
     ''' by her machine code show in the log, the unknown code 9 adds nothing.
@@ -63,25 +84,11 @@ Public Class TimeLogTests
 
     ''' <summary>
     ''' A line of a known employee whose date does not read stops the import there, with the step
-    ''' reached as its message (it used to add the line before's punch again). Here the format
-    ''' matches the code against the user SN.
+    ''' reached as its message (it used to add the line before's punch again).
     ''' </summary>
     <Fact>
     Public Sub ALineWhoseDateDoesNotRead_StopsTheImport()
-        LogIn()
-        Assert.True(QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "", 0, False))
-        ' As FormAttTextFormat saves it: position and length pairs, the match flags as text.
-        Dim Layout() As String = Split("1 4 False True 10 4 False True 8 2 6 2 15 2 17 2 0 0 I O" & Replace(Space(20), " ", " 0"))
-        Assert.True(QueryTextImport.AddNew("SN", "Att", Layout))
-        Dim Import As FormImportAttText = ObnoLio.My.MyProject.Forms.FormImportAttText
-        Import.Show()
-        Try
-            Import.cbmType.SelectedIndex = Import.cbmType.FindStringExact("SN")
-            Import.txtFilePath.Text = ClockFile("E007 DATE 0805", "E007 1x" & Date.Today.ToString("MMyyyy") & " 1200", "E007 DATE 1702")
-            Answering(Sub() Press(Import, "btnLoadText_Click"))
-        Finally
-            Import.Close()
-        End Try
+        ImportedBySN("E007 DATE 0805", "E007 1x" & Date.Today.ToString("MMyyyy") & " 1200", "E007 DATE 1702")
         Dim Punches As DataTable = Nothing
         Assert.True(QuerySelectCommand.GetTable("*", "ATT_InOut", "", Punches, False))
         Assert.Equal({Date.Today.AddHours(8).AddMinutes(5)}, Punches.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("Emp_InOut"))))
@@ -92,19 +99,7 @@ Public Class TimeLogTests
     ''' </summary>
     <Fact>
     Public Sub APunchTwiceInTheFile_IsStoredOnce()
-        LogIn()
-        Assert.True(QueryAllEmployee.AddNewEmployee(7, "E007", "Ann", 1, "1", "Ann", "", 0, 0, 1, "", 0, False))
-        Dim Layout() As String = Split("1 4 False True 10 4 False True 8 2 6 2 15 2 17 2 0 0 I O" & Replace(Space(20), " ", " 0"))
-        Assert.True(QueryTextImport.AddNew("SN", "Att", Layout))
-        Dim Import As FormImportAttText = ObnoLio.My.MyProject.Forms.FormImportAttText
-        Import.Show()
-        Try
-            Import.cbmType.SelectedIndex = Import.cbmType.FindStringExact("SN")
-            Import.txtFilePath.Text = ClockFile("E007 DATE 0805", "E007 DATE 0805")
-            Answering(Sub() Press(Import, "btnLoadText_Click"))
-        Finally
-            Import.Close()
-        End Try
+        ImportedBySN("E007 DATE 0805", "E007 DATE 0805")
         Assert.Equal(1, Table("ATT_InOut").Rows.Count)
     End Sub
 
