@@ -30,9 +30,7 @@ Partial Public Class FormShiftTime
                                     ' 08:15:42 removes entries from 08:15:00 through 08:15:59. The
                                     ' last argument is 0 for the clock-in column and 1 for the
                                     ' clock-out column.
-                                    Dim minuteStartIn As Date = CDate(CellEdit_DateBefore)
-                                    minuteStartIn = New Date(minuteStartIn.Year, minuteStartIn.Month, minuteStartIn.Day, minuteStartIn.Hour, minuteStartIn.Minute, 0)
-                                    SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartIn, minuteStartIn.AddSeconds(59), 0)
+                                    DeletePunchBefore(0)
                             End Select
 
                         End If
@@ -116,9 +114,7 @@ Partial Public Class FormShiftTime
                                 Case Windows.Forms.DialogResult.OK
                                     ' Same whole-minute delete as the clock-in branch, with 1 for
                                     ' the clock-out column.
-                                    Dim minuteStartOut As Date = CDate(CellEdit_DateBefore)
-                                    minuteStartOut = New Date(minuteStartOut.Year, minuteStartOut.Month, minuteStartOut.Day, minuteStartOut.Hour, minuteStartOut.Minute, 0)
-                                    SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartOut, minuteStartOut.AddSeconds(59), 1)
+                                    DeletePunchBefore(1)
                             End Select
                         End If
                     ElseIf CellEdit_COut.Length = 6 Then
@@ -186,6 +182,16 @@ Partial Public Class FormShiftTime
         CellEdit_DateBefore = ""
         DataGridViewShift.Item("Shift_Cin", e.RowIndex).ReadOnly = True
         DataGridViewShift.Item("Shift_Cout", e.RowIndex).ReadOnly = True
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the employee's punch of the given in/out mode in the minute of CellEdit_DateBefore,
+    ''' the value before the edit.
+    ''' </summary>
+    Private Sub DeletePunchBefore(ByVal InOutMode As Integer)
+        Dim Minute As Date = CDate(CellEdit_DateBefore)
+        Minute = New Date(Minute.Year, Minute.Month, Minute.Day, Minute.Hour, Minute.Minute, 0)
+        SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, Minute, Minute.AddSeconds(59), InOutMode)
     End Sub
 
 #End Region

@@ -37,9 +37,7 @@ Partial Public Class FormShiftTime
                                                 ' from :00 to :59, so stored seconds don't matter.
                                                 ' For example, 08:15:42 removes punches from
                                                 ' 08:15:00 through 08:15:59.
-                                                Dim minuteStartIn As Date = CDate(CellEdit_DateBefore)
-                                                minuteStartIn = New Date(minuteStartIn.Year, minuteStartIn.Month, minuteStartIn.Day, minuteStartIn.Hour, minuteStartIn.Minute, 0)
-                                                SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartIn, minuteStartIn.AddSeconds(59), 0)
+                                                DeletePunchBefore(0)
                                             End If
                                         End If
                                     ElseIf CellEdit_Cin.Length = 6 Then
@@ -130,9 +128,7 @@ Partial Public Class FormShiftTime
                                             If MessageBox.Show(LangText("Delete") & " " & CDate(CellEdit_DateBefore).ToString("dd/MM/yyyy HH:mm:ss") & " " & LangText("Yes or No?"), LangText("Delete") & " " & LangText("Time Log"), MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
                                                 ' Same minute-wide delete as for the in-cell, with
                                                 ' last argument 1 for the out-cell.
-                                                Dim minuteStartOut As Date = CDate(CellEdit_DateBefore)
-                                                minuteStartOut = New Date(minuteStartOut.Year, minuteStartOut.Month, minuteStartOut.Day, minuteStartOut.Hour, minuteStartOut.Minute, 0)
-                                                SytaToDatabase.QueryATTInOut.Delete(CellEdit_EmpSN, minuteStartOut, minuteStartOut.AddSeconds(59), 1)
+                                                DeletePunchBefore(1)
                                             End If
                                         End If
                                     ElseIf CellEdit_COut.Length = 6 Then
