@@ -166,6 +166,7 @@ Partial Module DeviceUser
                                 Loop
                             End If
                         Catch ex As Exception
+                            bwSaveUser.CancelAsync()
                         End Try
                     End If
                 Case "CZ"
@@ -200,7 +201,7 @@ Partial Module DeviceUser
                                                         sUserTimeZone = "1:0:0"
                                                         iUserCardID = 0
                                                         iUserSecurty = 0
-                                                        axZKFPEngX2.GetUserIDByPIN2(2, iUserSecurty)
+                                                        axZKFPEngX2.GetUserIDByPIN2(sdwEnrollNumber, iUserSecurty)
                                                         ' "-1" marks a user without a password; the
                                                         ' privilege and password update further down is
                                                         ' skipped for it.
@@ -405,9 +406,10 @@ Partial Module DeviceUser
                                 ' not ReadAllUserID succeeded.
                                 axZKFPEngX2.EnableDevice(iMcID, True)
                             Catch ex As Exception
-                                ' After an error the terminal is re-enabled and the method returns
-                                ' without calling CancelAsync, so the worker completes normally.
+                                ' After an error the terminal is re-enabled, CancelAsync is called
+                                ' and the method returns.
                                 axZKFPEngX2.EnableDevice(iMcID, True)
+                                bwSaveUser.CancelAsync()
                                 Exit Sub
                             End Try
                         ElseIf sMachineTypeIp = "USB Drive(5Code)" Or sMachineTypeIp = "USB Drive(9Code)" Then
@@ -603,6 +605,7 @@ Partial Module DeviceUser
                                                             TemplateFileLen = TemplateFileInfo.Length
                                                             Dim TemplateStream As New FileStream(sTemplateFile, FileMode.Open, FileAccess.Read)
                                                             Dim TemplateReader As BinaryReader = New BinaryReader(TemplateStream)
+                                                            Try
                                                             Dim tempFile As Byte() = TemplateReader.ReadBytes(TemplateFileLen)
 
                                                             Dim FingerPart As Byte() = Nothing
@@ -669,8 +672,10 @@ Partial Module DeviceUser
                                                                 Next
                                                             End If
 
-                                                            TemplateReader.Close()
-                                                            TemplateStream.Close()
+                                                            Finally
+                                                                TemplateReader.Close()
+                                                                TemplateStream.Close()
+                                                            End Try
 
                                                             'Insert user password periousely in master recored.
                                                             If (IsNumeric(DBPassword_1) AndAlso CInt(DBPassword_1) > 0) Then
@@ -900,6 +905,7 @@ Partial Module DeviceUser
                                                                 TemplateFileLen_1 = TemplateFileInfo_1.Length
                                                                 Dim TemplateStream_1 As New FileStream(sTemplateFile_1, FileMode.Open, FileAccess.Read)
                                                                 Dim TemplateReader_1 As BinaryReader = New BinaryReader(TemplateStream_1)
+                                                                Try
                                                                 Dim tempFile_1 As Byte() = TemplateReader_1.ReadBytes(TemplateFileLen_1)
 
                                                                 Dim FingerPart_1 As Byte() = Nothing
@@ -937,8 +943,10 @@ Partial Module DeviceUser
                                                                         FileBufferIndex_1 = FileBufferIndex_1 + 608
                                                                     Next
                                                                 End If
-                                                                TemplateReader_1.Close()
-                                                                TemplateStream_1.Close()
+                                                                Finally
+                                                                    TemplateReader_1.Close()
+                                                                    TemplateStream_1.Close()
+                                                                End Try
                                                                 'Insert user password periousely in master recored.
                                                                 If (IsNumeric(SaveCard) AndAlso CInt(SaveCard) > 0) Then
                                                                     Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id_1, PrivDevice2DB(sDeviceConnectType, SaveSecure))
@@ -1093,6 +1101,7 @@ Partial Module DeviceUser
                                                                 TemplateFileLen_2 = TemplateFileInfo_2.Length
                                                                 Dim TemplateStream_2 As New FileStream(sTemplateFile_2, FileMode.Open, FileAccess.Read)
                                                                 Dim TemplateReader_2 As BinaryReader = New BinaryReader(TemplateStream_2)
+                                                                Try
                                                                 Dim tempFile_2 As Byte() = TemplateReader_2.ReadBytes(TemplateFileLen_2)
 
                                                                 Dim FingerPart_2 As Byte() = Nothing
@@ -1129,8 +1138,10 @@ Partial Module DeviceUser
                                                                     Next
                                                                 End If
 
-                                                                TemplateReader_2.Close()
-                                                                TemplateStream_2.Close()
+                                                                Finally
+                                                                    TemplateReader_2.Close()
+                                                                    TemplateStream_2.Close()
+                                                                End Try
 
                                                                 'Insert user password periousely in master recored.
                                                                 If (IsNumeric(DBPassword_2) AndAlso CInt(DBPassword_2) > 0) Then
@@ -1282,6 +1293,7 @@ Partial Module DeviceUser
                                 axFKAttend1.EnableDevice(1)
                             Catch ex As Exception
                                 axFKAttend1.EnableDevice(1)
+                                bwSaveUser.CancelAsync()
                             End Try
                         ElseIf sMachineTypeIp = "USB Drive" Then
                             ' For drive imports the maximum comes from the SDK's enroll data
@@ -1411,10 +1423,12 @@ Partial Module DeviceUser
                     End Try
             End Select
         Catch ex As Exception
-            ' CancelAsync only sets CancellationPending. e.Cancel is never set, so
-            ' RunWorkerCompleted reports Cancelled as False. CancelAsync also throws
+            ' CancelAsync only sets CancellationPending; the Finally hands it on as e.Cancel, so
+            ' RunWorkerCompleted reports Cancelled. CancelAsync also throws
             ' InvalidOperationException when WorkerSupportsCancellation is False.
             bwSaveUser.CancelAsync()
+        Finally
+            e.Cancel = bwSaveUser.CancellationPending
         End Try
     End Sub
 
