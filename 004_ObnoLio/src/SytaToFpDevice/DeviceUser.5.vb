@@ -20,7 +20,13 @@ Partial Module DeviceUser
     End Sub
 
     Private Sub bwSaveUser_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bwSaveUser.RunWorkerCompleted
-        FormUserMc2Pc.LblStatusPrefix.Text = LangText("Save successfully") & " ( " & SaveMaxValue & " )"
+        If e.Error IsNot Nothing Then
+            FormUserMc2Pc.LblStatusPrefix.Text = e.Error.Message
+        ElseIf e.Cancelled Then
+            FormUserMc2Pc.LblStatusPrefix.Text = LangText("Save cancelled")
+        Else
+            FormUserMc2Pc.LblStatusPrefix.Text = LangText("Save successfully") & " ( " & SaveMaxValue & " )"
+        End If
         ' Reset to a 0..100 range so the next run starts empty.
         FormUserMc2Pc.PgStatus.Maximum = 100
         FormUserMc2Pc.PgStatus.Value = 0
@@ -117,9 +123,11 @@ Partial Module DeviceUser
             End If
 
         Catch ex As Exception
-            ' Any failure, including RunWorkerAsync on a busy worker, is reported only through
-            ' Bflag.
+            ' Any failure, including RunWorkerAsync on a busy worker, is reported through Bflag
+            ' and the status label, and the progress bar is hidden.
             Bflag = False
+            FormUserPc2Mc.LblStatusPrefix.Text = ex.Message
+            FormUserPc2Mc.PgStatus.Visible = False
 
         End Try
     End Sub
