@@ -215,10 +215,9 @@ Namespace SytaToFpDevice
 
                             Next
 
-                            ' UPas is a string compared with a number. A password that does not
-                            ' convert to a number throws here, and the outer Catch then skips the
-                            ' rest of this user.
-                            If UPas > 0 Then
+                            ' UPas is a string. A numeric password is written only when it is
+                            ' above zero, and any other non-empty password is written as it is.
+                            If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
                               Dim ftmprVB As Object = Nothing
                               SB100.SetEnrollData(Imid, UserID, Imid, 10, privGrp, ftmprVB, UPas)
                             End If
@@ -354,6 +353,11 @@ Namespace SytaToFpDevice
                         ' outside the loops, so records from every user accumulate in one buffer.
                         Case "USB Drive(5Code)", "USB Drive(9Code)"
 
+                          ' The time zone text is stored as a number with its colons removed. For
+                          ' example, "08:00" becomes 800, which is written as the bytes 20 03.
+                          ' Text that is not numeric after this throws.
+                          MH = CInt(Timez.Replace(":", ""))
+
                           HEc = datapos
                           datapos = datapos + 28
                           HBuffUB = datapos - 1
@@ -367,10 +371,6 @@ Namespace SytaToFpDevice
                           Passwd = ""
                           intPassSuffix = 0
                           GV = Grp
-                          ' The time zone text is stored as a number with its colons removed. For
-                          ' example, "08:00" becomes 800, which is written as the bytes 20 03.
-                          ' Text that is not numeric after this throws.
-                          MH = CInt(Timez.Replace(":", ""))
                           PinCode = Pin2
 
                           ' In 9Code files the record key is Pin2 and the PIN field holds UserID.
@@ -505,7 +505,7 @@ Namespace SytaToFpDevice
                             ' The password and card are filled only when templates are requested.
                             ' Without Pic, the USB record carries an empty password and a card
                             ' value of 0.
-                            If UPas > 0 Then
+                            If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
                               Passwd = UPas
                             End If
 
@@ -569,6 +569,7 @@ Namespace SytaToFpDevice
 
                           If My_FpVer = "TFT" Then
 
+                            MH = CInt(Timez.Replace(":", ""))
                             HEc = datapos
                             datapos = datapos + 72
                             HBuffUB = datapos - 1
@@ -579,7 +580,6 @@ Namespace SytaToFpDevice
                             Passwd = ""
                             intPassSuffix = 0
                             GV = Grp
-                            MH = CInt(Timez.Replace(":", ""))
                             PinCode = Pin2
                             ' In the TFT layout the record key is always Pin2 and the text field
                             ' is always UserID. There is no 5Code variant here.
@@ -685,7 +685,7 @@ Namespace SytaToFpDevice
 
                             Next
 
-                            If UPas > 0 Then
+                            If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
                               Passwd = UPas
                             End If
 
@@ -730,6 +730,7 @@ Namespace SytaToFpDevice
 
                           Else
 
+                            MH = CInt(Timez.Replace(":", ""))
                             HEc = datapos
                             datapos = datapos + 28
                             HBuffUB = datapos - 1
@@ -743,7 +744,6 @@ Namespace SytaToFpDevice
                             Passwd = ""
                             intPassSuffix = 0
                             GV = Grp
-                            MH = CInt(Timez.Replace(":", ""))
                             PinCode = Pin2
 
                             ' Way is "USB Drive" in this branch, so this test is never true and
@@ -854,7 +854,7 @@ Namespace SytaToFpDevice
 
                               Next
 
-                              If UPas > 0 Then
+                              If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
                                 Passwd = UPas
                               End If
 
