@@ -1087,7 +1087,7 @@ Namespace SytaToFpDevice
         End If
 
       Catch ex As Exception
-
+        Throw
       End Try
 
     End Sub

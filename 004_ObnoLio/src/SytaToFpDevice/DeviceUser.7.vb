@@ -26,7 +26,14 @@ Namespace SytaToFpDevice
 
         End Sub
 
+        ' First error raised by a terminal upload in the current run, shown instead of success.
+        Private SetUserError As Exception = Nothing
+
         Private Sub bwSetUser_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSetUser.RunWorkerCompleted
+
+            If e.Error IsNot Nothing AndAlso SetUserError Is Nothing Then
+                SetUserError = e.Error
+            End If
 
             ' Advances to the next terminal index before CheckSetUser is called with it.
             NowDeviceRun += 1
@@ -36,7 +43,12 @@ Namespace SytaToFpDevice
             ' The form is reset only when SetFlag is False after CheckSetUser returns.
             If SetFlag = False Then
 
-                FormUserPc2Mc.LblStatusPrefix.Text = LangText("Upload successfully") & " ( " & SetMaxValue & " )"
+                If SetUserError IsNot Nothing Then
+                    FormUserPc2Mc.LblStatusPrefix.Text = SetUserError.Message
+                    SetUserError = Nothing
+                Else
+                    FormUserPc2Mc.LblStatusPrefix.Text = LangText("Upload successfully") & " ( " & SetMaxValue & " )"
+                End If
                 FormUserPc2Mc.PgStatus.Maximum = 100
                 FormUserPc2Mc.PgStatus.Value = 0
                 FormUserPc2Mc.LblStatusSuffix.Text = ""
