@@ -145,6 +145,50 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
+    ''' Download time cancelled while the first of two clocks is read: the second is not read.
+    ''' </summary>
+    <Fact>
+    Public Sub DownloadCancelled_StopsBeforeTheNextClock()
+        File.WriteAllText(ClockFile("127.0.0.1_4370"), Punch("7", "08:01:30", "1"))
+        File.WriteAllText(ClockFile("127.0.0.2_4370"), Punch("7", "17:05:00", "1"))
+        Dim Conn As ObnoLio.FormDeviceConnection = Connected({"2", "127.0.0.1", "4370"}, {"2", "127.0.0.2", "4370"})
+        Modal(Sub() Press(Conn, "TSB_DownloadAtt_Click"),
+              Sub(F)
+                  If Not TypeOf F Is ObnoLio.FormReadAttLog Then Exit Sub
+                  Dim R As ObnoLio.FormReadAttLog = F
+                  Press(R, "btnRead_Click")
+                  Press(R, "btnCancel_Click")
+                  Assert.True(WaitFor(Function() R.btnRead.Enabled))
+              End Sub)
+        Assert.Equal(1, Table("ATT_InOut").Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' Download time from two CZ clocks' USB drive files in the nine-digit format: a six-digit ID
+    ''' lands on its employee, and the clock whose file is missing is named instead of success.
+    ''' </summary>
+    <Fact>
+    Public Sub UsbDriveDownload_KeepsLongIdsAndTellsAMissingFile()
+        Assert.True(QueryAllEmployee.AddNewEmployee(123456, "E123456", "Bob", 1, "1", "Bob", "-1", 0, 0, 1, "1:0:0", 0, True))
+        File.WriteAllText(Path.Combine(Folder, "1_attlog.dat"), String.Join(vbTab, "123456", Date.Today.ToString("yyyy-MM-dd ") & "08:01:30", "1", "0", "1", "0") & vbCrLf)
+        For Each SN As String In {"1", "2"}
+            Assert.True(QueryDeviceConnection.AddNew(SN, "USB " & SN, 2, Folder, "4370", "115200", "0", "USB Drive(9Code)"))
+        Next
+        Dim Conn As ObnoLio.FormDeviceConnection = Opened(Of ObnoLio.FormDeviceConnection)(Main, "Menu2_DeviceConnect_Click")
+        Conn.dgvDevice.SelectAll()
+        Press(Conn, "TSB_Connect_Click")
+        Modal(Sub() Press(Conn, "TSB_DownloadAtt_Click"),
+              Sub(F)
+                  If Not TypeOf F Is ObnoLio.FormReadAttLog Then Exit Sub
+                  Dim R As ObnoLio.FormReadAttLog = F
+                  Press(R, "btnRead_Click")
+                  Assert.True(WaitFor(Function() R.btnRead.Enabled))
+                  Assert.Contains("2_attlog.dat", R.CaptionLoadAtt.Text)
+              End Sub)
+        Assert.Equal("E123456", Table("ATT_InOut").Rows.Cast(Of DataRow).Single()("Emp_ID"))
+    End Sub
+
+    ''' <summary>
     ''' Device user, computer → device: the ticked employee goes to a clock of each family with name,
     ''' password and privilege; device → computer lists him on each, and saves a user that only the
     ''' CZ clock has (listed with his password and card) into the picked department.

@@ -16,6 +16,8 @@ Module ReadAttLog
     Private InOutTable As New DataTable
     Private DGV2Read As DataGridView
     Private ResultFlag As Boolean
+    Private CancelRequested As Boolean = False
+    Private ReadErrorText As String = ""
 
     Private AttDataTable As New DataTable
 
@@ -62,6 +64,8 @@ Module ReadAttLog
         ReDim ArrDeviceID(0)
         DgvConnectCount = 0
         NowReadDevice = 0
+        CancelRequested = False
+        ReadErrorText = ""
 
         For Each dgvRow As DataGridViewRow In dgvConnect.Rows
             ' The status cell holds localized text, so it is compared with LangText rather than a
@@ -96,10 +100,10 @@ Module ReadAttLog
 
     Private Sub CheckReadAtt(ByVal ReadNo As Integer, ByVal dgvConnect As DataGridView, ByRef Bflag As Boolean)
         Try
-            ' CancellationPending stays True after the worker finishes and is only cleared by the
-            ' next RunWorkerAsync, so a cancel during one device also stops the chain here before
-            ' the next device starts.
-            If (ReadNo > 0) And (ReadNo <= DgvConnectCount) And (Not bwReadAttLog.CancellationPending) Then
+            ' CancelRequested stays True until the next SyncAtt_To_Database call, so a cancel
+            ' during one device also stops the chain here before the next device starts.
+            If (ReadNo > 0) And (ReadNo <= DgvConnectCount) And (Not CancelRequested) Then
+                Bflag = False
 
 
                 For Each dgvRow As DataGridViewRow In dgvConnect.Rows
@@ -361,6 +365,8 @@ Module ReadAttLog
 
                                 End If
 
+                                IntParseX += 1
+
                                 bwReadAttLog.ReportProgress(IntParseX, array_data)
 
                                 If (bwReadAttLog.CancellationPending) Then
@@ -374,6 +380,7 @@ Module ReadAttLog
                     ' This is the same call as on the normal path, so an exception during reading
                     ' still reverts the state set before reading.
                     axSB100.EnableDevice(Att_DeviceSN, -1)
+                    Throw
                 End Try
 #End Region
             Case "CZ"
@@ -386,7 +393,7 @@ Module ReadAttLog
                 ' skips both branches, and nothing is read.
                 If Att_ConType = "USB Drive(5Code)" Or Att_ConType = "USB Drive(9Code)" Or Att_ConType = "USB Drive" Then
                     Try
-                        Dim FsAttLog As New FileStream(Var_Grobal.NowIPAddress & Att_DeviceSN & "_attlog.dat",
+                        Using FsAttLog As New FileStream(Var_Grobal.NowIPAddress & Att_DeviceSN & "_attlog.dat",
                                                        FileMode.Open, FileAccess.Read)
                         Dim SrAttLog As New StreamReader(FsAttLog)
 
@@ -398,9 +405,9 @@ Module ReadAttLog
 
                             Dim ParseX As Integer
                             Dim StreamAttLogCopy As String = StreamAttLog
-                            ' The first field is taken as exactly 5 characters, whatever the line
-                            ' holds.
-                            Dim CardSN As String = Mid(StreamAttLogCopy, 1, 5)
+                            ' The first field is taken up to the first tab, without surrounding
+                            ' spaces.
+                            Dim CardSN As String = Mid(StreamAttLogCopy, 1, StreamAttLogCopy.IndexOf(vbTab)).Trim()
                             ' IndexOf is 0-based and Mid is 1-based, so +1 converts the position
                             ' and another +1 skips the tab. For example, a tab at index 5 gives
                             ' ParseX 7, and Mid then starts at the first character after the tab.
@@ -415,8 +422,7 @@ Module ReadAttLog
                             ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
                             ' Mid with length ParseX - 2 takes the text before the next tab. A
                             ' line with no further tab gives ParseX 1 and a negative length, so
-                            ' Mid throws and the empty Catch ends reading for the rest of the
-                            ' file.
+                            ' Mid throws and reading ends for the rest of the file.
                             Dim FingerNo As String = Mid(StreamAttLogCopy, 1, ParseX - 2)
                             StreamAttLogCopy = Mid(StreamAttLogCopy, ParseX)
 
@@ -523,12 +529,17 @@ Module ReadAttLog
                             End If
 
                             bwReadAttLog.ReportProgress(IntParseX, array_data)
+
+                            If (bwReadAttLog.CancellationPending) Then
+                                Exit Do
+                            End If
                         Loop
 
                         SrAttLog.Close()
+                        End Using
 
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                 ElseIf Att_ConType = "TCP/IP" Or Att_ConType = "RS232/RS485" Or Att_ConType = "USB Cable" Then
@@ -755,6 +766,7 @@ Module ReadAttLog
                         czkem.EnableDevice(Att_DeviceSN, True)
                     Catch ex As Exception
                         czkem.EnableDevice(Att_DeviceSN, True)
+                        Throw
                     End Try
 
                 End If
@@ -903,6 +915,7 @@ Module ReadAttLog
                         Loop
 
                     Catch ex As Exception
+                        Throw
                     End Try
 
                 ElseIf Att_ConType = "TCP/IP" Or Att_ConType = "RS232/RS485" Or Att_ConType = "USB Cable" Then
@@ -1036,6 +1049,7 @@ Module ReadAttLog
                         axFK.EnableDevice(1)
                     Catch ex As Exception
                         axFK.EnableDevice(1)
+                        Throw
                     End Try
                 End If
 #End Region
@@ -1068,10 +1082,16 @@ Module ReadAttLog
         ' it again from here. This works because the worker is no longer busy when
         ' RunWorkerCompleted runs. ResultFlag False means no further run was started, so the UI is
         ' reset.
+        If e.Error IsNot Nothing Then
+            ReadErrorText = e.Error.Message
+        End If
         NowReadDevice += 1
         CheckReadAtt(NowReadDevice, DGV2Read, ResultFlag)
         If ResultFlag = False Then
             FormReadAttLog.CaptionLoadAtt.Text = LangText("Download successfully") & " (" & FormReadAttLog.dgvAttLog.RowCount & ")"
+            If ReadErrorText <> "" Then
+                FormReadAttLog.CaptionLoadAtt.Text = ReadErrorText & " (" & FormReadAttLog.dgvAttLog.RowCount & ")"
+            End If
 
             ' Maximum goes back to 100 before Value is reset to 0, leaving the bar valid for the
             ' next run.
@@ -1087,6 +1107,7 @@ Module ReadAttLog
     End Sub
 
     Public Sub CancelSync()
+        CancelRequested = True
         bwReadAttLog.CancelAsync()
     End Sub
 
