@@ -434,13 +434,7 @@ Public Class DeviceJobTests
         End Using
         Assert.True(ObnoLio.Var_AutoConnect)
 
-        ' The timer's wait ended at a set time.
-        ObnoLio.Var_AutoConnectAlarm = True
-        Modal(Sub() Main.GetType().GetMethod("bgWTimer_RunWorkerCompleted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, New Object() {Main, New System.ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)}),
-              Sub(F) WaitFor(Function() Not F.Visible))
-        Dim Timer As System.ComponentModel.BackgroundWorker = Main.GetType().GetProperty("bgWTimer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main)
-        Timer.CancelAsync()
-        WaitFor(Function() Not Timer.IsBusy)
+        AutomaticDownload(Sub(F) WaitFor(Function() Not F.Visible))
 
         Assert.Equal(4, Table("ATT_InOut").Rows.Count)
         Assert.DoesNotContain("att", File.ReadAllText(ClockFile("127.0.0.1_4370")))
@@ -451,14 +445,26 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
-    ''' Automatic download when no clock answers: its window still closes.
+    ''' Automatic download when no clock answers: its window still closes, and the timer runs on.
     ''' </summary>
     <Fact>
     Public Sub AutomaticDownloadWithNoClockAnswering_ClosesItsWindow()
         Assert.True(QueryDeviceConnection.AddNew("1", "127.0.0.9", 2, "127.0.0.9", "4370", "115200", "0", "TCP/IP"))
+        AutomaticDownload(Sub(F) Assert.True(WaitFor(Function() Not F.Visible, 5)))
+    End Sub
+
+    ''' <summary>
+    ''' The timer's wait ended at a set time: FormMain opens FormAutoConnect for Answer. The end of
+    ''' the run starts the timer again, which is then stopped.
+    ''' </summary>
+    Private Sub AutomaticDownload(ByVal Answer As Action(Of Form))
         ObnoLio.Var_AutoConnectAlarm = True
         Modal(Sub() Main.GetType().GetMethod("bgWTimer_RunWorkerCompleted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, New Object() {Main, New System.ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)}),
-              Sub(F) Assert.True(WaitFor(Function() Not F.Visible, 5)))
+              Answer)
+        Dim Timer As System.ComponentModel.BackgroundWorker = Main.GetType().GetProperty("bgWTimer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main)
+        Assert.True(Timer.IsBusy)
+        Timer.CancelAsync()
+        WaitFor(Function() Not Timer.IsBusy)
     End Sub
 
     ''' <summary>

@@ -61,6 +61,7 @@ Module ReadAttLogAuto
         NowReadDevice = NowReadDevice + 1
         Table2Read = dtConnect
         CheckReadAtt(NowReadDevice, Table2Read, ResultFlag)
+        If ResultFlag = False Then bwReadAttLog_RunWorkerCompleted(bwReadAttLog, Nothing)
     End Sub
 
     ''' <summary>
@@ -300,9 +301,10 @@ Module ReadAttLogAuto
                     Try
                         ' DeviceSN 3 opens NowIPAddress & "3_attlog.dat", with no padding. A
                         ' missing file or any line that fails to parse ends this device's read in
-                        ' the empty Catch; punches saved before that point stay saved.
+                        ' the Catch, which names the device and the error; punches saved before
+                        ' that point stay saved.
                         Dim fs As FileStream = New FileStream(Var_Grobal.NowIPAddress & DeviceSN & "_attlog.dat", FileMode.Open, FileAccess.Read)
-                        Dim reader As StreamReader = New StreamReader(fs)
+                        Using reader As StreamReader = New StreamReader(fs)
                         reader.BaseStream.Seek(0, System.IO.SeekOrigin.Begin)
                         Do While reader.Peek > -1
                             Dim Read As String = ""
@@ -310,7 +312,7 @@ Module ReadAttLogAuto
                             'lem 2 so dau tien
                             Dim strTemp As String = Read : Dim iPos As Integer
                             'Lay machine number
-                            Dim strDeviceSN As String = Mid(strTemp, 1, 5)
+                            Dim strDeviceSN As String = Mid(strTemp, 1, strTemp.IndexOf(vbTab))
                             'dua ve vi tri cua chu tiep theo la so
                             iPos = strTemp.IndexOf(vbTab) + 2 : strTemp = Mid(strTemp, iPos)
                             'Lay ngay trong attlog
@@ -390,7 +392,9 @@ Module ReadAttLogAuto
                             bwReadAttLog.ReportProgress(CurrentPosition, arrString)
                         Loop
                         reader.Close()
+                        End Using
                     Catch ex As Exception
+                        MsgBox(DeviceName & ": " & ex.Message)
                     End Try
                 ElseIf DeviceConType = "TCP/IP" Or DeviceConType = "RS232/RS485" Or DeviceConType = "USB Cable" Then
                     '-------------------------TCP/IP, RS232/485, USB CALBE----------------
@@ -781,8 +785,8 @@ Module ReadAttLogAuto
     ''' this event fires, so the same worker can be started again from here.
     ''' </summary>
     Private Sub bwReadAttLog_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwReadAttLog.RunWorkerCompleted
-        ' Any exception ends this handler without notice, which leaves FormAutoConnect open and
-        ' the timer worker not restarted.
+        ' An exception is shown, and the timer worker restarted and FormAutoConnect closed as after
+        ' a finished run.
         Try
             NowReadDevice = NowReadDevice + 1
             CheckReadAtt(NowReadDevice, Table2Read, ResultFlag)
@@ -939,6 +943,7 @@ Module ReadAttLogAuto
                         End If
                     End If
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
 
                 '================================ END EXPORT =================
@@ -950,7 +955,11 @@ Module ReadAttLogAuto
                 My.Forms.FormAutoConnect.Close()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If Not My.Forms.FormMain.bgWTimer.IsBusy = True Then
+                My.Forms.FormMain.bgWTimer.RunWorkerAsync()
+            End If
+            My.Forms.FormAutoConnect.Close()
         End Try
     End Sub
 
