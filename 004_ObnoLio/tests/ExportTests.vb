@@ -30,6 +30,9 @@ Public Class ExportTests
                           SetUp(Export)
                           Press(Export, "Button_SaveType_Click")
                           Export.ListViewExportName.Items(0).Selected = True
+                          ' The first column's Blank cleared in the grid: an empty fill pads with spaces.
+                          Export.DataGridViewStyle.Item(9, 0).Value = ""
+                          Press(Export, "DataGridViewStyle_CellEndEdit", New DataGridViewCellEventArgs(9, 0))
                           If ShowAll Then Press(Export, "ButtonShowAll_Click")
                           Press(Export, "OK_Button_Click")
                       End If

@@ -122,14 +122,14 @@ Public Class Export
                         If LengthF > 0 Then
                             ' BlankFill also carries a wrapper character at each end.
                             ' FixLengthData uses only the first character of what is left.
-                            FieldValue = FixLengthData(FieldValue, LengthF, Alignment, Mid(BlankFill, 2, BlankFill.Length - 2))
+                            FieldValue = FixLengthData(FieldValue, LengthF, Alignment, Mid(BlankFill, 2, Math.Max(BlankFill.Length - 2, 0)))
 
                             ' For Caption
                             If ShowCaption Then CaptionText = FixLengthData(CaptionText, LengthF, Alignment, " ")
                         End If
 
                         '----- Replace text
-                        If (Mid(TextReplace, 2, TextReplace.Length - 2) <> "") Then
+                        If (Mid(TextReplace, 2, Math.Max(TextReplace.Length - 2, 0)) <> "") Then
                             ' TextReplace is split at "<". Each non-empty piece loses its first
                             ' character, and the rest is split at "," into key=value pairs. A pair
                             ' applies only when it contains exactly one "=". Pairs run in order,
@@ -536,14 +536,14 @@ Another_Step:
 
                         '----- Fix character length
                         If LengthF > 0 Then
-                            FieldValue = FixLengthData(FieldValue, LengthF, Alignment, Mid(BlankFill, 2, BlankFill.Length - 2))
+                            FieldValue = FixLengthData(FieldValue, LengthF, Alignment, Mid(BlankFill, 2, Math.Max(BlankFill.Length - 2, 0)))
 
                             ' For Caption
                             If ShowCaption Then CaptionText = FixLengthData(CaptionText, LengthF, Alignment, " ")
                         End If
 
                         '----- Replace text
-                        If (Mid(TextReplace, 2, TextReplace.Length - 2) <> "") Then
+                        If (Mid(TextReplace, 2, Math.Max(TextReplace.Length - 2, 0)) <> "") Then
                             Dim Replace1 As String() = TextReplace.Split("<")
                             Dim Replace1_KeyValue As String
                             Dim Replace2 As String()
@@ -971,14 +971,14 @@ Another_Step:
 
                         '----- Fix character length
                         If LengthF > 0 Then
-                            FieldValue = FixLengthData(FieldValue, LengthF, Alignment, Mid(BlankFill, 2, BlankFill.Length - 2))
+                            FieldValue = FixLengthData(FieldValue, LengthF, Alignment, Mid(BlankFill, 2, Math.Max(BlankFill.Length - 2, 0)))
 
                             ' For Caption
                             If ShowCaption Then CaptionText = FixLengthData(CaptionText, LengthF, Alignment, " ")
                         End If
 
                         '----- Replace text
-                        If (Mid(TextReplace, 2, TextReplace.Length - 2) <> "") Then
+                        If (Mid(TextReplace, 2, Math.Max(TextReplace.Length - 2, 0)) <> "") Then
                             Dim Replace1 As String() = TextReplace.Split("<")
                             Dim Replace1_KeyValue As String
                             Dim Replace2 As String()
@@ -1221,8 +1221,7 @@ Another_Step:
     ''' <summary>
     ''' Builds a dBASE table of up to ten daily hour totals for each employee listed in BACKUP11, in
     ''' the folder that holds FilePath, and writes it to BACKUP111.DBF in that folder. Only the
-    ''' folder part of FilePath matters. All errors are swallowed, so the caller gets no sign of
-    ''' failure.
+    ''' folder part of FilePath matters. Errors are passed on to the caller.
     ''' </summary>
     Public Shared Sub ExportToDBF(ByVal DT_Export As DataTable, ByVal FilePath As String)
         Try
@@ -1247,7 +1246,7 @@ Another_Step:
             file = New FileInfo(FilePath)
             Dim Folder As String
             ' FilePath must contain a backslash. Without one, LastIndexOf gives -1, Substring
-            ' throws, and the method returns silently.
+            ' throws, and the error reaches the caller.
             Folder = FilePath.Substring(0, FilePath.LastIndexOf("\"))
 
             ' With the Jet dBASE IV provider the data source is a folder and each .DBF file in it
@@ -1262,9 +1261,12 @@ Another_Step:
             Const tablename As String = "BCKUP"
             Dim da As New System.Data.OleDb.OleDbDataAdapter(strSQL, conn)
             Dim ds As New DataSet
-            da.Fill(ds)
-            contents = ds.Tables(0)
-            conn.Close()
+            Try
+                da.Fill(ds)
+                contents = ds.Tables(0)
+            Finally
+                conn.Close()
+            End Try
             For Each dr2 As DataRow In contents.Rows
                 ' hold is cleared for each employee, so days without a row stay at 0.
                 For i As Integer = 0 To 9
@@ -1329,7 +1331,7 @@ Another_Step:
             End With
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -1337,7 +1339,7 @@ Another_Step:
     Private Shared Function GetTestDataSet() As DataSet
         ' Builds the empty ITD table that ExportToDBF fills. The table name must stay "ITD" for
         ' the lookup there, and the column order must match the Rows.Add call and the DBF field
-        ' list. On failure this returns Nothing, and ExportToDBF then fails silently.
+        ' list. On failure this returns Nothing, and ExportToDBF then fails.
         Try
 
             Dim mAdultsTable As DataTable
