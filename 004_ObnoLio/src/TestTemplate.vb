@@ -33,13 +33,16 @@ Public Class TestTemplate
         Dim FileNamePath As String = "T:\AFP_001.dat"
         Dim FileInfo As New FileInfo(FileNamePath)
         Dim FileLength As Long = FileInfo.Length()
-        Dim FStream As New FileStream(FileNamePath, FileMode.Open, FileAccess.Read)
-        Dim FReader As New BinaryReader(FStream)
-        ' CInt throws OverflowException for files over Integer.MaxValue bytes, so larger files
-        ' cannot be shown.
-        Dim filedata() As Byte = FReader.ReadBytes(CInt(FileLength))
-        FReader.Close()
-        FStream.Close()
+        Dim filedata() As Byte
+        Using FStream As New FileStream(FileNamePath, FileMode.Open, FileAccess.Read)
+            Using FReader As New BinaryReader(FStream)
+                ' CInt throws OverflowException for files over Integer.MaxValue bytes, so larger files
+                ' cannot be shown.
+                filedata = FReader.ReadBytes(CInt(FileLength))
+                FReader.Close()
+            End Using
+            FStream.Close()
+        End Using
         Dim TextData As String = ConvertDataType.HexEncoding.GetString(filedata)
         TextBox2.Text = TextData
         Length2.Text = "Byte =" & filedata.Length & "  Text = " & TextData.Length
