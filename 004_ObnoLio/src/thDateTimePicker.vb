@@ -113,7 +113,8 @@ Public Class thDateTimePicker
     ''' <summary>
     ''' Whatever the input order or era, this returns day/month/year with a Gregorian year and no
     ''' leading zeros, or Nothing when the text does not fit CalendarFormat. With dd/MM/yyyy,
-    ''' "05/03/2567" gives "5/3/2024".
+    ''' "05/03/2567" gives "5/3/2024". The setter takes the same day-first text and writes it into
+    ''' the box in CalendarFormat order.
     ''' </summary>
     Public Property Value() As String
         Get
@@ -156,9 +157,9 @@ Public Class thDateTimePicker
                                 Return Nothing
                             End If
                         Case "yyyy/MM/dd"
-                            If CInt(strArr(0)) > 2500 Then
-                                If CInt(strArr(1)) >= 1 And CInt(strArr(1)) <= 12 Then
-                                    If CInt(strArr(2)) >= 1 And CInt(strArr(2)) <= 31 Then
+                            If CInt(strArr(1)) >= 1 And CInt(strArr(1)) <= 12 Then
+                                If CInt(strArr(2)) >= 1 And CInt(strArr(2)) <= 31 Then
+                                    If CInt(strArr(0)) > 2500 Then
                                         Return CStr(CInt(strArr(2))) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0) - 543))
                                     Else
                                         Return CStr(CInt(strArr(2))) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0)))
@@ -183,7 +184,7 @@ Public Class thDateTimePicker
             If Len(value) >= 8 And Len(value) <= 10 Then
                 Dim strArr() As String
                 strArr = Split(value, "/", 3)
-                If IsNumeric(strArr(0)) And IsNumeric(strArr(1)) And IsNumeric(strArr(2)) Then
+                If UBound(strArr) = 2 AndAlso IsNumeric(strArr(0)) And IsNumeric(strArr(1)) And IsNumeric(strArr(2)) Then
                     Select Case Cal_Format
                         Case "dd/MM/yyyy"
                             If CInt(strArr(0)) >= 1 And CInt(strArr(0)) <= 31 Then
@@ -211,8 +212,8 @@ Public Class thDateTimePicker
                                 MaskedTextBox1.Text = ""
                             End If
                         Case "MM/dd/yyyy"
-                            If CInt(strArr(0)) >= 1 And CInt(strArr(0)) <= 12 Then
-                                If CInt(strArr(1)) >= 1 And CInt(strArr(1)) <= 31 Then
+                            If CInt(strArr(0)) >= 1 And CInt(strArr(0)) <= 31 Then
+                                If CInt(strArr(1)) >= 1 And CInt(strArr(1)) <= 12 Then
                                     If CInt(strArr(2)) > 2500 Then
                                         If Cal_Year = "th" Then
                                             MaskedTextBox1.Text = CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0))) & "/" & CStr(CInt(strArr(2)))
@@ -233,17 +234,17 @@ Public Class thDateTimePicker
                                 MaskedTextBox1.Text = ""
                             End If
                         Case "yyyy/MM/dd"
-                            If CInt(strArr(0)) > 2500 Then
+                            If CInt(strArr(0)) >= 1 And CInt(strArr(0)) <= 31 Then
                                 If CInt(strArr(1)) >= 1 And CInt(strArr(1)) <= 12 Then
-                                    If CInt(strArr(2)) >= 1 And CInt(strArr(2)) <= 31 Then
+                                    If CInt(strArr(2)) > 2500 Then
                                         If Cal_Year = "th" Then
                                             MaskedTextBox1.Text = CStr(CInt(strArr(2))) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0)))
                                         Else
-                                            MaskedTextBox1.Text = CStr(CInt(strArr(2))) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0) - 543))
+                                            MaskedTextBox1.Text = CStr(CInt(strArr(2) - 543)) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0)))
                                         End If
                                     Else
                                         If Cal_Year = "th" Then
-                                            MaskedTextBox1.Text = CStr(CInt(strArr(2))) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0) + 543))
+                                            MaskedTextBox1.Text = CStr(CInt(strArr(2) + 543)) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0)))
                                         Else
                                             MaskedTextBox1.Text = CStr(CInt(strArr(2))) & "/" & CStr(CInt(strArr(1))) & "/" & CStr(CInt(strArr(0)))
                                         End If
@@ -558,9 +559,16 @@ Public Class thDateTimePicker
                     intYear = e.Start.Year - 543
                 End If
             End If
-            ' This writes day/month/year without leading zeros, for example "5/3/2567". Because
-            ' Text is set, the picker's TextChanged event is raised.
-            MyPicker.Text = e.Start.Day & "/" & e.Start.Month & "/" & intYear
+            ' This writes the date in CalendarFormat order without leading zeros, for example
+            ' "5/3/2567" with dd/MM/yyyy. Because Text is set, the picker's TextChanged event is raised.
+            Select Case Cal_Format
+                Case "MM/dd/yyyy"
+                    MyPicker.Text = e.Start.Month & "/" & e.Start.Day & "/" & intYear
+                Case "yyyy/MM/dd"
+                    MyPicker.Text = intYear & "/" & e.Start.Month & "/" & e.Start.Day
+                Case Else
+                    MyPicker.Text = e.Start.Day & "/" & e.Start.Month & "/" & intYear
+            End Select
             Me.Close()
         End Sub
 
