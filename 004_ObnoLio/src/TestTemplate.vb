@@ -39,9 +39,7 @@ Public Class TestTemplate
                 ' CInt throws OverflowException for files over Integer.MaxValue bytes, so larger files
                 ' cannot be shown.
                 filedata = FReader.ReadBytes(CInt(FileLength))
-                FReader.Close()
             End Using
-            FStream.Close()
         End Using
         Dim TextData As String = ConvertDataType.HexEncoding.GetString(filedata)
         TextBox2.Text = TextData

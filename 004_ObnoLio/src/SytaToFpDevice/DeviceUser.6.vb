@@ -143,6 +143,9 @@ Namespace SytaToFpDevice
                 privGrp = Module_Privilege.PrivDB2Device(Type, Ds.Item("Emp_privilege"))
                 ' The stored password is decrypted, and UPas stays a string.
                 UPas = SytaToCrypt.StringCrypt.RDeCrypt(Ds.Item("Emp_Password"))
+                ' A numeric password is written only when it is above zero, and any other non-empty
+                ' password as it is (the CB and CZ layouts).
+                Dim PasswordWritten As Boolean = UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0)
                 Card = Ds.Item("Emp_CardID")
                 Grp = Ds.Item("Emp_Group")
                 Timez = Ds.Item("Emp_TimeZone")
@@ -215,9 +218,7 @@ Namespace SytaToFpDevice
 
                             Next
 
-                            ' UPas is a string. A numeric password is written only when it is
-                            ' above zero, and any other non-empty password is written as it is.
-                            If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
+                            If PasswordWritten Then
                               Dim ftmprVB As Object = Nothing
                               SB100.SetEnrollData(Imid, UserID, Imid, 10, privGrp, ftmprVB, UPas)
                             End If
@@ -505,7 +506,7 @@ Namespace SytaToFpDevice
                             ' The password and card are filled only when templates are requested.
                             ' Without Pic, the USB record carries an empty password and a card
                             ' value of 0.
-                            If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
+                            If PasswordWritten Then
                               Passwd = UPas
                             End If
 
@@ -685,7 +686,7 @@ Namespace SytaToFpDevice
 
                             Next
 
-                            If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
+                            If PasswordWritten Then
                               Passwd = UPas
                             End If
 
@@ -854,7 +855,7 @@ Namespace SytaToFpDevice
 
                               Next
 
-                              If UPas <> "" AndAlso (Not IsNumeric(UPas) OrElse UPas > 0) Then
+                              If PasswordWritten Then
                                 Passwd = UPas
                               End If
 

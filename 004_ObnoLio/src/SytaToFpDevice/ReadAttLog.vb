@@ -1088,10 +1088,8 @@ Module ReadAttLog
         NowReadDevice += 1
         CheckReadAtt(NowReadDevice, DGV2Read, ResultFlag)
         If ResultFlag = False Then
-            FormReadAttLog.CaptionLoadAtt.Text = LangText("Download successfully") & " (" & FormReadAttLog.dgvAttLog.RowCount & ")"
-            If ReadErrorText <> "" Then
-                FormReadAttLog.CaptionLoadAtt.Text = ReadErrorText & " (" & FormReadAttLog.dgvAttLog.RowCount & ")"
-            End If
+            ' A device's error, if any, takes the place of the success text.
+            FormReadAttLog.CaptionLoadAtt.Text = If(ReadErrorText <> "", ReadErrorText, LangText("Download successfully")) & " (" & FormReadAttLog.dgvAttLog.RowCount & ")"
 
             ' Maximum goes back to 100 before Value is reset to 0, leaving the bar valid for the
             ' next run.

@@ -785,8 +785,8 @@ Module ReadAttLogAuto
     ''' this event fires, so the same worker can be started again from here.
     ''' </summary>
     Private Sub bwReadAttLog_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwReadAttLog.RunWorkerCompleted
-        ' An exception is shown, and the timer worker restarted and FormAutoConnect closed as after
-        ' a finished run.
+        ' An exception is shown; the timer worker is restarted and FormAutoConnect closed after it
+        ' too.
         Try
             NowReadDevice = NowReadDevice + 1
             CheckReadAtt(NowReadDevice, Table2Read, ResultFlag)
@@ -945,22 +945,20 @@ Module ReadAttLogAuto
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
-
-                '================================ END EXPORT =================
-                If Not My.Forms.FormMain.bgWTimer.IsBusy = True Then
-                    ' RunWorkerAsync throws on a busy BackgroundWorker, so the timer worker is
-                    ' started only when it is idle.
-                    My.Forms.FormMain.bgWTimer.RunWorkerAsync()
-                End If
-                My.Forms.FormAutoConnect.Close()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        End Try
+
+        '================================ END EXPORT =================
+        If ResultFlag = False Then
             If Not My.Forms.FormMain.bgWTimer.IsBusy = True Then
+                ' RunWorkerAsync throws on a busy BackgroundWorker, so the timer worker is
+                ' started only when it is idle.
                 My.Forms.FormMain.bgWTimer.RunWorkerAsync()
             End If
             My.Forms.FormAutoConnect.Close()
-        End Try
+        End If
     End Sub
 
     Sub CancelSync()
