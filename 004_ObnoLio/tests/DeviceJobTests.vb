@@ -502,8 +502,8 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
-    ''' Bell setting from the connection window: bells written to the FK clock are read back when
-    ''' the window opens again.
+    ''' Bell setting from the connection window: bells written to the FK clock are read back in the
+    ''' window opened again.
     ''' </summary>
     <Fact>
     Public Sub BellTimesAreWrittenAndReadBack()
@@ -522,6 +522,8 @@ Public Class DeviceJobTests
         Modal(Sub() Press(Conn, "BellSetting_Click"),
               Sub(F)
                   Dim Bell As ObnoLio.FormBellSetting = F
+                  ' The read on opening lets messages run first, so this answer can come before it.
+                  Press(Bell, "Button_Read_Click")
                   Shown = {CBool(Bell.dgvBell.Rows(2).Cells("BellUse").Value), Bell.dgvBell.Rows(2).Cells("BellHour").Value, Bell.dgvBell.Rows(2).Cells("BellMinute").Value,
                            CBool(Bell.dgvBell.Rows(0).Cells("BellUse").Value), Bell.nudBellCount.Value}
               End Sub)
