@@ -174,9 +174,7 @@ Public Class DeviceJobTests
         For Each SN As String In {"1", "2"}
             Assert.True(QueryDeviceConnection.AddNew(SN, "USB " & SN, 2, Folder, "4370", "115200", "0", "USB Drive(9Code)"))
         Next
-        Dim Conn As ObnoLio.FormDeviceConnection = Opened(Of ObnoLio.FormDeviceConnection)(Main, "Menu2_DeviceConnect_Click")
-        Conn.dgvDevice.SelectAll()
-        Press(Conn, "TSB_Connect_Click")
+        Dim Conn As ObnoLio.FormDeviceConnection = Connected()
         Modal(Sub() Press(Conn, "TSB_DownloadAtt_Click"),
               Sub(F)
                   If Not TypeOf F Is ObnoLio.FormReadAttLog Then Exit Sub
