@@ -7,7 +7,7 @@ Module DeviceFunction
     'Get the Device Ver
     Function GetDiviceVer(ByVal deviceID As Integer) As String
         Dim selDB As DataTable = Nothing
-        Dim err As Boolean
+        Dim NoRows As Boolean
         Dim DeviceVer As String = ""
 
         Try
@@ -16,7 +16,7 @@ Module DeviceFunction
             selSql.Append("on Device_Connection.Device_Series=Device_Series.Device_id")
 
             ' Loads every connection joined to its series, ordered by serial number.
-            GetTable("*", selSql.ToString, "ORDER By Device_Connection.Device_SN ASC", selDB, err)
+            GetTable("*", selSql.ToString, "ORDER By Device_Connection.Device_SN ASC", selDB, NoRows)
 
             For Each drDB As DataRow In selDB.Rows
                 ' The first row whose Device_Connection.Device_ID matches is used.
@@ -36,14 +36,14 @@ Module DeviceFunction
     Function GetDiviceSN(ByVal deviceID As Integer) As Integer
         Dim deviceSN As Integer = 0
         Dim selDB As DataTable = Nothing
-        Dim err As Boolean
+        Dim NoRows As Boolean
 
         Try
             Dim selSql As New StringBuilder
             selSql.Append("Device_Connection inner join Device_Series ")
             selSql.Append("on Device_Connection.Device_Series=Device_Series.Device_id")
 
-            GetTable("*", selSql.ToString, "ORDER By Device_Connection.Device_SN ASC", selDB, err)
+            GetTable("*", selSql.ToString, "ORDER By Device_Connection.Device_SN ASC", selDB, NoRows)
 
             For Each drDB As DataRow In selDB.Rows
                 If deviceID = CInt(drDB("Device_Connection.Device_ID")) Then

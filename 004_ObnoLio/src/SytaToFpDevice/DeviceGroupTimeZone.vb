@@ -294,8 +294,8 @@ Module DeviceGroupTimeZone
                             Dim indexUser As Integer = 0
                             Dim index As Integer = 0
                             Dim bUserNo(1) As Byte
-                            Dim strName_(7) As Char
-                            Dim strName(4) As Char
+                            Dim NameChars(7) As Char
+                            Dim PwdChars(4) As Char
                             Dim bwUser1(4) As Byte
                             Dim straTimeGroup(1) As Byte
                             Dim bEnrollNumber(3) As Byte
@@ -305,7 +305,6 @@ Module DeviceGroupTimeZone
                             Dim id1 As Integer = 0
                             Dim id2 As Integer = 0
                             Dim iTemp As Integer = 0
-                            Dim Imagr As Integer = 0
                             Dim ITotalCount As Integer = 0
                             Dim temLen As Integer = 0
                             Dim iMachineNo As Integer = ConID
@@ -334,11 +333,8 @@ Module DeviceGroupTimeZone
                                 index = byIdxTemp - 1
                                 ReDim Preserve bwUserTemp(index)
 
-                                Dim iPrivilegeUser As Integer = iprivilege
-                                Dim strEnrollNumber As String = Mid(SName, 1, 8)
+                                Dim strShortName As String = Mid(SName, 1, 8)
                                 Dim strPassWord As String = Mid(EPassword, 1, 5)
-                                Dim iCardNo_ As Integer = iCardNo
-                                Dim iFaceGroup_ As Integer = igroup
                                 ' Colons are removed and the digits read as one number, e.g.
                                 ' "1:2:3" becomes 123. A part with two digits merges into its
                                 ' neighbours, so "1:12:3" gives 1123. The download splits the
@@ -369,34 +365,34 @@ Module DeviceGroupTimeZone
                                 bwUserTemp(indexUser + 1) = bUserNo(1)
                                 ' Convert.ToByte throws for a privilege above 255, ending this
                                 ' device's upload through the outer Catch.
-                                bwUserTemp(indexUser + 2) = Convert.ToByte(iPrivilegeUser)
+                                bwUserTemp(indexUser + 2) = Convert.ToByte(iprivilege)
                                 For i = 0 To 4
                                     ' Bytes 3–7 take the first five characters of the decrypted
                                     ' password. Past the end of a shorter string Mid returns "",
                                     ' which converts to ChrW(0), so short values are padded with
                                     ' zero bytes.
-                                    strName(i) = Mid(strPassWord, i + 1, 1)
-                                    If strName(i) = ChrW(0) Then
+                                    PwdChars(i) = Mid(strPassWord, i + 1, 1)
+                                    If PwdChars(i) = ChrW(0) Then
                                         bwUserTemp(indexUser + i + 3) = Convert.ToByte(0, 10) '3 for header length,0 for name start index
                                     Else
                                         ' Convert.ToByte on a Char above U+00FF throws
                                         ' OverflowException, which ends this device's upload
                                         ' through the outer Catch. Only single-byte characters fit
                                         ' this field.
-                                        bwUserTemp(indexUser + i + 3) = Convert.ToByte(strName(i))
+                                        bwUserTemp(indexUser + i + 3) = Convert.ToByte(PwdChars(i))
                                     End If
                                 Next
                                 ' Bytes 8–15 take the first eight characters of Emp_ShowName held
-                                ' in strEnrollNumber, zero-padded the same way as the password.
+                                ' in strShortName, zero-padded the same way as the password.
                                 For i1 = 0 To 7
-                                    strName_(i1) = Mid(strEnrollNumber, i1 + 1, 1)
-                                    If strName_(i1) = ChrW(0) Then
+                                    NameChars(i1) = Mid(strShortName, i1 + 1, 1)
+                                    If NameChars(i1) = ChrW(0) Then
                                         bwUserTemp(indexUser + i1 + 8) = Convert.ToByte(0, 10) '8 for header length+name length ,0 for name start index
                                     Else
-                                        bwUserTemp(indexUser + i1 + 8) = Convert.ToByte(strName_(i1)) '8 for header length+name length ,0 for name start index
+                                        bwUserTemp(indexUser + i1 + 8) = Convert.ToByte(NameChars(i1)) '8 for header length+name length ,0 for name start index
                                     End If
                                 Next
-                                bwUser1 = BitConverter.GetBytes(iCardNo_)
+                                bwUser1 = BitConverter.GetBytes(iCardNo)
                                 ' GetBytes returns four bytes, so growing the array to five leaves
                                 ' bwUser1(4) at zero. Byte 20 of the record is always 0 and the
                                 ' card number sits little-endian in bytes 16–19.
@@ -406,7 +402,7 @@ Module DeviceGroupTimeZone
                                 bwUserTemp(indexUser + 18) = bwUser1(2)
                                 bwUserTemp(indexUser + 19) = bwUser1(3)
                                 bwUserTemp(indexUser + 20) = bwUser1(4)
-                                bwUserTemp(indexUser + 21) = Convert.ToByte(iFaceGroup_)
+                                bwUserTemp(indexUser + 21) = Convert.ToByte(igroup)
 
                                 straTimeGroup = BitConverter.GetBytes(iTimeGroup_)
                                 ' Only the low two bytes are kept, so 123 is written as 0x7B 0x00
@@ -456,15 +452,14 @@ Module DeviceGroupTimeZone
                                             ' for Convert.ToByte, which limits the id to 65535.
                                             id2 = id1 Mod 256
                                             iTemp = id1 \ 256
-                                            ' The backup number goes into one header byte, so it
-                                            ' must be 0–255.
-                                            Imagr = iBackupNo
                                             ITotalCount = 1
                                             bwTemplateTemp(bIdxTmp) = Convert.ToByte(Imod)
                                             bwTemplateTemp(bIdxTmp + 1) = Convert.ToByte(ida)
                                             bwTemplateTemp(bIdxTmp + 2) = Convert.ToByte(id2)
                                             bwTemplateTemp(bIdxTmp + 3) = Convert.ToByte(iTemp)
-                                            bwTemplateTemp(bIdxTmp + 4) = Convert.ToByte(Imagr)
+                                            ' The backup number goes into one header byte, so it
+                                            ' must be 0–255.
+                                            bwTemplateTemp(bIdxTmp + 4) = Convert.ToByte(iBackupNo)
                                             ' The template count byte is always 1 per entry.
                                             bwTemplateTemp(bIdxTmp + 5) = Convert.ToByte(ITotalCount)
                                             For j = 0 To ienght - 1
@@ -533,7 +528,6 @@ Module DeviceGroupTimeZone
                                 StrTzEnabled.Append(FK_Int2Hex_4Byte(DrTz("TZ_Friday")))
                                 StrTzEnabled.Append(" ")
                                 StrTzEnabled.Append(FK_Int2Hex_4Byte(DrTz("TZ_Saturday")))
-                                Dim str1 As String = StrTzEnabled.ToString
                                 FkAxControl.SetPassTimeWithString(CInt(DrTz("Tz_ID")), StrTzEnabled.ToString)
                                 SetUtzNowValue = SetUtzNowValue + 1
                                 bwSetGTZ.ReportProgress(SetUtzNowValue)
@@ -577,8 +571,8 @@ Module DeviceGroupTimeZone
                                 End If
                             Next
                             Dim s As String = StrBld.ToString
-                            Dim ss As Integer = FkAxControl.SetGroupMatchWithString(StrBld.ToString)
-                            If ss > 0 Then
+                            Dim GroupMatchResult As Integer = FkAxControl.SetGroupMatchWithString(StrBld.ToString)
+                            If GroupMatchResult > 0 Then
                                 s = ""
                             Else
                                 s = ""
@@ -623,11 +617,11 @@ Module DeviceGroupTimeZone
         ' reject.
         If e.ProgressPercentage > SetUtzMaxValue Then
             FormSetUserTzGz.PgStatus.Value = SetUtzMaxValue
-            FormSetUserTzGz.LblStatusSuffix.Text = CInt(100).ToString("##0.##") + "%"
+            FormSetUserTzGz.LblStatusSuffix.Text = (100).ToString("##0.##") + "%"
         Else
             FormSetUserTzGz.PgStatus.Value = e.ProgressPercentage
             ' For example, step 4 of 16 shows "25%".
-            FormSetUserTzGz.LblStatusSuffix.Text = ((CInt(e.ProgressPercentage) / SetUtzMaxValue) * 100).ToString("##0.##") + "%"
+            FormSetUserTzGz.LblStatusSuffix.Text = ((e.ProgressPercentage / SetUtzMaxValue) * 100).ToString("##0.##") + "%"
         End If
     End Sub
 
@@ -803,7 +797,7 @@ Module DeviceGroupTimeZone
                                     CombineRow(1) = stUnlockGroupsArr(ga)
                                     WgDtCombine.Rows.Add(CombineRow)
                                 Next
-                                Dim StrUserID As String = Nothing
+                                Dim StrUserTz As String = Nothing
                                 Dim strName As String = Nothing
                                 Dim strPassword As String = Nothing
                                 Dim iUserId As Integer
@@ -814,20 +808,20 @@ Module DeviceGroupTimeZone
                                     While CzAxControl.GetAllUserInfo(ConID, iUserId, strName, strPassword, iPrivilage, bEnabled)
                                         CzAxControl.GetUserInfo(ConID, iUserId, strName, strPassword, iPrivilage, bEnabled)
                                         CzAxControl.GetUserGroup(ConID, iUserId, iUserGroup)
-                                        CzAxControl.GetUserTZStr(ConID, iUserId, StrUserID)
+                                        CzAxControl.GetUserTZStr(ConID, iUserId, StrUserTz)
                                         ' The device string is expected to split into at least
                                         ' three parts. Empty parts become "0", so "1::" is stored
                                         ' as "1:0:0".
-                                        Dim StrUserIDArr() As String = StrUserID.Split(":")
-                                        For ua = 0 To StrUserIDArr.Length - 1
-                                            If StrUserIDArr(ua) = "" Or StrUserIDArr(ua) = Nothing Then
-                                                StrUserIDArr(ua) = "0"
+                                        Dim StrUserTzArr() As String = StrUserTz.Split(":")
+                                        For ua = 0 To StrUserTzArr.Length - 1
+                                            If StrUserTzArr(ua) = "" Or StrUserTzArr(ua) = Nothing Then
+                                                StrUserTzArr(ua) = "0"
                                             End If
                                         Next
                                         Dim GZTZUserr(2) As Object
                                         GZTZUserr(0) = iUserId
                                         GZTZUserr(1) = iUserGroup
-                                        GZTZUserr(2) = StrUserIDArr(0) + ":" + StrUserIDArr(1) + ":" + StrUserIDArr(2)
+                                        GZTZUserr(2) = StrUserTzArr(0) + ":" + StrUserTzArr(1) + ":" + StrUserTzArr(2)
                                         WgDtUserGZTZ.Rows.Add(GZTZUserr)
                                         GetUtzNowValue = GetUtzNowValue + 1
                                         bwGetGTZ.ReportProgress(GetUtzNowValue)
@@ -863,8 +857,8 @@ Module DeviceGroupTimeZone
                                     ' The file must be a whole number of 28-byte records.
                                     ' Otherwise no user rows are added and the user table stays
                                     ' empty.
-                                    Dim MokFour As Integer = FileReadLength Mod 28
-                                    If MokFour = 0 Then
+                                    Dim RecordRemainder As Integer = FileReadLength Mod 28
+                                    If RecordRemainder = 0 Then
                                         iMemMax = FileReadLength / 28
                                         GetUtzMaxValue = iMemMax
                                         GetUtzNowValue = 0
@@ -998,42 +992,42 @@ Module DeviceGroupTimeZone
                             Next
 
                             Dim StrUserID As String = Nothing
-                            Dim WStrUserID As String = Nothing
-                            Dim StrUserIDArr(9) As String
-                            WStrUserID = Space(256)
-                            FkAxControl.GetGroupMatchWithString(WStrUserID)
-                            Dim arrGroupMatch() As String = WStrUserID.Split(" ")
+                            Dim WStrGroupMatch As String = Nothing
+                            Dim StrCombineArr(9) As String
+                            WStrGroupMatch = Space(256)
+                            FkAxControl.GetGroupMatchWithString(WStrGroupMatch)
+                            Dim arrGroupMatch() As String = WStrGroupMatch.Split(" ")
                             ' Twenty hex tokens form ten 16-bit values, low byte first. For
                             ' example, "0C 00" gives 12, which the padding below turns into
                             ' "12000".
-                            StrUserIDArr(0) = Convert.ToInt32(arrGroupMatch(0), 16) + 256 * Convert.ToInt32(arrGroupMatch(1), 16)
-                            StrUserIDArr(1) = Convert.ToInt32(arrGroupMatch(2), 16) + 256 * Convert.ToInt32(arrGroupMatch(3), 16)
-                            StrUserIDArr(2) = Convert.ToInt32(arrGroupMatch(4), 16) + 256 * Convert.ToInt32(arrGroupMatch(5), 16)
-                            StrUserIDArr(3) = Convert.ToInt32(arrGroupMatch(6), 16) + 256 * Convert.ToInt32(arrGroupMatch(7), 16)
-                            StrUserIDArr(4) = Convert.ToInt32(arrGroupMatch(8), 16) + 256 * Convert.ToInt32(arrGroupMatch(9), 16)
-                            StrUserIDArr(5) = Convert.ToInt32(arrGroupMatch(10), 16) + 256 * Convert.ToInt32(arrGroupMatch(11), 16)
-                            StrUserIDArr(6) = Convert.ToInt32(arrGroupMatch(12), 16) + 256 * Convert.ToInt32(arrGroupMatch(13), 16)
-                            StrUserIDArr(7) = Convert.ToInt32(arrGroupMatch(14), 16) + 256 * Convert.ToInt32(arrGroupMatch(15), 16)
-                            StrUserIDArr(8) = Convert.ToInt32(arrGroupMatch(16), 16) + 256 * Convert.ToInt32(arrGroupMatch(17), 16)
-                            StrUserIDArr(9) = Convert.ToInt32(arrGroupMatch(18), 16) + 256 * Convert.ToInt32(arrGroupMatch(19), 16)
+                            StrCombineArr(0) = Convert.ToInt32(arrGroupMatch(0), 16) + 256 * Convert.ToInt32(arrGroupMatch(1), 16)
+                            StrCombineArr(1) = Convert.ToInt32(arrGroupMatch(2), 16) + 256 * Convert.ToInt32(arrGroupMatch(3), 16)
+                            StrCombineArr(2) = Convert.ToInt32(arrGroupMatch(4), 16) + 256 * Convert.ToInt32(arrGroupMatch(5), 16)
+                            StrCombineArr(3) = Convert.ToInt32(arrGroupMatch(6), 16) + 256 * Convert.ToInt32(arrGroupMatch(7), 16)
+                            StrCombineArr(4) = Convert.ToInt32(arrGroupMatch(8), 16) + 256 * Convert.ToInt32(arrGroupMatch(9), 16)
+                            StrCombineArr(5) = Convert.ToInt32(arrGroupMatch(10), 16) + 256 * Convert.ToInt32(arrGroupMatch(11), 16)
+                            StrCombineArr(6) = Convert.ToInt32(arrGroupMatch(12), 16) + 256 * Convert.ToInt32(arrGroupMatch(13), 16)
+                            StrCombineArr(7) = Convert.ToInt32(arrGroupMatch(14), 16) + 256 * Convert.ToInt32(arrGroupMatch(15), 16)
+                            StrCombineArr(8) = Convert.ToInt32(arrGroupMatch(16), 16) + 256 * Convert.ToInt32(arrGroupMatch(17), 16)
+                            StrCombineArr(9) = Convert.ToInt32(arrGroupMatch(18), 16) + 256 * Convert.ToInt32(arrGroupMatch(19), 16)
                             ' These entries are numbers converted to text, so they are never empty
                             ' and only the padding branch applies.
-                            For ga = 0 To StrUserIDArr.Length - 1
-                                If StrUserIDArr(ga) = "" Or StrUserIDArr(ga) = Nothing Then
-                                    StrUserIDArr(ga) = "00000"
+                            For ga = 0 To StrCombineArr.Length - 1
+                                If StrCombineArr(ga) = "" Or StrCombineArr(ga) = Nothing Then
+                                    StrCombineArr(ga) = "00000"
                                 Else
-                                    Dim NullCharLength As Integer = 5 - StrUserIDArr(ga).Length
+                                    Dim NullCharLength As Integer = 5 - StrCombineArr(ga).Length
                                     For charIndex = 1 To NullCharLength
-                                        StrUserIDArr(ga) = StrUserIDArr(ga) + "0"
+                                        StrCombineArr(ga) = StrCombineArr(ga) + "0"
                                     Next
                                 End If
                                 GetUtzNowValue = GetUtzNowValue + 1
                                 bwGetGTZ.ReportProgress(GetUtzNowValue)
                             Next
-                            For Inputdata = 0 To StrUserIDArr.Length - 1
+                            For Inputdata = 0 To StrCombineArr.Length - 1
                                 Dim CombineRow(1) As Object
                                 CombineRow(0) = Inputdata + 1
-                                CombineRow(1) = StrUserIDArr(Inputdata)
+                                CombineRow(1) = StrCombineArr(Inputdata)
                                 WgDtCombine.Rows.Add(CombineRow)
                             Next
 
@@ -1128,10 +1122,10 @@ Module DeviceGroupTimeZone
         ' Overshoot is clamped so Value never goes above Maximum.
         If e.ProgressPercentage > GetUtzMaxValue Then
             FormGetUserTzGz.PgStatus.Value = GetUtzMaxValue
-            FormGetUserTzGz.LblStatusSuffix.Text = CInt(100).ToString("##0.##") + "%"
+            FormGetUserTzGz.LblStatusSuffix.Text = (100).ToString("##0.##") + "%"
         Else
             FormGetUserTzGz.PgStatus.Value = e.ProgressPercentage
-            FormGetUserTzGz.LblStatusSuffix.Text = ((CInt(e.ProgressPercentage) / GetUtzMaxValue) * 100).ToString("##0.##") + "%"
+            FormGetUserTzGz.LblStatusSuffix.Text = ((e.ProgressPercentage / GetUtzMaxValue) * 100).ToString("##0.##") + "%"
         End If
     End Sub
 

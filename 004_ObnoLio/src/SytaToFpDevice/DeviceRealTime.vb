@@ -317,14 +317,13 @@ NextStep:
         On_VerifyMode = iVerifyMethod
         On_DeviceName = ""
         Dim TmpDate As String = DateSerial(iYear, iMonth, iDay).ToShortDateString
-        Dim TmpSpace As String = " "
         ' Seconds are discarded here, so a punch at 08:05:42 becomes 08:05. The duplicate check
         ' against InOutTable depends on this minute-level value.
         Dim TmpTime As Date = TimeSerial(iHour, iMinute, 0)
         ' The date and time are written out in the current culture's short formats and then
         ' converted back to Date implicitly. The round trip only works if those formats parse back
         ' in the same culture.
-        Dim strInOutDate As Date = TmpDate & TmpSpace & TmpTime.ToShortTimeString
+        Dim strInOutDate As Date = TmpDate & " " & TmpTime.ToShortTimeString
 
         ' Export runs for every punch, before and apart from the page check.
         If Var_AttTransactionExport = "Yes" Then
@@ -897,16 +896,16 @@ NextStep:
                                     ' here: 30 for TFT, 8 otherwise. Otherwise the call throws and
                                     ' only EnableDevice(True) runs.
                                     Dim arrByUserName As Integer() = ANSIEncoding.getAscArr(EnrollName, 30)
-                                    axCZ.SSR_SetUserInfo(DeviceSN, EnrollNo, CStr(ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
+                                    axCZ.SSR_SetUserInfo(DeviceSN, EnrollNo, ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
                                                                                      ChrW(arrByUserName(5)) & ChrW(arrByUserName(6)) & ChrW(arrByUserName(7)) & ChrW(arrByUserName(8)) & ChrW(arrByUserName(9)) & _
                                                                                      ChrW(arrByUserName(10)) & ChrW(arrByUserName(11)) & ChrW(arrByUserName(12)) & ChrW(arrByUserName(13)) & ChrW(arrByUserName(14)) & _
                                                                                      ChrW(arrByUserName(15)) & ChrW(arrByUserName(16)) & ChrW(arrByUserName(17)) & ChrW(arrByUserName(18)) & ChrW(arrByUserName(19)) & _
                                                                                      ChrW(arrByUserName(20)) & ChrW(arrByUserName(21)) & ChrW(arrByUserName(22)) & ChrW(arrByUserName(23)) & ChrW(arrByUserName(24)) & _
-                                                                                     ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29))), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
+                                                                                     ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29)), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
                                 Else
                                     Dim arrByUserNameSmall As Integer() = ANSIEncoding.getAscArr(EnrollName, 8)
-                                    axCZ.SetUserInfo(DeviceSN, EnrollNo, CStr(ChrW(arrByUserNameSmall(0)) & ChrW(arrByUserNameSmall(1)) & ChrW(arrByUserNameSmall(2)) & ChrW(arrByUserNameSmall(3)) & ChrW(arrByUserNameSmall(4)) & _
-                                                                             ChrW(arrByUserNameSmall(5)) & ChrW(arrByUserNameSmall(6)) & ChrW(arrByUserNameSmall(7))), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
+                                    axCZ.SetUserInfo(DeviceSN, EnrollNo, ChrW(arrByUserNameSmall(0)) & ChrW(arrByUserNameSmall(1)) & ChrW(arrByUserNameSmall(2)) & ChrW(arrByUserNameSmall(3)) & ChrW(arrByUserNameSmall(4)) & _
+                                                                             ChrW(arrByUserNameSmall(5)) & ChrW(arrByUserNameSmall(6)) & ChrW(arrByUserNameSmall(7)), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
                                 End If
 
                                 ' RefreshData runs before the device is re-enabled, so the
@@ -988,16 +987,16 @@ NextStep:
 
                                 If axCZ.IsTFTMachine(DeviceSN) Then
                                     Dim arrByUserName As Integer() = ANSIEncoding.getAscArr(EnrollName, 30)
-                                    axCZ.SSR_SetUserInfo(DeviceSN, EnrollNo, CStr(ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
+                                    axCZ.SSR_SetUserInfo(DeviceSN, EnrollNo, ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
                                                                                      ChrW(arrByUserName(5)) & ChrW(arrByUserName(6)) & ChrW(arrByUserName(7)) & ChrW(arrByUserName(8)) & ChrW(arrByUserName(9)) & _
                                                                                      ChrW(arrByUserName(10)) & ChrW(arrByUserName(11)) & ChrW(arrByUserName(12)) & ChrW(arrByUserName(13)) & ChrW(arrByUserName(14)) & _
                                                                                      ChrW(arrByUserName(15)) & ChrW(arrByUserName(16)) & ChrW(arrByUserName(17)) & ChrW(arrByUserName(18)) & ChrW(arrByUserName(19)) & _
                                                                                      ChrW(arrByUserName(20)) & ChrW(arrByUserName(21)) & ChrW(arrByUserName(22)) & ChrW(arrByUserName(23)) & ChrW(arrByUserName(24)) & _
-                                                                                     ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29))), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
+                                                                                     ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29)), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
                                 Else
                                     Dim arrByUserNameSmall As Integer() = ANSIEncoding.getAscArr(EnrollName, 8)
-                                    axCZ.SetUserInfo(DeviceSN, EnrollNo, CStr(ChrW(arrByUserNameSmall(0)) & ChrW(arrByUserNameSmall(1)) & ChrW(arrByUserNameSmall(2)) & ChrW(arrByUserNameSmall(3)) & ChrW(arrByUserNameSmall(4)) & _
-                                                                             ChrW(arrByUserNameSmall(5)) & ChrW(arrByUserNameSmall(6)) & ChrW(arrByUserNameSmall(7))), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
+                                    axCZ.SetUserInfo(DeviceSN, EnrollNo, ChrW(arrByUserNameSmall(0)) & ChrW(arrByUserNameSmall(1)) & ChrW(arrByUserNameSmall(2)) & ChrW(arrByUserNameSmall(3)) & ChrW(arrByUserNameSmall(4)) & _
+                                                                             ChrW(arrByUserNameSmall(5)) & ChrW(arrByUserNameSmall(6)) & ChrW(arrByUserNameSmall(7)), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
                                 End If
                                 axCZ.RefreshData(DeviceSN)
                                 axCZ.EnableDevice(DeviceSN, True)
@@ -1075,16 +1074,16 @@ NextStep:
 
                                 If axCZ.IsTFTMachine(DeviceSN) Then
                                     Dim arrByUserName As Integer() = ANSIEncoding.getAscArr(EnrollName, 30)
-                                    axCZ.SSR_SetUserInfo(DeviceSN, EnrollNo, CStr(ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
+                                    axCZ.SSR_SetUserInfo(DeviceSN, EnrollNo, ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
                                                                                      ChrW(arrByUserName(5)) & ChrW(arrByUserName(6)) & ChrW(arrByUserName(7)) & ChrW(arrByUserName(8)) & ChrW(arrByUserName(9)) & _
                                                                                      ChrW(arrByUserName(10)) & ChrW(arrByUserName(11)) & ChrW(arrByUserName(12)) & ChrW(arrByUserName(13)) & ChrW(arrByUserName(14)) & _
                                                                                      ChrW(arrByUserName(15)) & ChrW(arrByUserName(16)) & ChrW(arrByUserName(17)) & ChrW(arrByUserName(18)) & ChrW(arrByUserName(19)) & _
                                                                                      ChrW(arrByUserName(20)) & ChrW(arrByUserName(21)) & ChrW(arrByUserName(22)) & ChrW(arrByUserName(23)) & ChrW(arrByUserName(24)) & _
-                                                                                     ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29))), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
+                                                                                     ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29)), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
                                 Else
                                     Dim arrByUserNameSmall As Integer() = ANSIEncoding.getAscArr(EnrollName, 8)
-                                    axCZ.SetUserInfo(DeviceSN, EnrollNo, CStr(ChrW(arrByUserNameSmall(0)) & ChrW(arrByUserNameSmall(1)) & ChrW(arrByUserNameSmall(2)) & ChrW(arrByUserNameSmall(3)) & ChrW(arrByUserNameSmall(4)) & _
-                                                                             ChrW(arrByUserNameSmall(5)) & ChrW(arrByUserNameSmall(6)) & ChrW(arrByUserNameSmall(7))), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
+                                    axCZ.SetUserInfo(DeviceSN, EnrollNo, ChrW(arrByUserNameSmall(0)) & ChrW(arrByUserNameSmall(1)) & ChrW(arrByUserNameSmall(2)) & ChrW(arrByUserNameSmall(3)) & ChrW(arrByUserNameSmall(4)) & _
+                                                                             ChrW(arrByUserNameSmall(5)) & ChrW(arrByUserNameSmall(6)) & ChrW(arrByUserNameSmall(7)), EnrollPassword, PrivDB2Device(DeviceType, EnrollPrivilege), EnrollEnable)
                                 End If
 
                                 axCZ.RefreshData(DeviceSN)

@@ -117,8 +117,8 @@ Partial Module DeviceUser
                                                 If (Not WinbBioPadFeature) Then Exit For
                                                 Dim dtEmployee As DataTable = Nothing
                                                 Dim objTemplate As Object = Nothing
-                                                Dim ActualImageHeight As Integer = 0
-                                                Dim sImageHeight As Integer = 0
+                                                Dim EnrollPrivilege As Integer = 0
+                                                Dim EnrollPassOrCard As Integer = 0
                                                 Dim iUserEmp_Id As Integer
                                                 ' The whole ALL_Employee table is reloaded for each
                                                 ' imported user so the row written just above is
@@ -137,23 +137,23 @@ Partial Module DeviceUser
                                                 ' idwFingerIndex. Slots below 10 carry a template,
                                                 ' slot 10 the password and slot 11 the card. For
                                                 ' every slot the privilege comes back in
-                                                ' ActualImageHeight and the password or card number
-                                                ' in sImageHeight.
-                                                If (axSB100PC1.GetEnrollData(iMcID, sdwEnrollNumber, iMcID, idwFingerIndex, ActualImageHeight, objTemplate, sImageHeight)) Then
+                                                ' EnrollPrivilege and the password or card number
+                                                ' in EnrollPassOrCard.
+                                                If (axSB100PC1.GetEnrollData(iMcID, sdwEnrollNumber, iMcID, idwFingerIndex, EnrollPrivilege, objTemplate, EnrollPassOrCard)) Then
                                                     Debug.Print(sdwEnrollNumber.ToString & " , " & idwFingerIndex.ToString)
                                                     If idwFingerIndex = 10 Then
-                                                        Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id, sImageHeight)
-                                                        Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, ActualImageHeight))
+                                                        Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id, EnrollPassOrCard)
+                                                        Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, EnrollPrivilege))
                                                     ElseIf idwFingerIndex = 11 Then
-                                                        Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, ActualImageHeight))
-                                                        Call QueryAllEmployee.UpdateEmployeeCardID(iUserEmp_Id, sImageHeight)
+                                                        Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, EnrollPrivilege))
+                                                        Call QueryAllEmployee.UpdateEmployeeCardID(iUserEmp_Id, EnrollPassOrCard)
                                                     ElseIf idwFingerIndex < 10 Then
                                                         ' The template arrives as a COM Object and is
                                                         ' converted to bytes before storage.
                                                         byTemplate = ObjectByteArrayConverter.ObjectToByteArray(objTemplate)
-                                                        Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id, byTemplate, idwFingerIndex, "FpCB", PrivDevice2DB(sDeviceConnectType, ActualImageHeight), 0)
-                                                        Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, ActualImageHeight))
-                                                        Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id, sImageHeight)
+                                                        Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id, byTemplate, idwFingerIndex, "FpCB", PrivDevice2DB(sDeviceConnectType, EnrollPrivilege), 0)
+                                                        Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, EnrollPrivilege))
+                                                        Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id, EnrollPassOrCard)
                                                     End If
                                                 End If
                                                 Exit For
@@ -228,8 +228,8 @@ Partial Module DeviceUser
                                                         Dim dtEmployee As DataTable = Nothing
                                                         Dim byImage(5115) As Byte
                                                         Dim objTemplate As Object = Nothing
-                                                        Dim ActualImageHeight As Integer = 0
-                                                        Dim sImageHeight As Integer = 0
+                                                        Dim EnrollPrivilege As Integer = 0
+                                                        Dim EnrollPassOrCard As Integer = 0
                                                         Dim iUserEmp_Id As Integer
                                                         Dim iCompare As Integer
 
@@ -245,25 +245,25 @@ Partial Module DeviceUser
 
                                                         Dim sTemplate As String = Nothing
                                                         Dim iTmpLength As Integer = 0
-                                                        Dim currentIdCallFrom As Integer = 0
+                                                        Dim iFingerSlot As Integer = 0
                                                         Dim iSplit As Integer = 0
 
                                                         ' Finger slots 0-9 are read in order, and reading
                                                         ' stops at the first slot with no template. A slot
                                                         ' is imported only when every lower slot exists.
-                                                        currentIdCallFrom = 0
-                                                        While (currentIdCallFrom < 10)
-                                                            If axZKFPEngX2.SSR_GetUserTmpStr(iMcID, sdwEnrollNumber, currentIdCallFrom, sTemplate, iTmpLength) Then
+                                                        iFingerSlot = 0
+                                                        While (iFingerSlot < 10)
+                                                            If axZKFPEngX2.SSR_GetUserTmpStr(iMcID, sdwEnrollNumber, iFingerSlot, sTemplate, iTmpLength) Then
                                                                 ' The template arrives as a hex string and is
                                                                 ' decoded to bytes before storage.
                                                                 byTemplate = HexEncoding.GetBytes(sTemplate, iSplit)
                                                                 iTmpLength = HexEncoding.GetByteCount(sTemplate)
                                                                 ReDim Preserve byTemplate(iTmpLength)
-                                                                Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id, byTemplate, currentIdCallFrom, "FpCZ", PrivDevice2DB(sDeviceConnectType, iPrivilege), CStr(sImageHeight))
+                                                                Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id, byTemplate, iFingerSlot, "FpCZ", PrivDevice2DB(sDeviceConnectType, iPrivilege), CStr(EnrollPassOrCard))
                                                             Else
                                                                 Exit While
                                                             End If
-                                                            currentIdCallFrom += 1
+                                                            iFingerSlot += 1
                                                         End While
                                                         ' Privilege and password are written only when the
                                                         ' device reported a password.
@@ -340,8 +340,8 @@ Partial Module DeviceUser
                                                         Dim dtEmployee As DataTable = Nothing
                                                         Dim byImage(5115) As Byte
                                                         Dim objTemplate As Object = Nothing
-                                                        Dim ActualImageHeight As Integer = 0
-                                                        Dim sImageHeight As Integer = 0
+                                                        Dim EnrollPrivilege As Integer = 0
+                                                        Dim EnrollPassOrCard As Integer = 0
                                                         Dim iUserEmp_Id As Integer
                                                         Dim iCompare As Integer
 
@@ -358,23 +358,23 @@ Partial Module DeviceUser
 
                                                         Dim sTemplate As String = Nothing
                                                         Dim iTmpLength As Integer = 0
-                                                        Dim currentIdCallFrom As Integer = 0
+                                                        Dim iFingerSlot As Integer = 0
                                                         Dim iSplit As Integer = 0
 
-                                                        currentIdCallFrom = 0
-                                                        While (currentIdCallFrom < 10)
+                                                        iFingerSlot = 0
+                                                        While (iFingerSlot < 10)
                                                             ' On this path templates come from GetEnrollDataStr,
-                                                            ' and the sImageHeight it returns is stored as the
+                                                            ' and the EnrollPassOrCard it returns is stored as the
                                                             ' template's last argument.
-                                                            If (axZKFPEngX2.GetEnrollDataStr(iMcID, sdwEnrollNumber, iMcID, currentIdCallFrom, ActualImageHeight, sTemplate, sImageHeight)) Then
+                                                            If (axZKFPEngX2.GetEnrollDataStr(iMcID, sdwEnrollNumber, iMcID, iFingerSlot, EnrollPrivilege, sTemplate, EnrollPassOrCard)) Then
                                                                 byTemplate = HexEncoding.GetBytes(sTemplate, iSplit)
                                                                 iTmpLength = HexEncoding.GetByteCount(sTemplate)
                                                                 ReDim Preserve byTemplate(iTmpLength)
-                                                                Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id, byTemplate, currentIdCallFrom, "FpCZ", PrivDevice2DB(sDeviceConnectType, iPrivilege), CStr(sImageHeight))
+                                                                Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id, byTemplate, iFingerSlot, "FpCZ", PrivDevice2DB(sDeviceConnectType, iPrivilege), CStr(EnrollPassOrCard))
                                                             Else
                                                                 Exit While
                                                             End If
-                                                            currentIdCallFrom += 1
+                                                            iFingerSlot += 1
                                                         End While
                                                         If (sPassword1 <> "-1") Then
                                                             Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id, PrivDevice2DB(sDeviceConnectType, iPrivilege))
@@ -467,27 +467,27 @@ Partial Module DeviceUser
                                                         Dim SavePackUserID As Integer = (Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack)) + 256 * Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 1)))
                                                         Dim SavePackPri As Integer = (Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 2)))
 
-                                                        Dim SavePackCardNoByte As New System.Text.StringBuilder()
-                                                        ' Bytes 3-7 are five characters. Despite the
-                                                        ' builder's name, they become the password string
-                                                        ' (DBPassword_1) below, with NUL characters dropped.
-                                                        SavePackCardNoByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 3)))
-                                                        SavePackCardNoByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 4)))
-                                                        SavePackCardNoByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 5)))
-                                                        SavePackCardNoByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 6)))
-                                                        SavePackCardNoByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 7)))
+                                                        Dim SavePackPwdChars As New System.Text.StringBuilder()
+                                                        ' Bytes 3-7 are five characters. They become the
+                                                        ' password string (DBPassword_1) below, with NUL
+                                                        ' characters dropped.
+                                                        SavePackPwdChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 3)))
+                                                        SavePackPwdChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 4)))
+                                                        SavePackPwdChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 5)))
+                                                        SavePackPwdChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 6)))
+                                                        SavePackPwdChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 7)))
 
-                                                        Dim SavePackPWByte As New System.Text.StringBuilder
+                                                        Dim SavePackNameChars As New System.Text.StringBuilder
                                                         ' Bytes 8-15 are eight characters that become the
                                                         ' employee name (DBName_1) below.
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 8)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 9)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 10)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 11)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 12)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 13)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 14)))
-                                                        SavePackPWByte.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 15)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 8)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 9)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 10)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 11)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 12)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 13)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 14)))
+                                                        SavePackNameChars.Append(Convert.ToChar(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 15)))
 
                                                         Dim SavePackCardNoByteHex As New System.Text.StringBuilder() ' Card no.
                                                         ' Bytes 16-20 hold the card number, most significant
@@ -504,10 +504,10 @@ Partial Module DeviceUser
                                                         ' Byte 21 is passed to AddNewEmployee in the
                                                         ' position where the device branches pass the group
                                                         ' ID.
-                                                        Dim SavePackPreviliage As Integer = (Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 21)))
+                                                        Dim SavePackGroup As Integer = (Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 21)))
 
                                                         ' Bytes 22-23 are a 16-bit value, low byte first.
-                                                        Dim SavePackCardGroup As Integer = (Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 22)) + 256 * Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 23)))
+                                                        Dim SavePackTzValue As Integer = (Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 22)) + 256 * Convert.ToInt32(BinaryFile_Pack.GetValue(FileBufferIndex_Pack + 23)))
 
                                                         ' The time zone takes the first three decimal digits
                                                         ' of that 16-bit value, one per field: 123 gives
@@ -515,7 +515,7 @@ Partial Module DeviceUser
                                                         ' fourth digit is dropped. Empty fields are not
                                                         ' replaced with 0 here, as they are in the device
                                                         ' branches.
-                                                        Dim SaveTime As String = CStr(Mid$(SavePackCardGroup, 1, 1) & ":" & Mid$(SavePackCardGroup, 2, 1) & ":" & Mid$(SavePackCardGroup, 3, 1))
+                                                        Dim SaveTime As String = Mid$(SavePackTzValue, 1, 1) & ":" & Mid$(SavePackTzValue, 2, 1) & ":" & Mid$(SavePackTzValue, 3, 1)
                                                         Dim SavePackPWNoByteHex As New System.Text.StringBuilder()
                                                         ' Bytes 24-27 hold a 32-bit value stored low byte
                                                         ' first. Appending them in reverse order builds the
@@ -546,10 +546,10 @@ Partial Module DeviceUser
                                                             ' with every NUL removed, wherever it stands: "ABC"
                                                             ' followed by five NULs gives "ABC".
                                                             For tmpndx_1 = 1 To 8
-                                                                If Convert.ToChar(0) = Mid(SavePackPWByte.ToString, tmpndx_1, 1) Then
+                                                                If Convert.ToChar(0) = Mid(SavePackNameChars.ToString, tmpndx_1, 1) Then
                                                                     DBName_1 = DBName_1 & ""
                                                                 Else
-                                                                    DBName_1 = DBName_1 & Mid(SavePackPWByte.ToString, tmpndx_1, 1)
+                                                                    DBName_1 = DBName_1 & Mid(SavePackNameChars.ToString, tmpndx_1, 1)
                                                                 End If
                                                             Next
 
@@ -560,10 +560,10 @@ Partial Module DeviceUser
                                                             ' "-1", the same no-password value the device
                                                             ' branches use.
                                                             For tmpndx_1 = 1 To 5
-                                                                If Convert.ToChar(0) = Mid(SavePackCardNoByte.ToString, tmpndx_1, 1) Then
+                                                                If Convert.ToChar(0) = Mid(SavePackPwdChars.ToString, tmpndx_1, 1) Then
                                                                     DBPassword_1 = DBPassword_1 & ""
                                                                 Else
-                                                                    DBPassword_1 = DBPassword_1 & Mid(SavePackCardNoByte.ToString, tmpndx_1, 1)
+                                                                    DBPassword_1 = DBPassword_1 & Mid(SavePackPwdChars.ToString, tmpndx_1, 1)
                                                                 End If
                                                             Next
 
@@ -576,7 +576,7 @@ Partial Module DeviceUser
                                                             ' value (the 16-bit ID in 9-code mode) in the
                                                             ' security position. The user is always stored
                                                             ' enabled.
-                                                            QueryAllEmployee.AddNewEmployee(SavePackUserID, SavePackUserID, SavePackUserID, iUserDeviceLang, iDeviceVer, ANSIEncoding.getUnicode(DBName_1, 8), DBPassword_1, PrivDevice2DB(sDeviceConnectType, SavePackPri), intBakCardNo, SavePackPreviliage, SaveTime, SavePass_1, True)
+                                                            QueryAllEmployee.AddNewEmployee(SavePackUserID, SavePackUserID, SavePackUserID, iUserDeviceLang, iDeviceVer, ANSIEncoding.getUnicode(DBName_1, 8), DBPassword_1, PrivDevice2DB(sDeviceConnectType, SavePackPri), intBakCardNo, SavePackGroup, SaveTime, SavePass_1, True)
                                                             ''' '''''''''''''''''''''''''''''''''''''Finger Templete'''''''''''''''''''''''''''''''''''''''''''''''''''''''
                                                             If (Not WinbBioPadFeature) Then Exit For
                                                             Dim dtEmployee_1 As DataTable = Nothing
@@ -665,7 +665,7 @@ Partial Module DeviceUser
 
                                                                         Dim FingerData As String
                                                                         FingerData = GetString(FingerPart)
-                                                                        Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id_1, FingerPart, Fingerindex, "FpCZ", PrivDevice2DB(sDeviceConnectType, SavePackPri), DBPassword_1.ToString())
+                                                                        Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id_1, FingerPart, Fingerindex, "FpCZ", PrivDevice2DB(sDeviceConnectType, SavePackPri), DBPassword_1)
 
                                                                     End If
                                                                     FileBufferIndex = FileBufferIndex + 608
@@ -680,7 +680,7 @@ Partial Module DeviceUser
                                                             'Insert user password periousely in master recored.
                                                             If (IsNumeric(DBPassword_1) AndAlso CInt(DBPassword_1) > 0) Then
                                                                 Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id_1, PrivDevice2DB(sDeviceConnectType, SavePackPri))
-                                                                Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id_1, CInt(DBPassword_1.ToString()))
+                                                                Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id_1, CInt(DBPassword_1))
                                                             End If
 
                                                             'Insert user card periousely in master recored.
@@ -755,70 +755,70 @@ Partial Module DeviceUser
                                                             ' against the grid.
                                                             Dim SaveUser As Integer = (Convert.ToInt32(MyFile2.GetValue(CurrentLen2)) + 256 * Convert.ToInt32(MyFile2.GetValue(CurrentLen2 + 1)))
                                                             Dim SaveSecure As Integer = (Convert.ToInt32(MyFile2.GetValue(CurrentLen2 + 2)))
-                                                            Dim SaveCardNo As New System.Text.StringBuilder
+                                                            Dim SavePwdDigits As New System.Text.StringBuilder
                                                             ' Of the eight characters in bytes 3-10, only those
                                                             ' IsNumeric accepts are kept, so NUL padding drops
                                                             ' out. At most eight digits remain, so the later
-                                                            ' CInt cannot overflow. Despite the names, this
-                                                            ' string is passed as the password.
+                                                            ' CInt cannot overflow. This string is passed as
+                                                            ' the password.
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 3))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 3)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 3)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 4))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 4)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 4)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 5))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 5)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 5)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 6))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 6)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 6)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 7))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 7)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 7)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 8))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 8)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 8)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 9))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 9)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 9)))
                                                             End If
                                                             If IsNumeric(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 10))) Then
-                                                                SaveCardNo.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 10)))
+                                                                SavePwdDigits.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 10)))
                                                             End If
-                                                            Dim SaveCard As String = SaveCardNo.ToString()
+                                                            Dim SavePwdText As String = SavePwdDigits.ToString()
 
-                                                            If (SaveCard = "") Then
-                                                                SaveCard = "-1"
+                                                            If (SavePwdText = "") Then
+                                                                SavePwdText = "-1"
                                                             End If
 
-                                                            Dim SavePasswordbyte As New System.Text.StringBuilder
+                                                            Dim SaveNameChars As New System.Text.StringBuilder
                                                             ' Bytes 11-34 are 24 characters used as the name.
                                                             ' NULs are not removed here, and the text goes
                                                             ' through getUnicode with 24.
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 11)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 12)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 13)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 14)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 15)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 16)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 17)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 18)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 19)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 20)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 21)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 22)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 23)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 24)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 25)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 26)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 27)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 28)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 29)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 30)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 31)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 32)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 33)))
-                                                            SavePasswordbyte.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 34)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 11)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 12)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 13)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 14)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 15)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 16)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 17)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 18)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 19)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 20)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 21)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 22)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 23)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 24)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 25)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 26)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 27)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 28)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 29)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 30)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 31)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 32)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 33)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 34)))
 
                                                             Dim SaveCardNoHex As New System.Text.StringBuilder
                                                             ' Bytes 35-38 hold the card number, most significant
@@ -828,47 +828,47 @@ Partial Module DeviceUser
                                                             SaveCardNoHex.Append(MyFile2.GetValue(CurrentLen2 + 37).ToString("X2"))
                                                             SaveCardNoHex.Append(MyFile2.GetValue(CurrentLen2 + 38).ToString("X2"))
 
-                                                            Dim SaveTempCode As Int64 = Convert.ToInt64(SaveCardNoHex.ToString(), 16)
+                                                            Dim SaveCardNumber As Int64 = Convert.ToInt64(SaveCardNoHex.ToString(), 16)
                                                             ' Byte 39 goes into the group position of
                                                             ' AddNewEmployee, and the time zone for TFT files is
                                                             ' always "0:0:0".
                                                             Dim SaveCardGroup As Integer = Convert.ToInt32(MyFile2.GetValue(CurrentLen2 + 39))
-                                                            Dim SaveTime As String = CStr(0 & ":" & 0 & ":" & 0)
+                                                            Dim SaveTime As String = 0 & ":" & 0 & ":" & 0
 
-                                                            Dim SavePassword As New System.Text.StringBuilder
+                                                            Dim SaveUserIdText As New System.Text.StringBuilder
                                                             ' Bytes 48-71 are 24 characters holding the user ID
                                                             ' as text.
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 48)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 49)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 50)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 51)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 52)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 53)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 54)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 55)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 56)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 57)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 58)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 59)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 60)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 61)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 62)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 63)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 64)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 65)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 66)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 67)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 68)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 69)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 70)))
-                                                            SavePassword.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 71)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 48)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 49)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 50)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 51)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 52)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 53)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 54)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 55)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 56)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 57)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 58)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 59)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 60)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 61)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 62)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 63)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 64)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 65)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 66)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 67)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 68)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 69)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 70)))
+                                                            SaveUserIdText.Append(Convert.ToChar(MyFile2.GetValue(CurrentLen2 + 71)))
 
                                                             ' The whole 24-character string from bytes 48-71 is
                                                             ' converted to Integer implicitly. If it does not
                                                             ' parse as a number, or exceeds 2,147,483,647, the
                                                             ' conversion throws and the Catch below ends the
                                                             ' import.
-                                                            Dim SavePass As Integer = SavePassword.ToString()
+                                                            Dim SavePass As Integer = SaveUserIdText.ToString()
 
                                                             'Convert 9code to 5code
                                                             CurrentUserID_1 = SaveUser
@@ -880,7 +880,7 @@ Partial Module DeviceUser
                                                                 ' the digits from bytes 3-10 in the password
                                                                 ' position, the card from bytes 35-38, then the
                                                                 ' group from byte 39.
-                                                                QueryAllEmployee.AddNewEmployee(SaveUser, SaveUser, SaveUser, iUserDeviceLang, iDeviceVer, ANSIEncoding.getUnicode(SavePasswordbyte.ToString(), 24), SaveCard, PrivDevice2DB(sDeviceConnectType, SaveSecure), SaveTempCode, SaveCardGroup, SaveTime, SavePass, True)
+                                                                QueryAllEmployee.AddNewEmployee(SaveUser, SaveUser, SaveUser, iUserDeviceLang, iDeviceVer, ANSIEncoding.getUnicode(SaveNameChars.ToString(), 24), SavePwdText, PrivDevice2DB(sDeviceConnectType, SaveSecure), SaveCardNumber, SaveCardGroup, SaveTime, SavePass, True)
                                                                 ''' '''''''''''''''''''''''''''''''''''''Finger Templete'''''''''''''''''''''''''''''''''''''''''''''''''''''''
                                                                 If (Not WinbBioPadFeature) Then Exit For
                                                                 Dim dtEmployee_1 As DataTable = Nothing
@@ -937,7 +937,7 @@ Partial Module DeviceUser
 
                                                                             Dim FingerData1 As String
                                                                             FingerData1 = GetString(FingerPart_1)
-                                                                            Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id_1, FingerPart_1, Fingerindex_1, "FpCZ", PrivDevice2DB(sDeviceConnectType, SaveSecure), SaveCard.ToString())
+                                                                            Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id_1, FingerPart_1, Fingerindex_1, "FpCZ", PrivDevice2DB(sDeviceConnectType, SaveSecure), SavePwdText)
 
                                                                         End If
                                                                         FileBufferIndex_1 = FileBufferIndex_1 + 608
@@ -948,15 +948,15 @@ Partial Module DeviceUser
                                                                     TemplateStream_1.Close()
                                                                 End Try
                                                                 'Insert user password periousely in master recored.
-                                                                If (IsNumeric(SaveCard) AndAlso CInt(SaveCard) > 0) Then
+                                                                If (IsNumeric(SavePwdText) AndAlso CInt(SavePwdText) > 0) Then
                                                                     Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id_1, PrivDevice2DB(sDeviceConnectType, SaveSecure))
-                                                                    Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id_1, CInt(SaveCard))
+                                                                    Call QueryAllEmployee.UpdateEmployeeDevicePassword(iUserEmp_Id_1, CInt(SavePwdText))
                                                                 End If
 
                                                                 'Insert user card periousely in master recored.
-                                                                If (SaveTempCode > 0) Then
+                                                                If (SaveCardNumber > 0) Then
                                                                     Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id_1, PrivDevice2DB(sDeviceConnectType, SaveSecure))
-                                                                    Call QueryAllEmployee.UpdateEmployeeCardID(iUserEmp_Id_1, SaveTempCode)
+                                                                    Call QueryAllEmployee.UpdateEmployeeCardID(iUserEmp_Id_1, SaveCardNumber)
                                                                 End If
 
                                                                 Exit For
@@ -1007,22 +1007,22 @@ Partial Module DeviceUser
                                                             Dim SaveUser As Integer = (Convert.ToInt32(MyFile3.GetValue(CurrentLen3)) + 256 * Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 1)))
                                                             Dim SaveSecure As Integer = (Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 2)))
 
-                                                            Dim SaveCardNoByte As New System.Text.StringBuilder()
-                                                            SaveCardNoByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 3)))
-                                                            SaveCardNoByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 4)))
-                                                            SaveCardNoByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 5)))
-                                                            SaveCardNoByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 6)))
-                                                            SaveCardNoByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 7)))
+                                                            Dim SavePwdChars As New System.Text.StringBuilder()
+                                                            SavePwdChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 3)))
+                                                            SavePwdChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 4)))
+                                                            SavePwdChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 5)))
+                                                            SavePwdChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 6)))
+                                                            SavePwdChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 7)))
 
-                                                            Dim SavePasswordByte As New System.Text.StringBuilder
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 8)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 9)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 10)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 11)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 12)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 13)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 14)))
-                                                            SavePasswordByte.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 15)))
+                                                            Dim SaveNameChars As New System.Text.StringBuilder
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 8)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 9)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 10)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 11)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 12)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 13)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 14)))
+                                                            SaveNameChars.Append(Convert.ToChar(MyFile3.GetValue(CurrentLen3 + 15)))
 
                                                             Dim SaveCardNoHex As New System.Text.StringBuilder
                                                             SaveCardNoHex.Append(MyFile3.GetValue(CurrentLen3 + 16).ToString("X2"))
@@ -1031,12 +1031,12 @@ Partial Module DeviceUser
                                                             SaveCardNoHex.Append(MyFile3.GetValue(CurrentLen3 + 19).ToString("X2"))
                                                             SaveCardNoHex.Append(MyFile3.GetValue(CurrentLen3 + 20).ToString("X2"))
 
-                                                            Dim SaveTempCode As Int64 = Convert.ToInt64(SaveCardNoHex.ToString(), 16)
+                                                            Dim SaveCardNumber As Int64 = Convert.ToInt64(SaveCardNoHex.ToString(), 16)
                                                             Dim SaveCardGroup As Integer = Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 21))
-                                                            Dim SaveGroup_1 As Integer = (Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 22)) + 256 * Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 23)))
+                                                            Dim SaveTzValue As Integer = (Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 22)) + 256 * Convert.ToInt32(MyFile3.GetValue(CurrentLen3 + 23)))
                                                             ' The digit split is the same as in the 5-code
                                                             ' branch: 123 gives "1:2:3" and 5 gives "5::".
-                                                            Dim SaveTime4 As String = CStr(Mid$(SaveGroup_1, 1, 1) & ":" & Mid$(SaveGroup_1, 2, 1) & ":" & Mid$(SaveGroup_1, 3, 1))
+                                                            Dim SaveTime4 As String = Mid$(SaveTzValue, 1, 1) & ":" & Mid$(SaveTzValue, 2, 1) & ":" & Mid$(SaveTzValue, 3, 1)
                                                             Dim SavePwNoByteHex As New System.Text.StringBuilder
                                                             SavePwNoByteHex.Append(MyFile3.GetValue(CurrentLen3 + 27).ToString("X2"))
                                                             SavePwNoByteHex.Append(MyFile3.GetValue(CurrentLen3 + 26).ToString("X2"))
@@ -1056,18 +1056,18 @@ Partial Module DeviceUser
                                                                 Dim tmpndx_2 As Integer
                                                                 DBName_2 = ""
                                                                 For tmpndx_2 = 1 To 8
-                                                                    If Convert.ToChar(0) = Mid(SavePasswordByte.ToString, tmpndx_2, 1) Then
+                                                                    If Convert.ToChar(0) = Mid(SaveNameChars.ToString, tmpndx_2, 1) Then
                                                                         DBName_2 = DBName_2 & ""
                                                                     Else
-                                                                        DBName_2 = DBName_2 & Mid(SavePasswordByte.ToString, tmpndx_2, 1)
+                                                                        DBName_2 = DBName_2 & Mid(SaveNameChars.ToString, tmpndx_2, 1)
                                                                     End If
                                                                 Next
                                                                 DBPassword_2 = ""
                                                                 For tmpndx_2 = 1 To 5
-                                                                    If Convert.ToChar(0) = Mid(SaveCardNoByte.ToString, tmpndx_2, 1) Then
+                                                                    If Convert.ToChar(0) = Mid(SavePwdChars.ToString, tmpndx_2, 1) Then
                                                                         DBPassword_2 = DBPassword_2 & ""
                                                                     Else
-                                                                        DBPassword_2 = DBPassword_2 & Mid(SaveCardNoByte.ToString, tmpndx_2, 1)
+                                                                        DBPassword_2 = DBPassword_2 & Mid(SavePwdChars.ToString, tmpndx_2, 1)
                                                                     End If
                                                                 Next
                                                                 If DBPassword_2 = "" Then
@@ -1076,7 +1076,7 @@ Partial Module DeviceUser
                                                                 ' Byte 21 is passed in the group position and the
                                                                 ' time zone from bytes 22-23, as in the 5-code
                                                                 ' branch.
-                                                                QueryAllEmployee.AddNewEmployee(SaveUser, SaveUser, SaveUser, iUserDeviceLang, iDeviceVer, ANSIEncoding.getUnicode(DBName_2, 8), DBPassword_2, PrivDevice2DB(sDeviceConnectType, SaveSecure), SaveTempCode, SaveCardGroup, SaveTime4, SavePass_2, True)
+                                                                QueryAllEmployee.AddNewEmployee(SaveUser, SaveUser, SaveUser, iUserDeviceLang, iDeviceVer, ANSIEncoding.getUnicode(DBName_2, 8), DBPassword_2, PrivDevice2DB(sDeviceConnectType, SaveSecure), SaveCardNumber, SaveCardGroup, SaveTime4, SavePass_2, True)
                                                                 ''' '''''''''''''''''''''''''''''''''''Finger Templete'''''''''''''''''''''''''''''''''''''''''''''''''''''''
                                                                 If (Not WinbBioPadFeature) Then Exit For
                                                                 Dim dtEmployee_2 As DataTable = Nothing
@@ -1131,7 +1131,7 @@ Partial Module DeviceUser
 
                                                                             Dim FingerData2 As String
                                                                             FingerData2 = GetString(FingerPart_2)
-                                                                            Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id_2, FingerPart_2, Fingerindex_2, "FpCZ", PrivDevice2DB(sDeviceConnectType, SaveSecure), DBPassword_2.ToString())
+                                                                            Call QueryAllEmployee.AddNewTemplate(iUserEmp_Id_2, FingerPart_2, Fingerindex_2, "FpCZ", PrivDevice2DB(sDeviceConnectType, SaveSecure), DBPassword_2)
 
                                                                         End If
                                                                         FileBufferIndex_2 = FileBufferIndex_2 + 608
@@ -1151,9 +1151,9 @@ Partial Module DeviceUser
 
                                                                 'Insert user card periousely in master recored.
 
-                                                                If (SaveTempCode > 0) Then
+                                                                If (SaveCardNumber > 0) Then
                                                                     Call QueryAllEmployee.UpdateEmployeePrivilege(iUserEmp_Id_2, PrivDevice2DB(sDeviceConnectType, SaveSecure))
-                                                                    Call QueryAllEmployee.UpdateEmployeeCardID(iUserEmp_Id_2, SaveTempCode)
+                                                                    Call QueryAllEmployee.UpdateEmployeeCardID(iUserEmp_Id_2, SaveCardNumber)
                                                                 End If
 
                                                                 Exit For
@@ -1224,8 +1224,8 @@ Partial Module DeviceUser
                                                     Dim dtEmployee_1 As DataTable = Nothing
                                                     Dim byImage(5115) As Byte
                                                     Dim objTemplate As Object = Nothing
-                                                    Dim ActualImageHeight As Integer = 0
-                                                    Dim sImageHeight As Integer = 0
+                                                    Dim EnrollPrivilege As Integer = 0
+                                                    Dim EnrollPassOrCard As Integer = 0
                                                     Dim emp_id As Integer
                                                     Dim iEnrollData As Integer
                                                     Dim iCompare As Integer
@@ -1250,13 +1250,13 @@ Partial Module DeviceUser
                                                     For iFinger = 0 To 11
                                                         If iFinger < 10 Then
                                                             stemplate = Space(7354)
-                                                            If axFKAttend1.GetEnrollDataWithString(sdwEnrollNumber, iFinger, ActualImageHeight, stemplate) > 0 Then
+                                                            If axFKAttend1.GetEnrollDataWithString(sdwEnrollNumber, iFinger, EnrollPrivilege, stemplate) > 0 Then
                                                                 Dim bytes As Byte() = HexEncoding.GetBytes(stemplate, idxSplit)
                                                                 len = HexEncoding.GetByteCount(stemplate)
                                                                 ReDim Preserve bytes(len)
                                                                 ' The privilege returned alongside each template is
                                                                 ' the one stored.
-                                                                Call QueryAllEmployee.AddNewTemplate(emp_id, bytes, iFinger, "FpFK", PrivDevice2DB(sDeviceConnectType, ActualImageHeight), "-1")
+                                                                Call QueryAllEmployee.AddNewTemplate(emp_id, bytes, iFinger, "FpFK", PrivDevice2DB(sDeviceConnectType, EnrollPrivilege), "-1")
                                                             Else
                                                                 ' Setting the loop variable to 9 makes Next continue
                                                                 ' at 10. Template reading stops at the first missing
@@ -1267,14 +1267,14 @@ Partial Module DeviceUser
                                                         ElseIf iFinger = 10 Then
                                                             ' For slots 10 and 11 the number comes back in
                                                             ' iEnrollData.
-                                                            If axFKAttend1.GetEnrollData(sdwEnrollNumber, iFinger, ActualImageHeight, pwd, iEnrollData) > 0 Then
-                                                                Call QueryAllEmployee.UpdateEmployeePrivilege(emp_id, PrivDevice2DB(sDeviceConnectType, ActualImageHeight))
+                                                            If axFKAttend1.GetEnrollData(sdwEnrollNumber, iFinger, EnrollPrivilege, pwd, iEnrollData) > 0 Then
+                                                                Call QueryAllEmployee.UpdateEmployeePrivilege(emp_id, PrivDevice2DB(sDeviceConnectType, EnrollPrivilege))
                                                                 Call QueryAllEmployee.UpdateEmployeeDevicePassword(emp_id, iEnrollData)
                                                             End If
                                                         ElseIf iFinger = 11 Then
                                                             'User Long Id
-                                                            If axFKAttend1.GetEnrollData(sdwEnrollNumber, iFinger, ActualImageHeight, pwd, iEnrollData) > 0 Then
-                                                                Call QueryAllEmployee.UpdateEmployeePrivilege(emp_id, PrivDevice2DB(sDeviceConnectType, ActualImageHeight))
+                                                            If axFKAttend1.GetEnrollData(sdwEnrollNumber, iFinger, EnrollPrivilege, pwd, iEnrollData) > 0 Then
+                                                                Call QueryAllEmployee.UpdateEmployeePrivilege(emp_id, PrivDevice2DB(sDeviceConnectType, EnrollPrivilege))
                                                                 Call QueryAllEmployee.UpdateEmployeeCardID(emp_id, iEnrollData)
                                                             End If
                                                         End If
@@ -1333,8 +1333,8 @@ Partial Module DeviceUser
                                 Dim dtEmployee_1 As DataTable = Nothing
                                 Dim byImage(5115) As Byte
                                 Dim objTemplate As Object = Nothing
-                                Dim ActualImageHeight As Integer = 0
-                                Dim sImageHeight As Integer = 0
+                                Dim EnrollPrivilege As Integer = 0
+                                Dim EnrollPassOrCard As Integer = 0
                                 Dim emp_id As Integer
                                 Dim fid As Integer
                                 Dim mk As Integer
@@ -1372,13 +1372,13 @@ Partial Module DeviceUser
                                                     End If
                                                 Next
 
-                                                Dim DgvCtlCheckCount As Integer = 0
+                                                Dim TemplateByteCount As Integer = 0
                                                 Dim TmpLength As Integer = 0
                                                 Dim AllIdCallFrom As Integer = sdwEnrollNumber
                                                 If idwFingerIndex < 10 Then
                                                     Dim tempFile_Current As Byte() = HexEncoding.GetBytes(stemplate, TmpLength)
-                                                    DgvCtlCheckCount = HexEncoding.GetByteCount(stemplate)
-                                                    ReDim Preserve tempFile_Current(DgvCtlCheckCount)
+                                                    TemplateByteCount = HexEncoding.GetByteCount(stemplate)
+                                                    ReDim Preserve tempFile_Current(TemplateByteCount)
                                                     Call QueryAllEmployee.AddNewTemplate(emp_id, tempFile_Current, idwFingerIndex, "FpFK", PrivDevice2DB(sDeviceConnectType, iPrivilege), "-1")
 
                                                     ' Progress advances only for stored templates and

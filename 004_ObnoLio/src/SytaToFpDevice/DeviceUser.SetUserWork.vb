@@ -36,7 +36,7 @@ Namespace SytaToFpDevice
       Dim idxL As Integer = 0
       Dim bufferL As Integer = 0
       Dim bufferH As Integer = 0
-      Dim PacketAmount As Integer = 0
+      Dim FingerNo As Integer = 0
       Dim PacketIndex As Integer = 0
       Dim Padding As Integer = 0
 
@@ -52,19 +52,17 @@ Namespace SytaToFpDevice
 
       Dim CodeByte As Integer
       Dim Code_Sub4Byte(1) As Byte
-      Dim tmpNPH(7) As Char
-      Dim MH As Integer
+      Dim NameChars(7) As Char
+      Dim TzNumber As Integer
       Dim Code_hiSub4Byte(1) As Byte
       Dim PinCode As Integer
       Dim PinByte(3) As Byte
       Dim CHBuff(23) As Char
-      Dim SuffixName(4) As Char
-      Dim intPassSuffix As Integer
-      Dim bytePassSuffix(4) As Byte
+      Dim PasswdChars(4) As Char
+      Dim intCardNo As Integer
+      Dim byteCardNo(4) As Byte
       Dim Passwd As String
-      Dim PrePasswd As String
-      Dim GV As Integer
-      Dim PrivA As Integer
+      Dim NamePart As String
 
       Dim FK As AxFKAttendLib.AxFKAttend = Nothing
       Dim fnam As String = ""
@@ -357,21 +355,19 @@ Namespace SytaToFpDevice
                           ' The time zone text is stored as a number with its colons removed. For
                           ' example, "08:00" becomes 800, which is written as the bytes 20 03.
                           ' Text that is not numeric after this throws.
-                          MH = CInt(Timez.Replace(":", ""))
+                          TzNumber = CInt(Timez.Replace(":", ""))
 
                           HEc = datapos
                           datapos = datapos + 28
                           HBuffUB = datapos - 1
                           ReDim Preserve HBuff(HBuffUB)
 
-                          PrivA = privGrp
-                          PrePasswd = Mid(UserName, 1, 8)
+                          NamePart = Mid(UserName, 1, 8)
 
                           Dim BName() As Integer = ConvertDataType.ANSIEncoding.getAscArr(UserName, 8)
 
                           Passwd = ""
-                          intPassSuffix = 0
-                          GV = Grp
+                          intCardNo = 0
                           PinCode = Pin2
 
                           ' In 9Code files the record key is Pin2 and the PIN field holds UserID.
@@ -392,16 +388,16 @@ Namespace SytaToFpDevice
                           HBuff(HEc + 0) = Code_Sub4Byte(0)
                           HBuff(HEc + 1) = Code_Sub4Byte(1)
                           ' A privilege outside 0-255 makes Convert.ToByte throw.
-                          HBuff(HEc + 2) = Convert.ToByte(PrivA)
+                          HBuff(HEc + 2) = Convert.ToByte(privGrp)
 
 
                           For PS As Integer = 0 To 7
                             ' Mid past the end of the string returns an empty string, and CChar of
                             ' that is ChrW(0). Names shorter than 8 characters therefore leave
                             ' zero bytes.
-                            tmpNPH(PS) = CChar(Mid(PrePasswd, PS + 1, 1))
+                            NameChars(PS) = CChar(Mid(NamePart, PS + 1, 1))
 
-                            If tmpNPH(PS) = ChrW(0) Then
+                            If NameChars(PS) = ChrW(0) Then
                               HBuff(HEc + PS + 8) = Convert.ToByte(CStr(0), 10)
                             Else
                               ' Convert.ToByte of a character above code 255 throws, which
@@ -410,9 +406,9 @@ Namespace SytaToFpDevice
                             End If
                           Next
 
-                          HBuff(HEc + 21) = Convert.ToByte(GV)
+                          HBuff(HEc + 21) = Convert.ToByte(Grp)
 
-                          Code_hiSub4Byte = BitConverter.GetBytes(MH)
+                          Code_hiSub4Byte = BitConverter.GetBytes(TzNumber)
                           ReDim Preserve Code_hiSub4Byte(1)
                           HBuff(HEc + 22) = Code_hiSub4Byte(0)
                           HBuff(HEc + 23) = Code_hiSub4Byte(1)
@@ -470,14 +466,14 @@ Namespace SytaToFpDevice
                                   idLow = idxH Mod 256
                                   idHigh = idxH \ 256
 
-                                  PacketAmount = BackupNo
+                                  FingerNo = BackupNo
                                   PacketIndex = 1
 
                                   tempB(baNo + 0) = Convert.ToByte(bufferL)
                                   tempB(baNo + 1) = Convert.ToByte(bufferH)
                                   tempB(baNo + 2) = Convert.ToByte(idLow)
                                   tempB(baNo + 3) = Convert.ToByte(idHigh)
-                                  tempB(baNo + 4) = Convert.ToByte(PacketAmount)
+                                  tempB(baNo + 4) = Convert.ToByte(FingerNo)
                                   tempB(baNo + 5) = Convert.ToByte(PacketIndex)
 
                                   ' The data must fit in 602 bytes. A longer template indexes past
@@ -511,7 +507,7 @@ Namespace SytaToFpDevice
                             End If
 
                             If Card > 0 Then
-                              intPassSuffix = Card
+                              intCardNo = Card
                             End If
 
                           End If
@@ -520,26 +516,26 @@ Namespace SytaToFpDevice
                           ' characters become zero bytes.
                           For PS As Integer = 0 To 4
 
-                            SuffixName(PS) = CChar(Mid(Passwd, PS + 1, 1))
+                            PasswdChars(PS) = CChar(Mid(Passwd, PS + 1, 1))
 
 
-                            If SuffixName(PS) = ChrW(0) Then
+                            If PasswdChars(PS) = ChrW(0) Then
                               HBuff(HEc + PS + 3) = Convert.ToByte(CStr(0), 10)
                             Else
-                              HBuff(HEc + PS + 3) = Convert.ToByte(SuffixName(PS))
+                              HBuff(HEc + PS + 3) = Convert.ToByte(PasswdChars(PS))
                             End If
 
                           Next
 
                           ' The 4-byte integer is grown to 5 bytes, so byte 20 is always zero.
-                          bytePassSuffix = BitConverter.GetBytes(intPassSuffix)
-                          ReDim Preserve bytePassSuffix(4)
+                          byteCardNo = BitConverter.GetBytes(intCardNo)
+                          ReDim Preserve byteCardNo(4)
 
-                          HBuff(HEc + 16) = bytePassSuffix(0)
-                          HBuff(HEc + 17) = bytePassSuffix(1)
-                          HBuff(HEc + 18) = bytePassSuffix(2)
-                          HBuff(HEc + 19) = bytePassSuffix(3)
-                          HBuff(HEc + 20) = bytePassSuffix(4)
+                          HBuff(HEc + 16) = byteCardNo(0)
+                          HBuff(HEc + 17) = byteCardNo(1)
+                          HBuff(HEc + 18) = byteCardNo(2)
+                          HBuff(HEc + 19) = byteCardNo(3)
+                          HBuff(HEc + 20) = byteCardNo(4)
 
                           Try
                             Dim USBfnam As String
@@ -570,17 +566,15 @@ Namespace SytaToFpDevice
 
                           If My_FpVer = "TFT" Then
 
-                            MH = CInt(Timez.Replace(":", ""))
+                            TzNumber = CInt(Timez.Replace(":", ""))
                             HEc = datapos
                             datapos = datapos + 72
                             HBuffUB = datapos - 1
                             ReDim Preserve HBuff(HBuffUB)
 
-                            PrivA = privGrp
-                            PrePasswd = Mid(UserName, 1, 24)
+                            NamePart = Mid(UserName, 1, 24)
                             Passwd = ""
-                            intPassSuffix = 0
-                            GV = Grp
+                            intCardNo = 0
                             PinCode = Pin2
                             ' In the TFT layout the record key is always Pin2 and the text field
                             ' is always UserID. There is no 5Code variant here.
@@ -591,20 +585,20 @@ Namespace SytaToFpDevice
                             ReDim Preserve Code_Sub4Byte(1)
                             HBuff(HEc + 0) = Code_Sub4Byte(0)
                             HBuff(HEc + 1) = Code_Sub4Byte(1)
-                            HBuff(HEc + 2) = Convert.ToByte(PrivA)
+                            HBuff(HEc + 2) = Convert.ToByte(privGrp)
 
-                            Dim BName() As Integer = ConvertDataType.ANSIEncoding.getAscArr(PrePasswd, 24)
+                            Dim BName() As Integer = ConvertDataType.ANSIEncoding.getAscArr(NamePart, 24)
 
-                            tmpNPH = New Char(23) {}
+                            NameChars = New Char(23) {}
                             For PS As Integer = 0 To 23    'UserName
                               HBuff(HEc + PS + 11) = Convert.ToByte(ChrW(BName(PS)))
                             Next
 
-                            HBuff(HEc + 39) = Convert.ToByte(GV)
+                            HBuff(HEc + 39) = Convert.ToByte(Grp)
 
                             ' The same two time-zone bytes are written four times, into bytes
                             ' 40-47.
-                            Code_hiSub4Byte = BitConverter.GetBytes(MH)
+                            Code_hiSub4Byte = BitConverter.GetBytes(TzNumber)
                             ReDim Preserve Code_hiSub4Byte(1)
                             HBuff(HEc + 40) = Code_hiSub4Byte(0)
                             HBuff(HEc + 41) = Code_hiSub4Byte(1)
@@ -654,14 +648,14 @@ Namespace SytaToFpDevice
                                     idLow = idxH Mod 256
                                     idHigh = idxH \ 256
 
-                                    PacketAmount = BackupNo
+                                    FingerNo = BackupNo
                                     PacketIndex = 1
 
                                     tempB(baNo + 0) = Convert.ToByte(bufferL)
                                     tempB(baNo + 1) = Convert.ToByte(bufferH)
                                     tempB(baNo + 2) = Convert.ToByte(idLow)
                                     tempB(baNo + 3) = Convert.ToByte(idHigh)
-                                    tempB(baNo + 4) = Convert.ToByte(PacketAmount)
+                                    tempB(baNo + 4) = Convert.ToByte(FingerNo)
                                     tempB(baNo + 5) = Convert.ToByte(PacketIndex)
 
                                     For idxDataB As Integer = 0 To idxL - 1
@@ -691,24 +685,24 @@ Namespace SytaToFpDevice
                             End If
 
                             If Card > 0 Then
-                              intPassSuffix = Card
+                              intCardNo = Card
                             End If
 
                             ' Eight password codes fill bytes 3-10 of the TFT record.
                             Dim Pass8() As Integer = ConvertDataType.ANSIEncoding.getAscArr(Passwd, 8)
 
-                            SuffixName = New Char(7) {}
+                            PasswdChars = New Char(7) {}
                             For PS As Integer = 0 To 7
                               HBuff(HEc + PS + 3) = Convert.ToByte(ChrW(Pass8(PS)))
                             Next
 
-                            bytePassSuffix = BitConverter.GetBytes(intPassSuffix)
-                            ReDim Preserve bytePassSuffix(3)
+                            byteCardNo = BitConverter.GetBytes(intCardNo)
+                            ReDim Preserve byteCardNo(3)
 
-                            HBuff(HEc + 35) = bytePassSuffix(0)
-                            HBuff(HEc + 36) = bytePassSuffix(1)
-                            HBuff(HEc + 37) = bytePassSuffix(2)
-                            HBuff(HEc + 38) = bytePassSuffix(3)
+                            HBuff(HEc + 35) = byteCardNo(0)
+                            HBuff(HEc + 36) = byteCardNo(1)
+                            HBuff(HEc + 37) = byteCardNo(2)
+                            HBuff(HEc + 38) = byteCardNo(3)
 
                             Try
                               Dim USBfnam As String
@@ -731,20 +725,18 @@ Namespace SytaToFpDevice
 
                           Else
 
-                            MH = CInt(Timez.Replace(":", ""))
+                            TzNumber = CInt(Timez.Replace(":", ""))
                             HEc = datapos
                             datapos = datapos + 28
                             HBuffUB = datapos - 1
                             ReDim Preserve HBuff(HBuffUB)
 
-                            PrivA = privGrp
-                            PrePasswd = Mid(UserName, 1, 8)
+                            NamePart = Mid(UserName, 1, 8)
 
-                            Dim BName() As Integer = ConvertDataType.ANSIEncoding.getAscArr(PrePasswd, 8)
+                            Dim BName() As Integer = ConvertDataType.ANSIEncoding.getAscArr(NamePart, 8)
 
                             Passwd = ""
-                            intPassSuffix = 0
-                            GV = Grp
+                            intCardNo = 0
                             PinCode = Pin2
 
                             ' Way is "USB Drive" in this branch, so this test is never true and
@@ -761,22 +753,22 @@ Namespace SytaToFpDevice
                             ReDim Preserve Code_Sub4Byte(1)
                             HBuff(HEc + 0) = Code_Sub4Byte(0)
                             HBuff(HEc + 1) = Code_Sub4Byte(1)
-                            HBuff(HEc + 2) = Convert.ToByte(PrivA)
+                            HBuff(HEc + 2) = Convert.ToByte(privGrp)
 
 
                             For PS As Integer = 0 To 7
-                              tmpNPH(PS) = CChar(Mid(PrePasswd, PS + 1, 1))
+                              NameChars(PS) = CChar(Mid(NamePart, PS + 1, 1))
 
-                              If tmpNPH(PS) = ChrW(0) Then
+                              If NameChars(PS) = ChrW(0) Then
                                 HBuff(HEc + PS + 8) = Convert.ToByte(CStr(0), 10)
                               Else
                                 HBuff(HEc + PS + 8) = Convert.ToByte(ChrW(BName(PS)))
                               End If
                             Next
 
-                            HBuff(HEc + 21) = Convert.ToByte(GV)
+                            HBuff(HEc + 21) = Convert.ToByte(Grp)
 
-                            Code_hiSub4Byte = BitConverter.GetBytes(MH)
+                            Code_hiSub4Byte = BitConverter.GetBytes(TzNumber)
                             ReDim Preserve Code_hiSub4Byte(1)
                             HBuff(HEc + 22) = Code_hiSub4Byte(0)
                             HBuff(HEc + 23) = Code_hiSub4Byte(1)
@@ -825,14 +817,14 @@ Namespace SytaToFpDevice
                                     idLow = idxH Mod 256
                                     idHigh = idxH \ 256
 
-                                    PacketAmount = BackupNo
+                                    FingerNo = BackupNo
                                     PacketIndex = 1
 
                                     tempB(baNo + 0) = Convert.ToByte(bufferL)
                                     tempB(baNo + 1) = Convert.ToByte(bufferH)
                                     tempB(baNo + 2) = Convert.ToByte(idLow)
                                     tempB(baNo + 3) = Convert.ToByte(idHigh)
-                                    tempB(baNo + 4) = Convert.ToByte(PacketAmount)
+                                    tempB(baNo + 4) = Convert.ToByte(FingerNo)
                                     tempB(baNo + 5) = Convert.ToByte(PacketIndex)
 
                                     For idxDataB As Integer = 0 To idxL - 1
@@ -860,30 +852,30 @@ Namespace SytaToFpDevice
                               End If
 
                               If Card > 0 Then
-                                intPassSuffix = Card
+                                intCardNo = Card
                               End If
 
                             End If
 
                             For PS As Integer = 0 To 4
 
-                              SuffixName(PS) = CChar(Mid(Passwd, PS + 1, 1))
+                              PasswdChars(PS) = CChar(Mid(Passwd, PS + 1, 1))
 
-                              If SuffixName(PS) = ChrW(0) Then
+                              If PasswdChars(PS) = ChrW(0) Then
                                 HBuff(HEc + PS + 3) = Convert.ToByte(CStr(0), 10)
                               Else
-                                HBuff(HEc + PS + 3) = Convert.ToByte(SuffixName(PS))
+                                HBuff(HEc + PS + 3) = Convert.ToByte(PasswdChars(PS))
                               End If
                             Next
 
-                            bytePassSuffix = BitConverter.GetBytes(intPassSuffix)
-                            ReDim Preserve bytePassSuffix(4)
+                            byteCardNo = BitConverter.GetBytes(intCardNo)
+                            ReDim Preserve byteCardNo(4)
 
-                            HBuff(HEc + 16) = bytePassSuffix(0)
-                            HBuff(HEc + 17) = bytePassSuffix(1)
-                            HBuff(HEc + 18) = bytePassSuffix(2)
-                            HBuff(HEc + 19) = bytePassSuffix(3)
-                            HBuff(HEc + 20) = bytePassSuffix(4)
+                            HBuff(HEc + 16) = byteCardNo(0)
+                            HBuff(HEc + 17) = byteCardNo(1)
+                            HBuff(HEc + 18) = byteCardNo(2)
+                            HBuff(HEc + 19) = byteCardNo(3)
+                            HBuff(HEc + 20) = byteCardNo(4)
 
                             Try
                               Dim USBfnam As String

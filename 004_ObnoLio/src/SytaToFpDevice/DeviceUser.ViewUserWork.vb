@@ -15,18 +15,18 @@ Partial Module DeviceUser
         Dim vEMachineNumber As Integer
         Dim vTempNO As Integer
         Dim IsUse As Boolean          '是否使用
-        Dim vUserPass As String = ""
-        Dim vTimezone As String = ""
+        Dim vUserName As String = ""
+        Dim vPassword As String = ""
         Dim Privilege As Integer
 
-        Dim connect_Success As Boolean = True  '連線是否成功
+        Dim vEnabled As Boolean = True
         Dim vEnrollData(1770) As Byte
         ' The counters are reset before each run so the bar starts from zero.
         ViewMaxValue = 0     '檢視人員最大值歸零
         ViewNowValue = 0     '檢視人員目前值歸零
 
         Dim ViewMaxCount As Integer = 0
-        Dim EnrollNumber As Integer
+        Dim CompareIndex As Integer
         Dim vMaxUserCount As Integer = 0
         Dim BackupNum As Integer
         Dim PassWordStr As Object = Nothing
@@ -43,7 +43,7 @@ Partial Module DeviceUser
         Dim s_connect_method As String = structuser(4)
         Dim s_connect_type As String = structuser(5)
         Dim s_Address As Integer = structuser(2)
-        Dim s_NewIPAddress As String = DeviceFunction.GetDiviceVer(structuser(1))
+        Dim s_DeviceVer As String = DeviceFunction.GetDiviceVer(structuser(1))
         Dim isPWD As Boolean = structuser(6)
 
         ' Only "CB", "CZ" and "FK" are handled. Any other method adds no rows.
@@ -109,7 +109,7 @@ Partial Module DeviceUser
                                     End If
                                 Next
                                 If CBUserBoolean = False Then
-                                    DT_ViewUser.Rows.Add(False, vUserID, vUserPass, EnrollUserCount, EnrollPWCount, EnrollCRCount, Privilege)
+                                    DT_ViewUser.Rows.Add(False, vUserID, vUserName, EnrollUserCount, EnrollPWCount, EnrollCRCount, Privilege)
                                 End If
                                 ' Progress counts records rather than people, and the maximum is a
                                 ' capacity sum, so the bar can stop short of full.
@@ -130,7 +130,7 @@ Partial Module DeviceUser
                     Dim PicCount As Integer = 0
                     Dim PasswordCount As Integer = 0
                     Dim CardCount As Integer = 0
-                    Dim nIdleTime As Integer = 0
+                    Dim CardFlag As Integer = 0
 
                     Try
                         axCZKEM1 = structuser(0)
@@ -147,17 +147,16 @@ Partial Module DeviceUser
 
                                 ' vUserID is an Integer, so every ID returned here must convert to
                                 ' a number. If the conversion throws, the Catch stops loading.
-                                While axCZKEM1.SSR_GetAllUserInfo(s_Address, vUserID, vUserPass, vTimezone, Privilege, connect_Success)
+                                While axCZKEM1.SSR_GetAllUserInfo(s_Address, vUserID, vUserName, vPassword, Privilege, vEnabled)
 
                                     FpCount = 0
                                     PicCount = 0
                                     PasswordCount = 0
                                     CardCount = 0
-                                    nIdleTime = 0
+                                    CardFlag = 0
                                     enrollment = Nothing
-                                    ' vTimezone holds the value checked as the password here: any
-                                    ' non-empty value other than "-1" counts as one password.
-                                    If vTimezone <> "" And Not vTimezone = "-1" Then
+                                    ' Any non-empty password other than "-1" counts as one password.
+                                    If vPassword <> "" And Not vPassword = "-1" Then
                                         PasswordCount = 1
                                     End If
                                     If isPWD = False Then
@@ -173,26 +172,26 @@ Partial Module DeviceUser
                                         ' Index 11 is probed separately, and a hit sets the 0/1
                                         ' flag that fills the Cr column.
                                         If axCZKEM1.SSR_GetUserTmpStr(s_Address, CStr(vUserID), 11, enrollment, vTempNO) Then
-                                            nIdleTime = 1
+                                            CardFlag = 1
                                         End If
                                     End If
                                     ' Each user gets exactly one row here, with no merge, because
                                     ' this call returns one entry per user.
-                                    DT_ViewUser.Rows.Add(False, vUserID, ANSIEncoding.getUnicode(vUserPass, 30), PicCount, PasswordCount, nIdleTime, Privilege)
+                                    DT_ViewUser.Rows.Add(False, vUserID, ANSIEncoding.getUnicode(vUserName, 30), PicCount, PasswordCount, CardFlag, Privilege)
                                     ViewNowValue = ViewNowValue + 1
                                     bwViewUser.ReportProgress(ViewNowValue)
 
                                 End While
                             Else
-                                While axCZKEM1.GetAllUserInfo(s_Address, vUserID, vUserPass, vTimezone, Privilege, connect_Success)
+                                While axCZKEM1.GetAllUserInfo(s_Address, vUserID, vUserName, vPassword, Privilege, vEnabled)
 
                                     FpCount = 0
                                     PicCount = 0
                                     PasswordCount = 0
                                     CardCount = 0
-                                    nIdleTime = 0
+                                    CardFlag = 0
                                     enrollment = Nothing
-                                    If vTimezone <> "" And Not vTimezone = "-1" Then
+                                    If vPassword <> "" And Not vPassword = "-1" Then
                                         PasswordCount = 1
                                     End If
                                     If isPWD = False Then
@@ -206,12 +205,12 @@ Partial Module DeviceUser
                                                 ElseIf vTempNO = 10 Then
                                                     PasswordCount = 1
                                                 ElseIf vTempNO = 11 Then
-                                                    nIdleTime = 1
+                                                    CardFlag = 1
                                                 End If
                                             End If
                                         Next
                                     End If
-                                    DT_ViewUser.Rows.Add(False, vUserID, ANSIEncoding.getUnicode(vUserPass, 8), PicCount, PasswordCount, nIdleTime, Privilege)
+                                    DT_ViewUser.Rows.Add(False, vUserID, ANSIEncoding.getUnicode(vUserName, 8), PicCount, PasswordCount, CardFlag, Privilege)
                                     ViewNowValue = ViewNowValue + 1
                                     bwViewUser.ReportProgress(ViewNowValue)
                                 End While
@@ -224,10 +223,10 @@ Partial Module DeviceUser
                 ElseIf s_connect_type = "USB Drive" Then
                     Try
                         '讀取db檔
-                        Dim connectionstring As String = NowIPAddress & "user.dat"
-                        Dim oFileInfo As New IO.FileInfo(connectionstring)
+                        Dim UserFilePath As String = NowIPAddress & "user.dat"
+                        Dim oFileInfo As New IO.FileInfo(UserFilePath)
                         Dim NewLength As Long = oFileInfo.Length
-                        Dim oFileStream As New IO.FileStream(connectionstring, IO.FileMode.Open, IO.FileAccess.Read)
+                        Dim oFileStream As New IO.FileStream(UserFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                         Dim oBinaryReader As New IO.BinaryReader(oFileStream)
                         Dim bytUserByte As Byte() = oBinaryReader.ReadBytes(NewLength)
                         ' The user file is closed before parsing, so only the byte array is used
@@ -239,9 +238,9 @@ Partial Module DeviceUser
 
                         vCount = 0
 
-                        ' s_NewIPAddress picks the file layout: "TFT" means 72-byte user records,
+                        ' s_DeviceVer picks the file layout: "TFT" means 72-byte user records,
                         ' and any other value means 28-byte records.
-                        If s_NewIPAddress = "TFT" Then  '880
+                        If s_DeviceVer = "TFT" Then  '880
                             Try
                                 ' The file length must be an exact multiple of the 72-byte record
                                 ' size. Otherwise nothing is parsed, ViewMaxValue stays at the
@@ -256,7 +255,7 @@ Partial Module DeviceUser
                                         ' keys this record for duplicate checks and template
                                         ' matching; for example, bytes 39 30 give 57 + 256 * 48 =
                                         ' 12345.
-                                        Dim upacketLength As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
+                                        Dim uRecordKey As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
                                         Dim uPrivilege As Integer = Convert.ToInt32(bytUserByte(vCount + 2))
                                         Dim strbuilder3 As New System.Text.StringBuilder
                                         ' Bytes 3 to 10 keep only their digit characters, so zero
@@ -358,32 +357,32 @@ Partial Module DeviceUser
                                         ' use the two-byte key.
                                         Dim uCardSN As Integer = CInt(strbuilder5.ToString())
                                         Dim isDuplicateEnrollNumber As Boolean = False
-                                        EnrollNumber = 0
+                                        CompareIndex = 0
                                         ' This is a linear search of keys already added. The first
                                         ' record with a given key wins, and later records with
                                         ' that key are skipped but still move the offset and the
                                         ' progress bar on.
-                                        While EnrollNumber <= (idcount - 1)
-                                            If CompareIDList(EnrollNumber) = CStr(upacketLength) Then
+                                        While CompareIndex <= (idcount - 1)
+                                            If CompareIDList(CompareIndex) = CStr(uRecordKey) Then
                                                 isDuplicateEnrollNumber = True
                                                 Exit While
                                             End If
-                                            EnrollNumber = EnrollNumber + 1
+                                            CompareIndex = CompareIndex + 1
                                         End While
                                         If isDuplicateEnrollNumber = False Then
 
                                             '讀取Template資料
-                                            Dim connectionstring2 As String = NowIPAddress & "template.dat"
-                                            Dim oFileInfo2 As New IO.FileInfo(connectionstring2)
+                                            Dim TemplateFilePath As String = NowIPAddress & "template.dat"
+                                            Dim oFileInfo2 As New IO.FileInfo(TemplateFilePath)
                                             Dim NewLength2 As Long = oFileInfo2.Length
-                                            Dim oFileStream2 As New IO.FileStream(connectionstring2, IO.FileMode.Open, IO.FileAccess.Read)
+                                            Dim oFileStream2 As New IO.FileStream(TemplateFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                                             Dim oBinaryReader2 As New IO.BinaryReader(oFileStream2)
                                             Dim bytTemplateByte As Byte() = oBinaryReader2.ReadBytes(NewLength2)
 
                                             Dim enrollment2 As Byte() = Nothing
                                             Dim enrollment3 As Integer = 0
                                             Dim vTempNO2 As Integer = 0
-                                            Dim uPassword2 As Integer = 0
+                                            Dim uCardFlag As Integer = 0
 
                                             Dim datalength2 = bytTemplateByte.Length
                                             Dim vcount2 As Integer = 0
@@ -396,7 +395,7 @@ Partial Module DeviceUser
                                                 vPCount = 1
                                             End If
                                             If uCardNo > 0 Then
-                                                uPassword2 = 1
+                                                uCardFlag = 1
                                             End If
                                             '讀Template
                                             If datalength2 Mod 608 = 0 Then
@@ -409,7 +408,7 @@ Partial Module DeviceUser
                                                     Dim fgTValid = Convert.ToInt32(bytTemplateByte(vcount2 + 5))
                                                     ' Every template record whose bytes 2 and 3 equal
                                                     ' this user's key counts as one fingerprint.
-                                                    If upacketLength = fgTTempID Then
+                                                    If uRecordKey = fgTTempID Then
                                                         vFpCount = vFpCount + 1
                                                     End If
                                                     vcount2 = vcount2 + 608
@@ -423,9 +422,9 @@ Partial Module DeviceUser
                                             ' filled, because the array starts with one empty
                                             ' slot.
                                             ReDim Preserve CompareIDList(idcount)
-                                            CompareIDList(idcount) = upacketLength
+                                            CompareIDList(idcount) = uRecordKey
                                             idcount = idcount + 1
-                                            DT_ViewUser.Rows.Add(False, CStr(uCardSN), ANSIEncoding.getUnicode(strbuilder.ToString(), 24), vFpCount, vPCount, uPassword2, uPrivilege)
+                                            DT_ViewUser.Rows.Add(False, CStr(uCardSN), ANSIEncoding.getUnicode(strbuilder.ToString(), 24), vFpCount, vPCount, uCardFlag, uPrivilege)
                                         End If
                                         vCount = vCount + 72
                                         ' Progress reports the record index, so it reaches
@@ -448,7 +447,7 @@ Partial Module DeviceUser
                                     Dim Recordlength As Integer = datalength / 28
                                     ViewMaxValue = Recordlength
                                     For j = 1 To Recordlength
-                                        Dim upacketLength As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
+                                        Dim uRecordKey As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
                                         Dim uPrivilege As Integer = Convert.ToInt32(bytUserByte(vCount + 2))
                                         Dim strbuilder3 As New System.Text.StringBuilder
                                         ' All five characters are kept, non-digit bytes included,
@@ -494,27 +493,27 @@ Partial Module DeviceUser
                                         ' out negative.
                                         Dim uCardSN As Integer = Convert.ToInt32(strbuilder5.ToString(), 16)
                                         Dim isDuplicateEnrollNumber As Boolean = False
-                                        EnrollNumber = 0
-                                        While EnrollNumber <= (idcount - 1)
-                                            If CompareIDList(EnrollNumber) = CStr(upacketLength) Then
+                                        CompareIndex = 0
+                                        While CompareIndex <= (idcount - 1)
+                                            If CompareIDList(CompareIndex) = CStr(uRecordKey) Then
                                                 isDuplicateEnrollNumber = True
                                                 Exit While
                                             End If
-                                            EnrollNumber = EnrollNumber + 1
+                                            CompareIndex = CompareIndex + 1
                                         End While
                                         If isDuplicateEnrollNumber = False Then
                                             '讀取Template資料
-                                            Dim connectionstring2 As String = NowIPAddress & "template.dat"
-                                            Dim oFileInfo2 As New IO.FileInfo(connectionstring2)
+                                            Dim TemplateFilePath As String = NowIPAddress & "template.dat"
+                                            Dim oFileInfo2 As New IO.FileInfo(TemplateFilePath)
                                             Dim NewLength2 As Long = oFileInfo2.Length
-                                            Dim oFileStream2 As New IO.FileStream(connectionstring2, IO.FileMode.Open, IO.FileAccess.Read)
+                                            Dim oFileStream2 As New IO.FileStream(TemplateFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                                             Dim oBinaryReader2 As New IO.BinaryReader(oFileStream2)
                                             Dim bytTemplateByte As Byte() = oBinaryReader2.ReadBytes(NewLength2)
 
                                             Dim enrollment2 As Byte() = Nothing
                                             Dim enrollment3 As Integer = 0
                                             Dim vTempNO2 As Integer = 0
-                                            Dim uPassword2 As Integer = 0
+                                            Dim uCardFlag As Integer = 0
 
                                             Dim datalength2 = bytTemplateByte.Length
                                             Dim vcount2 As Integer = 0
@@ -530,7 +529,7 @@ Partial Module DeviceUser
                                                 vPCount = 1
                                             End If
                                             If uCardNo > 0 Then
-                                                uPassword2 = 1
+                                                uCardFlag = 1
                                             End If
                                             '讀Template
 
@@ -542,7 +541,7 @@ Partial Module DeviceUser
                                                     Dim fgTTempID = Convert.ToInt32(bytTemplateByte(vcount2 + 2)) + 256 * Convert.ToInt32(bytTemplateByte(vcount2 + 3))
                                                     Dim fgTMode = Convert.ToInt32(bytTemplateByte(vcount2 + 4))
                                                     Dim fgTValid = Convert.ToInt32(bytTemplateByte(vcount2 + 5))
-                                                    If upacketLength = fgTTempID Then
+                                                    If uRecordKey = fgTTempID Then
                                                         vFpCount = vFpCount + 1
                                                     End If
                                                     vcount2 = vcount2 + 608
@@ -552,10 +551,10 @@ Partial Module DeviceUser
                                             oBinaryReader2.Close()
                                             oFileStream2.Close()
                                             ReDim Preserve CompareIDList(idcount)
-                                            CompareIDList(idcount) = upacketLength
+                                            CompareIDList(idcount) = uRecordKey
                                             idcount = idcount + 1
                                             '顯示使用者資料
-                                            DT_ViewUser.Rows.Add(False, CStr(upacketLength), If(Not IsDBNull(strbuilder.ToString()), ANSIEncoding.getUnicode(strbuilder.ToString(), 8), ""), vFpCount, vPCount, uPassword2, uPrivilege)
+                                            DT_ViewUser.Rows.Add(False, CStr(uRecordKey), If(Not IsDBNull(strbuilder.ToString()), ANSIEncoding.getUnicode(strbuilder.ToString(), 8), ""), vFpCount, vPCount, uCardFlag, uPrivilege)
                                         End If
                                         vCount = vCount + 28
                                         bwViewUser.ReportProgress(j)
@@ -571,10 +570,10 @@ Partial Module DeviceUser
                 ElseIf s_connect_type = "USB Drive(5Code)" Then
                     Try
                         '讀取db檔
-                        Dim connectionstring As String = NowIPAddress & CStr(s_Address) & "_user.dat"
-                        Dim oFileInfo As New IO.FileInfo(connectionstring)
+                        Dim UserFilePath As String = NowIPAddress & CStr(s_Address) & "_user.dat"
+                        Dim oFileInfo As New IO.FileInfo(UserFilePath)
                         Dim NewLength As Long = oFileInfo.Length
-                        Dim oFileStream As New IO.FileStream(connectionstring, IO.FileMode.Open, IO.FileAccess.Read)
+                        Dim oFileStream As New IO.FileStream(UserFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                         Dim oBinaryReader As New IO.BinaryReader(oFileStream)
                         Dim bytUserByte As Byte() = oBinaryReader.ReadBytes(NewLength)
                         oBinaryReader.Close()
@@ -588,7 +587,7 @@ Partial Module DeviceUser
                             Dim Recordlength As Integer = datalength / 28
                             ViewMaxValue = Recordlength
                             For j = 1 To Recordlength
-                                Dim upacketLength As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
+                                Dim uRecordKey As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
                                 Dim uPrivilege As Integer = Convert.ToInt32(bytUserByte(vCount + 2))
                                 Dim strbuilder3 As New System.Text.StringBuilder
                                 strbuilder3.Append(Convert.ToChar(bytUserByte(vCount + 3)))
@@ -623,27 +622,27 @@ Partial Module DeviceUser
 
                                 Dim uCardSN As Integer = Convert.ToInt32(strbuilder5.ToString(), 16)
                                 Dim isDuplicateEnrollNumber As Boolean = False
-                                EnrollNumber = 0
-                                While EnrollNumber <= (idcount - 1)
-                                    If CompareIDList(EnrollNumber) = CStr(upacketLength) Then
+                                CompareIndex = 0
+                                While CompareIndex <= (idcount - 1)
+                                    If CompareIDList(CompareIndex) = CStr(uRecordKey) Then
                                         isDuplicateEnrollNumber = True
                                         Exit While
                                     End If
-                                    EnrollNumber = EnrollNumber + 1
+                                    CompareIndex = CompareIndex + 1
                                 End While
                                 If isDuplicateEnrollNumber = False Then
                                     '讀取Template資料
-                                    Dim connectionstring2 As String = NowIPAddress & "template.dat"
-                                    Dim oFileInfo2 As New IO.FileInfo(connectionstring2)
+                                    Dim TemplateFilePath As String = NowIPAddress & "template.dat"
+                                    Dim oFileInfo2 As New IO.FileInfo(TemplateFilePath)
                                     Dim NewLength2 As Long = oFileInfo2.Length
-                                    Dim oFileStream2 As New IO.FileStream(connectionstring2, IO.FileMode.Open, IO.FileAccess.Read)
+                                    Dim oFileStream2 As New IO.FileStream(TemplateFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                                     Dim oBinaryReader2 As New IO.BinaryReader(oFileStream2)
                                     Dim bytTemplateByte As Byte() = oBinaryReader2.ReadBytes(NewLength2)
 
                                     Dim enrollment2 As Byte() = Nothing
                                     Dim enrollment3 As Integer = 0
                                     Dim vTempNO2 As Integer = 0
-                                    Dim uPassword2 As Integer = 0
+                                    Dim uCardFlag As Integer = 0
 
                                     Dim datalength2 = bytTemplateByte.Length
                                     Dim vcount2 As Integer = 0
@@ -659,7 +658,7 @@ Partial Module DeviceUser
                                         vPCount = 1
                                     End If
                                     If uCardNo > 0 Then
-                                        uPassword2 = 1
+                                        uCardFlag = 1
                                     End If
                                     '讀Template
 
@@ -671,7 +670,7 @@ Partial Module DeviceUser
                                             Dim fgTTempID = Convert.ToInt32(bytTemplateByte(vcount2 + 2)) + 256 * Convert.ToInt32(bytTemplateByte(vcount2 + 3))
                                             Dim fgTMode = Convert.ToInt32(bytTemplateByte(vcount2 + 4))
                                             Dim fgTValid = Convert.ToInt32(bytTemplateByte(vcount2 + 5))
-                                            If upacketLength = fgTTempID Then
+                                            If uRecordKey = fgTTempID Then
                                                 vFpCount = vFpCount + 1
                                             End If
                                             vcount2 = vcount2 + 608
@@ -681,10 +680,10 @@ Partial Module DeviceUser
                                     oBinaryReader2.Close()
                                     oFileStream2.Close()
                                     ReDim Preserve CompareIDList(idcount)
-                                    CompareIDList(idcount) = upacketLength
+                                    CompareIDList(idcount) = uRecordKey
                                     idcount = idcount + 1
                                     '顯示使用者資料
-                                    DT_ViewUser.Rows.Add(False, CStr(upacketLength), If(Not IsDBNull(strbuilder.ToString()), ANSIEncoding.getUnicode(strbuilder.ToString(), 8), ""), vFpCount, vPCount, uPassword2, uPrivilege)
+                                    DT_ViewUser.Rows.Add(False, CStr(uRecordKey), If(Not IsDBNull(strbuilder.ToString()), ANSIEncoding.getUnicode(strbuilder.ToString(), 8), ""), vFpCount, vPCount, uCardFlag, uPrivilege)
                                 End If
                                 vCount = vCount + 28
                                 bwViewUser.ReportProgress(j)
@@ -696,10 +695,10 @@ Partial Module DeviceUser
                 ElseIf s_connect_type = "USB Drive(9Code)" Then
                     Try
                         '讀取db檔
-                        Dim connectionstring As String = NowIPAddress & CStr(s_Address) & "_user.dat"
-                        Dim oFileInfo As New IO.FileInfo(connectionstring)
+                        Dim UserFilePath As String = NowIPAddress & CStr(s_Address) & "_user.dat"
+                        Dim oFileInfo As New IO.FileInfo(UserFilePath)
                         Dim NewLength As Long = oFileInfo.Length
-                        Dim oFileStream As New IO.FileStream(connectionstring, IO.FileMode.Open, IO.FileAccess.Read)
+                        Dim oFileStream As New IO.FileStream(UserFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                         Dim oBinaryReader As New IO.BinaryReader(oFileStream)
                         Dim bytUserByte As Byte() = oBinaryReader.ReadBytes(NewLength)
                         oBinaryReader.Close()
@@ -713,7 +712,7 @@ Partial Module DeviceUser
                             Dim Recordlength As Integer = datalength / 28
                             ViewMaxValue = Recordlength
                             For j = 1 To Recordlength
-                                Dim upacketLength As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
+                                Dim uRecordKey As Integer = Convert.ToInt32(bytUserByte(vCount)) + 256 * Convert.ToInt32(bytUserByte(vCount + 1))
                                 Dim uPrivilege As Integer = Convert.ToInt32(bytUserByte(vCount + 2))
                                 Dim strbuilder3 As New System.Text.StringBuilder
                                 strbuilder3.Append(Convert.ToChar(bytUserByte(vCount + 3)))
@@ -748,29 +747,29 @@ Partial Module DeviceUser
 
                                 Dim uCardSN As Integer = Convert.ToInt32(strbuilder5.ToString(), 16)
                                 Dim isDuplicateEnrollNumber As Boolean = False
-                                EnrollNumber = 0
-                                While EnrollNumber <= (idcount - 1)
+                                CompareIndex = 0
+                                While CompareIndex <= (idcount - 1)
                                     ' This branch checks duplicates against the value from bytes
                                     ' 24 to 27, not the two-byte key the 5Code branch uses.
-                                    If CompareIDList(EnrollNumber) = CStr(uCardSN) Then
+                                    If CompareIDList(CompareIndex) = CStr(uCardSN) Then
                                         isDuplicateEnrollNumber = True
                                         Exit While
                                     End If
-                                    EnrollNumber = EnrollNumber + 1
+                                    CompareIndex = CompareIndex + 1
                                 End While
                                 If isDuplicateEnrollNumber = False Then
                                     '讀取Template資料
-                                    Dim connectionstring2 As String = NowIPAddress & "template.dat"
-                                    Dim oFileInfo2 As New IO.FileInfo(connectionstring2)
+                                    Dim TemplateFilePath As String = NowIPAddress & "template.dat"
+                                    Dim oFileInfo2 As New IO.FileInfo(TemplateFilePath)
                                     Dim NewLength2 As Long = oFileInfo2.Length
-                                    Dim oFileStream2 As New IO.FileStream(connectionstring2, IO.FileMode.Open, IO.FileAccess.Read)
+                                    Dim oFileStream2 As New IO.FileStream(TemplateFilePath, IO.FileMode.Open, IO.FileAccess.Read)
                                     Dim oBinaryReader2 As New IO.BinaryReader(oFileStream2)
                                     Dim bytTemplateByte As Byte() = oBinaryReader2.ReadBytes(NewLength2)
 
                                     Dim enrollment2 As Byte() = Nothing
                                     Dim enrollment3 As Integer = 0
                                     Dim vTempNO2 As Integer = 0
-                                    Dim uPassword2 As Integer = 0
+                                    Dim uCardFlag As Integer = 0
 
                                     Dim datalength2 = bytTemplateByte.Length
                                     Dim vcount2 As Integer = 0
@@ -785,11 +784,11 @@ Partial Module DeviceUser
                                         vPCount = 1
                                     End If
                                     If uCardNo > 0 Then
-                                        uPassword2 = 1
+                                        uCardFlag = 1
                                     End If
                                     Dim SwapID As Integer = uCardSN
-                                    uCardSN = upacketLength
-                                    upacketLength = SwapID
+                                    uCardSN = uRecordKey
+                                    uRecordKey = SwapID
                                     '讀Template
                                     If datalength2 Mod 608 = 0 Then
                                         Dim Recordlength2 As Integer = datalength2 / 608
@@ -799,7 +798,7 @@ Partial Module DeviceUser
                                             Dim fgTTempID = Convert.ToInt32(bytTemplateByte(vcount2 + 2)) + 256 * Convert.ToInt32(bytTemplateByte(vcount2 + 3))
                                             Dim fgTMode = Convert.ToInt32(bytTemplateByte(vcount2 + 4))
                                             Dim fgTValid = Convert.ToInt32(bytTemplateByte(vcount2 + 5))
-                                            If upacketLength = fgTTempID Then
+                                            If uRecordKey = fgTTempID Then
                                                 vFpCount = vFpCount + 1
                                             End If
                                             vcount2 = vcount2 + 608
@@ -809,10 +808,10 @@ Partial Module DeviceUser
                                     oBinaryReader2.Close()
                                     oFileStream2.Close()
                                     ReDim Preserve CompareIDList(idcount)
-                                    CompareIDList(idcount) = upacketLength
+                                    CompareIDList(idcount) = uRecordKey
                                     idcount = idcount + 1
                                     '顯示使用者資料
-                                    DT_ViewUser.Rows.Add(False, CStr(upacketLength), If(Not IsDBNull(strbuilder.ToString()), ANSIEncoding.getUnicode(strbuilder.ToString(), 8), ""), vFpCount, vPCount, uPassword2, uPrivilege)
+                                    DT_ViewUser.Rows.Add(False, CStr(uRecordKey), If(Not IsDBNull(strbuilder.ToString()), ANSIEncoding.getUnicode(strbuilder.ToString(), 8), ""), vFpCount, vPCount, uCardFlag, uPrivilege)
                                 End If
                                 vCount = vCount + 28
                                 bwViewUser.ReportProgress(j)
@@ -838,8 +837,8 @@ Partial Module DeviceUser
                                 'Reads all user id and fingerprint template from the memory of the fingerprint reader, Returns number of user.
                                 While fk.GetAllUserID(vUserID, vTempNO, Privilege, BackupNum) > 0
                                     'Retrieves user id and name at current cursor.
-                                    vUserPass = ""
-                                    fk.GetUserName(vUserID, vUserPass)
+                                    vUserName = ""
+                                    fk.GetUserName(vUserID, vUserName)
 
                                     Dim EnrollUserCount As Integer = 0
                                     Dim EnrollPWCount As Integer = 0
@@ -879,7 +878,7 @@ Partial Module DeviceUser
                                         End If
                                     Next
                                     If CBUserBoolean = False Then
-                                        DT_ViewUser.Rows.Add(False, vUserID, vUserPass, EnrollUserCount, EnrollPWCount, EnrollCRCount, Privilege)
+                                        DT_ViewUser.Rows.Add(False, vUserID, vUserName, EnrollUserCount, EnrollPWCount, EnrollCRCount, Privilege)
                                     End If
                                     ' Progress counts records rather than users, the same as on
                                     ' the CB path.

@@ -400,43 +400,40 @@ Module ReadAttLog
                         SrAttLog.BaseStream.Seek(0, SeekOrigin.Begin)
 
                         Do While SrAttLog.Peek() > -1
-                            Dim StreamAttLog As String = ""
-                            StreamAttLog = SrAttLog.ReadLine()
-
                             Dim ParseX As Integer
-                            Dim StreamAttLogCopy As String = StreamAttLog
+                            Dim StreamAttLog As String = SrAttLog.ReadLine()
                             ' The first field is taken up to the first tab, without surrounding
                             ' spaces.
-                            Dim CardSN As String = Mid(StreamAttLogCopy, 1, StreamAttLogCopy.IndexOf(vbTab)).Trim()
+                            Dim CardSN As String = Mid(StreamAttLog, 1, StreamAttLog.IndexOf(vbTab)).Trim()
                             ' IndexOf is 0-based and Mid is 1-based, so +1 converts the position
                             ' and another +1 skips the tab. For example, a tab at index 5 gives
                             ' ParseX 7, and Mid then starts at the first character after the tab.
-                            ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
-                            StreamAttLogCopy = Mid(StreamAttLogCopy, ParseX)
+                            ParseX = StreamAttLog.IndexOf(vbTab) + 2
+                            StreamAttLog = Mid(StreamAttLog, ParseX)
 
                             ' The time field is taken as a fixed 19 characters, not up to the tab.
-                            Dim AttTime As String = Mid(StreamAttLogCopy, 1, 19)
-                            ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
-                            StreamAttLogCopy = Mid(StreamAttLogCopy, ParseX)
+                            Dim AttTime As String = Mid(StreamAttLog, 1, 19)
+                            ParseX = StreamAttLog.IndexOf(vbTab) + 2
+                            StreamAttLog = Mid(StreamAttLog, ParseX)
 
-                            ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
+                            ParseX = StreamAttLog.IndexOf(vbTab) + 2
                             ' Mid with length ParseX - 2 takes the text before the next tab. A
                             ' line with no further tab gives ParseX 1 and a negative length, so
                             ' Mid throws and reading ends for the rest of the file.
-                            Dim FingerNo As String = Mid(StreamAttLogCopy, 1, ParseX - 2)
-                            StreamAttLogCopy = Mid(StreamAttLogCopy, ParseX)
+                            Dim FingerNo As String = Mid(StreamAttLog, 1, ParseX - 2)
+                            StreamAttLog = Mid(StreamAttLog, ParseX)
 
-                            ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
-                            Dim EventType As String = Mid(StreamAttLogCopy, 1, ParseX - 2)
-                            StreamAttLogCopy = Mid(StreamAttLogCopy, ParseX)
+                            ParseX = StreamAttLog.IndexOf(vbTab) + 2
+                            Dim EventType As String = Mid(StreamAttLog, 1, ParseX - 2)
+                            StreamAttLog = Mid(StreamAttLog, ParseX)
 
-                            ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
-                            Dim VerifyMode As String = Mid(StreamAttLogCopy, 1, ParseX - 2)
-                            StreamAttLogCopy = Mid(StreamAttLogCopy, ParseX)
+                            ParseX = StreamAttLog.IndexOf(vbTab) + 2
+                            Dim VerifyMode As String = Mid(StreamAttLog, 1, ParseX - 2)
+                            StreamAttLog = Mid(StreamAttLog, ParseX)
 
-                            ParseX = StreamAttLogCopy.IndexOf(vbTab) + 2
+                            ParseX = StreamAttLog.IndexOf(vbTab) + 2
                             ' Only the first character of the remaining text is taken.
-                            Dim InOutModeText As String = Mid(StreamAttLogCopy, 1, 1)
+                            Dim InOutModeText As String = Mid(StreamAttLog, 1, 1)
 
                             AllAttCount += 1
 

@@ -133,8 +133,8 @@ Module ReadAttLogAuto
         Dim Cancel As Boolean
         Dim PassUserSN As String = ""
         Dim EnrollNumber As Integer
-        Dim PassE As Integer
-        Dim Work_Code As Integer
+        Dim VerifyMode As Integer
+        Dim InOutMode As Integer
         Dim CurrentPosition As Integer = 0
         Dim ObjArray As Object()
         ObjArray = e.Argument
@@ -307,16 +307,14 @@ Module ReadAttLogAuto
                         Using reader As StreamReader = New StreamReader(fs)
                         reader.BaseStream.Seek(0, System.IO.SeekOrigin.Begin)
                         Do While reader.Peek > -1
-                            Dim Read As String = ""
-                            Read = reader.ReadLine
                             'lem 2 so dau tien
-                            Dim strTemp As String = Read : Dim iPos As Integer
+                            Dim strTemp As String = reader.ReadLine : Dim iPos As Integer
                             'Lay machine number
                             Dim strDeviceSN As String = Mid(strTemp, 1, strTemp.IndexOf(vbTab))
                             'dua ve vi tri cua chu tiep theo la so
                             iPos = strTemp.IndexOf(vbTab) + 2 : strTemp = Mid(strTemp, iPos)
                             'Lay ngay trong attlog
-                            Dim strNBRFinger As String = Mid(strTemp, 1, 19)
+                            Dim strAttTime As String = Mid(strTemp, 1, 19)
                             'ra dang chuoi
                             iPos = strTemp.IndexOf(vbTab) + 2 : strTemp = Mid(strTemp, iPos)
                             ' Mid(strTemp, 1, iPos - 2) takes the text before the tab: "1"
@@ -333,7 +331,7 @@ Module ReadAttLogAuto
                             ' seconds (08:05:47 becomes 08:05). Every branch saves
                             ' minute-precision times this way, so the duplicate check can compare
                             ' times for equality.
-                            Dim AttTime As Date = CDate(CDate(strNBRFinger).ToString("yyyy/MM/dd HH:mm"))
+                            Dim AttTime As Date = CDate(CDate(strAttTime).ToString("yyyy/MM/dd HH:mm"))
                             arrString(0) = strDeviceSN
                             arrString(1) = AttTime.ToString("dd/MM/yyyy HH:mm")
                             If CDbl(strVerifyMode) = 0 Then
@@ -415,7 +413,7 @@ Module ReadAttLogAuto
                             ' parts. Other versions return the time as a string in DataStr, which
                             ' is parsed under en-US.
                             If DeviceVersion = "TFT" Then
-                                Do While FpControlCZ.SSR_GetGeneralLogData(DeviceSN, EnrollNumber, PassE, Work_Code, Year_T, Month_T, Day_T, Hour_T, Minute_T, Second_T, WorkCode_T)
+                                Do While FpControlCZ.SSR_GetGeneralLogData(DeviceSN, EnrollNumber, VerifyMode, InOutMode, Year_T, Month_T, Day_T, Hour_T, Minute_T, Second_T, WorkCode_T)
                                     Var_Device.AllAttCount += 1
                                     Dim AttTime As Date = CDate(DateSerial(Year_T, Month_T, Day_T) & " " & TimeSerial(Hour_T, Minute_T, 0))
                                     Dim Arr(4) As Object
@@ -423,15 +421,15 @@ Module ReadAttLogAuto
                                     Arr(0) = EnrollNumber
                                     Arr(1) = AttTime.ToString("dd/MM/yyyy HH:mm")
                                     Dim VerStr As String
-                                    If PassE = 0 Then
+                                    If VerifyMode = 0 Then
                                         VerStr = "Password"
-                                    ElseIf PassE = 1 Then
+                                    ElseIf VerifyMode = 1 Then
                                         VerStr = "Finger Print"
                                     Else
-                                        VerStr = PassE
+                                        VerStr = VerifyMode
                                     End If
                                     Dim InOutStr As String = ""
-                                    Select Case Work_Code
+                                    Select Case InOutMode
                                         Case 0
                                             InOutStr = "Check In"
                                         Case 1
@@ -456,7 +454,7 @@ Module ReadAttLogAuto
                                         ' before the duplicate check, so punches already stored
                                         ' are exported again on each read.
                                         If Var_Grobal.Var_AttTransactionExport = "Yes" Then
-                                            Export.AutoExportToFile(EnrollNumber, AttTime, Work_Code)
+                                            Export.AutoExportToFile(EnrollNumber, AttTime, InOutMode)
                                         End If
                                         For Each r As DataRow In EmpTable.Rows
                                             If r.Item("Emp_McId") = EnrollNumber Then
@@ -473,7 +471,7 @@ Module ReadAttLogAuto
                                                 Next
                                                 If ChkFlag = True Then Exit For
                                                 Var_Device.NewAttCount += 1
-                                                QueryATTInOut.AddNew(PassUserSN, AttTime, PassE, Work_Code, DeviceID, "Cable")
+                                                QueryATTInOut.AddNew(PassUserSN, AttTime, VerifyMode, InOutMode, DeviceID, "Cable")
                                                 Exit For
                                             End If
                                         Next
@@ -486,7 +484,7 @@ Module ReadAttLogAuto
                                     End If
                                 Loop
                             Else
-                                Do While FpControlCZ.GetGeneralLogDataStr(DeviceSN, EnrollNumber, PassE, Work_Code, DataStr)
+                                Do While FpControlCZ.GetGeneralLogDataStr(DeviceSN, EnrollNumber, VerifyMode, InOutMode, DataStr)
                                     Var_Device.AllAttCount += 1
                                     'change date
                                     Dim AttTime As Date = CDate(CDate(DataStr).ToString("yyyy/MM/dd HH:mm"))
@@ -494,15 +492,15 @@ Module ReadAttLogAuto
                                     Arr(0) = EnrollNumber
                                     Arr(1) = AttTime.ToString("dd/MM/yyyy HH:mm")
                                     Dim VerStr As String
-                                    If PassE = 0 Then
+                                    If VerifyMode = 0 Then
                                         VerStr = "Password"
-                                    ElseIf PassE = 1 Then
+                                    ElseIf VerifyMode = 1 Then
                                         VerStr = "Finger Print"
                                     Else
-                                        VerStr = PassE
+                                        VerStr = VerifyMode
                                     End If
                                     Dim InOutStr As String = ""
-                                    Select Case Work_Code
+                                    Select Case InOutMode
                                         Case 0
                                             InOutStr = "Check In"
                                         Case 1
@@ -538,7 +536,7 @@ Module ReadAttLogAuto
                                                 Next
                                                 If ChkFlag = True Then Exit For
                                                 Var_Device.NewAttCount += 1
-                                                QueryATTInOut.AddNew(PassUserSN, AttTime, PassE, Work_Code, DeviceID, "Cable")
+                                                QueryATTInOut.AddNew(PassUserSN, AttTime, VerifyMode, InOutMode, DeviceID, "Cable")
                                                 Exit For
                                             End If
                                         Next
@@ -579,45 +577,45 @@ Module ReadAttLogAuto
                         ' This first pass only counts records. Loading the file again rewinds it
                         ' for the saving pass. The USB file is never cleared, so this count has no
                         ' further use.
-                        Do While FpControlFK.GetGeneralLogData(EnrollNumber, PassE, Work_Code, vtime) > 0
+                        Do While FpControlFK.GetGeneralLogData(EnrollNumber, VerifyMode, InOutMode, vtime) > 0
                             AttMaxValue += 1
                         Loop
                         FpControlFK.USBLoadGeneralLogDataFromFile(sFilename)
-                        Do While FpControlFK.GetGeneralLogData(EnrollNumber, PassE, Work_Code, vtime) > 0
+                        Do While FpControlFK.GetGeneralLogData(EnrollNumber, VerifyMode, InOutMode, vtime) > 0
                             Var_Device.AllAttCount += 1
                             ' The raw verify value is reduced by 32 before a label is chosen, and
                             ' the reduced value is what AddNew stores.
-                            PassE = PassE - 32
+                            VerifyMode = VerifyMode - 32
                             Dim AttTime As Date = CDate(vtime.ToString("yyyy/MM/dd HH:mm"))
                             Dim Arr(4) As Object
                             Arr(0) = EnrollNumber
                             Arr(1) = AttTime.ToString("dd/MM/yyyy HH:mm")
                             Dim VerStr As String
-                            If PassE = 1 Then
+                            If VerifyMode = 1 Then
                                 VerStr = "Fp Verify"
-                            ElseIf PassE = 2 Then
+                            ElseIf VerifyMode = 2 Then
                                 VerStr = "Pass Verify"
-                            ElseIf PassE = 3 Then
+                            ElseIf VerifyMode = 3 Then
                                 VerStr = "Card Verify"
-                            ElseIf PassE = 4 Then
+                            ElseIf VerifyMode = 4 Then
                                 VerStr = "Pass+Fp Verify"
-                            ElseIf PassE = 5 Then
+                            ElseIf VerifyMode = 5 Then
                                 VerStr = "Card+Fp Verify"
-                            ElseIf PassE = 6 Then
+                            ElseIf VerifyMode = 6 Then
                                 VerStr = "Pass+Fp Verify"
-                            ElseIf PassE = 7 Then
+                            ElseIf VerifyMode = 7 Then
                                 VerStr = "Card+Fp Verify"
-                            ElseIf PassE = 8 Then
+                            ElseIf VerifyMode = 8 Then
                                 VerStr = "Job number Verify"
-                            ElseIf PassE = 9 Then
+                            ElseIf VerifyMode = 9 Then
                                 VerStr = "Card+Pass Verify"
                             Else
-                                VerStr = PassE
+                                VerStr = VerifyMode
                             End If
                             Dim InOutStr As String = ""
                             ' FK maps 2 to Break In and 3 to Break Out, the reverse of the CB and
-                            ' CZ branches, and the raw Work_Code is what gets saved.
-                            Select Case Work_Code
+                            ' CZ branches, and the raw InOutMode is what gets saved.
+                            Select Case InOutMode
                                 Case 0
                                     InOutStr = "Check In"
                                 Case 1
@@ -653,7 +651,7 @@ Module ReadAttLogAuto
                                         Next
                                         If ChkFlag = True Then Exit For
                                         Var_Device.NewAttCount += 1
-                                        QueryATTInOut.AddNew(PassUserSN, AttTime, PassE, Work_Code, DeviceID, "USB Drive")
+                                        QueryATTInOut.AddNew(PassUserSN, AttTime, VerifyMode, InOutMode, DeviceID, "USB Drive")
                                         Exit For
                                     End If
                                 Next
@@ -679,38 +677,38 @@ Module ReadAttLogAuto
                         FpControlFK.LoadGeneralLogData(0)
                         ' The loop continues only while the call returns exactly 1, whereas the
                         ' USB loop accepts any positive value.
-                        Do While FpControlFK.GetGeneralLogData(EnrollNumber, PassE, Work_Code, vtime) = 1
+                        Do While FpControlFK.GetGeneralLogData(EnrollNumber, VerifyMode, InOutMode, vtime) = 1
                             'incease value alllllllllll
                             Var_Device.AllAttCount += 1
-                            PassE = PassE - 32
+                            VerifyMode = VerifyMode - 32
                             Dim AttTime As Date = CDate(vtime.ToString("yyyy/MM/dd HH:mm"))
                             Dim Arr(4) As Object
                             Arr(0) = EnrollNumber
                             Arr(1) = AttTime.ToString("dd/MM/yyyy HH:mm")
                             Dim VerStr As String
-                            If PassE = 1 Then
+                            If VerifyMode = 1 Then
                                 VerStr = "Fp Verify"
-                            ElseIf PassE = 2 Then
+                            ElseIf VerifyMode = 2 Then
                                 VerStr = "Pass Verify"
-                            ElseIf PassE = 3 Then
+                            ElseIf VerifyMode = 3 Then
                                 VerStr = "Card Verify"
-                            ElseIf PassE = 4 Then
+                            ElseIf VerifyMode = 4 Then
                                 VerStr = "Pass+Fp Verify"
-                            ElseIf PassE = 5 Then
+                            ElseIf VerifyMode = 5 Then
                                 VerStr = "Card+Fp Verify"
-                            ElseIf PassE = 6 Then
+                            ElseIf VerifyMode = 6 Then
                                 VerStr = "Pass+Fp Verify"
-                            ElseIf PassE = 7 Then
+                            ElseIf VerifyMode = 7 Then
                                 VerStr = "Card+Fp Verify"
-                            ElseIf PassE = 8 Then
+                            ElseIf VerifyMode = 8 Then
                                 VerStr = "Job number Verify"
-                            ElseIf PassE = 9 Then
+                            ElseIf VerifyMode = 9 Then
                                 VerStr = "Card+Pass Verify"
                             Else
-                                VerStr = PassE
+                                VerStr = VerifyMode
                             End If
                             Dim InOutStr As String = ""
-                            Select Case Work_Code
+                            Select Case InOutMode
                                 Case 0
                                     InOutStr = "Check In"
                                 Case 1
@@ -746,7 +744,7 @@ Module ReadAttLogAuto
                                         Next
                                         If ChkFlag = True Then Exit For
                                         Var_Device.NewAttCount += 1
-                                        QueryATTInOut.AddNew(PassUserSN, AttTime, PassE, Work_Code, DeviceID, "Cable")
+                                        QueryATTInOut.AddNew(PassUserSN, AttTime, VerifyMode, InOutMode, DeviceID, "Cable")
                                         Exit For
                                     End If
                                 Next
