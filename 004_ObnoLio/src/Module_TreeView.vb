@@ -128,22 +128,22 @@ Module Module_TreeView
     ''' </summary>
     Public Function CheckNode(ByVal SelectText As String) As Integer
         Dim Dr As DataRow
-        Dim countexeist As Integer
-        countexeist = 0
+        Dim foundEmpID As Integer
+        foundEmpID = 0
         If Not IsDBNull(SelectText) Then
             ' Company and department names are checked before employees, so an employee text
             ' equal to one of those names returns 0 rather than an ID.
             For Each Dr In com_ds.Tables("com_table2").Rows
                 If SelectText = Dr("Company_NAME") Then ' Compare from User
-                    countexeist = 0
-                    Return countexeist ' if match strings in table
+                    foundEmpID = 0
+                    Return foundEmpID ' if match strings in table
                 End If
             Next
 
             For Each Dr In dept_ds.Tables("Dept_Table2").Rows
                 If SelectText = Dr("Depart_Name") Then ' Compare from User 
-                    countexeist = 0
-                    Return countexeist ' if match strings in table
+                    foundEmpID = 0
+                    Return foundEmpID ' if match strings in table
                 End If
             Next
 
@@ -154,14 +154,14 @@ Module Module_TreeView
                 ' 105 gives "105 - " followed by the name.
                 Str1 = Dr("Emp_SN") & " - " & Dr("Emp_NAME")
                 If SelectText = Str1 Then ' Compare from User 
-                    countexeist = Dr("Emp_ID")
-                    Return countexeist
+                    foundEmpID = Dr("Emp_ID")
+                    Return foundEmpID
                 End If
             Next
 
         End If
 
-        Return countexeist
+        Return foundEmpID
     End Function
     ''' <summary>
     ''' This has the same shape as DisplayEmp, with a different employee text that CheckNode
@@ -242,15 +242,15 @@ Module Module_TreeView
     End Sub
 
     ''' <summary>
-    ''' Adds every department whose Depart_Parent equals menuid and recurses into each one. A
+    ''' Adds every department whose Depart_Parent equals DepartID and recurses into each one. A
     ''' department's own Company_ID is not checked below the top level. A cycle in Depart_Parent
     ''' would recurse without end, so the hierarchy must be acyclic.
     ''' </summary>
-    Private Sub GenTree(ByVal DT_GT As DataTable, ByVal tn As TreeNode, ByVal menuid As String, ByVal menu As String)
+    Private Sub GenTree(ByVal DT_GT As DataTable, ByVal tn As TreeNode, ByVal DepartID As String, ByVal DepartName As String)
         For row As Integer = 0 To DT_GT.Rows.Count - 1
-            ' menuid came from Depart_ID.ToString and is converted back here for the numeric
+            ' DepartID came from Depart_ID.ToString and is converted back here for the numeric
             ' comparison.
-            If CInt(DT_GT.Rows(row).Item("Depart_Parent")) = CDbl(menuid) Then
+            If CInt(DT_GT.Rows(row).Item("Depart_Parent")) = CDbl(DepartID) Then
                 Dim ChildNode As TreeNode = New TreeNode(DT_GT.Rows(row).Item("Depart_Name").ToString())
                 ChildNode.Tag = DT_GT.Rows(row).Item("Depart_ID").ToString()
                 ChildNode.ForeColor = Color.Blue
@@ -314,11 +314,11 @@ Module Module_TreeView
             End If
         Next
     End Sub
-    Private Sub GenTreeWithEmployee(ByVal DT_DPART As DataTable, ByVal DT_EMPLOY As DataTable, ByVal tn As TreeNode, ByVal menuid As String, ByVal menu As String)
+    Private Sub GenTreeWithEmployee(ByVal DT_DPART As DataTable, ByVal DT_EMPLOY As DataTable, ByVal tn As TreeNode, ByVal DepartID As String, ByVal DepartName As String)
         For row As Integer = 0 To DT_DPART.Rows.Count - 1
             ' This uses the same rule as the top level: each child department needs its own
             ' right, and its employees precede its sub-departments.
-            If CInt(DT_DPART.Rows(row).Item("Depart_Parent")) = CDbl(menuid) AndAlso GetBoolTreeViewDepartment(DT_DPART.Rows(row).Item("Depart_ID")) = True Then
+            If CInt(DT_DPART.Rows(row).Item("Depart_Parent")) = CDbl(DepartID) AndAlso GetBoolTreeViewDepartment(DT_DPART.Rows(row).Item("Depart_ID")) = True Then
                 Dim ChildNode As TreeNode = New TreeNode(DT_DPART.Rows(row).Item("Depart_Name").ToString())
                 ChildNode.Tag = 1
                 ChildNode.ForeColor = Color.Blue
@@ -392,11 +392,11 @@ Module Module_TreeView
             End If
         Next
     End Sub
-    Private Sub GenTreeWithEmployeeNameSN(ByVal DT_DPART As DataTable, ByVal DT_EMPLOY As DataTable, ByVal tn As TreeNode, ByVal menuid As String, ByVal menu As String)
+    Private Sub GenTreeWithEmployeeNameSN(ByVal DT_DPART As DataTable, ByVal DT_EMPLOY As DataTable, ByVal tn As TreeNode, ByVal DepartID As String, ByVal DepartName As String)
         For row As Integer = 0 To DT_DPART.Rows.Count - 1
             ' A child department needs its own right, and its tag keeps the "1/ID/name" form
             ' of the top level.
-            If CInt(DT_DPART.Rows(row).Item("Depart_Parent")) = CDbl(menuid) AndAlso GetBoolTreeViewDepartment(DT_DPART.Rows(row).Item("Depart_ID")) = True Then
+            If CInt(DT_DPART.Rows(row).Item("Depart_Parent")) = CDbl(DepartID) AndAlso GetBoolTreeViewDepartment(DT_DPART.Rows(row).Item("Depart_ID")) = True Then
                 Dim ChildNode As TreeNode = New TreeNode(DT_DPART.Rows(row).Item("Depart_Name").ToString())
                 ChildNode.Tag = 1 & "/" & DT_DPART.Rows(row).Item("Depart_ID") & "/" & DT_DPART.Rows(row).Item("Depart_Name")
                 ChildNode.ForeColor = Color.Blue
@@ -444,10 +444,10 @@ Module Module_TreeView
             End If
         Next
     End Sub
-    Private Sub GenTree3Tag(ByVal DT_GT As DataTable, ByVal tn As TreeNode, ByVal menuid As String, ByVal menu As String)
+    Private Sub GenTree3Tag(ByVal DT_GT As DataTable, ByVal tn As TreeNode, ByVal DepartID As String, ByVal DepartName As String)
         For row As Integer = 0 To DT_GT.Rows.Count - 1
             ' Tags hold the level only, 1 for departments, with no ID.
-            If CInt(DT_GT.Rows(row).Item("Depart_Parent")) = CDbl(menuid) AndAlso GetBoolTreeViewDepartment(DT_GT.Rows(row).Item("Depart_id")) = True Then
+            If CInt(DT_GT.Rows(row).Item("Depart_Parent")) = CDbl(DepartID) AndAlso GetBoolTreeViewDepartment(DT_GT.Rows(row).Item("Depart_id")) = True Then
                 Dim ChildNode As TreeNode = New TreeNode(DT_GT.Rows(row).Item("Depart_Name").ToString())
                 ChildNode.Tag = 1
                 ChildNode.ForeColor = Color.Blue
@@ -519,9 +519,9 @@ Module Module_TreeView
             TV_Result.Nodes.Add(node)
         Next
     End Sub
-    Private Sub GenTreePermission(ByVal DT_GT As DataTable, ByVal tn As TreeNode, ByVal menuid As String, ByVal menu As String)
+    Private Sub GenTreePermission(ByVal DT_GT As DataTable, ByVal tn As TreeNode, ByVal DepartID As String, ByVal DepartName As String)
         For row As Integer = 0 To DT_GT.Rows.Count - 1
-            If CInt(DT_GT.Rows(row).Item("Depart_Parent")) = CDbl(menuid) Then
+            If CInt(DT_GT.Rows(row).Item("Depart_Parent")) = CDbl(DepartID) Then
                 Dim ChildNode As TreeNode = New TreeNode(DT_GT.Rows(row).Item("Depart_Name").ToString())
                 ChildNode.Tag = "Dept" & DT_GT.Rows(row).Item("Depart_ID").ToString()
                 GenTreePermission(DT_GT, ChildNode, DT_GT.Rows(row).Item("Depart_id").ToString(), DT_GT.Rows(row).Item("Depart_Name").ToString())

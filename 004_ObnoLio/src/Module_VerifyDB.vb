@@ -22,11 +22,11 @@ Module Module_VerifyDB
             ' value and ends by saving the new one.
             Const DatabaseLastVersion As Integer = 13
             Dim DatabaseVersion As Integer
-            Dim tmpError As Boolean
-            ' If GetTable returns False or sets tmpError, no branch returns, so the function ends
+            Dim noRows As Boolean
+            ' If GetTable returns False or sets noRows, no branch returns, so the function ends
             ' with its default result of False.
-            If QuerySelectCommand.GetTable("*", "App_SoftSetting", "WHERE Cf_Name='Database_Version'", tmpTable, tmpError) Then
-                If tmpError = False Then
+            If QuerySelectCommand.GetTable("*", "App_SoftSetting", "WHERE Cf_Name='Database_Version'", tmpTable, noRows) Then
+                If noRows = False Then
                     Dim strTmp As String = ""
                     DatabaseVersion = 0
                     ' Each step stores the version as "db" followed by the number, so the first

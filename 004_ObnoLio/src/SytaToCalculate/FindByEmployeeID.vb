@@ -11,7 +11,7 @@ Public Class FindByEmployeeID
         Dim DT_Work_Table_Row As DataRow = Nothing
         Dim WorkID As Integer = 0
         Dim There_Is_Row As Boolean
-        Dim DT_Week_Table_Row As DataTable = Nothing
+        Dim DT_Week_Table As DataTable = Nothing
         Dim RowsCount As Integer
 
         'If There Is In Work Variable Table
@@ -36,10 +36,10 @@ Public Class FindByEmployeeID
                 'If We Get Row
                 If SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_WeekTable", _
                                                 "WHERE Work_ID = " & WorkID & " ORDER BY Week_ID ASC", _
-                                                DT_Week_Table_Row, There_Is_Row) Then
-                    RowsCount = DT_Week_Table_Row.Rows.Count
+                                                DT_Week_Table, There_Is_Row) Then
+                    RowsCount = DT_Week_Table.Rows.Count
                     If There_Is_Row AndAlso RowsCount > 0 Then
-                        DT_Work_Table_Row = DT_Week_Table_Row.Rows(CInt(DateDiff(DateInterval.WeekOfYear, CDate(Row.Item("EmpWork_DateBegin")), FindDay, FirstDayOfWeek.Monday) Mod RowsCount))
+                        DT_Work_Table_Row = DT_Week_Table.Rows(CInt(DateDiff(DateInterval.WeekOfYear, CDate(Row.Item("EmpWork_DateBegin")), FindDay, FirstDayOfWeek.Monday) Mod RowsCount))
                     End If
                 End If
                 GoTo FindDayRow

@@ -56,7 +56,7 @@ Public Class QueryAllCompany
         End Try
     End Function
 
-    Public Shared Function UpdateCompany(ByVal DataStrStack() As String, ByVal logo As Byte(), ByVal UserID As Integer) As Boolean
+    Public Shared Function UpdateCompany(ByVal DataStrStack() As String, ByVal logo As Byte(), ByVal CompanyID As Integer) As Boolean
         Dim mystringBuild As New StringBuilder
         mystringBuild.Append("UPDATE ALL_Company SET Company_Name = ?,")
         mystringBuild.Append("Company_Address = ?,")
@@ -72,7 +72,7 @@ Public Class QueryAllCompany
         mystringBuild.Append("Company_Bank_Acc_Local =?,")
         mystringBuild.Append("Company_Bank_Acc_Type = ?,")
         mystringBuild.Append("Company_Bank_Acc_No = ?")
-        mystringBuild.Append(" WHERE Company_ID = " & UserID)
+        mystringBuild.Append(" WHERE Company_ID = " & CompanyID)
 
         Dim Condb As New OleDbConnection(App_strConnection)
         Dim cmd As New OleDbCommand(mystringBuild.ToString(), Condb)

@@ -14,17 +14,17 @@ Namespace SytaToDatabase
 Public Class QueryAllEmployee
     Public Shared Function AddNewEmployee(ByVal SEmp_McId As Integer, ByVal SEmp_SN As String, ByVal SEmp_Name As String, ByVal SEmp_Department As Integer, ByVal SEmp_company As String, ByVal SEmp_ShowName As String, ByVal SEmp_Password As String, ByVal SEmp_Privilege As Integer, ByVal SEmp_CardID As Integer, ByVal SEmp_Group As Integer, ByVal SEmp_Timezone As String, ByVal SEmp_Pin2 As Integer, ByVal SEmp_EnableRename As Boolean) As Boolean
         Try
-            Dim tmpMsg As Boolean
+            Dim noRows As Boolean
             Dim MyTable_DevCon As DataTable = Nothing
             Dim MyTable_Emp As DataTable = Nothing
             Dim tmpEmp_ID As Integer = 0
             Dim IsEmp As Boolean = False
             ' Every employee row is read to look for a duplicate. The sort order only decides
             ' which row wins when several match.
-            QuerySelectCommand.GetTable("*", "ALL_Employee", "ORDER BY Emp_Name ASC", MyTable_Emp, tmpMsg)
+            QuerySelectCommand.GetTable("*", "ALL_Employee", "ORDER BY Emp_Name ASC", MyTable_Emp, noRows)
             ' When GetTable sets the flag, the duplicate scan is skipped and the employee is
             ' always inserted as new.
-            If Not (tmpMsg) Then
+            If Not (noRows) Then
                 For Each Coldr As DataRow In MyTable_Emp.Rows
                     ' A match on either the SN or the McId counts as an existing employee. Because
                     ' of the name-ordered read, the first match by name wins.
@@ -88,11 +88,11 @@ Public Class QueryAllEmployee
                 Dim strSQLComd As New StringBuilder
                 strSQLComd.Append("Device_Connection inner join Device_Series ")
                 strSQLComd.Append("on Device_Connection.Device_Series=Device_Series.Device_id")
-                QuerySelectCommand.GetTable("*", strSQLComd.ToString, "ORDER By Device_Connection.Device_SN ASC", MyTable_DevCon, tmpMsg)
+                QuerySelectCommand.GetTable("*", strSQLComd.ToString, "ORDER By Device_Connection.Device_SN ASC", MyTable_DevCon, noRows)
                 ' This re-reads the employees newest first. Because of the Exit For below, only
                 ' the first row, the one with the highest Emp_ID, is used, and it is taken as the
                 ' row just inserted. If the table comes back empty, no child rows are written.
-                QuerySelectCommand.GetTable("*", "ALL_Employee", "ORDER BY Emp_ID DESC", MyTable_Emp, tmpMsg)
+                QuerySelectCommand.GetTable("*", "ALL_Employee", "ORDER BY Emp_ID DESC", MyTable_Emp, noRows)
                 Dim SqlEmpID As Integer = 0
                 ' This loop never runs more than once. It only serves to pick the first row.
                 For Each EMProw As DataRow In MyTable_Emp.Rows

@@ -37,7 +37,7 @@ Public Class QuerySelectCommand
         Dim curconnect As New OleDbConnection(App_strConnection)
         Dim MyDataAdapter As New OleDbDataAdapter
         Dim myDataSet As New DataSet()
-        Dim NullFlag As Boolean = False
+        Dim HasRows As Boolean = False
         Try
             myDataSet.Clear()
             ResultTable = Nothing
@@ -52,12 +52,12 @@ Public Class QuerySelectCommand
             curconnect.Close()
             If myDataSet.Tables("Table").Rows.Count Then
                 ResultTable = myDataSet.Tables("Table")
-                NullFlag = True
+                HasRows = True
             Else
                 ResultTable = myDataSet.Tables("Table")
-                NullFlag = False
+                HasRows = False
             End If
-            Return NullFlag
+            Return HasRows
         Catch ex As Exception
             curconnect.Close()
             Return False

@@ -791,10 +791,10 @@ Another_Step:
         DataLenIn = DataIN.Length
         If DataLenIn < DataLength Then
             If FixSide = "Left" Then
-                DataOUT = DataIN.PadRight(DataLength, CType(CType(BlankValue, String), Char))
+                DataOUT = DataIN.PadRight(DataLength, CType(BlankValue, Char))
             End If
             If FixSide = "Right" Then
-                DataOUT += DataIN.PadLeft(DataLength, CType(CType(BlankValue, String), Char))
+                DataOUT += DataIN.PadLeft(DataLength, CType(BlankValue, Char))
             End If
         ElseIf DataLenIn = DataLength Then
             DataOUT = DataIN
@@ -1228,8 +1228,8 @@ Another_Step:
 
 
             Dim contents As DataTable
-            Dim mDataSet As DataSet = GetTestDataSet()
-            Dim mAdultsTable As DataTable = mDataSet.Tables("ITD")
+            Dim mDataSet As DataSet = GetItdDataSet()
+            Dim ItdTable As DataTable = mDataSet.Tables("ITD")
             Dim dt As DataTable = Nothing
             Dim ReadOnlyStatus As Boolean = True
             Dim fillup As Boolean = True
@@ -1300,9 +1300,9 @@ Another_Step:
                 counting = 0
                 fillup = True
                 ' Values go in by position, so their order must match the columns built in
-                ' GetTestDataSet. The in and ot fields are written as 0. Every BACKUP11 employee
+                ' GetItdDataSet. The in and ot fields are written as 0. Every BACKUP11 employee
                 ' gets a row, even with no matching data.
-                mAdultsTable.Rows.Add(dr2("emp_code"), hold(0), hold(1), hold(2), hold(3), hold(4), hold(5), hold(6), hold(7), hold(8), hold(9), 0, 0)
+                ItdTable.Rows.Add(dr2("emp_code"), hold(0), hold(1), hold(2), hold(3), hold(4), hold(5), hold(6), hold(7), hold(8), hold(9), 0, 0)
 
 
             Next
@@ -1335,18 +1335,18 @@ Another_Step:
         End Try
 
     End Sub
-    ' Test DataSet
-    Private Shared Function GetTestDataSet() As DataSet
+    ' ITD DataSet
+    Private Shared Function GetItdDataSet() As DataSet
         ' Builds the empty ITD table that ExportToDBF fills. The table name must stay "ITD" for
         ' the lookup there, and the column order must match the Rows.Add call and the DBF field
         ' list. On failure this returns Nothing, and ExportToDBF then fails.
         Try
 
-            Dim mAdultsTable As DataTable
+            Dim ItdTable As DataTable
             Dim mDataSet As New DataSet("ITD")
-            mAdultsTable = mDataSet.Tables.Add("ITD")
+            ItdTable = mDataSet.Tables.Add("ITD")
 
-            With mAdultsTable
+            With ItdTable
                 .Columns.Add("emp_code", GetType(String))
                 .Columns.Add("hrs1", GetType(Double))
                 .Columns.Add("hrs2", GetType(Double))
