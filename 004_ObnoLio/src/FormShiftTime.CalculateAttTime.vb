@@ -132,8 +132,8 @@ Partial Public Class FormShiftTime
         Dim MainDateText As String
         Dim StartAutoTime As Integer
         Dim StopAutoTime As Integer
-        Dim Var_bgDayName As Color
-        Dim Var_frDayName As Color
+        Dim dayForeColor As Color
+        Dim dayBackColor As Color
 
         Dim name(7) As String
         name(0) = "U0"
@@ -190,7 +190,7 @@ Partial Public Class FormShiftTime
                 SchDayID = Mid(schDayIDStr, 2, schDayIDStr.Length - 1)
                 MainDate = CheckDate.ToString("dd/MM/yyyy")
                 scText = vbNewLine & "---------------" & vbNewLine & "> "
-                DayDescName = ReturnDayName(SchDayID, Var_bgDayName, Var_frDayName)
+                DayDescName = ReturnDayName(SchDayID, dayForeColor, dayBackColor)
                 MainDateText = MainDate & scText & DayDescName
                 If SchRK = "H" Then
                     CalFlag_Dayoff = True
@@ -240,8 +240,8 @@ Partial Public Class FormShiftTime
                         ' dated branch reads Day_MinuteShift instead.
                         StartAutoTime = 1440
                         Dim autoDayAry() As String
-                        Dim autosia As String = sDrX("Day_AutoShift")
-                        autoDayAry = autosia.Split("/")
+                        Dim autoShiftText As String = sDrX("Day_AutoShift")
+                        autoDayAry = autoShiftText.Split("/")
                         StopAutoTime = autoDayAry.Length
                         For i = 0 To StopAutoTime - 2
                             ReDim Preserve AutoShift(i)
@@ -432,7 +432,7 @@ loopedit1:
                 SchDayID = Mid(schDayIDStr, 2, schDayIDStr.Length - 1)
                 MainDate = CheckDate.ToString("dd/MM/yyyy")
                 scText = vbNewLine & "---------------" & vbNewLine & "> "
-                DayDescName = ReturnDayName(SchDayID, Var_bgDayName, Var_frDayName)
+                DayDescName = ReturnDayName(SchDayID, dayForeColor, dayBackColor)
                 MainDateText = MainDate & scText & DayDescName
                 If SchRK = "H" Then
                     CalFlag_Dayoff = True
@@ -473,8 +473,8 @@ loopedit1:
                         ' 1440 in the rotate branch.
                         StartAutoTime = sDrX("Day_MinuteShift")
                         Dim autoDayAry() As String
-                        Dim autosia As String = sDrX("Day_AutoShift")
-                        autoDayAry = autosia.Split("/")
+                        Dim autoShiftText As String = sDrX("Day_AutoShift")
+                        autoDayAry = autoShiftText.Split("/")
 
                         StopAutoTime = autoDayAry.Length
                         For i = 0 To StopAutoTime - 2

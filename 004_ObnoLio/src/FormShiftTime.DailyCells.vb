@@ -24,12 +24,12 @@ Partial Public Class FormShiftTime
     ''' </summary>
     Private Sub CreateCellStypeShiftDaily(ByVal dtDataview As DataTable)
         Dim DateValue As Date
-        Dim B_strTP As String
+        Dim tpInPrefix As String
         Dim arrTP() As String
-        Dim c_status As String
-        B_strTP = "TP_In"
-        Dim C_strTP = "TP_Out"
-        c_status = "TP_Status"
+        Dim tpStatusPrefix As String
+        tpInPrefix = "TP_In"
+        Dim tpOutPrefix = "TP_Out"
+        tpStatusPrefix = "TP_Status"
 
 
         ' The grid is refilled from scratch on every call, so rows from an earlier load never
@@ -156,10 +156,10 @@ Partial Public Class FormShiftTime
                         ' Punch columns run from TP_In1/TP_Out1 to TP_In10/TP_Out10. Pair j reads
                         ' the single status column TP_Status j.
                         For j As Integer = 1 To 10
-                            If _strHeader = B_strTP & j Then
+                            If _strHeader = tpInPrefix & j Then
                                 ' A DBNull status becomes Nothing. IIf evaluates both branches, so
                                 ' the status column must exist even when its value is null.
-                                _TP_Status = IIf(IsDBNull(dtDataview.Rows(iRow).Item(c_status & j)) = True, Nothing, dtDataview.Rows(iRow).Item(c_status & j))
+                                _TP_Status = IIf(IsDBNull(dtDataview.Rows(iRow).Item(tpStatusPrefix & j)) = True, Nothing, dtDataview.Rows(iRow).Item(tpStatusPrefix & j))
                                 ' In Visual Basic an empty string also equals Nothing here, so an
                                 ' empty status is treated like a missing one.
                                 If _TP_Status <> Nothing Then
@@ -260,10 +260,10 @@ Partial Public Class FormShiftTime
                                     ' written above is replaced by an empty string.
                                     DataGridViewShiftDaily(_strHeader, iRow).Value = ""
                                 End If
-                            ElseIf _strHeader = C_strTP & j Then
+                            ElseIf _strHeader = tpOutPrefix & j Then
                                 ' A clock-out cell reads the same TP_Status j as the clock-in cell
                                 ' of its pair.
-                                _TP_Status = IIf(IsDBNull(dtDataview.Rows(iRow).Item(c_status & j)) = True, Nothing, dtDataview.Rows(iRow).Item(c_status & j))
+                                _TP_Status = IIf(IsDBNull(dtDataview.Rows(iRow).Item(tpStatusPrefix & j)) = True, Nothing, dtDataview.Rows(iRow).Item(tpStatusPrefix & j))
                                 If _TP_Status <> Nothing Then
                                     arrTP = _TP_Status.Split("/")
                                     If arrTP(0) = "N" Then

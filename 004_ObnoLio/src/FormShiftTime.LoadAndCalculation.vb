@@ -180,7 +180,7 @@ Partial Public Class FormShiftTime
         Dim Reasons As String = ""
         'Create Arr Time'เก็บมาคำนวณ'
         Dim ArrTm(7, 5)
-        Dim DtpDateLoop As Boolean() = New Boolean(19) {}
+        Dim LeaveTypeUsed As Boolean() = New Boolean(19) {}
         Dim DayLeave As Double() = New Double(19) {}
         'Gen Time Rule for IN/OUT OT and Working Time'
         'ใช้เฉพาะเวลาคำนวณอย่างเดียว ไม่ใช่เวลาบันทึก'
@@ -224,7 +224,7 @@ Partial Public Class FormShiftTime
                     'Reset Time'
                     Reasons = ""
                     LoopCheck = 0
-                    ReDim DtpDateLoop(19)
+                    ReDim LeaveTypeUsed(19)
                     ReDim DayLeave(19)
                     For I As Integer = 0 To 10
                         tpdateIn(I) = Nothing
@@ -485,12 +485,12 @@ Partial Public Class FormShiftTime
                             Dim TlBufTime As Double = 0
                             Dim TlBufWage As Double = 0
                             ' Shift_Reasons holds the leave type code here. The code minus 3 is
-                            ' the slot in DtpDateLoop and DayLeave, so codes 3 to 22 fill slots 0
+                            ' the slot in LeaveTypeUsed and DayLeave, so codes 3 to 22 fill slots 0
                             ' to 19, which become columns Leave01 to Leave20. Example: code 5 goes
                             ' to slot 2 and Leave03.
                             TlBufWage = CDbl(DrShiftDaily("Shift_BufNormal"))
                             '***************************************'บรรทัดนี้'
-                            DtpDateLoop(DrShiftDaily("Shift_Reasons") - 3) = True
+                            LeaveTypeUsed(DrShiftDaily("Shift_Reasons") - 3) = True
                             '*************************************************'
                             If ArrStatus(1) = "+LV" Then
                                 TlLeaveInc += TlBufWage
@@ -537,8 +537,8 @@ Partial Public Class FormShiftTime
                         End Select
                     Next
                     'Cal For Leave'
-                    For I As Integer = 0 To DtpDateLoop.Length - 1
-                        If DtpDateLoop(I) Then
+                    For I As Integer = 0 To LeaveTypeUsed.Length - 1
+                        If LeaveTypeUsed(I) Then
                             Reasons = Reasons & ReturnLvName(I + 3) & "  "
                         End If
                     Next
@@ -637,8 +637,8 @@ Partial Public Class FormShiftTime
                 End Select
             Next
             'Cal For Leave'
-            For I As Integer = 0 To DtpDateLoop.Length - 1
-                If DtpDateLoop(I) Then
+            For I As Integer = 0 To LeaveTypeUsed.Length - 1
+                If LeaveTypeUsed(I) Then
                     Reasons = Reasons & ReturnLvName(I + 3) & "  "
                 End If
             Next

@@ -150,14 +150,12 @@ Partial Public Class FormShiftTime
 
             Dim DTViewShift_Table As New DataView(DT_ShiftTable)
             DTViewShift_Table.RowFilter = StrFilter
-            Dim DT_ShiftTableFilter As DataTable = DTViewShift_Table.ToTable
-            CreateCellStypeShift(DT_ShiftTableFilter)
+            CreateCellStypeShift(DTViewShift_Table.ToTable)
 
 
             Dim DTView_DayShift As New DataView(DT_ShiftDaily)
             DTView_DayShift.RowFilter = StrDayFilter
-            Dim DT_DayShiftFilter As DataTable = DTView_DayShift.ToTable
-            CreateCellStypeShiftDaily(DT_DayShiftFilter)
+            CreateCellStypeShiftDaily(DTView_DayShift.ToTable)
 
         Else
             CreateCellStypeShift(DT_ShiftTable)

@@ -12,7 +12,7 @@ Partial Public Class FormShiftTime
     ''' </summary>
     Private Sub CreateCellStypeShift(ByVal dtDataview As DataTable)
         Dim DateStatus() As String
-        Dim findValue As String
+        Dim shiftStatus As String
         Dim findFormatTime As String
         Dim filedname As String
         Dim ComboType(7) As String
@@ -32,7 +32,7 @@ Partial Public Class FormShiftTime
             DataGridViewShift.Rows.Add()
             FlagCinData = False
             FlagCoutData = False
-            findValue = dtDataview.Rows(i).Item("Shift_Status")
+            shiftStatus = dtDataview.Rows(i).Item("Shift_Status")
             ' Columns are filled in HeaderShift_order from 1 up to the header count. Visible
             ' headers with an order outside that range are never filled, and the Exit For means
             ' only the first header with a given order is used.
@@ -164,10 +164,10 @@ Partial Public Class FormShiftTime
             Next
 
             'color//
-            DateStatus = findValue.Split("/"c)
+            DateStatus = shiftStatus.Split("/"c)
             ' This colouring runs first, so a later day-status or late/early colour overrides the
             ' undefined colour on the same cell.
-            Select Case CStr(DateStatus(0))
+            Select Case DateStatus(0)
                 Case "N"
                     If FlagCinData = True Then
                         ' Only empty clock times on an "N" day get the undefined colour.
@@ -186,7 +186,7 @@ Partial Public Class FormShiftTime
                 Case Else
 
             End Select
-            Select Case CStr(DateStatus(1))
+            Select Case DateStatus(1)
                 Case "DF"
                     If FlagCinData = True Then
                         DataGridViewShift.Item("Shift_Cin", i).Style.BackColor = BackColorConFig_DayOff
