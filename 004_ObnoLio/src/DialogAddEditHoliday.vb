@@ -11,11 +11,11 @@ Public Class DialogAddEditHoliday
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         StrHName = TextHolidayName.Text
-        Dim HdateString As Date = CDate(DateTimePickerDate.Value)
+        Dim PickedDate As Date = CDate(DateTimePickerDate.Value)
         ' Both times share the picked date and get seconds appended, so "08:30" in HTime1 becomes
         ' "<date> 08:30:00".
-        strHDate1 = HdateString.ToString("dd/MM/yyyy") & " " & HTime1.Text & ":00"
-        strHDate2 = HdateString.ToString("dd/MM/yyyy") & " " & HTime2.Text & ":00"
+        strHDate1 = PickedDate.ToString("dd/MM/yyyy") & " " & HTime1.Text & ":00"
+        strHDate2 = PickedDate.ToString("dd/MM/yyyy") & " " & HTime2.Text & ":00"
         Try
             ' CDate parses with the current culture; an incomplete mask or an hour such as 25
             ' throws here.

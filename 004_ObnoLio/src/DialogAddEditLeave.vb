@@ -27,8 +27,8 @@ Public Class DialogAddEditLeave
     Dim EditErrorUser As String = ""
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim _secondError As Boolean = False
-        Dim _minuteError As Boolean = False
+        Dim _startTimeError As Boolean = False
+        Dim _stopTimeError As Boolean = False
         Dim _dayCountFlag As Boolean = False
         Dim _hourDayFlag As Boolean = False
         Dim _typeFlag As Boolean = False
@@ -43,7 +43,7 @@ Public Class DialogAddEditLeave
             SetDate(2) = SetDate1.Date.Add(CDate(Time1.Text + ":00").TimeOfDay)
             Time1.BackColor = Color.White
         Catch ex As Exception
-            _secondError = True
+            _startTimeError = True
             Time1.BackColor = Color.Red
         End Try
         Try
@@ -52,7 +52,7 @@ Public Class DialogAddEditLeave
             SetDate(3) = SetDate2.Date.Add(CDate(Time2.Text + ":59").TimeOfDay)
             Time2.BackColor = Color.White
         Catch ex As Exception
-            _minuteError = True
+            _stopTimeError = True
             Time2.BackColor = Color.Red
         End Try
 
@@ -97,7 +97,7 @@ Public Class DialogAddEditLeave
 
         ' Every field is checked before this test so that all bad fields are shown red together
         ' under one warning.
-        If _secondError Or _minuteError Or _dayCountFlag Or _hourDayFlag Or _typeFlag Or _nameFlag Then
+        If _startTimeError Or _stopTimeError Or _dayCountFlag Or _hourDayFlag Or _typeFlag Or _nameFlag Then
             MessageBox.Show(LangText("Please enter complete information"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             If Var_EmpLeaveFlag = "AddNew" Then
@@ -239,10 +239,10 @@ Public Class DialogAddEditLeave
                 Var_EmpLeave_EmpID = CInt(data_eachColumn("Leave_EmpID"))
                 DTP1.Value = CStr(data_eachColumn("Leave_DateStart"))
                 DTP2.Value = CStr(data_eachColumn("Leave_DateStop"))
-                Dim x As Date = CDate(data_eachColumn("Leave_TimeStart"))
-                Dim y As Date = CDate(data_eachColumn("Leave_TimeStop"))
-                Time1.Text = x.ToString("HH:mm")
-                Time2.Text = y.ToString("HH:mm")
+                Dim LeaveTimeStart As Date = CDate(data_eachColumn("Leave_TimeStart"))
+                Dim LeaveTimeStop As Date = CDate(data_eachColumn("Leave_TimeStop"))
+                Time1.Text = LeaveTimeStart.ToString("HH:mm")
+                Time2.Text = LeaveTimeStop.ToString("HH:mm")
                 TextBoxDayCount.Text = data_eachColumn("Leave_DayCount")
                 TextBoxHrDay.Text = data_eachColumn("Leave_HrDayCount")
                 ComboBoxType.SelectedValue = CInt(data_eachColumn("Leave_Type"))

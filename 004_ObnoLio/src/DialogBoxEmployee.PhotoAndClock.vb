@@ -76,9 +76,7 @@ Partial Public Class DialogBoxEmployee
         OFD02.CheckFileExists = True
         OFD02.CheckPathExists = True
         OFD02.ValidateNames = False
-        Dim DResult As DialogResult
-        DResult = OFD02.ShowDialog
-        If DResult = Windows.Forms.DialogResult.OK Then
+        If OFD02.ShowDialog = Windows.Forms.DialogResult.OK Then
             '*CHECK FILE SIZE LOGO*
             If GetFileSize(OFD02.FileName) <= 52224& Then
                 ' Image.FromFile keeps the file open until the image is disposed.

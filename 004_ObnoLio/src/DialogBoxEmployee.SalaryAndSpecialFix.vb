@@ -95,7 +95,7 @@ Partial Public Class DialogBoxEmployee
         ' The blank entry is stored at once with an empty topic, zero value, type 0 and both flags
         ' off, so it has a SpecialFix_ID before the grid reloads and Save can later update it like
         ' any other row.
-        If QueryAllEmployee.AddNewSpecialFix(DBE_EmpID, "", 0, CInt("0"), False, False) Then
+        If QueryAllEmployee.AddNewSpecialFix(DBE_EmpID, "", 0, 0, False, False) Then
             RefreshListviewSpecialFix()
         Else
             MessageBox.Show(LangText("Save failed"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)

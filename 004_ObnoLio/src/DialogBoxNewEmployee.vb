@@ -9,7 +9,7 @@ Public Class DialogBoxNewEmployee
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' ตรวจสอบข้อมูล
-        Dim OKburger As Boolean = False
+        Dim InputOK As Boolean = False
         Dim MCUserID As Integer = 0
         NewEmpMCID = Emp_SNTextBox.Text
         NewName = Emp_Name_TextBox.Text
@@ -24,25 +24,25 @@ Public Class DialogBoxNewEmployee
                 ' Zero is rejected as a device number, and nine digits (the box's MaxLength)
                 ' always fit in an Integer.
                 If (MCUserID <> 0) And (MCUserID <= 999999999) Then     'ตรวจสอบว่าอยู่ในเงื่อนไขรหัสที่กำหนดหรือไม่
-                    OKburger = True
+                    InputOK = True
                 Else
                     MessageBox.Show(LangText("Invalid"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Emp_SNTextBox.BackColor = Color.Red
-                    OKburger = False
+                    InputOK = False
                 End If
             Catch ex As Exception
                 MessageBox.Show(LangText("Only numbers"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Emp_SNTextBox.BackColor = Color.Red
-                OKburger = False
+                InputOK = False
             End Try
         Else
             MessageBox.Show(LangText("Please enter complete information"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             If NewName.Length = 0 Then Emp_Name_TextBox.BackColor = Color.Red Else Emp_Name_TextBox.BackColor = Color.White
             If NewEmpMCID.Length = 0 Then Emp_SNTextBox.BackColor = Color.Red Else Emp_SNTextBox.BackColor = Color.White
-            OKburger = False
+            InputOK = False
         End If
 
-        If OKburger = True Then
+        If InputOK = True Then
             If SytaToDatabase.QueryAllEmployee.AddNewEmployee(NewEmpMCID, NewEmpMCID, NewName, deptId, compId, NewEmpMCID, "-1", 0, 0, 1, "1:0:0", 0, True) Then
                 SytaToDatabase.QueryAllLogData.AddNewSoftlog(Var_NowAdmin, LangTextID("Employee"), LangTextID("Add"))
                 ' The dialog closes only after a successful save, so on failure the user can

@@ -17,7 +17,7 @@ Public Class DialogImportEmployee
         Dim DIE_IDCard As Integer
         Dim DIE_FName_TH As String
         Dim DIE_NOSlot As Integer
-        Dim DIE_NOTamp As Integer
+        Dim DIE_SepPos As Integer
         Dim DIE_LText As Integer
         Dim DIE_Name As String
         For DIE_NOSlot = 0 To CLB_ImportEmp.Items.Count - 1
@@ -25,12 +25,12 @@ Public Class DialogImportEmployee
                 DIE_Name = CLB_ImportEmp.Items.Item(DIE_NOSlot).ToString
                 DIE_FName_TH = ""
                 DIE_LText = DIE_Name.Length
-                DIE_NOTamp = DIE_Name.IndexOf(" = ")
+                DIE_SepPos = DIE_Name.IndexOf(" = ")
                 Try
                     ' The text before " = " must be a whole number. With no " = ", IndexOf gives
                     ' -1 and Mid throws. On either failure the loop stops: employees already added
                     ' stay added, no log is written and the dialog stays open.
-                    DIE_IDCard = CInt(Mid(DIE_Name, 1, DIE_NOTamp))
+                    DIE_IDCard = CInt(Mid(DIE_Name, 1, DIE_SepPos))
                 Catch ex As Exception
                     MessageBox.Show(LangText("Error"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Me.Cursor = Cursors.Default
@@ -39,7 +39,7 @@ Public Class DialogImportEmployee
                 ' Takes the name after " = " to the line end. For "1001 = Somchai" (length 14),
                 ' IndexOf gives 4, so Mid starts at 4 + 4 = 8 and takes 14 + 1 - 8 = 7 characters,
                 ' giving "Somchai".
-                DIE_FName_TH = Mid(DIE_Name, DIE_NOTamp + 4, DIE_LText + 1 - (DIE_NOTamp + 4))
+                DIE_FName_TH = Mid(DIE_Name, DIE_SepPos + 4, DIE_LText + 1 - (DIE_SepPos + 4))
                 'Insert New Employee
                 SytaToDatabase.QueryAllEmployee.AddNewEmployee(DIE_IDCard, DIE_IDCard, DIE_FName_TH, DIE_Depart, DIE_Comp, "", "", 0, 0, 0, "1::", 0, True)
                 CLB_ImportEmp.SetItemChecked(DIE_NOSlot, False)

@@ -8,7 +8,7 @@ Public Class DialogLeaveName
     ' ----------------------------------------------------------------------------------------------------- Main Form Load -----------------------------------------------------------------------
     Private Sub DialogLeaveName_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Without this privilege the whole toolbar is disabled and the list is view-only.
-        If GetPrivilege(CByte(81)) = True Then
+        If GetPrivilege(81) = True Then
             ATT_LeaveBindingNavigator.Enabled = True
         Else
             ATT_LeaveBindingNavigator.Enabled = False

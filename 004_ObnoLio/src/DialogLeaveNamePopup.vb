@@ -4,14 +4,14 @@
 ''' </summary>
 Public Class DialogLeaveNamePopup
     'Create data table 
-    Dim Dt_ckeck1 As DataTable
-    Dim Dt_ckeck2 As DataTable
+    Dim DT_SameID As DataTable
+    Dim DT_SameName As DataTable
     'flag Data table
-    Dim Dt_ckeck1flag As Boolean
-    Dim Dt_ckeck2flag As Boolean
+    Dim DT_SameIDFlag As Boolean
+    Dim DT_SameNameFlag As Boolean
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
-            Dim check As Boolean = False
+            Dim IsDuplicate As Boolean = False
             ' txtId_TextChanged replaces anything non-numeric with "0", so 0 means no id was
             ' entered.
             If Len(txtId.Text) = 0 Or Len(txtname.Text) = 0 Or CInt(txtId.Text) = 0 Then
@@ -20,20 +20,20 @@ Public Class DialogLeaveNamePopup
             End If
 
             'Get data table
-            SytaToDatabase.QuerySelectCommand.GetTable("Leave_ID", "ALL_LeaveName", "Where Leave_ID=" & txtId.Text, Dt_ckeck1, Dt_ckeck1flag)
+            SytaToDatabase.QuerySelectCommand.GetTable("Leave_ID", "ALL_LeaveName", "Where Leave_ID=" & txtId.Text, DT_SameID, DT_SameIDFlag)
             ' Doubled quotes keep the name inside the SQL literal: Sick's becomes 'Sick''s'.
-            SytaToDatabase.QuerySelectCommand.GetTable("Leave_Name", "ALL_LeaveName", "Where Leave_Name='" & txtname.Text.Replace("'", "''") & "'", Dt_ckeck2, Dt_ckeck2flag)
+            SytaToDatabase.QuerySelectCommand.GetTable("Leave_Name", "ALL_LeaveName", "Where Leave_Name='" & txtname.Text.Replace("'", "''") & "'", DT_SameName, DT_SameNameFlag)
             'Check data is null
             If Var_LeaveNamePopup(0) = "AddNew" Then
                 ' Saves only when both lookup flags are True; otherwise the duplicate message is
                 ' shown.
-                If Dt_ckeck1flag = True And Dt_ckeck2flag = True Then
+                If DT_SameIDFlag = True And DT_SameNameFlag = True Then
                     ' The typed id serves only the duplicate lookup.
                     SytaToDatabase.QueryEmpLeaveName.AddNew(txtname.Text, cbPriv.Checked)
                     SytaToDatabase.QueryAllLogData.AddNewSoftlog(Var_NowAdmin, LangTextID("Leave name"), "Add")
-                    check = False
+                    IsDuplicate = False
                 Else
-                    check = True
+                    IsDuplicate = True
                 End If
 
             ElseIf Var_LeaveNamePopup(0) = "Edit" Then
@@ -44,7 +44,7 @@ Public Class DialogLeaveNamePopup
                 SytaToDatabase.QueryAllLogData.AddNewSoftlog(Var_NowAdmin, LangTextID("Leave name"), "Edit")
             End If
 
-            If check = True Then
+            If IsDuplicate = True Then
                 MessageBox.Show(LangText("Items already"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -97,41 +97,41 @@ Public Class DlgAddEditWorkTable
         DtpDate2.Enabled = False
 
         Dim LaText(1) As String
-        Dim NumStr(1) As Integer
+        Dim TypeIDs(1) As Integer
 
         LaText(0) = LangText("Ever")
-        NumStr(0) = 0
+        TypeIDs(0) = 0
         LaText(1) = LangText("Temporary")
-        NumStr(1) = 1
+        TypeIDs(1) = 1
 
         DT_EventViewCombo1 = New System.Data.DataTable
-        GenDataComboBoxFromDB(2, NumStr, LaText, DT_EventViewCombo1)
+        GenDataComboBoxFromDB(2, TypeIDs, LaText, DT_EventViewCombo1)
         cmbtype.DataSource = DT_EventViewCombo1
         cmbtype.DisplayMember = "Combo_Text"
         cmbtype.ValueMember = "Combo_ID"
         cmbtype.DropDownStyle = ComboBoxStyle.DropDownList
 
         LaText(0) = ""
-        NumStr(0) = 0
+        TypeIDs(0) = 0
 
-        Dim strdatatxt() As String
-        Dim datastr() As Integer
+        Dim DayNames() As String
+        Dim DayIDs() As Integer
         Dim i As Integer = 0
-        ReDim strdatatxt(0)
-        ReDim datastr(0)
+        ReDim DayNames(0)
+        ReDim DayIDs(0)
         If SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_DayTable", "", DT_DayTable, DT_DayTableFlag) Then
             Dim R As DataRow
             For Each R In DT_DayTable.Rows
                 i += 1
-                ReDim Preserve strdatatxt(i)
-                ReDim Preserve datastr(i)
-                strdatatxt(i) = R.Item("Day_Name")
-                datastr(i) = R.Item("Day_ID")
+                ReDim Preserve DayNames(i)
+                ReDim Preserve DayIDs(i)
+                DayNames(i) = R.Item("Day_Name")
+                DayIDs(i) = R.Item("Day_ID")
             Next
             DT_EventViewCombo2 = New System.Data.DataTable
             ' Slot 0 is never filled from the query, so it stays ID 0 as the "nothing chosen"
             ' entry. For example, 3 day tables give i = 3 and 4 entries.
-            GenDataComboBoxFromDB(i + 1, datastr, strdatatxt, DT_EventViewCombo2)
+            GenDataComboBoxFromDB(i + 1, DayIDs, DayNames, DT_EventViewCombo2)
         End If
 
         CmbDayTable.DataSource = DT_EventViewCombo2

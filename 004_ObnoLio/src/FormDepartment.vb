@@ -412,9 +412,8 @@ Public Class FormDepartment
 
         Dim newLocation As Point
         Dim tv1 As TreeView = CType(sender, TreeView)
-        Dim ptNewLocation1 As New Point(e.X, e.Y)
         ' DragEventArgs gives screen coordinates, and GetNodeAt needs client coordinates.
-        newLocation = tv1.PointToClient(ptNewLocation1)
+        newLocation = tv1.PointToClient(New Point(e.X, e.Y))
         Dim nView As TreeView
         Dim nNode, DragNode As TreeNode
 

@@ -86,21 +86,21 @@ Public Class FormHeaderLeaveConfig
         End Try
     End Sub
     Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
-        Dim H_Width As String
+        Dim H_Align As String
         For Each row As DataGridViewRow In DataGridView_Header.Rows
-            H_Width = "16"
+            H_Align = "16"
             If row.Cells(5).Value = LangText("Center") Then 'AllignCenter
-                H_Width = "32"
+                H_Align = "32"
             ElseIf row.Cells(5).Value = LangText("Right") Then 'AllignRight
-                H_Width = "64"
+                H_Align = "64"
             Else
-                H_Width = "16" 'AllignLeft= 16
+                H_Align = "16" 'AllignLeft= 16
             End If
             Dim H_Name As Object = row.Cells(1).Value
             If row.Cells(1).Tag IsNot Nothing AndAlso Object.Equals(row.Cells(1).Value, LangText(CStr(row.Cells(1).Tag))) Then
                 H_Name = row.Cells(1).Tag
             End If
-            QueryHeaderColumn.UpdateHeaderLeaveShift(DatabaseExcute, row.Cells(0).Value, H_Name, row.Cells(2).Value, row.Cells(3).Value, row.Cells(4).Value, H_Width)
+            QueryHeaderColumn.UpdateHeaderLeaveShift(DatabaseExcute, row.Cells(0).Value, H_Name, row.Cells(2).Value, row.Cells(3).Value, row.Cells(4).Value, H_Align)
         Next
         If MessageBox.Show(LangText("Save successfully"), "", MessageBoxButtons.OK, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
             Me.DialogResult = Windows.Forms.DialogResult.OK

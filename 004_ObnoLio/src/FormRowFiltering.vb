@@ -148,28 +148,28 @@ Public Class FormRowFiltering
         If ComboBox_Type.Text = "*" Then
             'Nothing
         Else
-            Dim Temp_num As Integer = 0
+            Dim ShiftType As Integer = 0
 
             Select Case ComboBox_Type.Text
                 Case "เวลาทำงาน"
-                    Temp_num = 1
+                    ShiftType = 1
                 Case "OT(1.0)"
-                    Temp_num = 2
+                    ShiftType = 2
                 Case "OT(1.5)"
-                    Temp_num = 3
+                    ShiftType = 3
                 Case "OT(2.0)"
-                    Temp_num = 4
+                    ShiftType = 4
                 Case "OT(2.5)"
-                    Temp_num = 5
+                    ShiftType = 5
                 Case "OT(3.0)"
-                    Temp_num = 6
+                    ShiftType = 6
                 Case "OT(3.5)"
-                    Temp_num = 7
+                    ShiftType = 7
             End Select
 
             ' The number is the item's position in ComboBox_Type.Items, e.g. "OT(1.5)" gives 3.
             ' Typed text that is not in the list leaves 0.
-            sSR.Append("Shift_Type = '" & Temp_num & "' OR ")
+            sSR.Append("Shift_Type = '" & ShiftType & "' OR ")
 
         End If
 

@@ -77,16 +77,16 @@ Public Class FormSchedule
     ''' </summary>
     Private Sub CheckNode(ByVal sender As Object, ByVal stgData As CheckNodeArgs)
         Dim node As TreeNode
-        Dim parentNode As TreeNode
+        Dim senderNode As TreeNode
         Dim thisNode As TreeNode
         Dim bAllChecked As Boolean
 
 
-        parentNode = sender
-        If Not IsNothing(parentNode.Parent) Then
-            If Not parentNode.Parent.Checked Then
+        senderNode = sender
+        If Not IsNothing(senderNode.Parent) Then
+            If Not senderNode.Parent.Checked Then
                 bAllChecked = True
-                For Each node In parentNode.Parent.Nodes
+                For Each node In senderNode.Parent.Nodes
                     If Not node.Checked Then
                         bAllChecked = False
                         Exit For
@@ -96,7 +96,7 @@ Public Class FormSchedule
                 If bAllChecked Then
                     ' Checking the parent raises AfterCheck for it, which can climb one more
                     ' level.
-                    parentNode.Parent.Checked = True
+                    senderNode.Parent.Checked = True
                 End If
             End If
         End If
@@ -437,7 +437,7 @@ Public Class FormSchedule
 
 
         Dim DayNum As Integer
-        Dim DayID As Integer
+        Dim WeekdayCol As Integer
         Dim Day_ID As String = "U0"
         Dim Nowrow As DataRow = Nothing
         Dim DayIDFull(7) As String
@@ -571,7 +571,7 @@ Public Class FormSchedule
                         Exit For
                     End If
                 Next
-                DayID = Weekday(NowDate, FirstDayOfWeek.Monday)
+                WeekdayCol = Weekday(NowDate, FirstDayOfWeek.Monday)
                 If i = 0 Then
                     LineNumbertagForWeekNum = 0
                     DGVCalendar.Rows.Add()
@@ -609,7 +609,7 @@ Public Class FormSchedule
                     Next
                 End If
 
-                If DayID = 1 Then
+                If WeekdayCol = 1 Then
                     If i <> 0 Then
                         DGVCalendar.Rows.Add()
                         LineNumbertagForWeekNum = DGVCalendar.Rows.Count - 1
@@ -617,19 +617,19 @@ Public Class FormSchedule
                     DGVCalendar.Item(0, LineNumbertagForWeekNum).Value = _
                             System.Globalization.CultureInfo.CurrentCulture.Calendar.GetWeekOfYear(NowDate, CalendarWeekRule.FirstDay, DayOfWeek.Monday)
                 End If
-                DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Value = SCH_Day
+                DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Value = SCH_Day
                 If DayIDshr = "H" Then
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.ForeColor = ForeColorConFig_DayOff
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.BackColor = BackColorConFig_DayOff
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.ForeColor = ForeColorConFig_DayOff
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.BackColor = BackColorConFig_DayOff
                 ElseIf DayIDshr = "Holiday" Then
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.ForeColor = ForeColorConFig_Holiday
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.BackColor = BackColorConFig_Holiday
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.ForeColor = ForeColorConFig_Holiday
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.BackColor = BackColorConFig_Holiday
                 ElseIf DayIDshr = "Leave" Then
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.ForeColor = ForeColorConFig_Leave
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.BackColor = BackColorConFig_Leave
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.ForeColor = ForeColorConFig_Leave
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.BackColor = BackColorConFig_Leave
                 Else
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.ForeColor = ForeColor
-                    DGVCalendar.Item(DayID, LineNumbertagForWeekNum).Style.BackColor = BackColor
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.ForeColor = ForeColor
+                    DGVCalendar.Item(WeekdayCol, LineNumbertagForWeekNum).Style.BackColor = BackColor
                 End If
             Next
         End If
@@ -929,9 +929,9 @@ Public Class FormSchedule
         Dim ItemNum As Integer = DGVCalendar.Rows.Count
         Dim TextStart As Integer
         Dim TextLength As Integer
-        Dim IDNum As String
-        Dim SymbolString As String
-        Dim DayText As String
+        Dim CellText As String
+        Dim CellDate As String
+        Dim CellSeparator As String
         '<<<<< Request EmployeeWorkTable จากฐานข้อมูลใน Table ALL_EmployeeWorkTableVar
         Dim strWhere As String = "WHERE EmpWork_Date BETWEEN Cdate('" & DTP_FindStart.Value.ToString("yyyy/MM/dd", Var_ComCultureInfo) & "') "
         strWhere &= "And Cdate('" & DTP_FindStop.Value.ToString("yyyy/MM/dd", Var_ComCultureInfo) & "') ORDER BY EmpWork_Date ASC"
@@ -939,25 +939,25 @@ Public Class FormSchedule
         For i = 0 To ItemNum - 1 Step 1
             For s = 1 To 7 Step 1
                 If DGVCalendar.Item(s, i).Selected = True And DGVCalendar.Item(s, i).Value <> "" Then
-                    IDNum = DGVCalendar.Item(s, i).Value
+                    CellText = DGVCalendar.Item(s, i).Value
                     ' Cell text is "dd/MM/yyyy", a newline, dashes, a newline, "> " and then the
                     ' day name, as built in CreateItemDGVCalendar. IndexOf is zero-based and Mid
                     ' is one-based, so +3 lands on the first character after "> ". For example, ">
                     ' " at index 27 puts the name at position 30.
-                    TextStart = IDNum.IndexOf("> ") + 3
-                    TextLength = IDNum.Length - TextStart + 1
+                    TextStart = CellText.IndexOf("> ") + 3
+                    TextLength = CellText.Length - TextStart + 1
                     ' The first 10 characters are the cell's date. Changing the cell layout in
                     ' CreateItemDGVCalendar breaks this parse here and in CMT_WE02 and CMT_WE03.
-                    SymbolString = Mid(IDNum, 1, 10)
-                    DayText = vbNewLine & "---------------" & vbNewLine & "> "
-                    Dim firstDayid As String = Mid(IDNum, TextStart, TextLength)
+                    CellDate = Mid(CellText, 1, 10)
+                    CellSeparator = vbNewLine & "---------------" & vbNewLine & "> "
+                    Dim CellDayName As String = Mid(CellText, TextStart, TextLength)
 
                     Dim flagWhenfind As Boolean = False
                     For Each row As DataRow In DT_EmpWorkVar.Rows
                         ' The override table was loaded for every employee in the range, so this
                         ' employee check is what keeps other employees' rows from counting. If a
                         ' row is found it is updated, otherwise a new row is added.
-                        If CDate(row.Item("EmpWork_Date")) = CDate(SymbolString) And row.Item("EmpWork_EmpID") = ViewNodeEmpID Then
+                        If CDate(row.Item("EmpWork_Date")) = CDate(CellDate) And row.Item("EmpWork_EmpID") = ViewNodeEmpID Then
                             flagWhenfind = True
                             Exit For
                         End If
@@ -967,7 +967,7 @@ Public Class FormSchedule
                         ' ReturnDayID maps the shown name back to "H" plus its Day_ID. A cell
                         ' showing a holiday or leave name matches no Day_Name and is stored as
                         ' "U0".
-                        If Not QueryEmpScheduleVar.AddNew(ViewNodeEmpID, CDate(SymbolString), ReturnDayID(firstDayid, True)) Then
+                        If Not QueryEmpScheduleVar.AddNew(ViewNodeEmpID, CDate(CellDate), ReturnDayID(CellDayName, True)) Then
                             MessageBox.Show(LangText("Operation failed, please try again."), _
                             LangText("Warning"), _
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -976,7 +976,7 @@ Public Class FormSchedule
                             GoTo RefreshCalendar
                         End If
                     Else
-                        If Not QueryEmpScheduleVar.Update(ViewNodeEmpID, CDate(SymbolString), ReturnDayID(firstDayid, True)) Then
+                        If Not QueryEmpScheduleVar.Update(ViewNodeEmpID, CDate(CellDate), ReturnDayID(CellDayName, True)) Then
                             MessageBox.Show(LangText("Operation failed, please try again."), _
                             LangText("Warning"), _
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -1001,9 +1001,9 @@ RefreshCalendar:
         Dim ItemNum As Integer
         Dim TextStart As Integer
         Dim TextLength As Integer
-        Dim IDNum As String
-        Dim SymbolString As String
-        Dim DayText As String
+        Dim CellText As String
+        Dim CellDate As String
+        Dim CellSeparator As String
 
         '<<<<< Request EmployeeWorkTable จากฐานข้อมูลใน Table ALL_EmployeeWorkTableVar
         Dim strWhere As String = "WHERE EmpWork_Date BETWEEN Cdate('" & DTP_FindStart.Value.ToString("yyyy/MM/dd", Var_ComCultureInfo) & "') "
@@ -1018,35 +1018,35 @@ RefreshCalendar:
             For i = 0 To ItemNum - 1 Step 1
                 For s = 1 To 7 Step 1
                     If DGVCalendar.Item(s, i).Selected = True And DGVCalendar.Item(s, i).Value <> "" Then
-                        IDNum = DGVCalendar.Item(s, i).Value
-                        TextStart = IDNum.IndexOf("> ") + 3
-                        TextLength = IDNum.Length - TextStart + 1
-                        SymbolString = Mid(IDNum, 1, 10)
-                        DayText = vbNewLine & "---------------" & vbNewLine & "> "
-                        Dim firstDayid As String = Mid(IDNum, TextStart, TextLength)
+                        CellText = DGVCalendar.Item(s, i).Value
+                        TextStart = CellText.IndexOf("> ") + 3
+                        TextLength = CellText.Length - TextStart + 1
+                        CellDate = Mid(CellText, 1, 10)
+                        CellSeparator = vbNewLine & "---------------" & vbNewLine & "> "
+                        Dim CellDayName As String = Mid(CellText, TextStart, TextLength)
                         '<<<<< เปลี่ยน DayID ให้เป็น ID ปลายทางทั้งชื่อ และ ค่าตัวเลข DayID
-                        firstDayid = ReturnDayName(Var_DayID, NowForecolor, NowBackColor)
-                        DGVCalendar.Item(s, i).Value = SymbolString & DayText & firstDayid
+                        CellDayName = ReturnDayName(Var_DayID, NowForecolor, NowBackColor)
+                        DGVCalendar.Item(s, i).Value = CellDate & CellSeparator & CellDayName
                         DGVCalendar.Item(s, i).Style.ForeColor = NowForecolor
                         DGVCalendar.Item(s, i).Style.BackColor = NowBackColor
 
                         Dim flagWhenfind As Boolean = False
                         For Each row As DataRow In DT_EmpWorkVar.Rows
-                            If CDate(row.Item("EmpWork_Date")) = CDate(SymbolString) And row.Item("EmpWork_EmpID") = ViewNodeEmpID Then
+                            If CDate(row.Item("EmpWork_Date")) = CDate(CellDate) And row.Item("EmpWork_EmpID") = ViewNodeEmpID Then
                                 flagWhenfind = True
                                 Exit For
                             End If
                         Next
                         If Not flagWhenfind Then
                             ' Saved as "W" plus the Day_ID, which marks a work day.
-                            If Not QueryEmpScheduleVar.AddNew(ViewNodeEmpID, CDate(SymbolString), ReturnDayID(firstDayid, False)) Then
+                            If Not QueryEmpScheduleVar.AddNew(ViewNodeEmpID, CDate(CellDate), ReturnDayID(CellDayName, False)) Then
                                 MessageBox.Show(LangText("Operation failed, please try again."), _
                                 LangText("Warning"), _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 GoTo RefreshCalendar
                             End If
                         Else
-                            If Not QueryEmpScheduleVar.Update(ViewNodeEmpID, CDate(SymbolString), ReturnDayID(firstDayid, False)) Then
+                            If Not QueryEmpScheduleVar.Update(ViewNodeEmpID, CDate(CellDate), ReturnDayID(CellDayName, False)) Then
                                 MessageBox.Show(LangText("Operation failed, please try again."), _
                                 LangText("Warning"), _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -1071,9 +1071,9 @@ RefreshCalendar:
         Dim ItemNum As Integer = DGVCalendar.Rows.Count
         Dim TextStart As Integer
         Dim TextLength As Integer
-        Dim IDNum As String
-        Dim SymbolString As String
-        Dim DayText As String
+        Dim CellText As String
+        Dim CellDate As String
+        Dim CellSeparator As String
 
         '<<<<< Request EmployeeWorkTable จากฐานข้อมูลใน Table ALL_EmployeeWorkTableVar
         Dim strWhere As String = "WHERE EmpWork_Date BETWEEN Cdate('" & DTP_FindStart.Value.ToString("yyyy/MM/dd", Var_ComCultureInfo) & "') "
@@ -1083,17 +1083,17 @@ RefreshCalendar:
         For i = 0 To ItemNum - 1 Step 1
             For s = 1 To 7 Step 1
                 If DGVCalendar.Item(s, i).Selected = True And DGVCalendar.Item(s, i).Value <> "" Then
-                    IDNum = DGVCalendar.Item(s, i).Value
-                    TextStart = IDNum.IndexOf("> ") + 3
-                    TextLength = IDNum.Length - TextStart + 1
-                    SymbolString = Mid(IDNum, 1, 10)
-                    DayText = vbNewLine & "---------------" & vbNewLine & "> "
-                    Dim firstDayid As String = Mid(IDNum, TextStart, TextLength)
+                    CellText = DGVCalendar.Item(s, i).Value
+                    TextStart = CellText.IndexOf("> ") + 3
+                    TextLength = CellText.Length - TextStart + 1
+                    CellDate = Mid(CellText, 1, 10)
+                    CellSeparator = vbNewLine & "---------------" & vbNewLine & "> "
+                    Dim CellDayName As String = Mid(CellText, TextStart, TextLength)
                     ' Deletes only an override that exists for this employee on that date. The day
                     ' then falls back to its template value.
                     For Each row As DataRow In DT_EmpWorkVar.Rows
-                        If CDate(row.Item("EmpWork_Date")) = CDate(SymbolString) And row.Item("EmpWork_EmpID") = ViewNodeEmpID Then
-                            If Not QueryEmpScheduleVar.Delete(ViewNodeEmpID, CDate(SymbolString)) Then
+                        If CDate(row.Item("EmpWork_Date")) = CDate(CellDate) And row.Item("EmpWork_EmpID") = ViewNodeEmpID Then
+                            If Not QueryEmpScheduleVar.Delete(ViewNodeEmpID, CDate(CellDate)) Then
                                 MessageBox.Show(LangText("Operation failed, please try again."), _
                                 LangText("Warning"), _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -189,7 +189,7 @@ Public Class FormScheduleTemplate
     ''' </summary>
     Private Sub CreateItemDGVCalendar(ByVal workID As Integer, ByVal WorkStyle As Integer)
         Dim ForeColor, BackColor As Color
-        Dim sqlWhere, stopWhere As String
+        Dim sqlWhere, holidayWhere As String
         Dim Layout() As String
         Dim FirstDate, LastDate As DateTime
         Dim NumOfRow As Integer
@@ -211,9 +211,9 @@ Public Class FormScheduleTemplate
         SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_ScheduleTemplate", sqlWhere, DT_SchDay, DT_SchDayFlag)
 
         ' Holidays are always limited to the picker range, whatever the style.
-        stopWhere = "WHERE Holiday_DateBegin BETWEEN Cdate('" & FirstDate.ToString("yyyy/MM/dd", Var_Grobal.Var_ComCultureInfo) & "') "
-        stopWhere = stopWhere & "And Cdate('" & LastDate.ToString("yyyy/MM/dd", Var_Grobal.Var_ComCultureInfo) & "') ORDER BY Holiday_DateBegin ASC"
-        SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Holiday", stopWhere, DT_Holiday, DT_HolidayFlag)
+        holidayWhere = "WHERE Holiday_DateBegin BETWEEN Cdate('" & FirstDate.ToString("yyyy/MM/dd", Var_Grobal.Var_ComCultureInfo) & "') "
+        holidayWhere = holidayWhere & "And Cdate('" & LastDate.ToString("yyyy/MM/dd", Var_Grobal.Var_ComCultureInfo) & "') ORDER BY Holiday_DateBegin ASC"
+        SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Holiday", holidayWhere, DT_Holiday, DT_HolidayFlag)
 
         ReDim Layout(7)
         Layout(0) = "U0"
@@ -341,7 +341,7 @@ Public Class FormScheduleTemplate
         Dim ResultFlag As Boolean = True
         Dim DateStart, DateEnd As Date
         Dim DayTableID As Integer
-        Dim DayName As String
+        Dim WorkName As String
         Dim style As Integer
         Dim WorkID As Integer
         Dim DateBegin, DateFinish As Date
@@ -354,7 +354,7 @@ Public Class FormScheduleTemplate
         ' Slots 0 to 5 are id, name, style, day table, begin and end, filled by the list selection
         ' or the dialog. Slot 6 is the mode.
         NowWorkID = CInt(Var_Grobal.DlgWorkTime(0))
-        DayName = Var_Grobal.DlgWorkTime(1)
+        WorkName = Var_Grobal.DlgWorkTime(1)
         style = CInt(Var_Grobal.DlgWorkTime(2))
         DayTableID = CInt(Var_Grobal.DlgWorkTime(3))
         DateStart = CDate(Var_Grobal.DlgWorkTime(4))
@@ -363,18 +363,18 @@ Public Class FormScheduleTemplate
         If AddEditFlag = "Add" Then
             If style = 1 Then
                 ' The round trip through dd/MM/yyyy drops the time of day from the dialog dates.
-                If SytaToDatabase.QueryATTWorkTable.AddNew(DayName, CDate(DateStart.ToString("dd/MM/yyyy")), CDate(DateEnd.ToString("dd/MM/yyyy")), style, DayTableID) = False Then
+                If SytaToDatabase.QueryATTWorkTable.AddNew(WorkName, CDate(DateStart.ToString("dd/MM/yyyy")), CDate(DateEnd.ToString("dd/MM/yyyy")), style, DayTableID) = False Then
                     ResultFlag = False
                 End If
             Else
                 ' Non-dated styles are stored as a single Monday-to-Sunday week, 2010/01/04 to
                 ' 2010/01/10.
-                If SytaToDatabase.QueryATTWorkTable.AddNew(DayName, CDate("2010/01/04"), CDate("2010/01/10"), style, DayTableID) = False Then
+                If SytaToDatabase.QueryATTWorkTable.AddNew(WorkName, CDate("2010/01/04"), CDate("2010/01/10"), style, DayTableID) = False Then
                     ResultFlag = False
                 End If
             End If
         ElseIf AddEditFlag = "Edit" Then
-            If SytaToDatabase.QueryATTWorkTable.Update(NowWorkID, DayName, CDate(DateStart.ToString("dd/MM/yyyy")), CDate(DateEnd.ToString("dd/MM/yyyy")), style, DayTableID) = False Then
+            If SytaToDatabase.QueryATTWorkTable.Update(NowWorkID, WorkName, CDate(DateStart.ToString("dd/MM/yyyy")), CDate(DateEnd.ToString("dd/MM/yyyy")), style, DayTableID) = False Then
                 ResultFlag = False
             End If
         End If
@@ -402,7 +402,7 @@ Public Class FormScheduleTemplate
 
             ' An edited record is found by its id. A new record is found by name, and the highest
             ' Work_ID with that name wins.
-            If (EditMode AndAlso CInt(RowDataWork("Work_ID")) = NowWorkID) OrElse (Not EditMode AndAlso RowDataWork("Work_Name") = DayName AndAlso CInt(RowDataWork("Work_ID")) > WorkID) Then
+            If (EditMode AndAlso CInt(RowDataWork("Work_ID")) = NowWorkID) OrElse (Not EditMode AndAlso RowDataWork("Work_Name") = WorkName AndAlso CInt(RowDataWork("Work_ID")) > WorkID) Then
                 WorkID = CInt(RowDataWork("Work_id"))
                 DateBegin = CDate(RowDataWork("Work_DateBegin"))
                 DateFinish = CDate(RowDataWork("Work_DateEnd"))

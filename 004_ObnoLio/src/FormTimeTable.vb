@@ -110,8 +110,7 @@ Public Class FormTimeTable
         ' the next day. For example, 22:00 to 06:00 becomes 06:00 on the next day, which gives 480
         ' minutes instead of a negative span.
         If dtTimeIn > dtTimeOut Then
-            Dim dtTomorrow As DateTime = DateAdd(DateInterval.Day, 1, dtTimeOut)
-            dtTimeOut = dtTomorrow
+            dtTimeOut = DateAdd(DateInterval.Day, 1, dtTimeOut)
         End If
 
         ' Working minutes are the shift span minus break minutes. For example, 08:00 to 17:00 is

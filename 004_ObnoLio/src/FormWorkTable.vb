@@ -69,7 +69,7 @@ Public Class FormWorkTable
         Dim Arraylist(7) As String
         Dim NowH As String, NowDayID, NowNameID As Integer
         Dim BackgroundColor As Color, ForeColor As Color
-        Dim DayName As String
+        Dim dayKind As String
         Arraylist(0) = "H0"
         For i As Integer = 0 To DT_Week.Rows.Count - 1
             DataGridView.Rows.Add()
@@ -85,7 +85,7 @@ Public Class FormWorkTable
             Arraylist(7) = DT_Week.Rows(i).Item("Week_Sunday").ToString
             For k As Integer = 1 To 7
                 NowH = Arraylist(k)
-                DayName = Mid(NowH, 1, 1)
+                dayKind = Mid(NowH, 1, 1)
                 ' For "W12" this takes "12" and converts it to 12. A stored value shorter than two
                 ' characters cannot be split this way.
                 NowNameID = Mid(NowH, 2, NowH.Length - 1)
@@ -93,7 +93,7 @@ Public Class FormWorkTable
 
                 ' A holiday keeps its day type name but always shows white on red, whatever
                 ' colours that day type has.
-                If DayName = "H" Then
+                If dayKind = "H" Then
                     DataGridView.Item(k, i).Style.ForeColor = Color.White
                     DataGridView.Item(k, i).Style.BackColor = Color.Red
                 Else

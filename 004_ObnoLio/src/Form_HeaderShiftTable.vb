@@ -148,12 +148,12 @@ Public Class Form_HeaderShiftTable
 
             If e.Data.GetDataPresent("System.Windows.Forms.ListViewItem", False) Then
                 Dim DragDropedItem As ListViewItem = CType(e.Data.GetData("System.Windows.Forms.ListViewItem"), ListViewItem)
-                Dim SelectedItem As ListViewItem = CType(sender, ListView).GetItemAt(Xp, Yp)
+                Dim dropTargetItem As ListViewItem = CType(sender, ListView).GetItemAt(Xp, Yp)
 
                 ' Only a drop on empty space changes anything; a drop onto an existing item here
                 ' does nothing. The selected items of the shown list are hidden, not just the
                 ' dragged item.
-                If SelectedItem Is Nothing Then
+                If dropTargetItem Is Nothing Then
                     For Each _item As ListViewItem In Me.ListViewShiftTableShow.Items
                         If _item.Selected Then
                             For Each _rw As DataRow In DT_ShiftTable.Rows
@@ -211,11 +211,11 @@ Public Class Form_HeaderShiftTable
 
             If e.Data.GetDataPresent("System.Windows.Forms.ListViewItem", False) Then
                 Dim DragDropedItem As ListViewItem = CType(e.Data.GetData("System.Windows.Forms.ListViewItem"), ListViewItem)
-                Dim SelectedItem As ListViewItem = CType(sender, ListView).GetItemAt(Xp, Yp)
+                Dim dropTargetItem As ListViewItem = CType(sender, ListView).GetItemAt(Xp, Yp)
 
                 ' A drop on empty space appends the selected hidden items to the end of the shown
                 ' list. A drop onto an item moves the dragged item to that item's position.
-                If SelectedItem Is Nothing Then
+                If dropTargetItem Is Nothing Then
                     For Each _item As ListViewItem In Me.ListViewShiftTableNone.Items
                         If _item.Selected Then
                             For Each _rw As DataRow In DT_ShiftTable.Rows
@@ -242,7 +242,7 @@ Public Class Form_HeaderShiftTable
                     ' ListViewItem cannot sit in two lists at once. Remove then takes the original
                     ' out of whichever list held it, and the renumbering below saves it as shown
                     ' at the drop position.
-                    DestinationLV.Items.Insert(SelectedItem.Index, DragDropedItem.Clone)
+                    DestinationLV.Items.Insert(dropTargetItem.Index, DragDropedItem.Clone)
                     DragDropedItem.Remove()
 
                     Dim i As Integer = 1
