@@ -47,8 +47,7 @@ Public Class DialogDeviceSeries
     'Delete Button
     Private Sub Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delete.Click
         ButtonStatus = "Delete"
-        Dim result1 As DialogResult = MessageBox.Show(LangText("Are you sure to delete yes or no?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
-        If result1 = DialogResult.Yes Then
+        If MessageBox.Show(LangText("Are you sure to delete yes or no?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
             ' Delete Data
             SytaToDatabase.QueryDeviceSeries.Delete(CInt(txtDeviceID.Text))
             RefreshDgv()
@@ -186,8 +185,7 @@ Public Class DialogDeviceSeries
             OFD02.CheckFileExists = True
             OFD02.CheckPathExists = True
             OFD02.ValidateNames = False
-            Dim ReturnValue As DialogResult = OFD02.ShowDialog
-            If ReturnValue = Windows.Forms.DialogResult.OK Then
+            If OFD02.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim OldImage As Image = PicDevice.Image
                 Dim PicStream As New MemoryStream(File.ReadAllBytes(OFD02.FileName))
                 PicDevice.Image = Image.FromStream(PicStream)

@@ -48,7 +48,7 @@ Public Class DialogSetTimeZone
         ' Clears values left by an earlier failed attempt so none carry into this save.
         ReDim StrTz(8)
         Dim Test As Boolean = True
-        Dim Identity As Integer
+        Dim Slot As Integer
 
         ' IsDate rejects a half-filled mask or an hour such as 25.
         If IsDate(MT1_1.Text) = False Then
@@ -126,8 +126,8 @@ Public Class DialogSetTimeZone
             MT2_1.BackColor = Color.Red
             MT2_1.ForeColor = Color.White
         Else
-            Identity = 2
-            StrTz(Identity) = StrTz(Identity) & MT2_1.Text
+            Slot = 2
+            StrTz(Slot) = StrTz(Slot) & MT2_1.Text
             MT2_1.BackColor = Color.White
             MT2_1.ForeColor = Color.Black
         End If
@@ -137,8 +137,8 @@ Public Class DialogSetTimeZone
             MT2_2.BackColor = Color.Red
             MT2_2.ForeColor = Color.White
         Else
-            Identity = 3
-            StrTz(Identity) = StrTz(Identity) & MT2_2.Text
+            Slot = 3
+            StrTz(Slot) = StrTz(Slot) & MT2_2.Text
             MT2_2.BackColor = Color.White
             MT2_2.ForeColor = Color.Black
         End If
@@ -148,8 +148,8 @@ Public Class DialogSetTimeZone
             MT2_3.BackColor = Color.Red
             MT2_3.ForeColor = Color.White
         Else
-            Identity = 4
-            StrTz(Identity) = StrTz(Identity) & MT2_3.Text
+            Slot = 4
+            StrTz(Slot) = StrTz(Slot) & MT2_3.Text
             MT2_3.BackColor = Color.White
             MT2_3.ForeColor = Color.Black
         End If
@@ -159,8 +159,8 @@ Public Class DialogSetTimeZone
             MT2_4.BackColor = Color.Red
             MT2_4.ForeColor = Color.White
         Else
-            Identity = 5
-            StrTz(Identity) = StrTz(Identity) & MT2_4.Text
+            Slot = 5
+            StrTz(Slot) = StrTz(Slot) & MT2_4.Text
             MT2_4.BackColor = Color.White
             MT2_4.ForeColor = Color.Black
         End If
@@ -170,8 +170,8 @@ Public Class DialogSetTimeZone
             MT2_5.BackColor = Color.Red
             MT2_5.ForeColor = Color.White
         Else
-            Identity = 6
-            StrTz(Identity) = StrTz(Identity) & MT2_5.Text
+            Slot = 6
+            StrTz(Slot) = StrTz(Slot) & MT2_5.Text
             MT2_5.BackColor = Color.White
             MT2_5.ForeColor = Color.Black
         End If
@@ -181,8 +181,8 @@ Public Class DialogSetTimeZone
             MT2_6.BackColor = Color.Red
             MT2_6.ForeColor = Color.White
         Else
-            Identity = 7
-            StrTz(Identity) = StrTz(Identity) & MT2_6.Text
+            Slot = 7
+            StrTz(Slot) = StrTz(Slot) & MT2_6.Text
             MT2_6.BackColor = Color.White
             MT2_6.ForeColor = Color.Black
         End If
@@ -192,8 +192,8 @@ Public Class DialogSetTimeZone
             MT2_7.BackColor = Color.Red
             MT2_7.ForeColor = Color.White
         Else
-            Identity = 8
-            StrTz(Identity) = StrTz(Identity) & MT2_7.Text
+            Slot = 8
+            StrTz(Slot) = StrTz(Slot) & MT2_7.Text
             MT2_7.BackColor = Color.White
             MT2_7.ForeColor = Color.Black
         End If
@@ -309,13 +309,13 @@ Public Class DialogSetTimeZone
 
     ''' <summary>
     ''' Expects a cell text of the form "start - end". Text without " - " splits into one element,
-    ''' and reading Identity(1) then throws.
+    ''' and reading Parts(1) then throws.
     ''' </summary>
     Private Shared Sub SplitTime(ByVal DgvTime As String, ByRef TxtBegin As MaskedTextBox, ByRef TxtEnd As MaskedTextBox)
-        Dim Identity() As String
-        Identity = Split(DgvTime, " - ")
-        TxtBegin.Text = Identity(0)
-        TxtEnd.Text = Identity(1)
+        Dim Parts() As String
+        Parts = Split(DgvTime, " - ")
+        TxtBegin.Text = Parts(0)
+        TxtEnd.Text = Parts(1)
 
     End Sub
 End Class

@@ -4,17 +4,17 @@ Public Class DialogUserTzGzFilter
         ' Index 0 is never filled from a tick, so it stays 0 and ticked ids start at index 1.
         ' Example: ticks on ids 5 and 9 give {0, 5, 9}; no ticks give {0}.
         Dim UserToFilter(0) As Integer
-        Dim x As Integer = 0
+        Dim TickedCount As Integer = 0
 
 
         If dgvConnected.Rows.Count <> 0 Then
             dgvConnected.Rows.Item(0).Cells(2).Selected = True
             For Each Device As DataGridViewRow In dgvConnected.Rows
                 If Device.Cells("Tick").Value = True Then
-                    x = x + 1
+                    TickedCount = TickedCount + 1
                     ' Grows the array by one per ticked row, keeping earlier ids.
-                    ReDim Preserve UserToFilter(x)
-                    UserToFilter(x) = CInt(Device.Cells("deviceId").Value)
+                    ReDim Preserve UserToFilter(TickedCount)
+                    UserToFilter(TickedCount) = CInt(Device.Cells("deviceId").Value)
                 End If
             Next
         End If

@@ -36,10 +36,9 @@ Public Class FormAutoConnect
 
             For Each DevRows As DataRow In DT_AutoConn.Rows
 
-                Dim ConnStatus As Boolean = AutoConnectToDevice(DevRows)
                 ' Only devices that connected go into DT_AutoConnected; failures are skipped
                 ' without notice.
-                If ConnStatus = True Then
+                If AutoConnectToDevice(DevRows) = True Then
                     'เพื่มรายการที่ทำการเชื่อมต่อสำเร็จแล้ว
                     Dim NewDeviceConn As DataRow = DT_AutoConnected.NewRow
 
@@ -58,7 +57,7 @@ Public Class FormAutoConnect
 
             ReadTable("*", "ALL_Employee", "ORDER BY Emp_SN ", EmpTable)
 
-            Dim NetDevice As Boolean = False
+            Dim AllDates As Boolean = False
             'รับค่าวันที่จาก Varible ว่ากี่วัน
             Dim BefTime As DateTime
             Dim AftTime As DateTime
@@ -78,9 +77,9 @@ Public Class FormAutoConnect
 
 
                 Case 9999
-                    ' BefTime and AftTime keep their default value here; NetDevice marks the
+                    ' BefTime and AftTime keep their default value here; AllDates marks the
                     ' all-days case.
-                    NetDevice = True
+                    AllDates = True
 
                     ReadTable("*", "ATT_INOUT", "ORDER BY Emp_InOut ASC", InOutTable)
 
@@ -101,7 +100,7 @@ Public Class FormAutoConnect
 
 
             ' The range always spans whole days, from the start of BefTime to 23:59:59 of AftTime.
-            ReadAttLogAuto.ReadAttLog(DT_AutoConnected, EmpTable, InOutTable, CDate(BefTime.ToString("yyyy/MM/dd") & " 00:00:00"), CDate(AftTime.ToString("yyyy/MM/dd") & " 23:59:59"), NetDevice)
+            ReadAttLogAuto.ReadAttLog(DT_AutoConnected, EmpTable, InOutTable, CDate(BefTime.ToString("yyyy/MM/dd") & " 00:00:00"), CDate(AftTime.ToString("yyyy/MM/dd") & " 23:59:59"), AllDates)
             ' With a device connected, the end of its read closes this form.
             If DT_AutoConnected.Rows.Count > 0 Then Exit Sub
         Catch ex As Exception

@@ -369,18 +369,18 @@ Public Class FormDeviceConnection
         Me.Cursor = Cursors.WaitCursor
         Dim SelectCount As Integer = 0
         Dim DeviceType As String = ""
-        Dim NoSelectCount As Integer = 0
+        Dim DisconnectedCount As Integer = 0
         Try
             For Each row As DataGridViewRow In dgvDevice.Rows
                 If row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Connected") Then
                     SelectCount += 1
                     DeviceType = row.Cells("DeviceType").Value
                 ElseIf row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Disconnect") Then
-                    NoSelectCount += 1
+                    DisconnectedCount += 1
                 End If
             Next
 
-            If SelectCount = 1 And NoSelectCount = 0 Then
+            If SelectCount = 1 And DisconnectedCount = 0 Then
                 If DeviceType = "TCP/IP" Or DeviceType = "USB Cable" Or DeviceType = "RS232/RS485" Then
                     ' An existing FormDeviceDataInfo child is brought forward instead of opening a
                     ' second one. The GoTo skips the creation step.
@@ -410,7 +410,7 @@ SkipStep2:
                 Else
                     MessageBox.Show(LangText("TCP/IP,USB Cable,RS232/RS485 Only"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End If
-            ElseIf SelectCount = 0 And NoSelectCount > 0 Then
+            ElseIf SelectCount = 0 And DisconnectedCount > 0 Then
                 MessageBox.Show(LangText("Please select device connected"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf SelectCount > 1 Then
                 MessageBox.Show(LangText("1 device only"), LangText("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -430,13 +430,13 @@ SkipStep2:
         Var_DGVConnection = dgvDevice
         Me.Cursor = Cursors.WaitCursor
         Dim SelectCount As Integer = 0
-        Dim NoSelectCount As Integer = 0
+        Dim DisconnectedCount As Integer = 0
         Try
             For Each row As DataGridViewRow In dgvDevice.Rows
                 If row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Connected") Then
                     SelectCount += 1
                 ElseIf row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Disconnect") Then
-                    NoSelectCount += 1
+                    DisconnectedCount += 1
                 End If
             Next
 
@@ -477,13 +477,13 @@ SkipStep2:
         Var_ReadAttLogDGV = dgvDevice
         Me.Cursor = Cursors.WaitCursor
         Dim SelectCount As Integer = 0
-        Dim NoSelectCount As Integer = 0
+        Dim DisconnectedCount As Integer = 0
         Try
             For Each row As DataGridViewRow In dgvDevice.Rows
                 If row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Connected") Then
                     SelectCount += 1
                 ElseIf row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Disconnect") Then
-                    NoSelectCount += 1
+                    DisconnectedCount += 1
                 End If
             Next
 
@@ -569,13 +569,13 @@ SkipStep2:
     Private Sub TSB_OnlineHr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_OnlineHr.Click
         Me.Cursor = Cursors.WaitCursor
         Dim SelectCount As Integer = 0
-        Dim NoSelectCount As Integer = 0
+        Dim DisconnectedCount As Integer = 0
         Try
             For Each row As DataGridViewRow In dgvDevice.Rows
                 If row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Connected") Then
                     SelectCount += 1
                 ElseIf row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Disconnect") Then
-                    NoSelectCount += 1
+                    DisconnectedCount += 1
                 End If
             Next
 
@@ -627,7 +627,7 @@ SkipStep2:
         ' SelectCount starts at 1, so the time zone dialog opens whatever rows are selected or
         ' connected.
         Dim SelectCount As Integer = 1
-        Dim NoSelectCount As Integer = 0
+        Dim DisconnectedCount As Integer = 0
         Try
             If SelectCount > 0 Then
                 For Each frm As Form In FormMain.MdiChildren
@@ -671,14 +671,14 @@ SkipStep2:
         Me.Cursor = Cursors.WaitCursor
         Dim SelectCount As Integer = 0
         Dim DeviceType As String = ""
-        Dim NoSelectCount As Integer = 0
+        Dim DisconnectedCount As Integer = 0
         Try
             For Each row As DataGridViewRow In dgvDevice.Rows
                 If row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Connected") Then
                     SelectCount += 1
                     DeviceType = row.Cells("DeviceType").Value
                 ElseIf row.Selected = True And row.Cells("DeviceStatus").Value = LangText("Disconnect") Then
-                    NoSelectCount += 1
+                    DisconnectedCount += 1
                 End If
             Next
 

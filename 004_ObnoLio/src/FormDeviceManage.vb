@@ -146,20 +146,20 @@ Public Class FormDeviceManage
                 Dim strsql As New StringBuilder
                 ' AddNew returns no id, so the new device is found again by name in a fresh join.
                 ' Among matches the highest Device_id, the newest row, wins. With no match, intDeviceId stays 0 and
-                ' intTz stays False, so no time-zone rows are added.
+                ' DeviceHasTz stays False, so no time-zone rows are added.
                 strsql.Append("Device_Connection inner join Device_Series ")
                 strsql.Append("on Device_Connection.Device_Series=Device_Series.Device_id")
                 SytaToDatabase.QuerySelectCommand.GetTable("*", strsql.ToString, "ORDER By Device_Connection.Device_SN ASC", DT_Connection, DT_ConnectionFlag)
                 SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Employee", "ORDER BY Emp_ID ASC", DT_Emp, DT_EmpFlag)
                 'หาชื่อ
-                Dim intDeviceId As Integer = 0, intTz As Boolean = False
+                Dim intDeviceId As Integer = 0, DeviceHasTz As Boolean = False
                 For Each DRC As DataRow In DT_Connection.Rows
                     If DRC.Item("Device_Connection.Device_Name") = Device_NameTextBox.Text AndAlso DRC.Item("Device_Connection.Device_id") > intDeviceId Then
                         intDeviceId = DRC.Item("Device_Connection.Device_id")
-                        intTz = DRC.Item("Device_Tz")
+                        DeviceHasTz = DRC.Item("Device_Tz")
                     End If
                 Next
-                If intTz = True Then
+                If DeviceHasTz = True Then
                     For Each DRE As DataRow In DT_Emp.Rows
                         ' Adds one default entry per employee for the new device. With 200
                         ' employees that is 200 AddNew calls under the wait cursor.
@@ -270,10 +270,8 @@ Public Class FormDeviceManage
         ' Edit mode. The path goes into the same box as an IP address.
         If Device_ConnectTypeComboBox.Text = "USB Drive" Or Device_ConnectTypeComboBox.Text = "USB Drive(5Code)" Or Device_ConnectTypeComboBox.Text = "USB Drive(9Code)" Then
             If AddEditFlag <> "" Then
-                Dim pathDriver As String = ""
                 If FBD_Device.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    pathDriver = FBD_Device.SelectedPath
-                    Device_IPTextBox.Text = pathDriver
+                    Device_IPTextBox.Text = FBD_Device.SelectedPath
                 End If
              End If
         ElseIf Device_ConnectTypeComboBox.Text = "TCP/IP" Then

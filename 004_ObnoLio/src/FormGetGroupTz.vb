@@ -22,7 +22,6 @@ Public Class FormGetGroupTz
 
     Private Sub RefreshGtz()
         dgv_Gtimezone.Rows.Clear()
-        Dim ROW As Integer = 0
         For Each dr As DataRow In FormGetUserTzGz.GetDtGz.Rows
             ' Five slots, one per grid column, in column order.
             Dim ObjArr(4) As Object

@@ -7,9 +7,6 @@ Public Class FormSetGroupTz
 
     Private Sub FormSetGroupTz_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If (QuerySelectCommand.GetTable("*", "Device_TimeZone", "ORDER BY Tz_ID ASC", DT_tz, DT_tzFlag)) Then
-            Dim DT_temp As New DataTable
-            Dim DT_temp2 As New DataTable
-            Dim DT_temp3 As New DataTable
             Dim count As Integer = 0
 
             Gtz_1.Items.Clear()

@@ -70,7 +70,7 @@ Public Class FormUnlockCombine
         If QuerySelectCommand.GetTable("*", "Device_GroupCombination", "ORDER BY Combine_ID ASC", DT_Combine, DT_CombineFlag) = True Then
             Dim strGroup As String
 
-            Dim ii As Integer = 0
+            Dim shownCount As Integer = 0
             For Each row As DataRow In DT_Combine.Rows
                 Dim row_add(6)
 
@@ -87,9 +87,9 @@ Public Class FormUnlockCombine
 
                 dgv_Combine.Rows.Add(row_add)
 
-                ii += 1
+                shownCount += 1
                 ' Only the first ten combinations are shown, so Save updates only those ten.
-                If ii = 10 Then Exit Sub
+                If shownCount = 10 Then Exit Sub
             Next
 
 

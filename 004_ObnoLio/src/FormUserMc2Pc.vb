@@ -744,8 +744,7 @@ Public Class FormUserMc2Pc
     ''' </summary>
     Private Sub TSMI_3ViewDeptExpand_Click(sender As Object, e As EventArgs) Handles TSMI_3ViewDeptExpand.Click
         TreeViewDepart.CollapseAll()
-        Dim uDeptCount As Integer = TreeViewDepart.Nodes.Count
-        For i As Integer = 0 To uDeptCount - 1
+        For i As Integer = 0 To TreeViewDepart.Nodes.Count - 1
             TreeViewDepart.Nodes(i).Expand()
         Next
     End Sub

@@ -784,9 +784,8 @@ Public Class FormUserPc2Mc
         ' Collapsing first and then expanding only the root nodes leaves exactly one level visible
         ' under each root.
         TreeViewDepart.CollapseAll()
-        Dim NC As Integer = TreeViewDepart.Nodes.Count
-        ' With no nodes, NC - 1 is -1 and the loop does not run.
-        For I1 As Integer = 0 To (NC - 1)
+        ' With no nodes the bound is -1 and the loop does not run.
+        For I1 As Integer = 0 To TreeViewDepart.Nodes.Count - 1
             TreeViewDepart.Nodes(I1).Expand()
         Next
     End Sub

@@ -7,17 +7,13 @@ Public Class FormVerifyAction
     Private Sub OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK.Click
         ' Both name and password must be non-empty before any account lookup.
         If Len(txtlogin_admin.Text) <> 0 And Len(txtlogin_pass.Text) <> 0 Then
-            Dim User As String = ""
-            Dim Pass As String = ""
             Dim CheckUser As String = ""
             Dim CheckPass As String = ""
             Dim error_msg As String = ""
             Dim Verify_Result As String = "NOT MATCH"
 
-            User = txtlogin_admin.Text
-            Pass = txtlogin_pass.Text
-            CheckUser = User
-            CheckPass = Pass
+            CheckUser = txtlogin_admin.Text
+            CheckPass = txtlogin_pass.Text
 
             ' OK is returned only when the credentials match and the account holds the privilege
             ' at Var_VirifyCode; every other outcome returns Cancel.

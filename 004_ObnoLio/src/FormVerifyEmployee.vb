@@ -132,11 +132,10 @@ Public Class FormVerifyEmployee
         Try
             lblStatus.Text = "กำลังโหลดข้อมูล..."
             Dim strDate As String = DateSerial(e.year, e.month, e.day).ToString("dd/MM/yyyy")
-            Dim strSpce As String = " "
             Dim strTime As String = TimeSerial(e.hour, e.minute, e.second).ToString("HH:mm:ss")
             ' CDate parses this text with the current culture, so the dd/MM/yyyy order built above
             ' must match that culture's date order.
-            DateNowSave = CDate(strDate & strSpce & strTime)
+            DateNowSave = CDate(strDate & " " & strTime)
             ShowDataFormVerifyEmployee(e.enrollNumber, DateNowSave, e.verifyMethod, e.attState)
             lblStatus.Text = "โหลดเสร็จเรียบร้อย"
         Catch ex As Exception
