@@ -197,7 +197,7 @@ CHECK_CHILDREN:
     Private Sub TreeViewPrivilege_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeViewPrivilege.MouseDown
         '---------When an item is right-clicked, shows the first menu---------
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            CMS_Admin.Show(CType(TreeViewPrivilege, Control), e.X, e.Y)
+            CMS_Admin.Show(TreeViewPrivilege, e.X, e.Y)
         End If
     End Sub
 #End Region
@@ -217,7 +217,7 @@ CHECK_CHILDREN:
     Private Sub TreeViewDepartment_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeViewDepartment.MouseDown
         '---------When an item is right-clicked, shows the first menu---------
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            CMS_AdminDept.Show(CType(TreeViewDepartment, Control), e.X, e.Y)
+            CMS_AdminDept.Show(TreeViewDepartment, e.X, e.Y)
         End If
     End Sub
 #End Region
@@ -258,13 +258,11 @@ CHECK_CHILDREN:
     ''' </summary>
     Private Sub EnableTreeNodeCheckBox(ByVal LookupNodes As TreeNodeCollection, ByVal Flag As Boolean)
         Dim nodeMe As TreeNode
-        Dim FlagMe As Boolean = False
 
 
-        FlagMe = Flag
         For Each nodeMe In LookupNodes
             nodeMe.Checked = Flag
-            EnableTreeNodeCheckBox(nodeMe.Nodes, FlagMe)
+            EnableTreeNodeCheckBox(nodeMe.Nodes, Flag)
         Next
     End Sub
 
@@ -364,8 +362,8 @@ CHECK_CHILDREN:
     End Sub
 
     Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
-        Dim rowDeviceTable As DataRow
-        Dim rowDeviceTable2 As DataRow
+        Dim rowItem As DataRow
+        Dim rowDepartment As DataRow
         Dim bAdminSave As Boolean
         Dim IsFound As Boolean = False
 
@@ -384,24 +382,24 @@ CHECK_CHILDREN:
             SavePrivDept(0) = "Comp" & "0"
             SaveArrTreeNodeCheckBoxDept(TreeViewDepartment.Nodes)
             Dim flagFound As Boolean = False
-            For Each rowDeviceTable In DT_ComTable.Rows
+            For Each rowItem In DT_ComTable.Rows
                 flagFound = False
                 For i As Integer = 1 To SavePrivDept.Length - 1
-                    For Each rowDeviceTable2 In DT_DepTable.Rows
+                    For Each rowDepartment In DT_DepTable.Rows
                         ' Mid(...,6) drops the flag letter plus four more characters. This relies
                         ' on department node tags having a four-character prefix before the
                         ' Depart_ID.
-                        If rowDeviceTable2.Item("Depart_ID") = Mid(SavePrivDept(i), 6) Then 'if JobID found
+                        If rowDepartment.Item("Depart_ID") = Mid(SavePrivDept(i), 6) Then 'if JobID found
                             ' An "F" entry whose department was found ends the search for that
                             ' entry without marking its company.
                             If Not Mid(SavePrivDept(i), 1, 1) = "T" Then Exit For
-                            If rowDeviceTable2.Item("Company_ID") = rowDeviceTable.Item("Company_ID") Then flagFound = True
+                            If rowDepartment.Item("Company_ID") = rowItem.Item("Company_ID") Then flagFound = True
                             GoTo FOUND_JOBID
                         End If
                     Next
 FOUND_JOBID:
                 Next
-                If flagFound Then SavePrivDept(0) &= "/Comp" & rowDeviceTable.Item("Company_ID")
+                If flagFound Then SavePrivDept(0) &= "/Comp" & rowItem.Item("Company_ID")
             Next
 
             bAdminSave = SytaToDatabase.QueryAllAdministrator.UpdateAdminPrivilege(Var_Grobal.Var_EditAdmin_ID, SaveAdminPriv, SavePrivDept)
@@ -413,17 +411,17 @@ FOUND_JOBID:
                 Var_Grobal.Var_EditAdmin_Name = editAdminName
                 RefreshAdminTreeView()
 
-                For Each rowDeviceTable In DT_Admin.Rows
+                For Each rowItem In DT_Admin.Rows
                     ' The edited administrator is found again by name, so the ID, password and
                     ' rights come from the freshly saved row.
-                    If Var_Grobal.Var_EditAdmin_Name = ObjectByteArrayConverter.ByteArrayToObject(rowDeviceTable.Item("Admin_Name")) Then
-                        Var_Grobal.Var_EditAdmin_ID = rowDeviceTable.Item("Admin_ID")
-                        Var_Grobal.Var_EditAdmin_Password = ObjectByteArrayConverter.ByteArrayToObject(rowDeviceTable.Item("Admin_Password"))
-                        AdminPriv = ObjectByteArrayConverter.ByteArrayToObject(rowDeviceTable.Item("Admin_Privilege"))
-                        AdminViewDept = ObjectByteArrayConverter.ByteArrayToObject(rowDeviceTable.Item("Admin_Viewer"))
+                    If Var_Grobal.Var_EditAdmin_Name = ObjectByteArrayConverter.ByteArrayToObject(rowItem.Item("Admin_Name")) Then
+                        Var_Grobal.Var_EditAdmin_ID = rowItem.Item("Admin_ID")
+                        Var_Grobal.Var_EditAdmin_Password = ObjectByteArrayConverter.ByteArrayToObject(rowItem.Item("Admin_Password"))
+                        AdminPriv = ObjectByteArrayConverter.ByteArrayToObject(rowItem.Item("Admin_Privilege"))
+                        AdminViewDept = ObjectByteArrayConverter.ByteArrayToObject(rowItem.Item("Admin_Viewer"))
                         RefreshAdminTreeView()
                         DgvAdmins.ClearSelection()
-                        DgvAdmins.Rows(DT_Admin.Rows.IndexOf(rowDeviceTable)).Selected = True
+                        DgvAdmins.Rows(DT_Admin.Rows.IndexOf(rowItem)).Selected = True
                         Exit For
                     End If
                 Next

@@ -18,13 +18,13 @@ Public Class FormAttTextFormat
     Private Sub refresh_dgv()
         SytaToDatabase.QuerySelectCommand.GetTable("*", "App_ImportSetting", "WHERE txt_FileType ='Att' Order By txt_id ASC", DT_Text, DT_TextFlag)
         dgvTextFile.Rows.Clear()
-        Dim newRow As DataRow
-        For Each newRow In DT_Text.Rows
+        Dim textRow As DataRow
+        For Each textRow In DT_Text.Rows
             ' Three slots for the three grid columns. The hidden Columnid holds the key that
             ' CellMouseDown reads back; the third slot stays empty.
             Dim row1(2) As Object
-            row1(0) = newRow("txt_id")
-            row1(1) = newRow("txt_Name")
+            row1(0) = textRow("txt_id")
+            row1(1) = textRow("txt_Name")
             dgvTextFile.Rows.Add(row1)
         Next
     End Sub
@@ -59,32 +59,32 @@ Public Class FormAttTextFormat
                 Exit Sub
             End If
 
-            Dim newRow As DataRow
-            For Each newRow In DT_Text.Rows
+            Dim textRow As DataRow
+            For Each textRow In DT_Text.Rows
                 ' If a column is DBNull or cannot be converted, the exception stops filling
                 ' partway. The panel keeps the values set so far, and Save is disabled.
-                If newRow("txt_id") = txtid Then
-                    txtName.Text = newRow("txt_Name")
-                    txtcode1.Text = newRow("txt_No01_P")
-                    txtCode2.Text = newRow("txt_No01_C")
-                    cbCode3.Checked = newRow("txt_No02_P")
-                    cbCode4.Checked = newRow("txt_No02_C")
-                    txtYear1.Text = newRow("txt_No03_P")
-                    txtYear2.Text = newRow("txt_No03_C")
-                    cbYear3.Checked = newRow("txt_No04_P")
-                    cbYear4.Checked = newRow("txt_No04_C")
-                    txtMonth1.Text = newRow("txt_No05_P")
-                    txtMonth2.Text = newRow("txt_No05_C")
-                    txtDay1.Text = newRow("txt_No06_P")
-                    txtDay2.Text = newRow("txt_No06_C")
-                    txtHour1.Text = newRow("txt_No07_P")
-                    txtHour2.Text = newRow("txt_No07_C")
-                    txtMinute1.Text = newRow("txt_No08_P")
-                    txtMinute2.Text = newRow("txt_No08_C")
-                    txtType1.Text = newRow("txt_No09_P")
-                    txtType2.Text = newRow("txt_No09_C")
-                    txtType3.Text = newRow("txt_No10_P")
-                    txtType4.Text = newRow("txt_No10_C")
+                If textRow("txt_id") = txtid Then
+                    txtName.Text = textRow("txt_Name")
+                    txtcode1.Text = textRow("txt_No01_P")
+                    txtCode2.Text = textRow("txt_No01_C")
+                    cbCode3.Checked = textRow("txt_No02_P")
+                    cbCode4.Checked = textRow("txt_No02_C")
+                    txtYear1.Text = textRow("txt_No03_P")
+                    txtYear2.Text = textRow("txt_No03_C")
+                    cbYear3.Checked = textRow("txt_No04_P")
+                    cbYear4.Checked = textRow("txt_No04_C")
+                    txtMonth1.Text = textRow("txt_No05_P")
+                    txtMonth2.Text = textRow("txt_No05_C")
+                    txtDay1.Text = textRow("txt_No06_P")
+                    txtDay2.Text = textRow("txt_No06_C")
+                    txtHour1.Text = textRow("txt_No07_P")
+                    txtHour2.Text = textRow("txt_No07_C")
+                    txtMinute1.Text = textRow("txt_No08_P")
+                    txtMinute2.Text = textRow("txt_No08_C")
+                    txtType1.Text = textRow("txt_No09_P")
+                    txtType2.Text = textRow("txt_No09_C")
+                    txtType3.Text = textRow("txt_No10_P")
+                    txtType4.Text = textRow("txt_No10_C")
                     btnEnable(True, True, True)
                     Exit For
                 End If

@@ -24,11 +24,9 @@ Public Class FormDelegateMDB
         Dim strCon As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
                                             "Data Source=" & txtFilePath.Text & ";Jet OLEDB:Database Password=" & txtPassWord.Text & ";"
         lblStatus.Text = "Checking"
-        Dim userParam As Object
-        userParam = strCon
         ' RunWorkerAsync throws InvalidOperationException if bgUser is still busy, so a second
         ' click during an import fails.
-        bgUser.RunWorkerAsync(userParam)
+        bgUser.RunWorkerAsync(strCon)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -45,8 +43,8 @@ Public Class FormDelegateMDB
         Dim AC_Number As Integer
         Dim defDepID As Integer
         Dim defComID As Integer
-        Dim error_value As Boolean = False
-        Dim i As Integer, j As Integer
+        Dim AddOK As Boolean = False
+        Dim AddedCount As Integer, FailedCount As Integer
         Dim total As Integer = 0
         Dim sResult(6) As Object
         Dim strOleDbCon As String
@@ -69,11 +67,11 @@ Public Class FormDelegateMDB
                         ' get all employee from att2000 
                         If SytaToDatabase.QuerySelectCommand.GetTable2(strOleDbCon, "*", "USERINFO", "ORDER BY USERID ASC", DT_Att2000Uinfo, DT_Att2000UinfoFlag) Then
                             total = DT_Att2000Uinfo.Rows.Count
-                            j = 0
-                            i = 0
+                            FailedCount = 0
+                            AddedCount = 0
                             For Each dtRow2 As DataRow In DT_Att2000Uinfo.Rows
                                 Try
-                                    error_value = False
+                                    AddOK = False
                                     AC_Number = dtRow2("Badgenumber")
                                     ' SSN and Name fall back to Badgenumber when null. The
                                     ' attendance import keys rows the same way, so both imports
@@ -88,26 +86,26 @@ Public Class FormDelegateMDB
                                         strTitle = Name
                                     End If
                                     If SytaToDatabase.QueryAllEmployee.AddNewEmployee(AC_Number, SSN, Name, defDepID, defComID, strTitle, "-1", 0, 0, 1, "1:0:0", 0, True) Then
-                                        i = i + 1
-                                        error_value = True
+                                        AddedCount = AddedCount + 1
+                                        AddOK = True
                                     Else
-                                        j = j + 1
-                                        error_value = False
+                                        FailedCount = FailedCount + 1
+                                        AddOK = False
                                     End If
                                 Catch ex As Exception
-                                    j = j + 1
-                                    error_value = False
+                                    FailedCount = FailedCount + 1
+                                    AddOK = False
                                 End Try
                                 sResult(0) = total
-                                sResult(1) = i
-                                sResult(2) = j
+                                sResult(1) = AddedCount
+                                sResult(2) = FailedCount
                                 sResult(3) = AC_Number
                                 sResult(4) = SSN
                                 sResult(5) = Name
-                                sResult(6) = error_value
-                                ' i + j is the number of rows handled so far, so it never exceeds
+                                sResult(6) = AddOK
+                                ' AddedCount + FailedCount is the number of rows handled so far, so it never exceeds
                                 ' total, which becomes the progress bar Maximum.
-                                bgUser.ReportProgress(i + j, sResult)
+                                bgUser.ReportProgress(AddedCount + FailedCount, sResult)
                                 ' On cancellation the method returns before e.Result is set, so
                                 ' the completed handler writes no summary.
                                 If bgUser.CancellationPending Then Return
@@ -167,9 +165,9 @@ Public Class FormDelegateMDB
         Dim io_verify As Integer
         Dim fcCheckInOutDT As System.Data.DataTable = Nothing
         Dim flagcheck As Boolean
-        Dim i As Integer, j As Integer, total As Integer
+        Dim AddedCount As Integer, FailedCount As Integer, total As Integer
         Dim strOleDbCon As String
-        Dim error_value As Boolean = False
+        Dim AddOK As Boolean = False
         Dim sResult(5) As Object
         Dim DisplayStr As String
 
@@ -184,8 +182,8 @@ Public Class FormDelegateMDB
             ' Badgenumber come from USERINFO.
             If SytaToDatabase.QuerySelectCommand.GetTable2(strOleDbCon, "*", sBulSql.ToString(), "ORDER By CHECKINOUT.USERID ASC", fcCheckInOutDT, flagcheck) Then
                 total = fcCheckInOutDT.Rows.Count
-                j = 0
-                i = 0
+                FailedCount = 0
+                AddedCount = 0
                 DisplayStr = ""
                 For Each dtRow2 As DataRow In fcCheckInOutDT.Rows
                     Try
@@ -203,25 +201,25 @@ Public Class FormDelegateMDB
                             InOutMode = 1
                         End If
                         InOutType = 0
-                        If SytaToDatabase.QueryATTInOut.AddNew(DisplayStr, io_time, CType(io_verify, Integer), CType(InOutMode, Integer), CType(InOutType, Integer), "Access Database") Then
-                            i = i + 1
-                            error_value = True
+                        If SytaToDatabase.QueryATTInOut.AddNew(DisplayStr, io_time, io_verify, InOutMode, InOutType, "Access Database") Then
+                            AddedCount = AddedCount + 1
+                            AddOK = True
                         Else
-                            j = j + 1
-                            error_value = False
+                            FailedCount = FailedCount + 1
+                            AddOK = False
                         End If
                     Catch ex As Exception
-                        j = j + 1
-                        error_value = False
+                        FailedCount = FailedCount + 1
+                        AddOK = False
                     End Try
 
                     sResult(0) = total
-                    sResult(1) = i
-                    sResult(2) = j
+                    sResult(1) = AddedCount
+                    sResult(2) = FailedCount
                     sResult(3) = DisplayStr
                     sResult(4) = io_time.ToString("dd/MM/yyyy HH:mm:ss")
-                    sResult(5) = error_value
-                    bgAtt.ReportProgress(i + j, sResult)
+                    sResult(5) = AddOK
+                    bgAtt.ReportProgress(AddedCount + FailedCount, sResult)
                     If bgAtt.CancellationPending Then Return
                 Next
                 e.Result = sResult
@@ -255,10 +253,8 @@ Public Class FormDelegateMDB
         Dim strCon As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
                                             "Data Source=" & txtFilePath.Text & ";Jet OLEDB:Database Password=" & txtPassWord.Text & ";"
         lblStatus.Text = "Checking"
-        Dim userParam As Object
-        userParam = strCon
         ' Same rule as bgUser: a click while bgAtt is busy throws.
-        bgAtt.RunWorkerAsync(userParam)
+        bgAtt.RunWorkerAsync(strCon)
     End Sub
 
 #End Region

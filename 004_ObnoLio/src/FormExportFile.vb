@@ -184,11 +184,11 @@ Public Class FormExportFile
             SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_Export", "WHERE Export_SN=" & NowExportSN & " ORDER BY Export_CaptionOrder ASC", DT_SubExport, DT_SubExportflag)
             For Each Row_Export As DataRow In DT_SubExport.Rows
                 If CInt(Row_Export.Item("Export_CaptionOrder")) > 0 Then
-                    Dim LV_NotShow As New ListViewItem(LangText(Row_Export.Item("Export_CaptionText").ToString))
+                    Dim LV_Show As New ListViewItem(LangText(Row_Export.Item("Export_CaptionText").ToString))
 
-                    ListViewShiftTableShow.Items.Add(LV_NotShow)
+                    ListViewShiftTableShow.Items.Add(LV_Show)
 
-                    LV_NotShow = Nothing
+                    LV_Show = Nothing
                 End If
             Next
         Catch ex As Exception
@@ -223,10 +223,8 @@ Public Class FormExportFile
     Private Sub ListViewExportName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListViewExportName.SelectedIndexChanged
         Try
             For Each ITEM As ListViewItem In ListViewExportName.Items
-                Dim aaa As String = ""
                 ' SelectedIndexChanged also fires when the selection is cleared. SelectedItems(0)
                 ' then throws and the Catch ends the handler.
-                aaa = ITEM.SubItems(1).Text & "<>" & ListViewExportName.SelectedItems(0).SubItems(1).Text
                 If ITEM.SubItems(1).Text = ListViewExportName.SelectedItems(0).SubItems(1).Text Then
                     RefreshAlldata(ITEM.SubItems(1).Text)
                     Exit For
@@ -324,12 +322,12 @@ Public Class FormExportFile
     End Sub
     Private Sub CheckBoxText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxText.CheckedChanged
         If CheckBoxText.Checked = True Then
-            Dim dX As String = TextBoxdestination.Text
+            Dim DestPath As String = TextBoxdestination.Text
             ' The path is cut at the last dot after its last backslash, so a dot in a folder name
             ' is kept. For example, "C:\Export.txt" keeps "C:\Export" and gets ".txt" appended.
-            Dim aaaa As Integer = dX.LastIndexOf(".")
-            If aaaa < 0 OrElse aaaa < dX.LastIndexOf("\") Then aaaa = dX.Length
-            TextBoxdestination.Text = Mid(dX, 1, aaaa) & ".txt"
+            Dim ExtPos As Integer = DestPath.LastIndexOf(".")
+            If ExtPos < 0 OrElse ExtPos < DestPath.LastIndexOf("\") Then ExtPos = DestPath.Length
+            TextBoxdestination.Text = Mid(DestPath, 1, ExtPos) & ".txt"
             ' Unchecking the other two raises their CheckedChanged, which does nothing when
             ' unchecked, so the three handlers do not loop.
             CheckBoxExcel.Checked = False
@@ -338,20 +336,20 @@ Public Class FormExportFile
     End Sub
     Private Sub CheckBoxExcel_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxExcel.CheckedChanged
         If CheckBoxExcel.Checked = True Then
-            Dim dX As String = TextBoxdestination.Text
-            Dim aaaa As Integer = dX.LastIndexOf(".")
-            If aaaa < 0 OrElse aaaa < dX.LastIndexOf("\") Then aaaa = dX.Length
-            TextBoxdestination.Text = Mid(dX, 1, aaaa) & ".xls"
+            Dim DestPath As String = TextBoxdestination.Text
+            Dim ExtPos As Integer = DestPath.LastIndexOf(".")
+            If ExtPos < 0 OrElse ExtPos < DestPath.LastIndexOf("\") Then ExtPos = DestPath.Length
+            TextBoxdestination.Text = Mid(DestPath, 1, ExtPos) & ".xls"
             CheckBoxText.Checked = False
             CheckBoxCSV.Checked = False
         End If
     End Sub
     Private Sub CheckBoxCSV_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCSV.CheckedChanged
         If CheckBoxCSV.Checked = True Then
-            Dim dX As String = TextBoxdestination.Text
-            Dim aaaa As Integer = dX.LastIndexOf(".")
-            If aaaa < 0 OrElse aaaa < dX.LastIndexOf("\") Then aaaa = dX.Length
-            TextBoxdestination.Text = Mid(dX, 1, aaaa) & ".csv"
+            Dim DestPath As String = TextBoxdestination.Text
+            Dim ExtPos As Integer = DestPath.LastIndexOf(".")
+            If ExtPos < 0 OrElse ExtPos < DestPath.LastIndexOf("\") Then ExtPos = DestPath.Length
+            TextBoxdestination.Text = Mid(DestPath, 1, ExtPos) & ".csv"
             CheckBoxText.Checked = False
             CheckBoxExcel.Checked = False
         End If
@@ -365,8 +363,8 @@ Public Class FormExportFile
         ' CellEndEdit.
         For i As Integer = 0 To 10
             If i = 1 Then
-                Dim columnType120 As New DataGridViewTextBoxColumn
-                With columnType120
+                Dim columnLength As New DataGridViewTextBoxColumn
+                With columnLength
                     .HeaderText = HeaderText(i)
                     .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Name = HeaderField(i)
@@ -374,10 +372,10 @@ Public Class FormExportFile
                     .Width = HeaderWidth(i)
                     .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 End With
-                GDV_SHOWSHIFT.Columns.Add(columnType120)
+                GDV_SHOWSHIFT.Columns.Add(columnLength)
             ElseIf i = 2 Then
-                Dim CMB_Type As New DataGridViewComboBoxColumn
-                With CMB_Type
+                Dim CMB_Align As New DataGridViewComboBoxColumn
+                With CMB_Align
                     .HeaderText = HeaderText(i)
                     .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Name = HeaderField(i)
@@ -386,7 +384,7 @@ Public Class FormExportFile
                     .DataSource = DT_CmbAlign
                     .DisplayMember = "Combo_Text"
                 End With
-                GDV_SHOWSHIFT.Columns.Add(CMB_Type)
+                GDV_SHOWSHIFT.Columns.Add(CMB_Align)
             Else
                 ' Only columns 2 and 8 are combo columns. Column 2 lists Left/Middle/Right and
                 ' column 8 lists Text/Date/Number, both shown through Combo_Text.
@@ -485,12 +483,12 @@ Public Class FormExportFile
                     End If
 
                 Next
-                Dim CountOrderNONE As Integer = 1
+                Dim CountOrderSHOW As Integer = 1
                 For Each ITEMSHOW As ListViewItem In ListViewShiftTableShow.Items
                     For Each RowSubExport As DataRow In DT_SubExport.Rows
                         If LangText(CType(RowSubExport.Item("Export_CaptionText"), String)) = ITEMSHOW.Text Then
-                            SytaToDatabase.QueryAddSubExport.ModifyOrder(RowSubExport.Item("Export_id"), CountOrderNONE)
-                            CountOrderNONE += 1
+                            SytaToDatabase.QueryAddSubExport.ModifyOrder(RowSubExport.Item("Export_id"), CountOrderSHOW)
+                            CountOrderSHOW += 1
                         End If
                     Next
                 Next

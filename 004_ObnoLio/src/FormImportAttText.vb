@@ -73,7 +73,7 @@ Public Class FormImportAttText
         Me.Cursor = Cursors.WaitCursor
         Dim strLastMsg As String = ""
 
-        Dim TX_McId, TX_UserSN, TX_EmpSN, TX_State, TX_Verify, TX_VerifyMode, TX_WorkCode As String
+        Dim TX_McId, TX_UserSN, TX_EmpSN, TX_State, TX_AttTime, TX_VerifyMode, TX_WorkCode As String
         Dim TX_AttYear, TX_AttMon, TX_AttDay, TX_AttHH, TX_AttMM As Integer
 
         Try
@@ -107,13 +107,11 @@ Public Class FormImportAttText
             MyReader.BaseStream.Seek(0, SeekOrigin.Begin)
             ' Reading stops at the end of the stream.
             While MyReader.Peek > -1
-                ' A line whose date does not read leaves TX_Verify empty, so its punch fails in
+                ' A line whose date does not read leaves TX_AttTime empty, so its punch fails in
                 ' CDate and the outer handler reports the step reached.
-                TX_Verify = ""
-                Dim tmp As String = ""
-                tmp = MyReader.ReadLine
+                TX_AttTime = ""
 
-                Dim str As String = tmp
+                Dim str As String = MyReader.ReadLine
 
                 strLastMsg = str
 
@@ -136,8 +134,8 @@ Public Class FormImportAttText
                     ' The time is rebuilt as a current-culture string and converted back later
                     ' with CDate. Seconds are always 0, so a stored punch counts as a duplicate
                     ' only if it equals this minute exactly.
-                    TX_Verify = d1.ToShortDateString & " " & t1.ToShortTimeString
-                    If IsDate(TX_Verify) = False Then
+                    TX_AttTime = d1.ToShortDateString & " " & t1.ToShortTimeString
+                    If IsDate(TX_AttTime) = False Then
                         MsgBox("Date Time Error")
                         Exit Sub
                     End If
@@ -170,21 +168,21 @@ Public Class FormImportAttText
                             ' Each row inserted here is added to InOutTable, so it is also
                             ' checked.
                             For Each ro2 As DataRow In InOutTable.Rows
-                                If ro2("Emp_ID") = TX_EmpSN And ro2("Emp_INOUT") = CDate(TX_Verify) Then
+                                If ro2("Emp_ID") = TX_EmpSN And ro2("Emp_INOUT") = CDate(TX_AttTime) Then
                                     FoundOldAttLogflag = True
                                 End If
                             Next
                             If Not FoundOldAttLogflag Then
                                 NewAttCount = NewAttCount + 1
-                                SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_Verify), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
+                                SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_AttTime), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
                                 Dim Inserted As DataRow = InOutTable.NewRow()
                                 Inserted("Emp_ID") = TX_EmpSN
-                                Inserted("Emp_INOUT") = CDate(TX_Verify)
+                                Inserted("Emp_INOUT") = CDate(TX_AttTime)
                                 InOutTable.Rows.Add(Inserted)
                             End If
                             item(0) = TX_EmpSN
                             ' The seconds shown in the grid are always 00.
-                            item(1) = CDate(TX_Verify).ToString("dd/MM/yyyy HH:mm:ss")
+                            item(1) = CDate(TX_AttTime).ToString("dd/MM/yyyy HH:mm:ss")
                             Dim tmpVerify As String = ""
                             If CInt(TX_VerifyMode) = 0 Then
                                 tmpVerify = "Password"
@@ -216,20 +214,20 @@ Public Class FormImportAttText
                             TX_EmpSN = ro1("Emp_SN")
                             Dim FoundOldAttLogflag As Boolean = False
                             For Each ro2 As DataRow In InOutTable.Rows
-                                If ro2("Emp_ID") = TX_EmpSN And ro2("Emp_INOUT") = CDate(TX_Verify) Then
+                                If ro2("Emp_ID") = TX_EmpSN And ro2("Emp_INOUT") = CDate(TX_AttTime) Then
                                     FoundOldAttLogflag = True
                                 End If
                             Next
                             If Not FoundOldAttLogflag Then
                                 NewAttCount = NewAttCount + 1
-                                SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_Verify), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
+                                SytaToDatabase.QueryATTInOut.AddNew(TX_EmpSN, CDate(TX_AttTime), CInt(TX_VerifyMode), CInt(TX_State), CInt(TX_McId), "TextFile")
                                 Dim Inserted As DataRow = InOutTable.NewRow()
                                 Inserted("Emp_ID") = TX_EmpSN
-                                Inserted("Emp_INOUT") = CDate(TX_Verify)
+                                Inserted("Emp_INOUT") = CDate(TX_AttTime)
                                 InOutTable.Rows.Add(Inserted)
                             End If
                             item(0) = TX_EmpSN
-                            item(1) = CDate(TX_Verify).ToString("dd/MM/yyyy HH:mm:ss")
+                            item(1) = CDate(TX_AttTime).ToString("dd/MM/yyyy HH:mm:ss")
                             Dim tmpVerify As String = ""
                             If CInt(TX_VerifyMode) = 0 Then
                                 tmpVerify = "Password"

@@ -12,40 +12,38 @@ Partial Public Class FormMain
             Dim bm_Calculate As Boolean = True
             Dim base_calculate As String
             Dim TempDate As String
-            Dim Temp_split() As String
+            Dim ConnectTimes() As String
 
             '--เช็คว่าตอนนี้ถึงตอน ทำงานรึยัง----
-            Temp_split = Split(Var_Grobal.Var_AutoConnectTime, "/")
-            If Temp_split.Length > 0 Then
-                base_calculate = DateTime.Today.ToString("yyyy/MM/dd") & " " & Temp_split(0)
+            ConnectTimes = Split(Var_Grobal.Var_AutoConnectTime, "/")
+            If ConnectTimes.Length > 0 Then
+                base_calculate = DateTime.Today.ToString("yyyy/MM/dd") & " " & ConnectTimes(0)
                 TempDate = DateTime.Now.ToString("yyyy/MM/dd") & " "
 
                 ' Takes the first listed time still ahead of now today. Times are tried in list
                 ' order, so they must be ascending.
-                For t As Integer = 0 To Temp_split.Length - 1
-                    If DateDiff(DateInterval.Second, DateTime.Now, CDate(TempDate & Temp_split(t))) > 0 Then
-                        base_calculate = TempDate & Temp_split(t)
+                For t As Integer = 0 To ConnectTimes.Length - 1
+                    If DateDiff(DateInterval.Second, DateTime.Now, CDate(TempDate & ConnectTimes(t))) > 0 Then
+                        base_calculate = TempDate & ConnectTimes(t)
                         bm_Calculate = False
                         Exit For
                     End If
                 Next
                 If bm_Calculate Then
-                    Dim tmp_today_weekday As Integer
-                    tmp_today_weekday = Weekday(Now, FirstDayOfWeek.Sunday)
                     ' --xay ว่าวันนี้ทำงานรึยัง--
                     If Var_Grobal.Var_AutoConnectDayofWeek(0) = True Then
                         base_calculate = DateAdd(DateInterval.Day, 1, CDate(base_calculate)).ToString("yyyy/MM/dd HH:mm")
                     Else
                         'หาวันที่จะให้ทำงาน
-                        Dim temp_i As Integer = 0
+                        Dim WeekdayNo As Integer = 0
                         Dim bm_CalOK As Boolean = False
                         Dim temp_date As Date = DateAdd(DateInterval.Day, 1, CDate(base_calculate))
                         ' Weekday counts Sunday as 1, so flags 1 to 7 map Sunday to Saturday.
                         ' Example: times 08:00/17:00 at 18:30 on a Friday with only flag 2 set
                         ' gives Monday 08:00.
                         For loop_time As Integer = 1 To 7
-                            temp_i = Weekday(temp_date, FirstDayOfWeek.Sunday)
-                            If Var_Grobal.Var_AutoConnectDayofWeek(temp_i) = True Then
+                            WeekdayNo = Weekday(temp_date, FirstDayOfWeek.Sunday)
+                            If Var_Grobal.Var_AutoConnectDayofWeek(WeekdayNo) = True Then
                                 base_calculate = temp_date.ToString("yyyy/MM/dd HH:mm")
                                 bm_CalOK = True
                                 Exit For

@@ -154,8 +154,7 @@ Partial Public Class FormMain
         ' Rows whose Cf_Name matches no case are ignored. If a name appears twice, the later row
         ' overwrites the earlier one.
         For Each Drow As DataRow In DBTable.Rows
-            Dim CfName As String = Drow("Cf_Name").ToString()
-            Select Case CfName
+            Select Case Drow("Cf_Name").ToString()
                 Case "Color_Holiday"
                     ' FromWin32 reads the integer as a Win32 COLORREF, laid out as 0x00BBGGRR. For
                     ' example, 255 gives red and 16711680 gives blue. A non-numeric value makes

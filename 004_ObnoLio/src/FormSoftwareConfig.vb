@@ -194,20 +194,20 @@ Public Class FormSoftwareConfig
 
             ' Several load times are separated by "/", as in "10:00/15:00".
             Dim SplitTime() As String = Split(Me.txtAutoRead.Text, "/")
-            Dim CaseChk01 As Object = True
+            Dim allTimesValid As Object = True
             If SplitTime.Length > 0 Then
                 For i As Integer = 0 To SplitTime.Length - 1
                     ' Each slot is prefixed with today's date so IsDate tests it as a time of day.
                     ' For example, "10:00" becomes "<today> 10:00", while "25:00" fails.
                     Dim TimeOn As String = Now.ToString("yyyy/MM/dd") & " " & SplitTime(i)
                     If IsDate(TimeOn) = False Then
-                        CaseChk01 = False
+                        allTimesValid = False
                         Exit For
                     End If
                 Next
                 ' AutoConnect_Time and AutoConnect_Export are written only when every slot parses.
                 ' Colours, language and date formats are already stored by this point either way.
-                If CaseChk01 = True Then
+                If allTimesValid = True Then
                     FinalData02 = Me.txtAutoRead.Text
                     FinalData03 = Me.txtAttClearCount.Text
                     FinalData04 = Me.txtDayCount.Text
@@ -286,7 +286,7 @@ Public Class FormSoftwareConfig
         Dim Con_ As Boolean = False
         Call SytaToDatabase.QuerySelectCommand.GetTable("*", "App_SoftSetting", "", dt, Con_)
         For Each dtRow As DataRow In dt.Rows
-            Select Case CStr(dtRow.Item("Cf_Name").ToString)
+            Select Case dtRow.Item("Cf_Name").ToString
                 Case "Color_Holiday"
                     Module_ColorConFig.BackColorConFig_Holiday = System.Drawing.ColorTranslator.FromWin32(CInt(dtRow.Item("Cf_Value1").ToString))
                     Module_ColorConFig.ForeColorConFig_Holiday = System.Drawing.ColorTranslator.FromWin32(CInt(dtRow.Item("Cf_Value2").ToString))
@@ -306,41 +306,41 @@ Public Class FormSoftwareConfig
                     Module_ColorConFig.BackColorConFig_UnDefine = System.Drawing.ColorTranslator.FromWin32(CInt(dtRow.Item("Cf_Value1").ToString))
                     Module_ColorConFig.ForeColorConFig_UnDefine = System.Drawing.ColorTranslator.FromWin32(CInt(dtRow.Item("Cf_Value2").ToString))
                 Case "Software_Language"
-                    Var_Grobal.Var_Language = CStr(dtRow.Item("Cf_Value1").ToString)
+                    Var_Grobal.Var_Language = dtRow.Item("Cf_Value1").ToString
                 Case "Software_ShortDate"
-                    Var_Grobal.Var_ShortDate = CStr(dtRow.Item("Cf_Value1").ToString)
+                    Var_Grobal.Var_ShortDate = dtRow.Item("Cf_Value1").ToString
                 Case "Software_LongDate"
-                    Var_Grobal.Var_LongDate = CStr(dtRow.Item("Cf_Value1").ToString)
+                    Var_Grobal.Var_LongDate = dtRow.Item("Cf_Value1").ToString
                 Case "Software_DateYear"
-                    Var_Grobal.Var_Year = CStr(dtRow.Item("Cf_Value1").ToString)
+                    Var_Grobal.Var_Year = dtRow.Item("Cf_Value1").ToString
                 Case "AutoConnect_Time"
-                    If CStr(dtRow.Item("Cf_Value1").ToString) = "Yes" Then
+                    If dtRow.Item("Cf_Value1").ToString = "Yes" Then
                         Var_Grobal.Var_AutoConnect = True
                     Else
                         Var_Grobal.Var_AutoConnect = False
                     End If
-                    Var_Grobal.Var_AutoConnectTime = CStr(dtRow.Item("Cf_Value2").ToString)
+                    Var_Grobal.Var_AutoConnectTime = dtRow.Item("Cf_Value2").ToString
                     ' Non-numeric counts fall back to 0.
-                    If IsNumeric(CStr(dtRow.Item("Cf_Value3").ToString)) = False Then
+                    If IsNumeric(dtRow.Item("Cf_Value3").ToString) = False Then
                         Var_Grobal.Var_AutoConnectClearAtt = 0
                     Else
                         Var_Grobal.Var_AutoConnectClearAtt = CInt(dtRow.Item("Cf_Value3").ToString)
                     End If
-                    If IsNumeric(CStr(dtRow.Item("Cf_Value4").ToString)) = False Then
+                    If IsNumeric(dtRow.Item("Cf_Value4").ToString) = False Then
                         Var_Grobal.Var_AutoConnectDayLoad = 0
                     Else
                         Var_Grobal.Var_AutoConnectDayLoad = CInt(dtRow.Item("Cf_Value4").ToString)
                     End If
 
                     ' An empty value clears all eight day flags.
-                    If CStr(dtRow.Item("Cf_Value5").ToString) = "" Then
+                    If dtRow.Item("Cf_Value5").ToString = "" Then
                         For i As Integer = 0 To 7
                             Var_Grobal.Var_AutoConnectDayofWeek(i) = False
                         Next
                     Else
                         ' This expects at least eight "/"-separated flags, in the layout
                         ' Button_save_Click writes. Index 0 is "every day".
-                        Dim DayofWeek As String() = Split(CStr(dtRow.Item("Cf_Value5").ToString), "/")
+                        Dim DayofWeek As String() = Split(dtRow.Item("Cf_Value5").ToString, "/")
                         For i As Integer = 0 To 7
                             If DayofWeek(i) = "1" Then
                                 Var_Grobal.Var_AutoConnectDayofWeek(i) = True
@@ -350,7 +350,7 @@ Public Class FormSoftwareConfig
                         Next
                     End If
                 Case "AutoConnect_Export"
-                    If CStr(dtRow.Item("Cf_Value1").ToString) = "Yes" Then
+                    If dtRow.Item("Cf_Value1").ToString = "Yes" Then
                         Var_Grobal.Var_AutoConnectExport = True
                     Else
                         Var_Grobal.Var_AutoConnectExport = False
@@ -358,16 +358,16 @@ Public Class FormSoftwareConfig
                     ' Reset first, so a non-numeric value leaves 0, which selects the blank combo
                     ' entry.
                     Var_Grobal.Var_AutoConnectExportID = 0
-                    If IsNumeric(CStr(dtRow.Item("Cf_Value2").ToString)) = True Then
+                    If IsNumeric(dtRow.Item("Cf_Value2").ToString) = True Then
                         Var_Grobal.Var_AutoConnectExportID = CInt(dtRow.Item("Cf_Value2").ToString)
                     End If
-                    Var_Grobal.Var_AutoConnectExportNameF = CStr(dtRow.Item("Cf_Value3").ToString)
-                    If IsNumeric(CStr(dtRow.Item("Cf_Value4").ToString)) = False Then
+                    Var_Grobal.Var_AutoConnectExportNameF = dtRow.Item("Cf_Value3").ToString
+                    If IsNumeric(dtRow.Item("Cf_Value4").ToString) = False Then
                         Var_Grobal.Var_AutoConnectExportFileNameID = 0
                     Else
                         Var_Grobal.Var_AutoConnectExportFileNameID = CInt(dtRow.Item("Cf_Value4").ToString)
                     End If
-                    If IsNumeric(CStr(dtRow.Item("Cf_Value5").ToString)) = False Then
+                    If IsNumeric(dtRow.Item("Cf_Value5").ToString) = False Then
                         Var_Grobal.Var_AutoConnectExportAppendID = 0
                     Else
                         Var_Grobal.Var_AutoConnectExportAppendID = CInt(dtRow.Item("Cf_Value5").ToString)

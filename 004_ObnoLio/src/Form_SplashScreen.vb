@@ -29,7 +29,7 @@ Public NotInheritable Class Form_SplashScreen
         Label3.Text = "CopyRight@ " & LangText(ObnoLio_Name)
         StrPathDatabaseAll = System.Configuration.ConfigurationManager.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString").ConnectionString
         StrLength = StrPathDatabaseAll.Length
-        ' The offsets below assume the exact layout written at 137,
+        ' The offsets below assume the exact layout written by Form_SET_Database and by the |DataDirectory| branch below,
         ' "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=<path>;Jet OLEDB:Database
         ' Password=<pwd>;". Any other layout gives a wrong path and password.
         Splitcount = StrPathDatabaseAll.LastIndexOf("Database Password=")
@@ -45,12 +45,12 @@ Public NotInheritable Class Form_SplashScreen
         ' is left out.
         StrPasswordDatabase = Mid(StrPathDatabaseAll, Passcount, StrLength - Passcount)
         ' Only the unresolved |DataDirectory| path is rewritten. Any other path is taken to
-        ' already hold an encrypted password and is decrypted at 147.
+        ' already hold an encrypted password and is decrypted by the RDeCrypt call at the end of this Load.
         If Trim(StrPathDatabase) = "|DataDirectory|\SytaToDB.mdb" Then
 
             ' This drops the 15-character "|DataDirectory|" and keeps "\SytaToDB.mdb".
             Dim Path As String = Mid(StrPathDatabase, 16)
-            ' The password is stored encrypted from here on, which is why 147 decrypts it.
+            ' The password is stored encrypted from here on, which is why the RDeCrypt call below decrypts it.
             Dim Password As String = SytaToCrypt.StringCrypt.RCrypt(StrPasswordDatabase)
             StrPathDatabase = Application.StartupPath & Path
             connectionStr = ("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & StrPathDatabase & ";Jet OLEDB:Database Password=" & Password & ";")
@@ -118,8 +118,7 @@ Public NotInheritable Class Form_SplashScreen
         If SytaToDatabase.QuerySelectCommand.GetTable("*", "App_SoftSetting", "", UserDataTable, ResultFlag) Then
             Dim srow As DataRow
             For Each srow In UserDataTable.Rows
-                Dim CfName As String = srow("Cf_Name").ToString
-                Select Case CfName
+                Select Case srow("Cf_Name").ToString
                     Case "Color_Holiday"
                         ' FromWin32 takes a Win32 integer colour, so a non-numeric value throws
                         ' here.

@@ -47,8 +47,6 @@ Public Class TestTemplate
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim Val As Integer = 0
-        Val = ConvertDataType.HexEncoding.GetByteCount(TextBox3.Text)
-        MsgBox(Val)
+        MsgBox(ConvertDataType.HexEncoding.GetByteCount(TextBox3.Text))
     End Sub
 End Class

@@ -49,8 +49,6 @@ Public Class ctlDateTime
             Return txtTime.Visible
         End Get
         Set(ByVal Value As Boolean)
-            Dim blnLongDateVisible As Boolean = True
-
             ' ShowTime only resizes and never moves the boxes; positions are set by ShowLongDate.
             If Not txtLongDate.Visible Then
                 If Not Value Then
@@ -65,7 +63,7 @@ Public Class ctlDateTime
                     Me.MaximumSize = New System.Drawing.Size(140, CSng(26))
                 End If
             Else
-                If txtLongDate.Visible = blnLongDateVisible Then
+                If txtLongDate.Visible = True Then
                     If Not Value Then
                         txtTime.Visible = False
                         Me.Width = 291
@@ -167,11 +165,7 @@ Public Class ctlDateTime
             ' one displayed.
             If Not IsDate(txtDate.Text) Then Exit Sub
 
-            Dim dteDate As Date
-
-            dteDate = CDate(txtDate.Text)
-
-            txtLongDate.Text = dteDate.ToLongDateString
+            txtLongDate.Text = CDate(txtDate.Text).ToLongDateString
 
         End If
 
@@ -194,16 +188,12 @@ Public Class ctlDateTime
         ' An empty date together with an empty time is allowed, so the control can be left blank.
         If (txtDate.Text = "  /  /" Or txtDate.Text = "") AndAlso (txtTime.Text = "  :  :" Or txtTime.Text = "") Then Exit Sub
 
-        Dim match As Boolean
-
         ' Accepts 00:00 through 23:59 hours and minutes, and requires the seconds group, 00 to 59.
         Dim regex As New Text.RegularExpressions.Regex( _
                     "([0-1]\d|2[0-3]):([0-5]\d)(:([0-5]\d))$")
 
 
-        match = regex.IsMatch(sender.[text])
-
-        If Not match Then
+        If Not regex.IsMatch(sender.[text]) Then
             txtTime.SelectionStart = 0
             txtTime.SelectionLength = 8
 
@@ -218,13 +208,9 @@ Public Class ctlDateTime
 
             If txtDate.Text = "  /  /" Then Exit Sub
 
-            Dim dteDate As Date
-
             ' Validated runs only after Validating did not cancel, so the text here is a full,
             ' valid date.
-            dteDate = CDate(txtDate.Text)
-
-            txtLongDate.Text = dteDate.ToLongDateString
+            txtLongDate.Text = CDate(txtDate.Text).ToLongDateString
 
         End If
 
@@ -236,15 +222,11 @@ Public Class ctlDateTime
 
             If txtDate.Text = "  /  /" Then Exit Sub
 
-            Dim blnIsDate As Boolean
-
             ' Ten characters means every mask position is filled; a shorter date always fails
             ' validation and keeps focus.
             If txtDate.Text.Length = 10 Then
 
-                blnIsDate = IsDate(txtDate.Text)
-
-                If blnIsDate Then Exit Sub
+                If IsDate(txtDate.Text) Then Exit Sub
 
                 e.Cancel = True
 

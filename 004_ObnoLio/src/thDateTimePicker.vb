@@ -119,9 +119,8 @@ Public Class thDateTimePicker
     Public Property Value() As String
         Get
             If Len(MaskedTextBox1.Text) >= 8 And Len(MaskedTextBox1.Text) <= 10 Then
-                Dim strValue As String = CStr(MaskedTextBox1.Text)
                 Dim strArr() As String
-                strArr = Split(strValue, "/", 3)
+                strArr = Split(MaskedTextBox1.Text, "/", 3)
                 If IsNumeric(strArr(0)) And IsNumeric(strArr(1)) And IsNumeric(strArr(2)) Then
                     Select Case Cal_Format
                         Case "dd/MM/yyyy"
@@ -290,8 +289,8 @@ Public Class thDateTimePicker
     ''' </summary>
     Private Sub SetButton()
         Button1.Height = MaskedTextBox1.Height - 2
-        Button1.Left = MaskedTextBox1.Width - Button1.Width - 1
-        Button1.Top = 1
+        Button1.Left = MaskedTextBox1.Width - Button1.Width - BorderThickness
+        Button1.Top = BorderThickness
     End Sub
 
 #End Region
@@ -309,9 +308,8 @@ Public Class thDateTimePicker
             ' to dtValue, which is never assigned and so stays Nothing, and the calendar then
             ' opens on today.
             If Len(MaskedTextBox1.Text) = 10 Then
-                Dim strOriDate As String = CStr(MaskedTextBox1.Text)
                 Dim strArr() As String
-                strArr = Split(strOriDate, "/", 3)
+                strArr = Split(MaskedTextBox1.Text, "/", 3)
                 If IsNumeric(strArr(0)) And IsNumeric(strArr(1)) And IsNumeric(strArr(2)) Then
                     Select Case Cal_Format
                         Case "dd/MM/yyyy"
