@@ -67,7 +67,7 @@ Public Class FormWorkTable
         DataGridView.Rows.Clear()
         SytaToDatabase.QuerySelectCommand.GetTable("*", "ATT_WeekTable", "WHERE Work_ID =" & workID & " ORDER BY Week_ID ASC", DT_Week, DT_WeekFlag)
         Dim Arraylist(7) As String
-        Dim NowH As String, NowDayID, NowNameID As Integer
+        Dim NowH As String, NowNameID As Integer
         Dim BackgroundColor As Color, ForeColor As Color
         Dim dayKind As String
         Arraylist(0) = "H0"

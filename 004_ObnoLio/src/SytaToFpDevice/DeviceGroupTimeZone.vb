@@ -277,7 +277,6 @@ Module DeviceGroupTimeZone
                             Dim DtWgTemplate As DataTable = Nothing
                             Dim BIsUser As Boolean = False
                             Dim bBeWrite As Boolean = False
-                            Dim strTemplate As String
                             Dim iTemplateTotalLengthTxt As Long = 0
                             Dim ArrTemplate(1770) As Byte
                             Dim bwUser As Object = Nothing
@@ -835,14 +834,8 @@ Module DeviceGroupTimeZone
                             Try
                                 If USB_Template = True Then 'Begin user tz
                                     Dim iMemMax As Integer 'Memory data most bytes
-                                    Dim iMemNum As Integer 'Memory data subsection number
-                                    Dim iNowMemIdx As Integer 'Memory data now read to no
                                     Dim iUserID As Integer = 0
-                                    Dim iUserName As String
-                                    Dim iUserTz As String
-                                    Dim iUserGroup As Integer
                                     Dim iNowPosition As Integer
-                                    Dim iUserPin As Integer
                                     ' The file is named after ConID, e.g. ConID 3 reads
                                     ' "3_user.dat" from WorkFolder.
                                     Dim fileName As String = WorkFolder + Convert.ToString(ConID) + "_user.dat"
@@ -938,7 +931,6 @@ Module DeviceGroupTimeZone
                             'read all information
                             Dim TimeZoneCount As Integer
                             Dim GroupCount As Integer
-                            Dim UserCount As Integer
                             FkAxControl.GetDeviceStatus(1, TimeZoneCount)
                             FkAxControl.GetDeviceStatus(2, GroupCount)
                             ' Same fixed 65 steps as the CZ path, plus one per user.
@@ -1036,12 +1028,10 @@ Module DeviceGroupTimeZone
                             Dim iPrivilage As Integer
                             Dim iUserGroup As Integer
                             Dim userGroup As Integer
-                            Dim iUserTz As String
                             Dim userid As Integer
                             Dim userTZstr As String = Nothing
                             Dim userPin As Integer
                             Dim USerTempstr As String = Nothing
-                            Dim ArrayData As String
                             Dim Flag As Boolean
                             ' GetUsers starts with 0, so a user ID of 0 is treated as already seen
                             ' and never added.

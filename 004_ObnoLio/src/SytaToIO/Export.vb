@@ -1258,7 +1258,6 @@ Another_Step:
             Dim conn As New System.Data.OleDb.OleDbConnection(connString)
             conn.Open()
             Dim strSQL As String = "select * from BACKUP11"
-            Const tablename As String = "BCKUP"
             Dim da As New System.Data.OleDb.OleDbDataAdapter(strSQL, conn)
             Dim ds As New DataSet
             Try
