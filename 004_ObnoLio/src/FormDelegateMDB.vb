@@ -103,8 +103,8 @@ Public Class FormDelegateMDB
                                 sResult(4) = SSN
                                 sResult(5) = Name
                                 sResult(6) = AddOK
-                                ' AddedCount + FailedCount is the number of rows handled so far, so it never exceeds
-                                ' total, which becomes the progress bar Maximum.
+                                ' AddedCount + FailedCount is the number of rows handled so far, so
+                                ' it never exceeds total, which becomes the progress bar Maximum.
                                 bgUser.ReportProgress(AddedCount + FailedCount, sResult)
                                 ' On cancellation the method returns before e.Result is set, so
                                 ' the completed handler writes no summary.

@@ -29,9 +29,9 @@ Public NotInheritable Class Form_SplashScreen
         Label3.Text = "CopyRight@ " & LangText(ObnoLio_Name)
         StrPathDatabaseAll = System.Configuration.ConfigurationManager.ConnectionStrings("ObnoLio.My.MySettings.SytaToConnectionString").ConnectionString
         StrLength = StrPathDatabaseAll.Length
-        ' The offsets below assume the exact layout written by Form_SET_Database and by the |DataDirectory| branch below,
-        ' "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=<path>;Jet OLEDB:Database
-        ' Password=<pwd>;". Any other layout gives a wrong path and password.
+        ' The offsets below assume the exact layout written by Form_SET_Database and by the
+        ' |DataDirectory| branch below, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=<path>;Jet
+        ' OLEDB:Database Password=<pwd>;". Any other layout gives a wrong path and password.
         Splitcount = StrPathDatabaseAll.LastIndexOf("Database Password=")
         Pathcount = Splitcount - 46
         ' Mid is 1-based, so the password starts at Splitcount + 1 + 18, where 18 is the length of
@@ -45,12 +45,14 @@ Public NotInheritable Class Form_SplashScreen
         ' is left out.
         StrPasswordDatabase = Mid(StrPathDatabaseAll, Passcount, StrLength - Passcount)
         ' Only the unresolved |DataDirectory| path is rewritten. Any other path is taken to
-        ' already hold an encrypted password and is decrypted by the RDeCrypt call at the end of this Load.
+        ' already hold an encrypted password and is decrypted by the RDeCrypt call at the end of
+        ' this Load.
         If Trim(StrPathDatabase) = "|DataDirectory|\SytaToDB.mdb" Then
 
             ' This drops the 15-character "|DataDirectory|" and keeps "\SytaToDB.mdb".
             Dim Path As String = Mid(StrPathDatabase, 16)
-            ' The password is stored encrypted from here on, which is why the RDeCrypt call below decrypts it.
+            ' The password is stored encrypted from here on, which is why the RDeCrypt call below
+            ' decrypts it.
             Dim Password As String = SytaToCrypt.StringCrypt.RCrypt(StrPasswordDatabase)
             StrPathDatabase = Application.StartupPath & Path
             connectionStr = ("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & StrPathDatabase & ";Jet OLEDB:Database Password=" & Password & ";")

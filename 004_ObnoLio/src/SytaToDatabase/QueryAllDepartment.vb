@@ -3,7 +3,8 @@ Imports System.Data.OleDb
 Namespace SytaToDatabase
 ''' <summary>
 ''' Shared helpers for ALL_Department. AddNewDepartment opens its own connection and reports only
-''' success or failure; the functions of QueryAllDepartment.SaveAndDelete.vb run on the shared AllConnection.
+''' success or failure; the functions of QueryAllDepartment.SaveAndDelete.vb run on the shared
+''' AllConnection.
 ''' </summary>
 Partial Public Class QueryAllDepartment
     '======Add a new department=========================================
