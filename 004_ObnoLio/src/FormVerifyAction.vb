@@ -7,17 +7,12 @@ Public Class FormVerifyAction
     Private Sub OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK.Click
         ' Both name and password must be non-empty before any account lookup.
         If Len(txtlogin_admin.Text) <> 0 And Len(txtlogin_pass.Text) <> 0 Then
-            Dim CheckUser As String = ""
-            Dim CheckPass As String = ""
             Dim error_msg As String = ""
             Dim Verify_Result As String = "NOT MATCH"
 
-            CheckUser = txtlogin_admin.Text
-            CheckPass = txtlogin_pass.Text
-
             ' OK is returned only when the credentials match and the account holds the privilege
             ' at Var_VirifyCode; every other outcome returns Cancel.
-            If ObnoLio.SytaToDatabase.QuerySelectCompare.CheckUser(CheckUser, CheckPass, error_msg, VerifyPriv) = True Then
+            If ObnoLio.SytaToDatabase.QuerySelectCompare.CheckUser(txtlogin_admin.Text, txtlogin_pass.Text, error_msg, VerifyPriv) = True Then
                 If VerifyPriv(Var_Grobal.Var_VirifyCode) = True Then
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Else
