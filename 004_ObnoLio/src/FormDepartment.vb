@@ -90,7 +90,7 @@ Public Class FormDepartment
                     TreeViewSelectComFlag = True
 
                     ' Enable Binding Navigator
-                    ALL_DepartmentBindingNavigator.Enabled = True
+                    ALL_DepartmentBindingNavigator.Enabled = GetPrivilege(66)
                     Exit For
 
                 End If
@@ -109,7 +109,7 @@ Public Class FormDepartment
                         Var_Grobal.Var_Department_CompanyID = Depart("Company_ID")
 
                         ' Enable Binding Navigator
-                        ALL_DepartmentBindingNavigator.Enabled = True
+                        ALL_DepartmentBindingNavigator.Enabled = GetPrivilege(66)
 
                     End If
                 Next
@@ -304,8 +304,8 @@ Public Class FormDepartment
     ' TreeView item dropped
     Private Sub TreeViewDepartment_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeViewDepartment.DragDrop
 
-        'Check Drag end is treenode
-        If Not (e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True)) Then Exit Sub
+        'Check Drag end is treenode, and the right to change departments
+        If Not (e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True)) OrElse Not GetPrivilege(66) Then Exit Sub
 
         Dim DragNodeText As String
         Dim DragNodeTag As Integer
@@ -322,6 +322,7 @@ Public Class FormDepartment
         ' The drop target is the node that DragOver last selected under the cursor, not a hit test
         ' at the drop point.
         Dim DropNode As TreeNode = tv.SelectedNode
+        If DropNode Is Nothing Then Exit Sub
 
         ' Get Drag Node
         DragNodeText = DragNode.Text
@@ -338,9 +339,10 @@ Public Class FormDepartment
         If DragNodeTag <> 0 Then
 
             ' Company nodes carry Tag 0 and are never moved. CheckParent flags a target lying
-            ' below the dragged department, which would make the department an ancestor of itself.
+            ' below the dragged department, which would make the department an ancestor of itself;
+            ' the department itself is no target either.
             Call CheckParent(DragNodeTag, DropNodeTag)
-            If DragDropError = True Then
+            If DragDropError = True OrElse DropNodeTag = DragNodeTag Then
                 Exit Sub
             End If
 
@@ -421,23 +423,19 @@ Public Class FormDepartment
         nNode = nView.GetNodeAt(newLocation)
 
         ' Selecting the hovered node lets DragDrop read the target from SelectedNode. Walking up
-        ' its parents refuses a drop on the dragged node or anywhere below it. This runs only when
-        ' the hovered node changes.
-        If nView.SelectedNode IsNot nNode Then
-            nView.SelectedNode = nNode
+        ' its parents refuses a drop on the dragged node or anywhere below it, at every event.
+        If nView.SelectedNode IsNot nNode Then nView.SelectedNode = nNode
 
-            DragNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
+        DragNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
 
-            While nNode IsNot Nothing
-                If nNode Is DragNode Then
-                    e.Effect = DragDropEffects.None
-                    Exit Sub
-                Else
-                    nNode = nNode.Parent
-                End If
-            End While
-
-        End If
+        While nNode IsNot Nothing
+            If nNode Is DragNode Then
+                e.Effect = DragDropEffects.None
+                Exit Sub
+            Else
+                nNode = nNode.Parent
+            End If
+        End While
 
         e.Effect = DragDropEffects.Move
 

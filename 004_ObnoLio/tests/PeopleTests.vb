@@ -305,6 +305,46 @@ Public Class PeopleTests
     End Sub
 
     ''' <summary>
+    ''' Dragging in the department tree: the mouse resting on the dragged department or one below
+    ''' it refuses the drop at every event; a drop on itself or on no node moves nothing; a drop on
+    ''' the company makes it top-level. An administrator without the right to change departments
+    ''' (66) gets no toolbar and moves nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub Departments_MovedByDragOnlyWhereTheyMayGo()
+        Dim IDs() As Integer = LoggedInWith("Sales", "North")
+        Dim Depts As FormDepartment = Open(Of FormDepartment)("Menu3_Dept_Click")
+        Dim Tree As TreeView = Depts.TreeViewDepartment
+        Dim Parent As Func(Of Integer) = Function() CInt(Table("ALL_Department", "WHERE Depart_ID = " & IDs(1)).Rows(0)("Depart_Parent"))
+        ' The events as the tree raises them while North is dragged to Target (Nothing: below the
+        ' last node); the effect the last one leaves.
+        Dim Drag As Func(Of String, Integer, DragDropEffects) =
+            Function(Target, Events)
+                Dim Node As TreeNode = FindNode(Tree.Nodes, Function(n) n.Text = Target)
+                Dim At As Drawing.Point = Tree.PointToScreen(If(Node Is Nothing, New Drawing.Point(5, Tree.ClientSize.Height - 5), New Drawing.Point(Node.Bounds.X + 2, Node.Bounds.Y + 2)))
+                Dim e As New DragEventArgs(New DataObject(FindNode(Tree.Nodes, Function(n) n.Text = "North")), 0, At.X, At.Y, DragDropEffects.Move, DragDropEffects.None)
+                For Each Handler As String In Enumerable.Repeat("TreeViewDepartment_DragOver", Events).Concat({"TreeViewDepartment_DragDrop"})
+                    Depts.GetType().GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Depts, New Object() {Tree, e})
+                Next
+                Return e.Effect
+            End Function
+        Tree.SelectedNode = FindNode(Tree.Nodes, Function(n) n.Text = "North")
+        Assert.Equal(DragDropEffects.None, Drag("North", 2))
+        Assert.Equal(IDs(0), Parent())
+        Drag(Nothing, 1)
+        Assert.Equal(IDs(0), Parent())
+        Assert.Equal(DragDropEffects.Move, Drag("Acme", 2))
+        Assert.Equal(0, Parent())
+
+        Assert.True(QueryAllAdministrator.AddNewAdmin("clerk", "pw", New Boolean(255) {}, New String() {"Comp0"}))
+        Var_NowAdmin = "clerk"
+        Tree.SelectedNode = FindNode(Tree.Nodes, Function(n) n.Text = "Sales")
+        Assert.False(Depts.ALL_DepartmentBindingNavigator.Enabled)
+        Drag("Sales", 1)
+        Assert.Equal(0, Parent())
+    End Sub
+
+    ''' <summary>
     ''' A new employee in the selected department, then the record: a photo from the camera and
     ''' the details, saved and read back.
     ''' </summary>
