@@ -28,8 +28,7 @@ Public Class DialogLeaveNamePopup
                 ' Saves only when both lookup flags are True; otherwise the duplicate message is
                 ' shown.
                 If DT_SameIDFlag = True And DT_SameNameFlag = True Then
-                    ' The typed id serves only the duplicate lookup.
-                    SytaToDatabase.QueryEmpLeaveName.AddNew(txtname.Text, cbPriv.Checked)
+                    SytaToDatabase.QueryEmpLeaveName.AddNew(CInt(txtId.Text), txtname.Text, cbPriv.Checked)
                     SytaToDatabase.QueryAllLogData.AddNewSoftlog(Var_NowAdmin, LangTextID("Leave name"), "Add")
                     IsDuplicate = False
                 Else

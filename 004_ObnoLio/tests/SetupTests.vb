@@ -131,7 +131,8 @@ Public Class SetupTests
         Leave.Close()
     End Sub
 
-    ' The leave name list takes a name once: the popup refuses a taken one and stays open.
+    ' The leave name list takes a name once, under the id typed: the popup refuses a taken one and
+    ' stays open.
     <Fact>
     Public Sub LeaveName_IsAddedOnce()
         Dim Leave As FormLeave = Screen(Of FormLeave)(Function(Window) Window.Menu3_Leave)
@@ -148,7 +149,8 @@ Public Class SetupTests
                                                                     Popup.OK_Button.PerformClick()
                                                                 End If
                                                             End Sub)
-        Assert.Equal("Sick", Table("ALL_LeaveName").Rows.Cast(Of DataRow).Single()("Leave_Name"))
+        Dim Added As DataRow = Table("ALL_LeaveName").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"7", "Sick"}, {CStr(Added("Leave_ID")), CStr(Added("Leave_Name"))})
         Leave.Close()
     End Sub
 

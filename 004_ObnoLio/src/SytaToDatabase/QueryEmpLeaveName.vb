@@ -7,14 +7,15 @@ Namespace SytaToDatabase
 ''' </summary>
 Public Class QueryEmpLeaveName
 
-    Public Shared Function AddNew(ByVal Lname As String, ByVal DecIncFlag As Boolean) As Boolean
+    Public Shared Function AddNew(ByVal Lid As Integer, ByVal Lname As String, ByVal DecIncFlag As Boolean) As Boolean
         Try
             Dim Str As New StringBuilder
-            ' Positional placeholders: the name first, then the flag, the same order as the Add
+            ' Positional placeholders: the id, the name, then the flag, the same order as the Add
             ' calls.
-            Str.Append("INSERT INTO ALL_LeaveName(Leave_Name,Leave_IncDec) VALUES (?,?)")
+            Str.Append("INSERT INTO ALL_LeaveName(Leave_ID,Leave_Name,Leave_IncDec) VALUES (?,?,?)")
             Using Conn As New OleDbConnection(App_strConnection)
             Dim Cmd As New OleDbCommand(Str.ToString, Conn)
+            Cmd.Parameters.Add("@Leave_ID", Data.OleDb.OleDbType.Integer).Value = Lid
             Cmd.Parameters.Add("@Leave_Name", Data.OleDb.OleDbType.Char).Value = Lname
             Cmd.Parameters.Add("@Leave_IncDec", Data.OleDb.OleDbType.Boolean).Value = DecIncFlag
             Cmd.Connection.Open()
