@@ -87,7 +87,7 @@ Public Class DialogImportEmployee
             nPos(0) = DT_Text.Rows(0).Item("Import_Pos1")  'Field Name pos
             nPos(1) = DT_Text.Rows(0).Item("Import_Pos2")  'Field weight pos
             nLen(0) = DT_Text.Rows(0).Item("Import_Num1")   'Name len
-            nLen(1) = DT_Text.Rows(0).Item("Import_Num1") 'Value len
+            nLen(1) = DT_Text.Rows(0).Item("Import_Num2") 'Value len
             lFirstRow = True
             Do While (sr.Peek() > -1)
                 Dim strLine As String = ""

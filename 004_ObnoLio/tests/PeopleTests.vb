@@ -412,17 +412,18 @@ Public Class PeopleTests
         Assert.Equal("Ann", Found)
 
         ' The text file as the import setting describes it: a heading line, then the number in
-        ' columns 1 to 10 (a number may be padded with spaces) and the name from column 11.
+        ' columns 1 to 10 (a number may be padded with spaces) and the name, up to 20 characters,
+        ' from column 11.
         Dim File As String = Path.Combine(Path.GetTempPath(), "obnolio-tests", Guid.NewGuid().ToString("N") & ".txt")
-        IO.File.WriteAllText(File, "Number    Name" & vbCrLf & "0000000021Bob" & vbCrLf & "        22Cy" & vbCrLf)
-        Assert.True(QueryAllImportSetting.UpdateImport("Employee", File, {1, 11, 0, 0, 0}, {10, 0, 0, 0, 0}))
+        IO.File.WriteAllText(File, "Number    Name" & vbCrLf & "0000000021Bob Builder" & vbCrLf & "        22Cy" & vbCrLf)
+        Assert.True(QueryAllImportSetting.UpdateImport("Employee", File, {1, 11, 0, 0, 0}, {10, 20, 0, 0, 0}))
         Tree.SelectedNode = FindNode(Tree.Nodes, Function(Node) Node.Text = "North")
         Answering(Sub() Staff.TSB_Import.PerformClick(), Sub(Window)
                                                              Press(Window, "Btn_FromText_Click")
                                                              CType(Window, DialogImportEmployee).CheckBox1.Checked = True
                                                              CType(Window, DialogImportEmployee).OK_Button.PerformClick()
                                                          End Sub)
-        Assert.Equal({"Ann", "Bob", "Cy"}, Names(Staff.dgvEmployee, 3).OrderBy(Function(Name) Name))
+        Assert.Equal({"Ann", "Bob Builder", "Cy"}, Names(Staff.dgvEmployee, 3).OrderBy(Function(Name) Name))
 
         For Each Row As DataGridViewRow In Staff.dgvEmployee.Rows
             Row.Selected = True
