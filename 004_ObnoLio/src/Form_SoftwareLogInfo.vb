@@ -51,8 +51,9 @@ Public Class Form_SoftwareLogInfo
         For Each iro As DataRow In DT_Log.Rows
             Rowdata(0) = iro("Log_user").ToString
             Rowdata(1) = CDate(iro("Log_date")).ToString("dd/MM/yyyy HH:mm:ss")
-            ' The action text joins two translated parts: the stored action and its expansion.
-            Rowdata(2) = LangTextString(iro("Log_Action").ToString) & LangText(iro("Log_Action_Expand").ToString)
+            ' The action text joins two translated parts: the stored action and its expansion,
+            ' which holds a text id or a text.
+            Rowdata(2) = LangTextString(iro("Log_Action").ToString) & If(IsNumeric(iro("Log_Action_Expand")), LangTextString(iro("Log_Action_Expand").ToString), LangText(iro("Log_Action_Expand").ToString))
             DataGridViewLog.Rows.Add(Rowdata)
         Next
         Me.Cursor = Cursors.Default

@@ -172,7 +172,7 @@ Public Class StartTests
         Main.Menu6_ProgRec.PerformClick()
         Dim Log As ObnoLio.Form_SoftwareLogInfo = Main.MdiChildren.OfType(Of ObnoLio.Form_SoftwareLogInfo).Single()
         Log.TSB_Find.PerformClick()
-        Assert.Equal(ObnoLio.LangText("Login"), Log.DataGridViewLog.Rows(0).Cells(2).Value)
+        Assert.Equal(ObnoLio.LangText("Login") & ObnoLio.LangText("Failed"), Log.DataGridViewLog.Rows(0).Cells(2).Value)
         Dim Met As List(Of String) = Answering(Sub() Log.TSMI_Del.PerformClick(), Function(f, Text)
                                                                                       If TypeOf f Is ObnoLio.FormVerifyAction Then
                                                                                           CType(f, ObnoLio.FormVerifyAction).txtlogin_admin.Text = "admin"

@@ -6,8 +6,8 @@ Public Class QueryAllLogData
 
     Public Shared Function AddNewSoftlog(ByVal Log_User As String, ByVal Log_Action As Integer, ByVal Log_ActionExp As String) As Boolean
         Try
-            Dim strCmd As String = "INSERT INTO ALL_LogData(log_User,log_Date,log_Action) "
-            strCmd &= "VALUES (@log_User,@log_Date,@log_Action)"
+            Dim strCmd As String = "INSERT INTO ALL_LogData(log_User,log_Date,log_Action,Log_Action_Expand) "
+            strCmd &= "VALUES (@log_User,@log_Date,@log_Action,@log_Actio_Expand)"
 
             Dim Condb As New OleDbConnection(App_strConnection)
             Dim cmd As New OleDbCommand(strCmd, Condb)
