@@ -461,14 +461,14 @@ Public Class PeopleTests
     ''' A stand-in CZ clock (Clock, its text file) registered and connected in the connection window,
     ''' which is returned.
     ''' </summary>
-    Private Shared Function ConnectedClock(ByRef Clock As String) As FormDeviceConnection
+    Private Shared Function ConnectedClock(ByRef Clock As String, Optional ByVal Family As String = "CZ") As FormDeviceConnection
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "obnolio-devices", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
         Environment.SetEnvironmentVariable("OBNOLIO_DEVICES", Folder)
         Clock = Path.Combine(Folder, "127.0.0.1_4370.txt")
-        File.WriteAllText(Clock, "tft" & vbTab & "1" & vbLf)
+        File.WriteAllText(Clock, If(Family = "CZ", "tft" & vbTab & "1" & vbLf, ""))
         Dim Series As DataTable = Table("Device_Series")
-        Assert.True(QueryDeviceConnection.AddNew("1", "CZ clock", Series.Select("Device_Series = 'CZ'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
+        Assert.True(QueryDeviceConnection.AddNew("1", Family & " clock", Series.Select("Device_Series = '" & Family & "'")(0)("Device_ID"), "127.0.0.1", "4370", "115200", "0", "TCP/IP"))
         Dim Connection As FormDeviceConnection = Open(Of FormDeviceConnection)("Menu2_DeviceConnect_Click")
         Connection.dgvDevice.Rows(0).Selected = True
         Press(Connection, "TSB_Connect_Click")
@@ -477,13 +477,14 @@ Public Class PeopleTests
 
     ''' <summary>
     ''' A finger enrolled at the connected clock from the employee's record (DialogOnlineEnroll) is
-    ''' stored with the employee under its finger number, and deleted from both again. The stand-in clock is a text file; the person at the
-    ''' clock puts a finger line in it.
+    ''' stored with the employee under its finger number, and the clock keeps his password and
+    ''' privilege; deleted from the clock alone, then from both. The stand-in clock is a text file;
+    ''' the person at the clock puts a finger line in it.
     ''' </summary>
     <Fact>
     Public Sub EmployeeFinger_EnrolledAtTheClockAndDeleted()
         LogIn()
-        Hired("Ann", 0)
+        Assert.True(QueryAllEmployee.AddNewEmployee(15, "15", "Ann", 0, "1", "Ann", "4321", 2, 0, 1, "1:0:0", 0, True))
         Dim Clock As String = Nothing
         Dim Connection As FormDeviceConnection = ConnectedClock(Clock)
 
@@ -492,6 +493,7 @@ Public Class PeopleTests
         Var_Employee_Name = "Ann"
         Dim Flags As New List(Of Boolean)
         Dim Stored As DataRow = Nothing
+        Dim Kept As Integer = 0
         Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), InTurn(Sub(Window)
                                                                                               Dim Record As DialogBoxEmployee = Window
                                                                                               Record.dgvOnlineFp.ClearSelection()
@@ -499,16 +501,23 @@ Public Class PeopleTests
                                                                                               Press(Record, "btnOnEnrollAdd_Click")
                                                                                               Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
                                                                                               Stored = Table("ALL_EmployeeTemp").Rows(0)
-                                                                                              Record.cbDelDB.Checked = True
+                                                                                              Record.cbDelDB.Checked = False
                                                                                               Record.cbDelMC.Checked = True
+                                                                                              Record.dgvOnlineFp.ClearSelection()
+                                                                                              Record.dgvOnlineFp.Rows(3).Selected = True
+                                                                                              Press(Record, "btnOnEnrollDel_Click")
+                                                                                              Kept = Table("ALL_EmployeeTemp").Rows.Count
+                                                                                              Record.cbDelDB.Checked = True
                                                                                               Record.dgvOnlineFp.ClearSelection()
                                                                                               Record.dgvOnlineFp.Rows(3).Selected = True
                                                                                               Press(Record, "btnOnEnrollDel_Click")
                                                                                               Flags.Add(CBool(Record.dgvOnlineFp.Rows(3).Cells("FpFlag").Value))
                                                                                               Record.Close()
-                                                                                          End Sub, Sub(Enroll) File.AppendAllText(Clock, String.Join(vbTab, "finger", "15", "3", "0A0B0C") & vbLf), Choose("Yes")))
+                                                                                          End Sub, Sub(Enroll) File.AppendAllText(Clock, String.Join(vbTab, "finger", "15", "3", "0A0B0C") & vbLf), Choose("Yes"), Choose("Yes")))
         Connection.Close()
         Assert.Equal({True, False}, Flags)
+        Assert.Equal(1, Kept)
+        Assert.Contains(String.Join(vbTab, "user", "15", "Ann", "4321", "0", "2"), File.ReadAllText(Clock))
         Assert.Equal({3, 10, 11, 12}, {CInt(Stored("ObjEmp_BackupNo"))}.Concat(CType(Stored("ObjEmp_Data"), Byte()).Take(3).Select(Function(b) CInt(b))))
         Assert.Equal(0, Table("ALL_EmployeeTemp").Rows.Count)
         Assert.DoesNotContain("finger", File.ReadAllText(Clock))
@@ -517,13 +526,30 @@ Public Class PeopleTests
     ''' <summary>
     ''' A card set at the connected clock from the employee's record, for an employee with no
     ''' password, is stored with the employee; clearing it again keeps the password given since.
+    ''' An FK clock gets the card, and the password with the privilege, under the employee's number.
     ''' </summary>
     <Fact>
     Public Sub EmployeeCard_SetAndClearedAtTheClock()
         LogIn()
         Hired("Ann", 0)
         Dim Clock As String = Nothing
-        Dim Connection As FormDeviceConnection = ConnectedClock(Clock)
+        Dim Connection As FormDeviceConnection = ConnectedClock(Clock, "FK")
+        Var_Employee_SN = "15"
+        Var_Employee_Name = "Ann"
+        Answering(Sub() ObnoLio.My.MyProject.Forms.DialogBoxEmployee.ShowDialog(), InTurn(Sub(Window)
+                                                                                              Dim Record As DialogBoxEmployee = Window
+                                                                                              Record.txtRFID.Text = "123"
+                                                                                              Press(Record, "btnModifyCard_Click")
+                                                                                              Record.txtPassword.Text = "4321"
+                                                                                              Press(Record, "btnModifyPrivilege_Click")
+                                                                                              Record.Close()
+                                                                                          End Sub, Choose("OK"), Choose("OK")))
+        Connection.Close()
+        Assert.Contains(String.Join(vbTab, "user", "15", "", "4321", "123"), File.ReadAllText(Clock))
+
+        LogIn()
+        Hired("Ann", 0)
+        Connection = ConnectedClock(Clock)
 
         Var_Employee_SN = "15"
         Var_Employee_Name = "Ann"

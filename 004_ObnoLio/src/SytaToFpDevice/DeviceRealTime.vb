@@ -186,14 +186,14 @@ Module DeviceRealTime
                                             ' Catch so the jump stays inside the Try.
                                             GoTo NextStep
                                         End If
-                                        ' If DelTempDB is also True, DeleteTemplate runs here and
-                                        ' again below for the same TempID.
-                                        DeleteTemplate(TempID)
+                                        ' Only when DelTempDB is True, and then DeleteTemplate
+                                        ' runs again below for the same TempID.
+                                        If DelTempDB = True Then DeleteTemplate(TempID)
                                         axCZ.RefreshData(DeviceSN)
                                     Else
                                         axCZ.CancelOperation()
                                         If axCZ.DelUserTmp(DeviceSN, DeviceEnrollNo, DeviceFpIndex) Then
-                                            DeleteTemplate(TempID)
+                                            If DelTempDB = True Then DeleteTemplate(TempID)
                                             axCZ.RefreshData(DeviceSN)
                                         End If
                                     End If
@@ -471,14 +471,14 @@ NextStep:
                         ' This branch checks the stored version text for "TFT". The Online*
                         ' routines instead ask the terminal through IsTFTMachine.
                         If DeviceVer = "TFT" Then
-                            ' Besides the name, this call writes password "-1", privilege 0 and
-                            ' enabled True for the user on the terminal.
+                            ' Besides the name, this call writes the employee's password and
+                            ' privilege, and enabled True, for the user on the terminal.
                             axCZ.SSR_SetUserInfo(DeviceSN, EnrollNumber, ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
                                                                          ChrW(arrByUserName(5)) & ChrW(arrByUserName(6)) & ChrW(arrByUserName(7)) & ChrW(arrByUserName(8)) & ChrW(arrByUserName(9)) & _
                                                                          ChrW(arrByUserName(10)) & ChrW(arrByUserName(11)) & ChrW(arrByUserName(12)) & ChrW(arrByUserName(13)) & ChrW(arrByUserName(14)) & _
                                                                          ChrW(arrByUserName(15)) & ChrW(arrByUserName(16)) & ChrW(arrByUserName(17)) & ChrW(arrByUserName(18)) & ChrW(arrByUserName(19)) & _
                                                                          ChrW(arrByUserName(20)) & ChrW(arrByUserName(21)) & ChrW(arrByUserName(22)) & ChrW(arrByUserName(23)) & ChrW(arrByUserName(24)) & _
-                                                                         ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29)), "-1", 0, True)
+                                                                         ChrW(arrByUserName(25)) & ChrW(arrByUserName(26)) & ChrW(arrByUserName(27)) & ChrW(arrByUserName(28)) & ChrW(arrByUserName(29)), SytaToCrypt.StringCrypt.RDeCrypt(row_Emp.Item("Emp_Password")), PrivDB2Device("CZ", row_Emp.Item("Emp_privilege")), True)
 
                             ' All ten finger indexes are read back, not only FingerIndex. After
                             ' each enrollment, every template the terminal returns for this user
@@ -522,7 +522,7 @@ NextStep:
                             ' Non-TFT terminals receive only the first 8 entries of the 30-entry
                             ' array.
                             axCZ.SetUserInfo(DeviceSN, EnrollNumber, ChrW(arrByUserName(0)) & ChrW(arrByUserName(1)) & ChrW(arrByUserName(2)) & ChrW(arrByUserName(3)) & ChrW(arrByUserName(4)) & _
-                                                                     ChrW(arrByUserName(5)) & ChrW(arrByUserName(6)) & ChrW(arrByUserName(7)), "-1", 0, True)
+                                                                     ChrW(arrByUserName(5)) & ChrW(arrByUserName(6)) & ChrW(arrByUserName(7)), SytaToCrypt.StringCrypt.RDeCrypt(row_Emp.Item("Emp_Password")), PrivDB2Device("CZ", row_Emp.Item("Emp_privilege")), True)
 
                             For intTempIndexOf = 0 To 9
 
@@ -1013,7 +1013,7 @@ NextStep:
 
                                 axFK = GetFpControl_FK(DeviceID)
                                 axFK.EnableDevice(0)
-                                axFK.PutEnrollData(DeviceSN, 10, PrivDB2Device(DeviceType, EnrollPrivilege), 0, EnrollPassword)
+                                axFK.PutEnrollData(EnrollNo, 10, PrivDB2Device(DeviceType, EnrollPrivilege), 0, EnrollPassword)
                                 axFK.EnableDevice(1)
                             Catch ex As Exception
 
@@ -1031,7 +1031,7 @@ NextStep:
     End Sub
 
     ''' <summary>
-    ''' Follows the password and privilege routines, and also sets the card number for CZ devices.
+    ''' Follows the password and privilege routines, and also sets the card number.
     ''' </summary>
     Public Sub OnlineModifyCardRFID(ByVal EnrollNo As Integer, ByVal EnrollName As String, ByVal EnrollCard As String, ByVal EnrollPassword As Integer, ByVal EnrollPrivilege As Integer, ByVal EnrollEnable As Boolean)
         Try
@@ -1052,7 +1052,7 @@ NextStep:
 
                                 axCB = GetFpControl_CB(DeviceID)
                                 axCB.EnableDevice(DeviceSN, False) 'disable the device
-                                axCB.SetEnrollData(DeviceSN, EnrollNo, DeviceSN, 11, PrivDB2Device(DeviceType, EnrollPrivilege), Nothing, EnrollPassword)
+                                axCB.SetEnrollData(DeviceSN, EnrollNo, DeviceSN, 11, PrivDB2Device(DeviceType, EnrollPrivilege), Nothing, EnrollCard)
                                 axCB.EnableDevice(DeviceSN, True) 'enable the device
 
                             Catch ex As Exception
@@ -1101,7 +1101,7 @@ NextStep:
 
                                 axFK = GetFpControl_FK(DeviceID)
                                 axFK.EnableDevice(0)
-                                axFK.PutEnrollData(DeviceSN, 11, PrivDB2Device(DeviceType, EnrollPrivilege), 0, EnrollPassword)
+                                axFK.PutEnrollData(EnrollNo, 11, PrivDB2Device(DeviceType, EnrollPrivilege), 0, EnrollCard)
                                 axFK.EnableDevice(1)
                             Catch ex As Exception
 
