@@ -407,6 +407,39 @@ Public Class DeviceJobTests
     End Sub
 
     ''' <summary>
+    ''' User time zones to a CZ clock's USB drive: user.dat holds each employee once and
+    ''' template.dat each stored finger once; with the drive gone the upload tells of the failure.
+    ''' </summary>
+    <Fact>
+    Public Sub UserTimeZonesGoToAUsbDriveOnceEach()
+        Staff()
+        Dim Drive As String = Path.Combine(Folder, "usb") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Drive)
+        Assert.True(QueryDeviceConnection.AddNew("1", "USB 1", 2, Drive, "4370", "115200", "0", "USB Drive(5Code)"))
+        Dim Conn As ObnoLio.FormDeviceConnection = Connected()
+        For Each Id As Integer In {8, 9}
+            Assert.True(QueryAllEmployee.AddNewEmployee(Id, "E00" & Id, "Bob", 1, "1", "Bob", "-1", 0, 0, 1, "1:0:0", 0, True))
+            Assert.True(QueryAllEmployee.AddNewTemplate(Table("ALL_Employee", "WHERE Emp_McId = " & Id).Rows(0)("Emp_ID"), New Byte() {1, 2, 3}, 0, "FpCZ", 0, "-1"))
+        Next
+        Dim Status As String = Nothing
+        Dim Upload As Action = Sub() Modal(Sub() Press(Main, "Menu2_UserTimezone_Click"),
+                                           Sub(F)
+                                               If Not TypeOf F Is ObnoLio.FormSetUserTzGz Then Exit Sub
+                                               Dim U As ObnoLio.FormSetUserTzGz = F
+                                               U.dgvConnected.Rows(0).Cells("Tick").Value = True
+                                               Press(U, "btn_SetUserGzTz_Click")
+                                               WaitFor(Function() U.btn_SetUserGzTz.Enabled)
+                                               Status = U.LblStatusPrefix.Text
+                                           End Sub)
+        Upload()
+        Assert.Equal(ObnoLio.LangText("Upload successfully"), Status)
+        Assert.Equal({2 * 28L, 2 * 608L}, {New FileInfo(Drive & "user.dat").Length, New FileInfo(Drive & "template.dat").Length})
+        Directory.Delete(Drive, True)
+        Upload()
+        Assert.Equal(ObnoLio.LangText("Operation failed, please try again."), Status)
+    End Sub
+
+    ''' <summary>
     ''' Automatic download (AutoConnect on in App_SoftSetting, as the start reads it): FormMain's timer
     ''' opens FormAutoConnect, which reads every clock, empties only the logs holding more records
     ''' than the setting allows, and exports today's records as the export setting names them.

@@ -32,6 +32,10 @@ Module DeviceGroupTimeZone
     ''' handler re-enable the form.
     ''' </summary>
     Private SetFlag As Boolean
+    ''' <summary>
+    ''' Set when a device's upload fails; the last completion then reports the failure.
+    ''' </summary>
+    Private SetFailed As Boolean
     Private SetUtzDeviceName As String = ""
     'Download UserTimeZone UserGroup
     Private WithEvents bwGetGTZ As System.ComponentModel.BackgroundWorker
@@ -102,11 +106,11 @@ Module DeviceGroupTimeZone
         bwSetGTZ = New System.ComponentModel.BackgroundWorker()
         bwSetGTZ.WorkerReportsProgress = True
         bwSetGTZ.WorkerSupportsCancellation = True
+        SetFailed = False
         If DeviceSetCount > 0 Then
             NowDeviceRun = 1
             dgvcheck1 = Var_Grobal.Var_DGVConnection
-            ' Only the first device is started here. SetFlag is True once a matching connection
-            ' row was found for it.
+            ' Only the first device is started here. SetFlag is True once its worker started.
             NextDevice(NowDeviceRun, dgvcheck1, ArrDeviceID, SetFlag)
             Return SetFlag
         Else
@@ -129,6 +133,8 @@ Module DeviceGroupTimeZone
             FormSetUserTzGz.PgStatus.Value = 0
             FormSetUserTzGz.LblStatusSuffix.Text = "0%"
             If ReadNo > 0 And ReadNo <= DeviceSetCount And Not bwSetGTZ.CancellationPending Then
+                ' Stays False, so the upload ends, unless a worker starts.
+                Bflag = False
                 For Each DgrNowTick As DataGridViewRow In dgvConnect.Rows
                     ' The ticked ID is looked up in the connection grid for the device details.
                     ' Only the first matching row starts a worker.
@@ -159,8 +165,11 @@ Module DeviceGroupTimeZone
                         StrBld.Append("ALL_EmployeeTimezone inner join ALL_Employee ")
                         StrBld.Append("on ALL_EmployeeTimezone.EmpTz_Emp=ALL_Employee.Emp_ID")
                         ' CInt makes the value appended to the WHERE clause an integer literal. If
-                        ' the query fails, the sub exits without starting a worker.
+                        ' the query fails, the sub exits without starting a worker and the upload
+                        ' ends as failed.
                         If SytaToDatabase.QuerySelectCommand.GetTable("*", StrBld.ToString, "WHERE EmpTz_DeviceID =" & CInt(ConnectValue(1)), DtSelectUserGZ, BTableFlag) = False Then
+                            Bflag = False
+                            SetFailed = True
                             Exit Sub
                         Else
                             ConnectValue(6) = DtSelectUserGZ
@@ -171,6 +180,8 @@ Module DeviceGroupTimeZone
                         End If
                     End If
                 Next
+                ' The ticked device has no connection row.
+                SetFailed = True
             Else
                 Bflag = False
             End If
@@ -275,6 +286,8 @@ Module DeviceGroupTimeZone
                         ElseIf ConType = "USB Drive(5Code)" Or ConType = "USB Drive(9Code)" Then
                             'Begin user TZGZ
                             Dim DtWgTemplate As DataTable = Nothing
+                            Dim DtWgTemplateFlag As Boolean
+                            SytaToDatabase.QuerySelectCommand.GetTable("*", "ALL_EmployeeTemp", "", DtWgTemplate, DtWgTemplateFlag)
                             Dim BIsUser As Boolean = False
                             Dim bBeWrite As Boolean = False
                             Dim iTemplateTotalLengthTxt As Long = 0
@@ -474,24 +487,27 @@ Module DeviceGroupTimeZone
                                 End If
                                 Try
                                     Dim userPath As String = WorkFolder + "user.dat"
-                                    ' Append mode keeps whatever user.dat already holds ahead of
-                                    ' the bytes written here. Write errors are caught and ignored.
-                                    My.Computer.FileSystem.WriteAllBytes(userPath, bwUserTemp, True)
+                                    ' The buffer holds every user so far, so each write replaces
+                                    ' user.dat. A write error fails the upload.
+                                    My.Computer.FileSystem.WriteAllBytes(userPath, bwUserTemp, False)
                                 Catch ex As Exception
+                                    SetFailed = True
                                 End Try
                                 If BwIsOK Then
                                     Try
                                         'set template file
                                         Dim templatePath As String = WorkFolder + "template.dat"
-                                        ' Same append behaviour for template.dat, and errors here
-                                        ' are ignored as well.
-                                        My.Computer.FileSystem.WriteAllBytes(templatePath, bwTemplateTemp, True)
+                                        ' The same for template.dat, which is written once a user
+                                        ' has a template.
+                                        If bwTemplateTemp IsNot Nothing Then My.Computer.FileSystem.WriteAllBytes(templatePath, bwTemplateTemp, False)
                                     Catch ex As Exception
+                                        SetFailed = True
                                     End Try
                                 End If
                             Next
                         End If
                     Catch ex As Exception
+                        SetFailed = True
                     End Try
                 Case "FK"
                     Dim FkAxControl As AxFKAttendLib.AxFKAttend = Nothing
@@ -596,11 +612,13 @@ Module DeviceGroupTimeZone
                             Next
                             FkAxControl.EnableDevice(1)
                         Catch ex As Exception
+                            SetFailed = True
                             FkAxControl.EnableDevice(1)
                         End Try
                     End If
             End Select
         Catch ex As Exception
+            SetFailed = True
         End Try
     End Sub
 
@@ -633,7 +651,7 @@ Module DeviceGroupTimeZone
         NowDeviceRun = NowDeviceRun + 1
         NextDevice(NowDeviceRun, dgvcheck1, ArrDeviceID, SetFlag)
         If SetFlag = False Then
-            FormSetUserTzGz.LblStatusPrefix.Text = LangText("Upload successfully")
+            FormSetUserTzGz.LblStatusPrefix.Text = LangText(If(SetFailed, "Operation failed, please try again.", "Upload successfully"))
             FormSetUserTzGz.PgStatus.Visible = False
             FormSetUserTzGz.LblStatusSuffix.Visible = False
             FormSetUserTzGz.btn_SetUserGzTz.Enabled = True
