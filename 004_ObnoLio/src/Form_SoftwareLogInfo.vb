@@ -53,7 +53,8 @@ Public Class Form_SoftwareLogInfo
             Rowdata(1) = CDate(iro("Log_date")).ToString("dd/MM/yyyy HH:mm:ss")
             ' The action text joins two translated parts: the stored action and its expansion,
             ' which holds a text id or a text.
-            Rowdata(2) = LangTextString(iro("Log_Action").ToString) & If(IsNumeric(iro("Log_Action_Expand")), LangTextString(iro("Log_Action_Expand").ToString), LangText(iro("Log_Action_Expand").ToString))
+            Dim Expand As String = iro("Log_Action_Expand").ToString
+            Rowdata(2) = LangTextString(iro("Log_Action").ToString) & If(IsNumeric(Expand), LangTextString(Expand), LangText(Expand))
             DataGridViewLog.Rows.Add(Rowdata)
         Next
         Me.Cursor = Cursors.Default
